@@ -1,0 +1,4 @@
+Partial Class SaleOthersAttaGSTReturn
+    Inherits System.Windows.Forms.Form
+
+End Class

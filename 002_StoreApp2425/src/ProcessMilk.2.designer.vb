@@ -1,0 +1,4 @@
+Partial Class ProcessMilk
+    Inherits System.Windows.Forms.Form
+
+End Class

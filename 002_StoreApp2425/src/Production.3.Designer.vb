@@ -1,0 +1,4 @@
+Partial Class Production
+    Inherits System.Windows.Forms.Form
+
+End Class

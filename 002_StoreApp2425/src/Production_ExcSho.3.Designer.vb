@@ -1,0 +1,4 @@
+Partial Class Production_ExcSho
+    Inherits System.Windows.Forms.Form
+
+End Class
