@@ -32,7 +32,7 @@ Partial Public Class MainMenu
     ''' before the login dialog, so a user is never asked to sign in once the expiry cutoff has
     ''' passed.
     ''' </summary>
-    Private Sub MainMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MainMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Now.Date sets the time to midnight, but ToString still uses the culture's general
             ' date-and-time pattern, so the text checked below holds the short date followed by

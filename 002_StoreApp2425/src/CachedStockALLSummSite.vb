@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Namespace Global.StoreApp2425
 
 <ToolboxBitmap(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
 Public Class CachedStockALLSummSite
@@ -50,3 +51,4 @@ Public Class CachedStockALLSummSite
     End Function
 
 End Class
+End Namespace

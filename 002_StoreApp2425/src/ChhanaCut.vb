@@ -2,6 +2,7 @@ Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Excel
 Imports System.IO
+Namespace Global.StoreApp2425
 
 ''' <summary>
 ''' Cutting entry screen. A master row records blocks and weight issued per cutting ID; item rows
@@ -1209,3 +1210,4 @@ Public Class ChhanaCut
     End Sub
 
 End Class
+End Namespace

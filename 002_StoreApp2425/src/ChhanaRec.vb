@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports Excel = Microsoft.Office.Interop.Excel
+Namespace Global.StoreApp2425
 
 
 Public Class ChhanaRec
@@ -1030,3 +1031,4 @@ jmp:
 
     End Sub
 End Class
+End Namespace

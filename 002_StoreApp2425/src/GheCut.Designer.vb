@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class GheCut
     Inherits System.Windows.Forms.Form
@@ -1162,3 +1163,4 @@ Partial Class GheCut
     Friend WithEvents Lwt As System.Windows.Forms.TextBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
 End Class
+End Namespace

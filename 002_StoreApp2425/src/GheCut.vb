@@ -1,6 +1,7 @@
 Imports Microsoft.Office.Interop
 Imports System.Data.OleDb
 Imports System.Text
+Namespace Global.StoreApp2425
 
 Public Class GheCut
     Private Function QuoteColumn(ByVal name As String) As String
@@ -985,3 +986,4 @@ Public Class GheCut
         woQty.Text = Format(tlast, "0.000")
     End Sub
 End Class
+End Namespace

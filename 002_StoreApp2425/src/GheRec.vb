@@ -1,6 +1,7 @@
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Excel
 Imports System.Runtime.InteropServices
+Namespace Global.StoreApp2425
 
 
 Public Class GheRec
@@ -982,3 +983,4 @@ Public Class GheRec
     End Sub
 
 End Class
+End Namespace

@@ -4,6 +4,7 @@ Imports System.IO
 Imports System.Drawing.Printing
 Imports System.Drawing.Drawing2D
 Imports Microsoft.Office.Interop
+Namespace Global.StoreApp2425
 
 Public Class KhoasCut
     ''' <summary>
@@ -1176,3 +1177,4 @@ Public Class KhoasCut
         woQty.Text = (Format((wslq), "0.000"))
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class KhoasRec
     Inherits System.Windows.Forms.Form
@@ -1073,3 +1074,4 @@ Partial Class KhoasRec
     Friend WithEvents Spc As System.Windows.Forms.TextBox
     Friend WithEvents Label22 As System.Windows.Forms.Label
 End Class
+End Namespace

@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
-Imports System.Data.SqlDbType
 Imports System
 Imports System.Text
+Namespace Global.StoreApp2425
 Public Class KhoasRec
     Inherits System.Windows.Forms.Form
 
@@ -969,3 +969,4 @@ Public Class KhoasRec
         End Try
     End Sub
 End Class
+End Namespace

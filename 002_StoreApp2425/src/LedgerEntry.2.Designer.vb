@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class LedgerEntry
     Inherits System.Windows.Forms.Form
 
@@ -71,3 +72,4 @@ Partial Class LedgerEntry
     Friend WithEvents totD As System.Windows.Forms.Label
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class LedgerEntry
     Inherits System.Windows.Forms.Form
 
@@ -407,3 +408,4 @@ Partial Public Class LedgerEntry
     End Sub
 
 End Class
+End Namespace

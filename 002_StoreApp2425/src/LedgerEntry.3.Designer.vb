@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class LedgerEntry
     Inherits System.Windows.Forms.Form
 
@@ -69,3 +70,4 @@ Partial Class LedgerEntry
     Friend WithEvents dlic As System.Windows.Forms.TextBox
     Friend WithEvents Label35 As System.Windows.Forms.Label
 End Class
+End Namespace

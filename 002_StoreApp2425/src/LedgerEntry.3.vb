@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class LedgerEntry
     Inherits System.Windows.Forms.Form
     Private Sub grpBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpBal.Click
@@ -469,3 +470,4 @@ l2:
     End Sub
 
 End Class
+End Namespace

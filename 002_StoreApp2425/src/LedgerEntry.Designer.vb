@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class LedgerEntry
     Inherits System.Windows.Forms.Form
 
@@ -1785,3 +1786,4 @@ Partial Class LedgerEntry
 
     End Sub
 End Class
+End Namespace

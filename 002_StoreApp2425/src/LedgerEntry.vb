@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class LedgerEntry
     Inherits System.Windows.Forms.Form
@@ -39,3 +40,4 @@ Partial Public Class LedgerEntry
     Friend WithEvents Label36 As System.Windows.Forms.Label
     Friend WithEvents Button17 As System.Windows.Forms.Button
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 Imports System.ComponentModel
+Namespace Global.StoreApp2425
 
 ''' <summary>
 ''' Report class bound to the LedgerItem.rpt resource embedded in the assembly.
@@ -142,3 +143,4 @@ Public Class CachedLedgerItem
         Return key
     End Function
 End Class
+End Namespace

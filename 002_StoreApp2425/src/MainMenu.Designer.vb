@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MainMenu
     Inherits System.Windows.Forms.Form
@@ -820,3 +821,4 @@ Partial Class MainMenu
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
 End Class
+End Namespace

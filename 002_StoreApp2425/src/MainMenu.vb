@@ -6,6 +6,7 @@ Imports Microsoft.Office.Interop
 Imports System.Net.Dns
 
 #End Region
+Namespace Global.StoreApp2425
 
 
 Public Class MainMenu
@@ -738,3 +739,4 @@ Public Class MainMenu
 
 
 End Class
+End Namespace

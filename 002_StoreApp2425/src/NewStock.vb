@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 ''' <summary>
 ''' As a structure, each assignment copies the record. The date is text, so it sorts by
 ''' characters.
@@ -10,3 +11,4 @@ Friend Structure NewStock
     Public des As String
     Public loc As String
 End Structure
+End Namespace

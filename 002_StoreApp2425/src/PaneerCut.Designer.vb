@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class PaneerCut
     Inherits System.Windows.Forms.Form
@@ -1148,3 +1149,4 @@ Partial Class PaneerCut
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Lwt As System.Windows.Forms.TextBox
 End Class
+End Namespace

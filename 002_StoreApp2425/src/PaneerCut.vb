@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Data
 Imports System.Windows.Forms
 Imports System.Math
+Namespace Global.StoreApp2425
 Public Class PaneerCut
     Private Sub releaseObject(ByVal obj As Object)
         Try
@@ -1103,3 +1104,4 @@ Public Class PaneerCut
 
 
 End Class
+End Namespace

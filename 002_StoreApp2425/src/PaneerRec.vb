@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Public Class PaneerRec
     ''' <summary>
     ''' Setting obj to Nothing clears only this ByVal copy. The caller's variable still refers to
@@ -950,3 +951,4 @@ Public Class PaneerRec
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class ProcessMilk
     Inherits Form
 
@@ -432,3 +433,4 @@ Partial Public Class ProcessMilk
 
     End Sub
 End Class
+End Namespace

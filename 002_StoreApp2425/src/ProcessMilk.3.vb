@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class ProcessMilk
     Inherits System.Windows.Forms.Form
 
@@ -532,3 +533,4 @@ Partial Public Class ProcessMilk
     End Function
 
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Text
+Namespace Global.StoreApp2425
 Partial Public Class ProcessMilk
     Inherits System.Windows.Forms.Form
 
@@ -535,3 +536,4 @@ SKIP:
         Return "[" & name & "]"
     End Function
 End Class
+End Namespace

@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 
 Partial Public Class ProcessMilk
     Inherits System.Windows.Forms.Form
@@ -282,3 +283,4 @@ Partial Public Class ProcessMilk
 
     End Sub
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
+Namespace Global.StoreApp2425
 
 Partial Public Class ProcessMilk
     Inherits System.Windows.Forms.Form
@@ -24,7 +25,7 @@ Partial Public Class ProcessMilk
             Dim xlapp As Excel.Application
             Dim xlwb As Excel.Workbook
             Dim xlws As Excel.Worksheet
-            Dim missingtype As Object = Type.Missing
+            Dim missingtype As Object = System.Type.Missing
             xlapp = New Excel.Application
             xlwb = xlapp.Workbooks.Add(missingtype)
             xlws = CType(xlwb.Sheets("sheet1"), Excel.Worksheet)
@@ -407,3 +408,4 @@ Partial Public Class ProcessMilk
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class Production
     Inherits System.Windows.Forms.Form
 
@@ -1509,3 +1510,4 @@ Partial Class Production
     End Sub
 
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 
 Imports System.Drawing.Printing
+Namespace Global.StoreApp2425
 Partial Public Class Production
     Inherits System.Windows.Forms.Form
 
@@ -412,3 +413,4 @@ Partial Public Class Production
         cNo.Text = cNo.Items(i)
     End Sub
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Text
+Namespace Global.StoreApp2425
 Partial Public Class Production
     Inherits System.Windows.Forms.Form
 
@@ -356,3 +357,4 @@ Partial Public Class Production
 
 #End Region
 End Class
+End Namespace

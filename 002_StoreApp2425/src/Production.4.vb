@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class Production
     Inherits System.Windows.Forms.Form
 
@@ -537,3 +538,4 @@ AA:     Try
 
     End Sub
 End Class
+End Namespace

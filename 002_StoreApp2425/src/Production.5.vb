@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class Production
     Inherits System.Windows.Forms.Form
 
@@ -37,3 +38,4 @@ Partial Public Class Production
         dispMaster(st)
     End Sub
 End Class
+End Namespace

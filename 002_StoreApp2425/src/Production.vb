@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class Production
     Inherits System.Windows.Forms.Form
 
@@ -117,3 +118,4 @@ Partial Public Class Production
     End Sub
 
 End Class
+End Namespace

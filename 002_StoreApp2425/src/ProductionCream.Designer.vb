@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ProductionCream
     Inherits System.Windows.Forms.Form
@@ -1212,3 +1213,4 @@ Partial Class ProductionCream
     Friend WithEvents rat As System.Windows.Forms.TextBox
     Friend WithEvents Label36 As System.Windows.Forms.Label
 End Class
+End Namespace

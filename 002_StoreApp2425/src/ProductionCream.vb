@@ -2,6 +2,7 @@ Imports Microsoft.VisualBasic
 Imports System.IO
 Imports System.Text
 Imports Microsoft.Office.Interop
+Namespace Global.StoreApp2425
 
 
 Public Class ProductionCream
@@ -633,3 +634,4 @@ MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.
     End Sub
 
 End Class
+End Namespace

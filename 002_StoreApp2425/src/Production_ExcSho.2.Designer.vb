@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class Production_ExcSho
     Inherits System.Windows.Forms.Form
 
@@ -1673,3 +1674,4 @@ Partial Class Production_ExcSho
 
     End Sub
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Imports System.Data
 Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
 Imports Microsoft.Office.Interop.Excel
+Namespace Global.StoreApp2425
 
 Partial Public Class Production_ExcSho
     Inherits System.Windows.Forms.Form
@@ -407,3 +408,4 @@ Partial Public Class Production_ExcSho
 
 
 End Class
+End Namespace

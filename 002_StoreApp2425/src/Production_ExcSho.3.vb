@@ -1,6 +1,7 @@
 Imports Microsoft.Office.Interop
 
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class Production_ExcSho
     Inherits System.Windows.Forms.Form
 
@@ -419,3 +420,4 @@ Partial Public Class Production_ExcSho
 
 
 End Class
+End Namespace

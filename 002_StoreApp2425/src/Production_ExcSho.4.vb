@@ -1,5 +1,6 @@
 Imports System.Data
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class Production_ExcSho
     Inherits System.Windows.Forms.Form
 
@@ -456,3 +457,4 @@ Partial Public Class Production_ExcSho
         Next
     End Sub
 End Class
+End Namespace

@@ -1,6 +1,7 @@
 Imports System
 Imports System.Data
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class Production_ExcSho
     Inherits System.Windows.Forms.Form
 
@@ -86,3 +87,4 @@ Partial Public Class Production_ExcSho
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Production_ExcSho
     Inherits System.Windows.Forms.Form
@@ -142,3 +143,4 @@ Partial Class Production_ExcSho
     Friend WithEvents Label35 As System.Windows.Forms.Label
     Friend WithEvents Label38 As System.Windows.Forms.Label
 End Class
+End Namespace

@@ -1,6 +1,7 @@
 Imports Microsoft.Office.Interop
 Imports System.Runtime.InteropServices
 Imports System.IO
+Namespace Global.StoreApp2425
 Partial Public Class Production_ExcSho
     Inherits System.Windows.Forms.Form
 
@@ -107,3 +108,4 @@ Partial Public Class Production_ExcSho
 
     End Sub
 End Class
+End Namespace

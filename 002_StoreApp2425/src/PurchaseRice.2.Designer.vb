@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
@@ -66,3 +67,4 @@ Partial Class PurchaseRice
     Public WithEvents rd11 As System.Windows.Forms.RadioButton
     Friend WithEvents creaSunCr As System.Windows.Forms.Button
 End Class
+End Namespace

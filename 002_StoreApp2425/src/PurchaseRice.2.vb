@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
@@ -356,3 +357,4 @@ Partial Public Class PurchaseRice
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
@@ -67,3 +68,4 @@ Partial Class PurchaseRice
     Friend WithEvents Label67 As Label
     Friend WithEvents Label58 As Label
 End Class
+End Namespace

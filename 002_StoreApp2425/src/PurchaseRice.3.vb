@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
@@ -516,3 +517,4 @@ Partial Public Class PurchaseRice
 
     End Sub
 End Class
+End Namespace

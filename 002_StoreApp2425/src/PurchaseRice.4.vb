@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
@@ -420,3 +421,4 @@ Partial Public Class PurchaseRice
         End Try
     End Sub
 End Class
+End Namespace

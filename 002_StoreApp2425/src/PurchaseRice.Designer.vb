@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
@@ -2000,3 +2001,4 @@ Partial Class PurchaseRice
 
     End Sub
 End Class
+End Namespace

@@ -5,6 +5,7 @@ Imports System.Drawing.Printing
 Imports System.IO.Ports
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class PurchaseRice
     Inherits System.Windows.Forms.Form
@@ -102,3 +103,4 @@ Partial Public Class PurchaseRice
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
 
@@ -2009,3 +2010,4 @@ Partial Class PurchaseRiceReturn
 
     End Sub
 End Class
+End Namespace

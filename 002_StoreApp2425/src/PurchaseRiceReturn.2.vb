@@ -2,6 +2,7 @@ Imports System.IO
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.Data
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
 
@@ -441,3 +442,4 @@ Partial Public Class PurchaseRiceReturn
 
 
 End Class
+End Namespace

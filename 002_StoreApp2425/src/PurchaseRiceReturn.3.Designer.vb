@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
 
@@ -5,3 +6,4 @@ Partial Class PurchaseRiceReturn
     Public WithEvents rd11 As System.Windows.Forms.RadioButton
 
 End Class
+End Namespace

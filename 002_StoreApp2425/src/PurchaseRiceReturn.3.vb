@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 
 Partial Public Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
@@ -676,3 +677,4 @@ Public Class CachedPurchDetail3
         Return key
     End Function
 End Class
+End Namespace

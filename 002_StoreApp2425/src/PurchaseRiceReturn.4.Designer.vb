@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
 
@@ -7,3 +8,4 @@ Partial Class PurchaseRiceReturn
     Public WithEvents po_no As System.Windows.Forms.ComboBox
     Private WithEvents other_loca As System.Windows.Forms.Button
 End Class
+End Namespace

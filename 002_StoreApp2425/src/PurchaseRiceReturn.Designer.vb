@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
@@ -188,3 +189,4 @@ Partial Class PurchaseRiceReturn
     Friend WithEvents Button9 As System.Windows.Forms.Button
     Friend WithEvents Button10 As System.Windows.Forms.Button
 End Class
+End Namespace

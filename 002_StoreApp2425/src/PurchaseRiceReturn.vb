@@ -7,6 +7,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports Microsoft.Office.Interop.Excel
 Imports System.Runtime.InteropServices
+Namespace Global.StoreApp2425
 
 Partial Public Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
@@ -35,7 +36,7 @@ Partial Public Class PurchaseRiceReturn
 
         Try
 
-            Dim missing As Object = Type.Missing
+            Dim missing As Object = System.Type.Missing
             Dim objExcel As New Microsoft.Office.Interop.Excel.Application
             Dim objBook As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Add(missing)
             Dim objsheet As Microsoft.Office.Interop.Excel.Worksheet = objBook.Sheets("sheet1")
@@ -388,3 +389,4 @@ Partial Public Class PurchaseRiceReturn
 
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class SetOpeningProduct
     Inherits System.Windows.Forms.Form
@@ -941,3 +942,4 @@ Partial Class SetOpeningProduct
     Friend WithEvents Label20 As Label
     Friend WithEvents creditPerPC As TextBox
 End Class
+End Namespace

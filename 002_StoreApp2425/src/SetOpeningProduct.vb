@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Public Class SetOpeningProduct
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Me.Close()
@@ -585,3 +586,4 @@ Public Class SetOpeningProduct
 
     End Sub
 End Class
+End Namespace

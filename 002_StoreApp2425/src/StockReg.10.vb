@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Drawing.Color
+Namespace Global.StoreApp2425
 
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
@@ -321,3 +322,4 @@ Partial Public Class StockReg
     End Sub
 
 End Class
+End Namespace

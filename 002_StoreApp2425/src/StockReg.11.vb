@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Math
+Namespace Global.StoreApp2425
 
 Partial Public Class StockReg
 
@@ -292,3 +293,4 @@ Partial Public Class StockReg
 
     End Sub
 End Class
+End Namespace

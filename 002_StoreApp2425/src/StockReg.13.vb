@@ -4,6 +4,7 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 Imports System.Data.OleDb
 Imports System.Drawing.Printing
+Namespace Global.StoreApp2425
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
 
@@ -240,3 +241,4 @@ Partial Public Class StockReg
     End Sub
 
 End Class
+End Namespace

@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Namespace Global.StoreApp2425
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
 
@@ -409,3 +410,4 @@ Partial Public Class StockReg
 
     End Sub
 End Class
+End Namespace

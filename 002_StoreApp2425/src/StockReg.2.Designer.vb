@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Class StockReg
     Inherits System.Windows.Forms.Form
 
@@ -6,3 +7,4 @@ Partial Class StockReg
     Friend WithEvents co2 As System.Windows.Forms.Label
     Friend WithEvents dg1 As System.Windows.Forms.DataGridView
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
+Namespace Global.StoreApp2425
 
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
@@ -121,3 +122,4 @@ Partial Public Class StockReg
     End Sub
 
 End Class
+End Namespace

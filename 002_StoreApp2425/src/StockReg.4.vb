@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
 
@@ -332,3 +333,4 @@ Partial Public Class StockReg
     End Sub
 
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Math
 Imports System.Data.OleDb
 Imports Microsoft.Office.Interop
+Namespace Global.StoreApp2425
 
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
@@ -394,3 +395,4 @@ Partial Public Class StockReg
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
 
@@ -370,3 +371,4 @@ next1:
         End Try
     End Sub
 End Class
+End Namespace

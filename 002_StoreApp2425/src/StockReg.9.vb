@@ -1,6 +1,7 @@
 Imports StoreApp2425.utility.DBValidator
 Imports SA.Utility
 Imports Microsoft.Office.Interop
+Namespace Global.StoreApp2425
 
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
@@ -57,3 +58,4 @@ Partial Public Class StockReg
     End Sub
 #End Region
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
 
@@ -573,3 +574,4 @@ Partial Public Class StockReg
 
     End Sub
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
@@ -71,3 +72,4 @@ Partial Public Class StockReg
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 ''' <summary>
 ''' Every stage keeps its own bag, quantity, rate and amount. Nothing here ties amount to
 ''' quantity times rate.
@@ -21,3 +22,4 @@ Friend Structure commNew
     Public cloRat As Double ''closing rate
     Public cloAmt As Double ''closing amount
 End Structure
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 ''' <summary>
 ''' Fields are known only by position. fd13 is the only whole-number field.
 ''' </summary>
@@ -17,3 +18,4 @@ Friend Structure ledg
     Public fd12 As Double
     Public fd13 As Integer
 End Structure
+End Namespace

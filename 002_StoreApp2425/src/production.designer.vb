@@ -1,3 +1,4 @@
+Namespace Global.StoreApp2425
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Production
     Inherits System.Windows.Forms.Form
@@ -139,3 +140,4 @@ Partial Class Production
     Friend WithEvents BtsPer As System.Windows.Forms.TextBox
     Friend WithEvents Label56 As System.Windows.Forms.Label
 End Class
+End Namespace
