@@ -307,7 +307,7 @@ Partial Public Class ProcessMilk
 
             st = "select Rate,OpeningQty as Amount from CommoNot where Commodity=?"
             adp = New OleDb.OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", If(CH, ""))
+            adp.SelectCommand.Parameters.AddWithValue("?", "WATER")
             ds = New DataSet
             r = adp.Fill(ds, "cha")
             ' When no rate row is found, costRate and costAmt keep whatever they held before and
@@ -322,9 +322,9 @@ Partial Public Class ProcessMilk
 
             Try
                 ' This positional insert depends on the exact column order of ProcessItem: Id,
-                ' Commodity, unit, stack, quantity, five zero figures, remark, cost rate and cost
-                ' amount.
-                st = "insert into ProcessItem values (?,'WATER','LT','NA',?,0,0,0,0,0,'',?,?)"
+                ' Commodity, unit, stack, quantity, five zero figures, remark, cost rate, cost
+                ' amount and site.
+                st = "insert into ProcessItem values (?,'WATER','LT','NA',?,0,0,0,0,0,'',?,?,'FACTORY')"
 
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))

@@ -303,7 +303,7 @@ Public Class ProductionCream
             End If
             Ncr.Text = ds6.Tables("cha").Rows(0)(1).ToString
             Nmi.Text = ds6.Tables("cha").Rows(0)(2).ToString
-            Brem.Text = ds6.Tables("cha").Rows(0)(3).ToString
+            Brem.Text = ds6.Tables("cha").Rows(0)(10).ToString
             st = "select * from ProductCream where Id =" & CDbl(cNo.Text)
             dispMaster(st)
 
@@ -527,15 +527,16 @@ Public Class ProductionCream
             End If
 
             If cn.State = ConnectionState.Closed Then cn.Open()
-            ' Values are positional. The nine parameters must follow the table's column order, and
-            ' the last two columns are always 'FACTORY' and an empty string.
-            st = "insert into ProductCream values (?,?,?,?,?,?,?,?,?,'FACTORY','')"
+            ' Values are positional. The parameters must follow the table's column order, and
+            ' the site column is always 'FACTORY'.
+            st = "insert into ProductCream values (?,?,?,?,?,?,?,?,?,'FACTORY',?)"
             cmd = New OleDb.OleDbCommand(st, cn)
             ' Every value goes through CDbl, so any non-numeric box throws. The catch below
             ' reports that as duplicate data.
             For Each v In New String() {cNo.Text, Ncr.Text, Nmi.Text, qt.Text, fatP.Text, snfP.Text, fatQ.Text, snfQ.Text, rat.Text}
                 cmd.Parameters.AddWithValue("?", CDbl(v))
             Next
+            cmd.Parameters.AddWithValue("?", Brem.Text)
             cmd.ExecuteNonQuery()
             MsgBox(" Successfully Saved.")
             st = "select * from ProductCream where Id =" & CDbl(cNo.Text)
@@ -555,16 +556,17 @@ Public Class ProductionCream
             End If
             If cn.State = ConnectionState.Closed Then cn.Open()
             ' Update deletes the batch's row and inserts it again. Every column is rewritten from
-            ' the form, including the fixed 'FACTORY' and '' values.
+            ' the form, including the fixed 'FACTORY'.
             st = "delete from  ProductCream where Id=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))
             cmd.ExecuteNonQuery()
-            st = "insert into ProductCream values (?,?,?,?,?,?,?,?,?,'FACTORY','')"
+            st = "insert into ProductCream values (?,?,?,?,?,?,?,?,?,'FACTORY',?)"
             cmd = New OleDb.OleDbCommand(st, cn)
             For Each v In New String() {cNo.Text, Ncr.Text, Nmi.Text, qt.Text, fatP.Text, snfP.Text, fatQ.Text, snfQ.Text, rat.Text}
                 cmd.Parameters.AddWithValue("?", CDbl(v))
             Next
+            cmd.Parameters.AddWithValue("?", Brem.Text)
             cmd.ExecuteNonQuery()
             MsgBox(" Successfully Updated.")
             st = "select * from ProductCream where Id =" & CDbl(cNo.Text)

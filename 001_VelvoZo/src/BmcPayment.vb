@@ -1,0 +1,14 @@
+''' <summary>
+''' BMC Payment: the button fills lna with the BMC ledgers before Show.
+''' </summary>
+Public Class BmcPayment
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lna As New ComboBox
+
+    Public Sub New()
+        Text = "BMC Payment"
+        lna.SetBounds(12, 12, 250, 21)
+        Controls.Add(lna)
+    End Sub
+End Class

@@ -1,0 +1,71 @@
+Imports System.Data.OleDb
+Imports System.IO
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What every test starts from: a fresh database made from the schema in a temporary folder, with
+''' cn and cnLeg opened on it as the program's start does (behind the licence check), the number
+''' words and voucher tables loaded as MainMenu_Load loads them, and message boxes and dialogs
+''' answered while a form's job runs. Messages holds the text of each message box shown.
+''' </summary>
+Public Module Harness
+    Public Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.Yes
+    Public OnDialog As Action(Of Form)
+    Private WithEvents ticker As Timer
+
+    Public Sub Start()
+        Messages.Clear()
+        Answer = DialogResult.Yes
+        OnDialog = Nothing
+        Database.OpenDatabase(Path.Combine(Path.GetTempPath(), "velvozo-" & Guid.NewGuid.ToString("N") & ".db"))
+        initItem()
+        loadTables()
+        Environment.CurrentDirectory = Path.GetTempPath()
+        If ticker Is Nothing Then
+            ticker = New Timer With {.Interval = 30}
+            ticker.Start()
+        End If
+    End Sub
+
+    Private Sub ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name = "MessageBoxForm" Then
+                Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(CStr(text.GetValue(f)))
+                f.DialogResult = Answer
+                f.Close()
+            ElseIf f.Modal AndAlso OnDialog IsNot Nothing Then
+                OnDialog(f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs SQL with ? parameters on cn, for setting up rows a job needs.</summary>
+    Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        Dim c As New OleDbCommand(sql, cn)
+        For Each v In values
+            c.Parameters.AddWithValue("?", v)
+        Next
+        c.ExecuteNonQuery()
+    End Sub
+
+    Public Function Rows(ByVal sql As String, ParamArray values() As Object) As DataRowCollection
+        Dim a As New OleDbDataAdapter(sql, cn)
+        For Each v In values
+            a.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim d As New DataSet
+        a.Fill(d, "t")
+        Return d.Tables("t").Rows
+    End Function
+
+    ''' <summary>Shows a form as a user opens it (its Load runs) and lets it settle.</summary>
+    Public Function Open(Of T As Form)(ByVal f As T) As T
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+End Module
