@@ -433,6 +433,13 @@ Public Class RepotPRINT
             ElseIf Type = "MillWorkRate" Then
             ElseIf Type = "MillWorkSumm" Then
             ElseIf Type = "MillWorkOpen" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New MillWorkOpen
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
             ElseIf Type = "summ" Then
                 st = stPrint
                 adp = New OleDbDataAdapter(st, cn)
@@ -443,6 +450,13 @@ Public Class RepotPRINT
 
                 CRV1.ReportSource = cr6
             ElseIf Type = "PurchDetail-3" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New PurchDetail3
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
             ElseIf Type = "week" Then
                 st = stPrint
                 adp = New OleDbDataAdapter(st, cn)
@@ -708,6 +722,62 @@ Public Class RepotPRINT
                 Dim cr6 As New SalaryPrint
                 cr6.SetDataSource(pds.Tables("INV"))
 
+                CRV1.ReportSource = cr6
+            ElseIf Type = "PurchDetail-2" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New PurchDetail2
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
+            ElseIf Type = "BillGstIn" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New BillGstIn
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
+            ElseIf Type = "BillGstInComm" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New BillGstInComm
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
+            ElseIf Type = "weekALLDate" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New StockALLNewDate
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
+            ElseIf Type = "weekALLSite" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New StockALLSummSite
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
+            ElseIf Type = "StockValue" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New StockValue
+                cr6.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = cr6
+            ElseIf Type = "PaddyPurchase" Then
+                st = stPrint
+                adp = New OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+                Dim cr6 As New PaddyPurchase
+                cr6.SetDataSource(pds.Tables("INV"))
                 CRV1.ReportSource = cr6
             ElseIf Type = "capital" Then
                 st = stPrint
