@@ -62,6 +62,17 @@ Public Module Harness
         Return d.Tables("t").Rows
     End Function
 
+    ''' <summary>Raises a control's Click as a user's click does, also on a form that is not shown.</summary>
+    Public Sub Click(ByVal c As Object)
+        c.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The last open form of a type, as a job opened it.</summary>
+    Public Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).Last
+    End Function
+
     ''' <summary>Shows a form as a user opens it (its Load runs) and lets it settle.</summary>
     Public Function Open(Of T As Form)(ByVal f As T) As T
         f.Show()
