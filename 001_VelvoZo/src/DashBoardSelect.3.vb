@@ -412,7 +412,7 @@ Partial Public Class DashBoardSelect
             dg1.Columns(3).Width = 200
             TotalAmt = 0
             For i = 0 To r - 1
-                TotalAmt = TotalAmt + ds.Tables("cha").Rows(i).Item(4).ToString
+                TotalAmt = TotalAmt + ds.Tables("cha").Rows(i).Item(12).ToString
             Next
             Tamt.Text = Format(TotalAmt, "0.00")
 

@@ -85,10 +85,11 @@ Partial Public Class MilkPurchase
         Return 1
 
     End Function
-    Public Sub showItem(ByVal ddd As String)
+    Public Sub showItem(ByVal ddd As String, ByVal ParamArray prm() As Object)
         Try
             st = ddd
             adp = New OleDbDataAdapter(st, cn)
+            For Each v As Object In prm : adp.SelectCommand.Parameters.AddWithValue("?", v) : Next
             dsDepo = New DataSet
             dg1.DataSource = dsDepo
             Dim r As Integer = adp.Fill(dsDepo, "cha")

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Partial Public Class MilkPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
+    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click, Button4.Click
 
         Try
             If cn.State = ConnectionState.Closed Then
@@ -15,8 +15,8 @@ Partial Public Class MilkPurchase
             ' SalePrint is a scratch table. It is emptied, then refilled with one summed row per
             ' seller for the period.
             st = "insert into SalePrint(Buyer,NetAmt) " _
-            & "select Seller,sum(NetAmount) from MilkPurchase " _
-            & "where  cdate(Receipt_Dat) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Seller"
+            & "select Supplier,sum(AmtMilk) from MilkPurchase " _
+            & "where  cdate(BILL_Dat) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Supplier"
 
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
@@ -228,7 +228,7 @@ Partial Public Class MilkPurchase
 
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, printPur.Click
 
 
         Try

@@ -299,7 +299,8 @@ Public Class MilkPurchaseReport
             ' With the default AllowUserToAddRows the last grid row is the blank new-row line, so
             ' the totals go below the supplier rows. This is also the row the Excel export leaves
             ' out and the double-click handler refuses.
-            Dim lastRow As Integer = dg1.Rows.Count - 1
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim lastRow As Integer = dg1.Rows.Count - 2
             rowStripe = dg1.Rows.Item(lastRow)
             Dim tot As Double = 0.0
             Dim gorand As Double = 0.0
@@ -423,7 +424,8 @@ Public Class MilkPurchaseReport
             Next
 
             Dim rowStripe As DataGridViewRow
-            Dim lastRow As Integer = dg2.Rows.Count - 1
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim lastRow As Integer = dg2.Rows.Count - 2
             rowStripe = dg2.Rows.Item(lastRow)
             Dim tot As Double = 0.0
             Dim gorand As Double = 0.0
@@ -813,7 +815,8 @@ Public Class MilkPurchaseReport
             Next
 
             Dim rowStripe As DataGridViewRow
-            Dim lastRow As Integer = dg1.Rows.Count - 1
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim lastRow As Integer = dg1.Rows.Count - 2
             rowStripe = dg1.Rows.Item(lastRow)
             Dim tot As Double = 0.0
             Dim gorand As Double = 0.0
@@ -923,7 +926,8 @@ Public Class MilkPurchaseReport
             Next
 
             Dim rowStripe As DataGridViewRow
-            Dim lastRow As Integer = dg2.Rows.Count - 1
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim lastRow As Integer = dg2.Rows.Count - 2
             rowStripe = dg2.Rows.Item(lastRow)
             Dim tot As Double = 0.0
             Dim gorand As Double = 0.0

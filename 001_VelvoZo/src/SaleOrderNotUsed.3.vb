@@ -319,7 +319,7 @@ Partial Public Class SaleOrderNotUsed
 
     End Function
 
-    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click
+    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click, SAVE.Click
 
         If bNam.Text = "" Or cNo.Text = "" Then
             MsgBox(" Empty Buyer Name/Invoice.")

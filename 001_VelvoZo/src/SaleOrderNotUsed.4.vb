@@ -469,7 +469,7 @@ Partial Public Class SaleOrderNotUsed
         End Try
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click, creaSunCr.Click
         Dim lef As New LedgerEntry
         lef.rIn.Checked = True
         lef.leg.Text = bNam.Text

@@ -234,14 +234,14 @@ Partial Public Class SaleOrderNotUsed
 
     End Sub
 #End Region
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button2.Click
         pur_gb1.Visible = False
 
         st = "select ii.*,Invoice_Date,Buyer,Vehicle,DriverName  from SaleItem ii,SaleMaster mm where mm.Invoice=ii.Invoice  order by ii.Invoice"
         showItem(st)
 
     End Sub
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, totPeri.Click
         pur_gb1.Visible = False
 
         st = "select ii.*,Invoice_Date,Buyer,Vehicle,DriverName  from SaleItem ii,SaleMaster mm where mm.Invoice=ii.Invoice and cdate(Invoice_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')  order by ii.Invoice"
@@ -382,5 +382,210 @@ Partial Public Class SaleOrderNotUsed
     Private Sub RdCrate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RdPC.CheckedChanged, RdBox.CheckedChanged, RdCrate.CheckedChanged
 
 
+    End Sub
+    Private Sub SaleOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        new_inv_Click(sender, e)
+    End Sub
+
+    Function VoucherNo() As Long
+        Try
+            adp = New OleDbDataAdapter("select max(vNo) from Voucher", cn)
+            Dim ds1 = New DataSet
+            r = adp.Fill(ds1, "cha")
+            If ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then Return 1
+            Return ds1.Tables("cha").Rows(0).Item(0) + 1
+        Catch ex As Exception
+            MsgBox("Not Created." & ex.ToString)
+        End Try
+    End Function
+
+    Public Sub VoucherSave()
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            vno.Text = VoucherNo()
+            cmd = New OleDbCommand("insert into Voucher values(?,?)", cn)
+            cmd.Parameters.AddWithValue("?", Val(vno.Text))
+            cmd.Parameters.AddWithValue("?", cdat.Text)
+            r = cmd.ExecuteNonQuery
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills dg1 from a SaleItem-first query (values for its ? marks follow) and totals crates (3),
+    ''' pieces (5), tax (17) and amount after tax (18); Tamt then gives rOff and fAmt.
+    ''' </summary>
+    Sub showItem(ByVal ddd As String, ByVal ParamArray v() As Object)
+        Try
+            adp = New OleDbDataAdapter(ddd, cn)
+            For Each x In v
+                adp.SelectCommand.Parameters.AddWithValue("?", x)
+            Next
+            dsDepo = New DataSet
+            dg1.DataSource = dsDepo
+            r = adp.Fill(dsDepo, "cha")
+            co.Text = r
+            dg1.DataSource = dsDepo
+            dg1.DataMember = "cha"
+            Dim s(3) As Double
+            For Each rw As DataRow In dsDepo.Tables("cha").Rows
+                s(0) += Val(rw(3).ToString) : s(1) += Val(rw(5).ToString) : s(2) += Val(rw(17).ToString) : s(3) += Val(rw(18).ToString)
+            Next
+            Tcrt.Text = s(0) : Tpc.Text = s(1) : Tgst.Text = Format(s(2), "0.00") : Tamt.Text = Format(s(3), "0.00")
+        Catch ex As Exception
+            MsgBox(" Selection Error" & ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub cnew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cnew.Click
+        saveMaster.Visible = True
+        cNo_Click(sender, e)
+        adp = New OleDbDataAdapter("select max(Invoice) from SaleMaster", cn)
+        ds1 = New DataSet
+        adp.Fill(ds1, "cha")
+        cNo.Text = Val(ds1.Tables("cha").Rows(0).Item(0).ToString) + 1
+    End Sub
+
+    Private Sub cNo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cNo.Click
+        adp = New OleDbDataAdapter("select  Invoice from SaleMaster order by Invoice", cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        cNo.Items.Clear()
+        For i As Integer = 0 To r - 1
+            cNo.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Loads order cNo: the SaleMaster row by the positions saveMaster_Click writes, and its items.
+    ''' </summary>
+    Private Sub cNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cNo.SelectedIndexChanged
+        init()
+        Try
+            adp = New OleDbDataAdapter("select  * from SaleMaster where Invoice=?", cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", cNo.Text)
+            Dim ds As New DataSet
+            If adp.Fill(ds, "cha") = 0 Then MsgBox(" Invalid Invoice Code.") : Exit Sub
+            Dim m As DataRow = ds.Tables("cha").Rows(0)
+            bNam.Text = m(2).ToString
+            cdat.Text = m(1).ToString
+            bAdd.Text = m(3).ToString
+            state.Text = m(4).ToString
+            code.Text = m(5).ToString
+            gstNo.Text = m(6).ToString
+            bMob.Text = m(7).ToString
+            tno.Text = m(8).ToString
+            dNam.Text = m(9).ToString
+            dMob.Text = m(10).ToString
+            shipTo.Text = m(11).ToString
+            vno.Text = m(17).ToString
+            lna.Text = m(19).ToString
+            crem.Text = m(20).ToString
+            If lna.Text = "Cash" Then rd11.Checked = True Else rd33.Checked = True
+            showItem("select  * from SaleItem where Invoice=?", cNo.Text)
+            pur_gb1.Visible = True
+        Catch ex As Exception
+            MsgBox(" Selection Error" & ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub rd33_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rd33.Click, rd11.Click
+        lna.Enabled = True
+        PanelBankto.Visible = False
+        lna.Text = If(sender Is rd11, "Cash", bNam.Text)
+    End Sub
+
+    Private Sub rd33_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rd33.CheckedChanged, rd11.CheckedChanged, state.SelectedIndexChanged, tno.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub tno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tno.Click, state.Click, comm.Click
+        Dim c As ComboBox = sender
+        st = If(c Is tno, "select distinct Vehicle from SaleMaster order by 1", If(c Is state, "select distinct State from Ledger order by 1", "select Commodity from commo where Commodity not in('Milling','Paddy') order by Commodity"))
+        adp = New OleDbDataAdapter(st, cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        c.Items.Clear()
+        For i As Integer = 0 To r - 1
+            c.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    Private Sub upMemo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles upMemo.Click, downMemo.Click
+        Dim id As Integer = cNo.Items.IndexOf(cNo.Text) + If(sender Is upMemo, 1, -1)
+        If id >= 0 And id < cNo.Items.Count Then cNo.SelectedIndex = id
+    End Sub
+
+    Private Sub totType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles totType.Click, totSeller.Click
+        Dim c As Control = If(sender Is totType, comm1, bNam)
+        If c.Text = "" Then MsgBox("Empty Data.") : Exit Sub
+        pur_gb1.Visible = False
+        showItem("select ii.*,Invoice_Date,Buyer,Vehicle,DriverName  from SaleItem ii,SaleMaster mm where mm.Invoice=ii.Invoice and " & If(c Is bNam, "Buyer", "Commodity") & "=? and cdate(Invoice_Date) between cdate(?) and cdate(?)  order by ii.Invoice", c.Text, dp1.Text, dp2.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the item line in the 23-column order dg1_CellDoubleClick reads back (9 Less, 22 rate type).
+    ''' </summary>
+    Private Sub bsave_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bsave_1.Click
+        If cNo.Text = "" Or comm.Text = "" Then MsgBox(" Empty Field Data.") : Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("insert into SaleItem values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            For Each c As Control In New Control() {cNo, comm, hsn, crt, box, pc, mrp, rat, amt, dis, bas, CGSTrat, CGSTamt, SGSTrat, SGSTamt, IGSTrat, IGSTamt, ttax, gtot, pcFre, pcSam, pcLea}
+                cmd.Parameters.AddWithValue("?", c.Text)
+            Next
+            cmd.Parameters.AddWithValue("?", If(RdCrate.Checked, "CrateRate", If(RdBox.Checked, "BoxRate", If(RdPC.Checked, "PCRate", ""))))
+            cmd.ExecuteNonQuery()
+            showItem("select  * from SaleItem where Invoice=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox(" Duplicate Data. " & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub delete_item_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles delete_item.Click
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from SaleItem where Invoice=? and Commodity=?", cn)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", comm.Text)
+            cmd.ExecuteNonQuery()
+            showItem("select  * from SaleItem where Invoice=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox("Improper Data" & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the order, its items and Finalize's voucher vno in the buyer's and lna's ledgers.
+    ''' </summary>
+    Private Sub cDELETE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cDELETE.Click
+        If MessageBox.Show(" Confirm Delete ? Master, Item and Ledger data will be deleted permanently.", "Delete", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            For Each tb In {"SaleMaster", "SaleItem"}
+                cmd = New OleDbCommand("delete from " & tb & " where Invoice=?", cn)
+                cmd.Parameters.AddWithValue("?", cNo.Text)
+                cmd.ExecuteNonQuery()
+            Next
+            For Each lid In {LedgerId(bNam.Text), LedgerId(lna.Text)}
+                If lid <> 0 Then
+                    cmd = New OleDbCommand("delete from L" & lid & " where vNo=?", cn)
+                    cmd.Parameters.AddWithValue("?", Val(vno.Text))
+                    cmd.ExecuteNonQuery()
+                End If
+            Next
+            MsgBox(" Successfully Delete.")
+            cnew_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(" Empty Data or Improper Data Enter. Check Properly." & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
     End Sub
 End Class

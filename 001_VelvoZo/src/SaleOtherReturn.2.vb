@@ -388,4 +388,15 @@ Partial Public Class SaleOtherReturn
         showItem(st)
     End Sub
 
+    Private Sub totType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totType.Click
+        If comm1.Text = "" Then
+            MsgBox("Product not Selected.")
+            Exit Sub
+        End If
+        pur_gb1.Visible = False
+        st = "select ii.*,Return_Date,Buyer,Vehicle,DriverName from SaleItemProRetu ii,SaleMasterProRetu mm where mm.SaleReturnNo=ii.SaleReturnNo and Commodity=? and " _
+       & " cdate(Return_Date) between cdate(?) and cdate(?) order by ii.SaleReturnNo"
+        showItem(st, comm1.Text, dp1.Text, dp2.Text)
+    End Sub
+
 End Class

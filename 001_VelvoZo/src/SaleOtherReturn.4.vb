@@ -502,6 +502,100 @@ Partial Public Class SaleOtherReturn
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Binds dg2 to the rows of ddd (? values from v) and totals its SaleItemProRetu columns:
+    ''' crates (3), PC (5), tax (17), amount after tax (18, into Tamt and so fAmt) and promo (22).
+    ''' </summary>
+    Sub showItem(ByVal ddd As String, ByVal ParamArray v() As Object)
+        Try
+            st = ddd
+            adp = New OleDbDataAdapter(st, cn)
+            For Each x In v
+                adp.SelectCommand.Parameters.AddWithValue("?", x)
+            Next
+            dsDepo = New DataSet
+            dg2.DataSource = dsDepo
+            r = adp.Fill(dsDepo, "cha")
+            co2.Text = r
+            dg2.DataSource = dsDepo
+            dg2.DataMember = "cha"
+            Dim tc, tp, tg, ta, tpr As Double
+            For Each dr As DataRow In dsDepo.Tables("cha").Rows
+                tc += Val(dr(3).ToString) : tp += Val(dr(5).ToString) : tg += Val(dr(17).ToString)
+                ta += Val(dr(18).ToString) : tpr += Val(dr(22).ToString)
+            Next
+            Tcrt.Text = tc : Tpc.Text = tp : Tgst.Text = Format(tg, "0.00") : TotProAmt.Text = tpr
+            Tamt.Text = Format(ta, "0.00")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub bsave_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bsave_1.Click
+        If cNo.Text = "" Or comm.Text = "" Then MsgBox(" Empty Return/Product.") : Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            ' The 26 values go in dg2_CellDoubleClick's cell order.
+            cmd = New OleDbCommand("INSERT INTO SaleItemProRetu VALUES(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            For Each c As Control In New Control() {cNo, comm, hsn, crt, box, pc, mrp, rat, amt, leaAmt, bas, CGSTrat, CGSTamt, SGSTrat, SGSTamt, IGSTrat, IGSTamt, ttax, gtot, pcFre, pcSam, pcLea, proAmt, stat, action, toHead}
+                cmd.Parameters.AddWithValue("?", c.Text)
+            Next
+            cmd.ExecuteNonQuery()
+            showItem("select * from SaleItemProRetu where SaleReturnNo=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub delete_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles delete_item.Click
+        If MsgBox("Confirm Deletion of " & comm.Text & " ?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from SaleItemProRetu where SaleReturnNo=? and Commodity=?", cn)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", comm.Text)
+            cmd.ExecuteNonQuery()
+            showItem("select * from SaleItemProRetu where SaleReturnNo=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the return's items and header and the buyer's postings of Finalize: the return at
+    ''' vno and its promo journal at vno+1.
+    ''' </summary>
+    Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
+        If cNo.Text = "" Then MsgBox(" Empty Return.") : Exit Sub
+        If MsgBox(" Confirm Delete ? Return, Items and Ledger entries will be deleted.", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            Dim lid As Integer = LedgerId(bNam.Text)
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            For Each s In {"delete from SaleItemProRetu where SaleReturnNo=?", "delete from SaleMasterProRetu where SaleReturnNo=?"}
+                cmd = New OleDbCommand(s, cn)
+                cmd.Parameters.AddWithValue("?", cNo.Text)
+                cmd.ExecuteNonQuery()
+            Next
+            If lid <> 0 Then
+                cmd = New OleDbCommand("delete from L" & lid & " where vNo=? or (vNo=? and Lname=?)", cn)
+                cmd.Parameters.AddWithValue("?", Val(vno.Text))
+                cmd.Parameters.AddWithValue("?", Val(vno.Text) + 1)
+                cmd.Parameters.AddWithValue("?", "Sale Return No.:" & cNo.Text & ",Return Promo.Discount")
+                cmd.ExecuteNonQuery()
+            End If
+            MsgBox(" Successfully Deleted.")
+            new_inv_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
     Private Sub action_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles action.SelectedIndexChanged
         ' Only the exact text "Allowed" sets the head; anything else clears it.
         If action.Text = "Allowed" Then

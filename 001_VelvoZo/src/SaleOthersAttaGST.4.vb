@@ -263,7 +263,7 @@ Partial Public Class SaleOthersAttaGST
         End If
     End Function
 
-    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click
+    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click, SAVE.Click
         If bNam.Text = "" Or cNo.Text = "" Then
             MsgBox(" Empty Buyer Name/Invoice.")
             Exit Sub

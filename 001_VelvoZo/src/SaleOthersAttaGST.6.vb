@@ -461,7 +461,7 @@ Partial Public Class SaleOthersAttaGST
     End Sub
 
 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click, creaSunCr.Click
         Dim f1 As New LedgerEntry
         f1.rIn.Checked = True
         f1.leg.Text = bNam.Text

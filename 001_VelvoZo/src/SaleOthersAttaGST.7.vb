@@ -450,14 +450,14 @@ Partial Public Class SaleOthersAttaGST
             cn.Close()
         End Try
     End Sub
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button2.Click
         pur_gb1.Visible = False
         st = "select ii.*,Invoice_Date,Buyer,Vehicle,DriverName  from SaleItem ii,SaleMaster mm where mm.Invoice=ii.Invoice  order by ii.Invoice"
         showItem(st)
 
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, totPeri.Click
         pur_gb1.Visible = False
 
         st = "select ii.*,Invoice_Date,Buyer,Vehicle,DriverName  from SaleItem ii,SaleMaster mm where mm.Invoice=ii.Invoice and cdate(Invoice_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')  order by ii.Invoice"

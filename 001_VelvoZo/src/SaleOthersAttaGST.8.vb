@@ -514,4 +514,287 @@ Partial Public Class SaleOthersAttaGST
 
     End Sub
 
+    Function VoucherNo() As Long
+        Try
+            Dim st = "select max(vNo) from Voucher"
+            adp = New OleDbDataAdapter(st, cn)
+            Dim ds1 = New DataSet
+            r = adp.Fill(ds1, "cha")
+            If ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
+                Return 1
+            Else
+                Dim n As Long = ds1.Tables("cha").Rows(0).Item(0) + 1
+                Return n
+            End If
+        Catch ex As Exception
+            MsgBox("Not Created." & ex.ToString)
+        End Try
+    End Function
+
+    Public Sub VoucherSave()
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            vno.Text = VoucherNo()
+            st = "insert into Voucher values(" & vno.Text & ",?)"
+            cmd = New OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("?", cdat.Text)
+            r = cmd.ExecuteNonQuery
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills dg1 from a SaleItem-first query (values for its ? marks follow) and totals crates,
+    ''' pieces, tax, promotion and amount after tax; Tamt then gives rOff and fAmt.
+    ''' </summary>
+    Public Sub showItem(ByVal ddd As String, ByVal ParamArray v() As Object)
+        Try
+            adp = New OleDbDataAdapter(ddd, cn)
+            For Each x In v
+                adp.SelectCommand.Parameters.AddWithValue("?", x)
+            Next
+            dsDepo = New DataSet
+            dg1.DataSource = dsDepo
+            r = adp.Fill(dsDepo, "cha")
+            co.Text = r
+            dg1.DataSource = dsDepo
+            dg1.DataMember = "cha"
+            Dim s(4) As Double
+            For Each rw As DataRow In dsDepo.Tables("cha").Rows
+                s(0) += Val(rw(3).ToString) : s(1) += Val(rw(5).ToString) : s(2) += Val(rw(17).ToString) : s(3) += Val(rw(22).ToString) : s(4) += Val(rw(18).ToString)
+            Next
+            Tcrt.Text = s(0) : Tpc.Text = s(1) : Tgst.Text = Format(s(2), "0.00") : TotProAmt.Text = Format(s(3), "0.00") : Tamt.Text = Format(s(4), "0.00")
+        Catch ex As Exception
+            MsgBox(" Selection Error" & ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads invoice cNo: the SaleMaster row, by position and by name, and its SaleItem rows.
+    ''' DashBoardSelect and MilkPurchaseReport call this after setting cNo.Text.
+    ''' </summary>
+    Public Sub cNo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cNo.SelectedIndexChanged
+        init()
+        Try
+            st = "select  * from SaleMaster where Invoice=?"
+            adp = New OleDbDataAdapter(st, cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", cNo.Text)
+            Dim ds As New DataSet
+            r = adp.Fill(ds, "cha")
+            If r = 0 Then MsgBox(" Invalid Invoice Code.") : Exit Sub
+            Dim m As DataRow = ds.Tables("cha").Rows(0)
+            ' The buyer goes first: picking it from the list fills the party fields, which the
+            ' invoice's own values below then replace.
+            bNam.Text = m(2).ToString
+            cdat.Text = m(1).ToString
+            bAdd.Text = m(3).ToString
+            state.Text = m(4).ToString
+            code.Text = m(5).ToString
+            gstNo.Text = m(6).ToString
+            bMob.Text = m(7).ToString
+            tno.Text = m(8).ToString
+            dNam.Text = m(9).ToString
+            dMob.Text = m(10).ToString
+            rou.Text = m(12).ToString
+            vno.Text = m(17).ToString
+            lna.Text = m(19).ToString
+            crem.Text = m(20).ToString
+            excrt.Text = Val(m(22).ToString)
+            excrtNote.Text = m("ExtraCrateNote").ToString
+            dCrt.Text = Val(m(25).ToString)
+            dAmt.Text = Val(m(26).ToString)
+            lessFrei.Text = Val(m("FreightAmt").ToString)
+            ' Finalize makes new credit vouchers only while these hold 0.
+            CreditPerCrate.Text = Val(m("CreditForCrate").ToString)
+            crVou.Text = Val(m("CreditForCrateVou").ToString)
+            CreditPerPC.Text = Val(m("CreditForPC").ToString)
+            pcVou.Text = Val(m("CreditForPCVou").ToString)
+            If lna.Text = "Cash" Then rd11.Checked = True Else rd33.Checked = True
+            showItem("select  * from SaleItem where Invoice=?", cNo.Text)
+            If m("NetAmt").ToString <> "" Then rOff.Text = m("RoundOff").ToString : fAmt.Text = m("NetAmt").ToString
+            pur_gb1.Visible = True
+            panPrint.Visible = m("Status").ToString = "y"
+        Catch ex As Exception
+            MsgBox(" Selection Error" & ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Credit and Cash: Finalize reads which one is checked. A cash sale is kept under the Cash
+    ''' ledger, a credit sale under the buyer's.
+    ''' </summary>
+    Private Sub rd33_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rd33.Click, rd11.Click
+        lna.Enabled = True
+        PanelBankto.Visible = False
+        lna.Text = If(sender Is rd11, "Cash", bNam.Text)
+    End Sub
+
+    Private Sub rd33_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rd33.CheckedChanged, rd11.CheckedChanged, state.SelectedIndexChanged, tno.SelectedIndexChanged
+
+    End Sub
+
+    ''' <summary>
+    ''' A round-off typed by the user gives fAmt as Tamt_TextChanged does, without re-running it.
+    ''' </summary>
+    Private Sub rOff_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rOff.TextChanged, rOff.Click
+        Try
+            fAmt.Text = CDbl(Tamt.Text) - CDbl(lessFrei.Text) - CDbl(rOff.Text)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The lists are read again on each click, so vehicles, states and products added since the
+    ''' form opened appear.
+    ''' </summary>
+    Private Sub tno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tno.Click, state.Click, comm.Click
+        Dim c As ComboBox = sender
+        st = If(c Is tno, "select distinct Vehicle from SaleMaster order by 1", If(c Is state, "select distinct State from Ledger order by 1", "select Commodity from commo where Commodity not in('Milling','WHEAT') order by Commodity"))
+        adp = New OleDbDataAdapter(st, cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        c.Items.Clear()
+        For i As Integer = 0 To r - 1
+            c.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    Private Sub upMemo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles upMemo.Click, downMemo.Click
+        If cNo.Items.Count = 0 Then Exit Sub
+        ' Text not in the list counts as -1, so > shows the first invoice and < does nothing.
+        Dim id As Integer = cNo.Items.IndexOf(cNo.Text) + If(sender Is upMemo, 1, -1)
+        If id >= 0 And id < cNo.Items.Count Then cNo.SelectedIndex = id
+    End Sub
+
+    Private Sub totType_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles totType.Click, totSeller.Click
+        Dim c As Control = If(sender Is totType, comm1, bNam)
+        If c.Text = "" Then MsgBox("Empty Data.") : Exit Sub
+        pur_gb1.Visible = False
+        showItem("select ii.*,Invoice_Date,Buyer,Vehicle,DriverName  from SaleItem ii,SaleMaster mm where mm.Invoice=ii.Invoice and " & If(c Is bNam, "Buyer", "Commodity") & "=? and cdate(Invoice_Date) between cdate(?) and cdate(?)  order by ii.Invoice", c.Text, dp1.Text, dp2.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the item line in the column order dg1_CellDoubleClick reads back.
+    ''' </summary>
+    Private Sub bsave_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bsave_1.Click
+        If cNo.Text = "" Or comm.Text = "" Then
+            MsgBox(" Empty Field Data.")
+            Exit Sub
+        End If
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("insert into SaleItem values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            For Each c As Control In New Control() {cNo, comm, hsn, crt, box, pc, mrp, rat, amt, leaAmt, bas, CGSTrat, CGSTamt, SGSTrat, SGSTamt, IGSTrat, IGSTamt, ttax, gtot, pcFre, pcSam, pcLea, proAmt, pcFrei, pcFreiAmt}
+                cmd.Parameters.AddWithValue("?", c.Text)
+            Next
+            cmd.ExecuteNonQuery()
+            showItem("select  * from SaleItem where Invoice=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox(" Duplicate Data. " & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub delete_item_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles delete_item.Click
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from SaleItem where Invoice=? and Commodity=?", cn)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", comm.Text)
+            cmd.ExecuteNonQuery()
+            showItem("select  * from SaleItem where Invoice=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox("Improper Data" & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the invoice, its items and its vouchers in every ledger: the sale voucher, the
+    ''' promotion voucher after it (counted as updat_Click counts it) and the two credit vouchers.
+    ''' </summary>
+    Private Sub cDELETE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cDELETE.Click
+        If MessageBox.Show(" Confirm Delete ? Master, Item and Ledger data will be deleted permanently.", "Delete", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            Dim i As Integer = 0
+            If rd33.Checked And Val(TotProAmt.Text) > 0 Then i = 1
+            ' A voucher box holding 0 matches no voucher.
+            Dim f = Function(x As Double) If(x > 0, x, -1)
+            For Each tb In {"SaleMaster", "SaleItem"}
+                cmd = New OleDbCommand("delete from " & tb & " where Invoice=?", cn)
+                cmd.Parameters.AddWithValue("?", cNo.Text)
+                cmd.ExecuteNonQuery()
+            Next
+            For Each tb In tables.Concat({"Voucher"})
+                Try
+                    cmd = New OleDbCommand("delete from " & tb & " where vNo in(?,?,?,?)", cn)
+                    For Each x In {f(Val(vno.Text)), f(Val(vno.Text) + i), f(Val(crVou.Text)), f(Val(pcVou.Text))}
+                        cmd.Parameters.AddWithValue("?", x)
+                    Next
+                    cmd.ExecuteNonQuery()
+                Catch ex As Exception
+                End Try
+            Next
+            MsgBox(" Successfully Delete.")
+            cnew_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(" Empty Data or Improper Data Enter. Check Properly." & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The GST HSN-wise output of the period, as DashBoardSelect's: taxed item lines with the
+    ''' buyers' GST number and address from Ledger.
+    ''' </summary>
+    Private Sub Button12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button12.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from SalePrint", cn)
+            cmd.ExecuteNonQuery()
+            st = "insert into SalePrint select mm.*, Commodity, HSN, (CRATE+Box) as CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, FreightPC, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt   from SaleItem ii,SaleMaster mm where cdate(Invoice_Date) between cdate(?) and cdate(?) AND  mm.Invoice=ii.Invoice"
+            cmd = New OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("?", dp1.Text)
+            cmd.Parameters.AddWithValue("?", dp2.Text)
+            cmd.ExecuteNonQuery()
+            cmd = New OleDbCommand("update SalePrint  set Remark=?", cn)
+            cmd.Parameters.AddWithValue("?", dp1.Text & "  To  " & dp2.Text)
+            cmd.ExecuteNonQuery()
+            cmd = New OleDbCommand("delete from SalePrint where CGSTAmt=0 and SGSTAmt=0 and IGSTAmt=0", cn)
+            cmd.ExecuteNonQuery()
+            adp = New OleDbDataAdapter("select * from Ledger", cn)
+            Dim dsBuy As New DataSet
+            adp.Fill(dsBuy, "cha")
+            For Each b As DataRow In dsBuy.Tables("cha").Rows
+                cmd = New OleDbCommand("Update SalePrint set BuyerGST=?,BuyerAddress=? where  Buyer=?", cn)
+                cmd.Parameters.AddWithValue("?", b(15).ToString)
+                cmd.Parameters.AddWithValue("?", b(6).ToString)
+                cmd.Parameters.AddWithValue("?", b(1).ToString)
+                cmd.ExecuteNonQuery()
+            Next
+            [Type] = "BillGstOutComm"
+            stPrint = "Select * from SalePrint order by cdate(Invoice_Date),Invoice"
+            st = "Select Buyer, BuyerGST, Invoice_Date, Invoice, HSN, PC, Amount, D_BASIC, SGSTRate, format(SGSTAmt,'0.00') as SGST, CGSTRate, format(CGSTAmt,'0.00') as CGST, IGSTRate, format(IGSTAmt,'0.00') as IGST, format(SGSTAmt+CGSTAmt+IGSTAmt,'0.00') AS TotalGST   from SalePrint order by cdate(Invoice_Date),Invoice"
+            adp = New OleDbDataAdapter(st, cn)
+            dsDepo = New DataSet
+            dg1.DataSource = dsDepo
+            r = adp.Fill(dsDepo, "cha")
+            co.Text = r
+            dg1.DataSource = dsDepo
+            dg1.DataMember = "cha"
+            Dim f As New RepotPRINT
+            f.Show()
+        Catch ex As Exception
+            MsgBox("Already Present." & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
 End Class

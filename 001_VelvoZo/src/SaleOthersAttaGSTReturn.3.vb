@@ -378,4 +378,209 @@ Partial Public Class SaleOthersAttaGSTReturn
         End Try
 
     End Sub
+    ''' <summary>
+    ''' Binds dg1 to the rows of ddd (? values from v) and totals SaleItemRetu's received crates
+    ''' (4), PC (6) and amount (8).
+    ''' </summary>
+    Sub showItem(ByVal ddd As String, ByVal ParamArray v() As Object)
+        Try
+            st = ddd
+            adp = New OleDbDataAdapter(st, cn)
+            For Each x In v
+                adp.SelectCommand.Parameters.AddWithValue("?", x)
+            Next
+            dsDepo = New DataSet
+            dg1.DataSource = dsDepo
+            r = adp.Fill(dsDepo, "cha")
+            co.Text = r
+            dg1.DataSource = dsDepo
+            dg1.DataMember = "cha"
+            Dim tc, tp, ta As Double
+            For Each dr As DataRow In dsDepo.Tables("cha").Rows
+                tc += Val(dr(4).ToString) : tp += Val(dr(6).ToString) : ta += Val(dr(8).ToString)
+            Next
+            Tcrt.Text = tc : Tpc.Text = tp : Tamt.Text = Format(ta, "0.00")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click
+        If cNo.Text = "" Or tno.Text = "" Then MsgBox(" Empty Return/Vehicle.") : Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("INSERT INTO SaleMasterRetu VALUES(?,?,?,?,?)", cn)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", cdat.Text)
+            cmd.Parameters.AddWithValue("?", tno.Text)
+            cmd.Parameters.AddWithValue("?", dNam.Text)
+            cmd.Parameters.AddWithValue("?", Val(vno.Text))
+            cmd.ExecuteNonQuery()
+            pur_gb1.Visible = True
+            saveMaster.Visible = False
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub updat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updat.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("update SaleMasterRetu set Return_Date=?,Vehicle=?,DriverName=? where ReturnID=?", cn)
+            cmd.Parameters.AddWithValue("?", cdat.Text)
+            cmd.Parameters.AddWithValue("?", tno.Text)
+            cmd.Parameters.AddWithValue("?", dNam.Text)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.ExecuteNonQuery()
+            MsgBox(" Successfully  Updated.")
+        Catch ex As Exception
+            MsgBox("Wrond Data Input.")
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub cNo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cNo.SelectedIndexChanged
+        init()
+        Try
+            adp = New OleDbDataAdapter("select * from SaleMasterRetu where ReturnID=?", cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", cNo.Text)
+            Dim ds As New DataSet
+            If adp.Fill(ds, "cha") = 0 Then MsgBox(" Invalid Return Code.") : Exit Sub
+            cdat.Text = ds.Tables("cha").Rows(0)(1).ToString
+            tno.Text = ds.Tables("cha").Rows(0)(2).ToString
+            dNam.Text = ds.Tables("cha").Rows(0)(3).ToString
+            vno.Text = ds.Tables("cha").Rows(0)(4).ToString
+            showItem("select * from SaleItemRetu where ReturnID=?", cNo.Text)
+            pur_gb1.Visible = True
+        Catch ex As Exception
+            MsgBox(" Selection Error" & ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub bsave_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bsave_1.Click
+        If cNo.Text = "" Or bNam.Text = "" Then MsgBox(" Empty Return/Party Name.") : Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("INSERT INTO SaleItemRetu VALUES(?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            For Each c As Control In New Control() {cNo, bNam, bAdd, bMob, crt, comm, pc, rat, amt, stat, action, crem}
+                cmd.Parameters.AddWithValue("?", c.Text)
+            Next
+            cmd.ExecuteNonQuery()
+            showItem("select * from SaleItemRetu where ReturnID=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub delete_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles delete_item.Click
+        If MsgBox("Confirm Deletion of " & bNam.Text & " " & comm.Text & " ?", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from SaleItemRetu where ReturnID=? and Buyer=? and Commodity=?", cn)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", bNam.Text)
+            cmd.Parameters.AddWithValue("?", comm.Text)
+            cmd.ExecuteNonQuery()
+            showItem("select * from SaleItemRetu where ReturnID=?", cNo.Text)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
+        If cNo.Text = "" Then MsgBox(" Empty Return.") : Exit Sub
+        If MsgBox(" Confirm Delete ? Return and its Items will be deleted.", MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            For Each s In {"delete from SaleItemRetu where ReturnID=?", "delete from SaleMasterRetu where ReturnID=?"}
+                cmd = New OleDbCommand(s, cn)
+                cmd.Parameters.AddWithValue("?", cNo.Text)
+                cmd.ExecuteNonQuery()
+            Next
+            MsgBox(" Successfully Deleted.")
+            new_inv_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub dg1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg1.CellContentClick
+
+    End Sub
+
+    ''' <summary>
+    ''' Refills the item fields from SaleItemRetu cells 1 to 11.
+    ''' </summary>
+    Private Sub dg1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg1.CellDoubleClick
+        Try
+            If e.RowIndex < 0 Or e.RowIndex = dg1.RowCount - 1 Then
+                MsgBox("Selection is wrong. Double click on cell")
+                Exit Sub
+            End If
+            Dim i As Integer = 1
+            For Each c As Control In New Control() {bNam, bAdd, bMob, crt, comm, pc, rat, amt, stat, action, crem}
+                c.Text = dg1.Rows(e.RowIndex).Cells(i).Value.ToString : i += 1
+            Next
+        Catch ex As Exception
+            MsgBox("Check Selection." & ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub comm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comm.SelectedIndexChanged
+        adp = New OleDbDataAdapter("select * from Commo where Commodity=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
+        ds1 = New DataSet
+        If adp.Fill(ds1, "cha") = 0 Then MsgBox("Invalid Product. Create New Commo..") : Exit Sub
+        rat.Text = ds1.Tables("cha").Rows(0).Item(1).ToString
+        hsn.Text = ds1.Tables("cha").Rows(0).Item(4).ToString
+        mrp.Text = ds1.Tables("cha").Rows(0).Item(10).ToString
+    End Sub
+
+    Private Sub dNam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dNam.Click
+
+    End Sub
+
+    Private Sub dNam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dNam.SelectedIndexChanged
+        adp = New OleDbDataAdapter("select * from Ledger where Lname=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", dNam.Text)
+        ds1 = New DataSet
+        If adp.Fill(ds1, "cha") = 0 Then dMob.Text = "" : Exit Sub
+        dMob.Text = ds1.Tables("cha").Rows(0).Item(12).ToString
+    End Sub
+
+    ''' <summary>
+    ''' Lists the vehicle ledgers, reloaded on each click.
+    ''' </summary>
+    Private Sub tno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tno.Click
+        adp = New OleDbDataAdapter("select * from Ledger  where  HeadType='Vehicle' order by ucase(Lname)", cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        tno.Items.Clear()
+        For i As Integer = 0 To r - 1
+            tno.Items.Add(ds1.Tables("cha").Rows(i).Item(1).ToString)
+        Next
+    End Sub
+
+    Private Sub tno_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tno.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub downMemo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles downMemo.Click
+        Dim id As Integer = cNo.Items.IndexOf(cNo.Text)
+        If id > 0 Then cNo.Text = cNo.Items(id - 1)
+    End Sub
+
+    Private Sub upMemo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upMemo.Click
+        Dim id As Integer = cNo.Items.IndexOf(cNo.Text)
+        If cNo.Items.Count <> 0 And id < cNo.Items.Count - 1 Then cNo.Text = cNo.Items(id + 1)
+    End Sub
 End Class

@@ -570,8 +570,8 @@ Partial Public Class StockRegMilk
             dg1.DataSource = ad1q
             dg1.DataMember = "cha"
             dg1.Columns(0).Width = 80
-            ' Width 1 all but hides the blank text column at index 1.
-            dg1.Columns(1).Width = 1
+            ' Width 5, the least a column takes (1 throws), all but hides the blank text column at index 1.
+            dg1.Columns(1).Width = 5
 
             ' Column indexes follow the insert layout. Group n starts at 2 + 4n, so 6 to 9 are
             ' receipts, 14 to 17 returns/expiries/leaks, 26 to 29 processing and 34 to 37 closing.
@@ -601,9 +601,9 @@ Partial Public Class StockRegMilk
 
             co2.Text = "No.of Record Found:" & ir2
             Dim lastRow As Integer
-            ' Totals are written into whatever row is last in the grid, and the summing loop below
-            ' also reads that row.
-            lastRow = dg1.Rows.Count - 1
+            ' Totals get a row of their own above the new-row line (Mono's grid takes no values
+            ' there); the summing loop below also reads that row.
+            ad1q.Tables("cha").Rows.Add() : lastRow = dg1.Rows.Count - 2
             Dim nr As DataGridViewRow = dg1.Rows(lastRow)
             Dim v As Double
             Dim kk As Double
@@ -650,5 +650,99 @@ st1:
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Periodic Summary: one all-sites row in Button3's layout for dp1 to dp2 (opening before dp1,
+    ''' the period's movements, closing), as filterSumm2 is to filter.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Each source gives litres, quantity, kg fat, kg snf; @ is its date test, g its group in the row.
+        Dim f As String = "Sum(QtyLtr), Sum(Qty), Sum(KgFat), Sum(KgSnf) from "
+        Dim q() As String = {"Sum(StoreQtyLtr), Sum(StoreQty), Sum(StoreKgFat), Sum(StoreKgSnf) from MilkReceiveItem where ReceiveNo in(select ReceiveNo from MilkReceive where cdate(ReceiveDate) @)", _
+            f & "MilkStoreFlush where cdate(TransferDate) @", f & "MilkStoreReturn where cdate(TransferDate) @", f & "MilkStoreExpiry where cdate(TransferDate) @", _
+            f & "ProductionLeakMaster where cdate(BatchDate) @", f & "MilkTransfer where cdate(TransferDate) @", f & "ProductionByMilk where cdate(BatchDate) @", _
+            "Sum(Qty), Sum(Qty*1.032), Sum(KgFat), Sum(KgSnf) from ProcessItem where Commodity='RAW_MILK' and ID in(select ID from ProcessMaster where cdate(BatchDate) @)", _
+            f & "MilkTransfer where cdate(TransferDate) @"}
+        Dim g() As Integer = {1, 2, 3, 3, 3, 4, 5, 6, 7}
+        Dim v(35) As Double, ds As New DataSet
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from MilkStockTemp", cn) : cmd.ExecuteNonQuery()
+            adp = New OleDbDataAdapter("select Sum(QtyLtr), Sum(OpeningQty), Sum(KgFat), Sum(KgSnf) from CommoMilk", cn)
+            adp.Fill(ds, "cha")
+            For j = 0 To 3 : v(j) = Val(ds.Tables("cha").Rows(0)(j).ToString) : Next
+            ' Even k: before dp1, into the opening (processing and transfer out taken off); odd k: the period.
+            For k = 0 To 17
+                adp = New OleDbDataAdapter("select " & q(k \ 2).Replace("@", IIf(k Mod 2 = 0, "< cdate(?)", "between cdate(?) and cdate(?)")), cn)
+                adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
+                If k Mod 2 = 1 Then adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
+                ds = New DataSet : adp.Fill(ds, "cha")
+                For j = 0 To 3
+                    v((k Mod 2) * g(k \ 2) * 4 + j) += IIf(k Mod 2 = 0 And g(k \ 2) > 5, -1, 1) * Val(ds.Tables("cha").Rows(0)(j).ToString)
+                Next
+            Next
+            For j = 0 To 3 : v(32 + j) = v(j) + v(4 + j) + v(8 + j) + v(12 + j) + v(16 + j) + v(20 + j) - v(24 + j) - v(28 + j) : Next
+            cmd = New OleDbCommand("insert into MilkStockTemp values('ALL SITES',''" & String.Concat(Enumerable.Repeat(",?", 36)) & ")", cn)
+            For Each x In v : cmd.Parameters.AddWithValue("?", x) : Next
+            cmd.ExecuteNonQuery()
+            ds = New DataSet : adp = New OleDbDataAdapter("select * from MilkStockTemp", cn)
+            co2.Text = "No.of Record Found:" & adp.Fill(ds, "cha")
+            dg1.DataSource = ds : dg1.DataMember = "cha"
+        Catch ex As Exception
+            MsgBox("Opening Balance not set." & ex.ToString())
+        Finally
+            cn.Close() : Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Day by Day Balance: the God site's milk (every site's for none or NA) one row a day, made by
+    ''' stockCommNew from StockMilkDay (a row a date: the opening on its date, receipts as Pur and
+    ''' issues as Iss, with litres, quantity, kg fat, kg snf in Bag, Qty, Rat, Amt), shown for dp1 to dp2.
+    ''' </summary>
+    Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Dim s As String = IIf(God.Text = "" Or God.Text = "NA", "%", God.Text), z As String = ",0,0,0,0"
+        Dim u() As String = {"ReceiveDate" & z & ",StoreQtyLtr,StoreQty,StoreKgFat,StoreKgSnf" & z & " from MilkReceive r,MilkReceiveItem i where r.ReceiveNo=i.ReceiveNo and SiteName", _
+            "TransferDate" & z & ",QtyLtr,Qty,KgFat,KgSnf" & z & " from MilkStoreFlush where SiteName", "TransferDate" & z & ",QtyLtr,Qty,KgFat,KgSnf" & z & " from MilkStoreReturn where SiteName", _
+            "TransferDate" & z & ",QtyLtr,Qty,KgFat,KgSnf" & z & " from MilkStoreExpiry where SiteName", "BatchDate" & z & ",QtyLtr,Qty,KgFat,KgSnf" & z & " from ProductionLeakMaster where SiteName", _
+            "TransferDate" & z & ",QtyLtr,Qty,KgFat,KgSnf" & z & " from MilkTransfer where ToSiteName", "BatchDate" & z & ",QtyLtr,Qty,KgFat,KgSnf" & z & " from ProductionByMilk where RMST", _
+            "BatchDate" & z & z & ",Qty,Qty*1.032,KgFat,KgSnf from ProcessMaster p,ProcessItem i where p.ID=i.ID and Commodity='RAW_MILK' and RMST", _
+            "TransferDate" & z & z & ",QtyLtr,Qty,KgFat,KgSnf from MilkTransfer where FromSiteName"}
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            adp = New OleDbDataAdapter("select OpenDate from CommoMilk where SiteName like ?", cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", s)
+            Dim ds As New DataSet
+            If adp.Fill(ds, "cha") = 0 Then MsgBox("Opening Data Not Present.") : Exit Sub
+            Dim o As String = ds.Tables("cha").Rows(0)(0).ToString
+            Try
+                cmd = New OleDbCommand("CREATE TABLE StockMilkDay (SDate text,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number,IssBag number,IssQty number,IssRat number,IssAmt number)", cn) : cmd.ExecuteNonQuery()
+            Catch ex As Exception
+                cmd = New OleDbCommand("delete from StockMilkDay", cn) : cmd.ExecuteNonQuery()
+            End Try
+            cmd = New OleDbCommand("insert into StockMilkDay select d,sum(a),sum(b),sum(c),sum(f),sum(g),sum(h),sum(i),sum(j),sum(k),sum(l),sum(m),sum(n) from (" & _
+                "select ? as d,QtyLtr as a,OpeningQty as b,KgFat as c,KgSnf as f,0 as g,0 as h,0 as i,0 as j,0 as k,0 as l,0 as m,0 as n from CommoMilk where SiteName like ?" & _
+                String.Concat(u.Select(Function(x) " union all select " & x & " like ?")) & ") where cdate(d)>=cdate(?) group by d", cn)
+            cmd.Parameters.AddWithValue("?", o)
+            For k = 0 To u.Length : cmd.Parameters.AddWithValue("?", s) : Next
+            cmd.Parameters.AddWithValue("?", o)
+            cmd.ExecuteNonQuery()
+            ' Rows before the opening are left out above, so stockCommNew reads them all (startDat "").
+            startDat = "" : stockCommNew("MilkDay")
+            adp = New OleDbDataAdapter("select SDate,OpeBag as OpeLtr,OpeQty,OpeRat as OpeKgFat,OpeAmt as OpeKgSnf,PurBag as RecLtr,PurQty as RecQty,PurRat as RecKgFat,PurAmt as RecKgSnf," & _
+                "IssBag as IssLtr,IssQty,IssRat as IssKgFat,IssAmt as IssKgSnf,CloBag as CloLtr,CloQty,CloRat as CloKgFat,CloAmt as CloKgSnf from StockMilkDayTemp where cdate(SDate) between cdate(?) and cdate(?)", cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
+            adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
+            ds = New DataSet
+            co2.Text = "No.of Record Found:" & adp.Fill(ds, "cha")
+            dg1.DataSource = ds : dg1.DataMember = "cha"
+        Catch ex As Exception
+            MsgBox(ex.ToString())
+        Finally
+            cn.Close() : Me.Cursor = Cursors.Default
+        End Try
     End Sub
 End Class

@@ -294,9 +294,9 @@ Partial Public Class StockRegMilk
                 dg1.DataMember = "cha"
                 dg1.Columns(0).Width = 80
 
-                ' Column 1 holds the empty second value, and a width of 1 keeps it out of
-                ' view.
-                dg1.Columns(1).Width = 1
+                ' Column 1 holds the empty second value; 5, the least width a column takes
+                ' (1 throws), keeps it nearly out of view.
+                dg1.Columns(1).Width = 5
                 ' Columns 6–9 are receipts.
                 dg1.Columns(6).DefaultCellStyle.BackColor = Color.Aqua
                 dg1.Columns(7).DefaultCellStyle.BackColor = Color.Aqua

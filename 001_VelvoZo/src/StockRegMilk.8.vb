@@ -185,8 +185,8 @@ Partial Public Class StockRegMilk
             dg1.DataSource = cha
             dg1.DataMember = "cha"
             dg1.Columns(0).Width = 80
-            ' A width of 1 keeps the empty second text column nearly hidden.
-            dg1.Columns(1).Width = 1
+            ' Width 5, the least a column takes (1 throws), keeps the empty second text column nearly hidden.
+            dg1.Columns(1).Width = 5
             ' Receipt columns 6-9 are Aqua, return columns 14-17 YellowGreen, by-milk columns
             ' 22-25 Aquamarine and transfer-out columns 30-33 LightGreen.
             dg1.Columns(6).DefaultCellStyle.BackColor = Color.Aqua

@@ -600,7 +600,7 @@ Public Class GheRec
             For i = 0 To Ni - 1
                 gg = dsBatch.Tables("cha").Rows(i).Item(0).ToString
                 hh = dsBatch.Tables("cha").Rows(i).Item(3).ToString
-                st = "select  ProductCode, Qty from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & gg
+                st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & gg
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Nia = adp.Fill(dsDepo, "cha")

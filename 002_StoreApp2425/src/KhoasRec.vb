@@ -580,7 +580,7 @@ Public Class KhoasRec
                 Dim pt As String = ds.Tables("cha").Rows(jj).Item(0).ToString
                 Dim tp2 As String = ds.Tables("cha").Rows(jj).Item(3).ToString
 
-                st = "select  ProductCode, Qty from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & pt
+                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & pt
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet

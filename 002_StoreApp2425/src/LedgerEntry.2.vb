@@ -358,10 +358,8 @@ Partial Public Class LedgerEntry
                     End If
                     Dim grp As String = "M.R.Dealer"
                     Dim cat As String = "M.R.Dealer"
-                    ' This is a positional insert. Ledger's columns must run: id, the seven
-                    ' parameters in this order, two zero opening amounts, then a blank last
-                    ' column.
-                    st = "insert into Ledger values(" & acNo & ",?,?,?,?,?,?,?,0,0,'')"
+                    ' The columns are named: Ledger holds more than these eleven.
+                    st = "insert into Ledger(IDno,LName,gName,Type,HeadType,Address,Phone,OpenDate,OpenDebit,OpenCredit,UnderSalesman) values(" & acNo & ",?,?,?,?,?,?,?,0,0,'')"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@LName", lname)
                     cmd.Parameters.AddWithValue("@Grp", grp)

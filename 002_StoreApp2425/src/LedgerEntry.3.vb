@@ -453,7 +453,7 @@ l2:
 
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button17.Click
         ' The text becomes part of a table name, so only digits are accepted.
         If Not idno.Text.All(AddressOf Char.IsDigit) Then
             Exit Sub
@@ -467,6 +467,348 @@ l2:
         co.Text = r
         dg1.DataSource = ds
         dg1.DataMember = "cha"
+    End Sub
+
+    Private Sub LedgerEntry_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        leg_Click(sender, e)
+        grp_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Rows of st with its ? values, on cn (Fill opens and closes it when closed).
+    ''' </summary>
+    Private Function getTable(ByVal st As String, ByVal ParamArray v() As Object) As DataTable
+        adp = New OleDb.OleDbDataAdapter(st, cn)
+        For Each x In v
+            adp.SelectCommand.Parameters.AddWithValue("?", x)
+        Next
+        Dim ds As New DataSet
+        adp.Fill(ds, "cha")
+        Return ds.Tables("cha")
+    End Function
+
+    Private Function exe(ByVal st As String, ByVal ParamArray v() As Object) As Integer
+        cmd = New OleDb.OleDbCommand(st, cn)
+        For Each x In v
+            cmd.Parameters.AddWithValue("?", x)
+        Next
+        Return cmd.ExecuteNonQuery()
+    End Function
+
+    ''' <summary>
+    ''' Refills a pick list from the first column of st; a combo box keeps the text it holds, so
+    ''' the presets a caller sets before Show stay.
+    ''' </summary>
+    Private Sub fillList(ByVal c As Object, ByVal st As String, ByVal ParamArray v() As Object)
+        Dim tx As String = c.Text
+        c.Items.Clear()
+        For Each rw As DataRow In getTable(st, v).Rows
+            c.Items.Add(rw(0).ToString)
+        Next
+        If TypeOf c Is ComboBox Then c.Text = tx
+    End Sub
+
+    Private Sub leg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles leg.Click
+        fillList(leg, "select LName from Ledger order by LName")
+    End Sub
+    Private Sub grp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grp.Click
+        fillList(grp, "select distinct gName from Ledger order by 1")
+    End Sub
+    Private Sub idno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles idno.Click
+        fillList(idno, "select IDno from Ledger order by IDno")
+    End Sub
+    Private Sub ladd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ladd.Click
+        fillList(ladd, "select distinct Address from Ledger order by 1")
+    End Sub
+    Private Sub vno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles vno.Click
+        fillList(vno, "select vNo from Voucher where vDate=? order by vNo", vdat.Text)
+    End Sub
+    Private Sub grpL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpL.Click
+        fillList(legL, "select LName from Ledger where gName=? order by LName", grpL.Text)
+    End Sub
+    Private Sub showall_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles showall.Click
+        fillList(grpL, "select distinct gName from Ledger order by 1")
+        fillList(legL, "select LName from Ledger order by LName")
+        grpL.Visible = True : legL.Visible = True : Label1.Visible = True : Label7.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Left empty on purpose.
+    ''' </summary>
+    Private Sub none(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter, grp.SelectedIndexChanged, ladd.SelectedIndexChanged, vno.SelectedIndexChanged, rAs.CheckedChanged, rAs.Click, rCas.CheckedChanged, rEx.CheckedChanged, rEx.Click, rIn.CheckedChanged, rIn.Click, rLi.CheckedChanged, rLi.Click
+    End Sub
+
+    ''' <summary>
+    ''' The fields in Ledger's column order; Nothing where no field holds the column (3 is the
+    ''' nature radio button, 10 UnderSalesman).
+    ''' </summary>
+    Private Function flds() As Control()
+        Return New Control() {idno, leg, grp, Nothing, legTy, lna, ladd, opDat, opDr, opCr, Nothing, bmc, Mob, Pan, email, gstNo, state, code, crt, can, climit, rou, fss, cin, rema, dlic, Aadhaar, blimit}
+    End Function
+
+    Private Sub showLedger(ByVal ln As String)
+        Dim tb As DataTable = getTable("select * from Ledger where LName=?", ln)
+        If tb.Rows.Count = 0 Then Exit Sub
+        Dim f() As Control = flds()
+        For i As Integer = 0 To 27
+            Try
+                If f(i) IsNot Nothing Then f(i).Text = tb.Rows(0)(i).ToString
+            Catch ex As Exception
+            End Try
+        Next
+        For Each b As RadioButton In {rAs, rLi, rIn, rEx}
+            If b.Text = tb.Rows(0)(3).ToString Then b.Checked = True
+        Next
+    End Sub
+
+    Private Sub leg_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles leg.SelectedIndexChanged, legL.SelectedIndexChanged
+        showLedger(sender.Text)
+    End Sub
+
+    Private Sub dg1_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dg1.CellClick, dg1.CellContentClick
+        If e.RowIndex < 0 OrElse Not dg1.Columns.Contains("IDno") Then Exit Sub
+        showLedger(dg1.Rows(e.RowIndex).Cells("LName").Value.ToString)
+        updat.Visible = True : remov.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Inserts the fields as Ledger row id, in the column order the readers use.
+    ''' </summary>
+    Private Sub saveLedger(ByVal id As Integer)
+        Dim f() As Control = flds()
+        Dim v(27) As Object
+        For i As Integer = 0 To 27
+            v(i) = If(f(i) Is Nothing, "", f(i).Text)
+            If Array.IndexOf({8, 9, 18, 19, 20, 27}, i) >= 0 Then v(i) = Val(v(i))
+        Next
+        v(0) = id
+        For Each b As RadioButton In {rAs, rLi, rIn, rEx}
+            If b.Checked Then v(3) = b.Text
+        Next
+        exe("insert into Ledger values(?" & Replace(Space(27), " ", ",?") & ")", v)
+    End Sub
+
+    Private Sub newTable(ByVal id As String)
+        exe("Create table L" & id & "(vNo number primary key,vDate Text,DrCr Text,Lname Text,vType Text,Debit Number,Credit Number,Remark Text)")
+    End Sub
+
+    Private Sub creat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles creat.Click
+        If leg.Text = "" Or grp.Text = "" Then
+            MsgBox("Empty Data.")
+            Exit Sub
+        End If
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            If LedgerId(leg.Text) <> 0 Then
+                MsgBox("Ledger Already Present.")
+                Exit Sub
+            End If
+            Dim id As Integer = Val(getTable("select max(IDno) from Ledger").Rows(0)(0).ToString) + 1
+            saveLedger(id)
+            newTable(id)
+            loadTables()
+            idno.Text = id
+            MsgBox("Ledger Saved.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub updat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles updat.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            ' The row is written again under its own IDno, so its L table stays.
+            If leg.Text = "" OrElse exe("delete from Ledger where IDno=?", Val(idno.Text)) = 0 Then
+                MsgBox("Select Ledger Correctly.")
+                Exit Sub
+            End If
+            saveLedger(Val(idno.Text))
+            MsgBox("Ledger Updated.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub remov_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles remov.Click
+        Dim id As Integer = LedgerId(leg.Text)
+        If id = 0 Then
+            MsgBox("Select Ledger Correctly.")
+            Exit Sub
+        End If
+        If MessageBox.Show("Confirm Delete Ledger?", "Delete", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            ' Removes its vouchers from every L table, then drops its own.
+            Call New SetOpeningProduct().deleteLedger(id)
+            exe("delete from Ledger where IDno=?", id)
+            loadTables()
+            MsgBox("Ledger Deleted.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Create Table, Make empty Table and Remove Table act on L(idno).
+    ''' </summary>
+    Private Sub crea_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles crea.Click, makEmpty.Click, remove.Click
+        If idno.Text = "" Or Not idno.Text.All(AddressOf Char.IsDigit) Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            If sender Is crea Then
+                newTable(idno.Text)
+            Else
+                exe(If(sender Is makEmpty, "delete from L", "Drop Table L") & idno.Text)
+            End If
+            MsgBox("Done")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes the voucher vno (Button4) or every voucher dated vdat (Button2) from every L table.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click, Button2.Click
+        If MessageBox.Show("Confirm Remove The Voucher?", "Remove", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            If sender Is Button4 Then
+                Call New SetOpeningProduct().deleteVoucher(Val(vno.Text))
+            Else
+                For Each tb As String In tables
+                    Try
+                        exe("delete from " & tb & " where vDate=?", vdat.Text)
+                    Catch ex As Exception
+                    End Try
+                Next
+            End If
+            MsgBox("Voucher Removed.")
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
+        lb1.Items.Clear()
+        For Each rw As DataRow In getTable("select IDno,LName from Ledger order by LName").Rows
+            Try
+                If getTable("select vNo from L" & rw(0) & " where vNo=?", Val(vno.Text)).Rows.Count > 0 Then lb1.Items.Add(rw(1).ToString)
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
+        ' Voucher numbers that no L table holds any more.
+        st = "delete from Voucher where vNo not in (select -1"
+        For Each tb As String In tables
+            st &= " union select vNo from " & tb
+        Next
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            MsgBox(exe(st & ")") & " Unused Voucher Removed.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
+        If MessageBox.Show("Confirm Update Ledger?", "Update", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            exe("update Ledger set OpenDate=?,OpenDebit=0,OpenCredit=0", dp1.Text)
+            MsgBox(" Successfully Ledger Updated.")
+        Catch ex As Exception
+            MsgBox("Wrong Data Input." & Environment.NewLine & ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Function showGrid(ByVal st As String, ByVal ParamArray v() As Object) As DataTable
+        showGrid = getTable(st, v)
+        dg1.DataSource = showGrid
+        co.Text = showGrid.Rows.Count
+    End Function
+
+    Private Sub grpBased_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grpBased.Click
+        If grp.Text = "" Then
+            MsgBox("Empty Data.")
+            Exit Sub
+        End If
+        showGrid("select * from Ledger where gName=? order by LName", grp.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the voucher rows of st in dg1 with the Debit and Credit totals.
+    ''' </summary>
+    Private Sub dispVoucher(ByVal st As String)
+        Dim d, c As Double
+        For Each rw As DataRow In showGrid(st).Rows
+            d += Val(rw(5).ToString)
+            c += Val(rw(6).ToString)
+        Next
+        totD.Text = d
+        totc.Text = c
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        For Each c As Control In flds()
+            If TypeOf c Is TextBox Or TypeOf c Is ComboBox Then c.Text = ""
+        Next
+        dg1.DataSource = Nothing
+        LedgerEntry_Load(sender, e)
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Me.Close()
+    End Sub
+
+    Private Sub dgSum_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgSum.Click
+        Dim tx As String = "", s As Double, n As Integer
+        Try
+            For Each c As DataGridViewCell In dg1.SelectedCells
+                n += 1
+                tx &= "Item " & n & " : " & c.Value.ToString & Environment.NewLine
+                s += 0 + c.Value.ToString
+            Next
+            Dim sd As New Sum_Display
+            sd.t1.Text = tx & "Total:(" & n & ") = " & Format(s, "0.00000")
+            sd.Text = "Selected Cells Values."
+            sd.Show()
+        Catch
+            MsgBox("Invalid Data.")
+        End Try
+    End Sub
+
+    Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Try
+            Dim xlApp As New Microsoft.Office.Interop.Excel.Application
+            Dim ws As Microsoft.Office.Interop.Excel.Worksheet = xlApp.Workbooks.Add(System.Reflection.Missing.Value).Sheets("sheet1")
+            For j As Integer = 0 To dg1.ColumnCount - 1
+                Dim h As String = dg1.Columns(j).HeaderText
+                ws.Cells(1, j + 1) = h
+                ' Date and code columns go in as text.
+                For i As Integer = 0 To dg1.RowCount - 2
+                    ws.Cells(i + 2, j + 1) = If(h.ToLower.Contains("dat") Or h.ToLower.Contains("code"), "'", "") & dg1(j, i).Value.ToString
+                Next
+            Next
+            ws.SaveAs("report.xls")
+            xlApp.Quit()
+            MsgBox("You can find the file report.xls")
+        Catch ex As Exception
+        End Try
     End Sub
 
 End Class

@@ -315,7 +315,7 @@ Partial Public Class ProcessMilk
             Select Case r
                 Case 0
                 Case Else
-                    costRate.Text = Format(ds.Tables("cha").Rows(0).Item(0).ToString(), "0.00")
+                    costRate.Text = Format(Val(ds.Tables("cha").Rows(0).Item(0).ToString()), "0.00")
                     ' The amount is the rate times the litres of water, e.g. 2.50 × 40 = 100.00.
                     costAmt.Text = Format((CDbl(costRate.Text) * CDbl(waterQ.Text)), "0.00")
             End Select

@@ -3,7 +3,7 @@ Namespace Global.StoreApp2425
 Partial Public Class PurchaseRice
     Inherits System.Windows.Forms.Form
 
-    Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click
+    Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click, SAVE.Click
         ' fAmt is always recomputed before saving, because it auto-updates only when totA changes.
         ' Example: 1000 + 10 + 50 + 1 + 2 = 1063. A non-numeric field throws here, before the Try,
         ' so nothing is saved.
@@ -117,7 +117,7 @@ Partial Public Class PurchaseRice
         cBuy.Text = "Direct Purchase"
     End Sub
 
-    Private Sub amt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles amt.Click
+    Private Sub amt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles amt.Click, rat.Leave
         Try
             ' Rate times quantity to two decimals, e.g. 12.5 * 4 = "50.00".
             amt.Text = Format((CDbl(rat.Text) * CDbl(qt.Text)), "0.00")
@@ -160,7 +160,7 @@ Partial Public Class PurchaseRice
         netCalcu()
     End Sub
 
-    Private Sub less_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub less_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dis.TextChanged
         Try
             ' The taxable value is amt minus dis, e.g. 500 - 20 = 480.
             tblAmt.Text = CDbl(amt.Text) + 0 - CDbl(dis.Text)
@@ -355,7 +355,7 @@ Partial Public Class PurchaseRice
 
             Else
 
-                st = "insert into RateAmtTemp(iName,ToDate,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,HSN_or_ACS,mm.Purchase_Date,Unit,ii.PurchaseId,Buyer,format(GSTAmt+SGSTAmt+IGSTAmt,'0.00') as GstAmount,format(Qty,'0') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate(?) and cdate(?) and Buyer=?"
+                st = "insert into RateAmtTemp(iName,ToDate,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,HSN_or_ACS,mm.Purchase_Date,Unit,ii.PurchaseId,Buyer,format(CGSTAmt+SGSTAmt+IGSTAmt,'0.00') as GstAmount,format(Qty,'0') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate(?) and cdate(?) and Buyer=?"
 
             End If
             cmd = New OleDbCommand(st, cn)
@@ -410,7 +410,7 @@ Partial Public Class PurchaseRice
         Next
     End Sub
 
-    Private Sub dg2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.CellContentClick
+    Private Sub dg2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.CellContentClick, dg1.CellContentClick
 
     End Sub
 
@@ -431,13 +431,15 @@ Partial Public Class PurchaseRice
         End Try
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim selectedCellCount As Integer = dg2.GetCellCount(DataGridViewElementStates.Selected)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click, dgSum.Click
+        ' Sum of Selected Trans. adds up cells of dg2, Sum of Selected Item those of dg1.
+        Dim g As DataGridView = If(sender Is dgSum, dg1, dg2)
+        Dim selectedCellCount As Integer = g.GetCellCount(DataGridViewElementStates.Selected)
         If selectedCellCount > 0 Then
             MessageBox.Show("No of cells selected=" & selectedCellCount)
             Dim i As Integer
             ' When every cell is selected, only the count is shown and no total is computed.
-            If dg2.AreAllCellsSelected(True) Then
+            If g.AreAllCellsSelected(True) Then
                 MessageBox.Show("All cells are selected." & selectedCellCount, "Selected Cells")
             Else
                 'using stringbuilder class
@@ -446,8 +448,8 @@ Partial Public Class PurchaseRice
                     Dim t As Double = 0
                     ' Any empty or non-numeric selected cell aborts with "Invalid Data."
                     For i = 0 To (selectedCellCount - 1) Step 1
-                        builder.Append("Item " & i + 1 & " : " & dg2.SelectedCells(i).Value.ToString())
-                        t = t + CDbl(dg2.SelectedCells(i).Value.ToString())
+                        builder.Append("Item " & i + 1 & " : " & g.SelectedCells(i).Value.ToString())
+                        t = t + CDbl(g.SelectedCells(i).Value.ToString())
                         builder.Append(Environment.NewLine)
                     Next i
                     ' Rounding to five places hides floating-point noise, e.g. 0.1 + 0.2 shows as

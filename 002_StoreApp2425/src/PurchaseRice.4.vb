@@ -420,5 +420,253 @@ Partial Public Class PurchaseRice
             cn.Close()
         End Try
     End Sub
+    ''' <summary>PurchaseItem's columns after PurchaseId, in dg1 order (PurchaseItemRetu's too).</summary>
+    Friend Const ItemCols As String = "Commodity,Unit,Discount,Qty,Rate,Amount,CGSTRate,ItemCostRate,CGSTAmt,TaxableAmt,NetAmt,SiteName,SGSTRate,SGSTAmt,IGSTRate,IGSTAmt,HSN_or_ACS"
+
+    ''' <summary>Adds the text of each control as the next ? value, in order.</summary>
+    Friend Shared Sub AddTexts(ByVal c As OleDbCommand, ByVal ParamArray x() As Control)
+        For Each o As Control In x
+            c.Parameters.AddWithValue("?", o.Text)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists ddd (its ? take v) in dg1. The rows start with the PurchaseItem columns: Qty (4) is
+    ''' totalled in totQ and NetAmt (11) in totA, whose change refreshes fAmt.
+    ''' </summary>
+    Public Sub showItem(ByVal ddd As String, ByVal ParamArray v() As Object)
+        Try
+            adp = New OleDbDataAdapter(ddd, cn)
+            For Each x In v
+                adp.SelectCommand.Parameters.AddWithValue("?", x)
+            Next
+            dsDepo = New DataSet
+            r = adp.Fill(dsDepo, "cha")
+            co.Text = r
+            dg1.DataSource = dsDepo
+            dg1.DataMember = "cha"
+            Dim q, a As Double
+            For Each row As DataRow In dsDepo.Tables("cha").Rows
+                q += Val(row(4).ToString) : a += Val(row(11).ToString)
+            Next
+            totQ.Text = q
+            totA.Text = Format(a, "0.00")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    Function VoucherNo() As Long
+        adp = New OleDbDataAdapter("select max(vNo) from Voucher", cn)
+        Dim d As New DataSet
+        adp.Fill(d, "cha")
+        Return Val(d.Tables("cha").Rows(0).Item(0).ToString) + 1
+    End Function
+
+    ''' <summary>Takes the next voucher number into vno and books it in Voucher.</summary>
+    Public Sub VoucherSave()
+        vno.Text = VoucherNo()
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        cmd = New OleDbCommand("insert into Voucher values(?,?)", cn)
+        AddTexts(cmd, vno, cdat)
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click
+        If cNo.Text = "" Or cBuy.Text = "" Then MsgBox(" Empty PurchaseId/Supplier.") : Exit Sub
+        If LedgerId(cBuy.Text) = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") : Exit Sub
+        Try
+            VoucherSave()
+            ' The 22 PurchaseMaster columns in order; NetAmount (fAmt) is set again on Finalize.
+            cmd = New OleDbCommand("insert into PurchaseMaster values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            AddTexts(cmd, cNo, cdat, cBuy, cAdd, tno, crem, vno, insu, fAmt, cin, fss, po_no, state, code, gstNo, bMob, fri, tcs, tds, Lcost, inv, invDat)
+            cmd.ExecuteNonQuery()
+            pur_gb1.Visible = True
+            saveMaster.Visible = False
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub updat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updat.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("update PurchaseMaster set Purchase_Date=?,BuyerAddress=?,Vehicle=?,Remark=?,Issurance=?,NetAmount=?,CIN=?,FSSAI=?,ChallanDetails=?,State=?,StateCode=?,VendorGST=?,Mobile=?,Freight=?,TCS=?,TDS=?,LabourCost=?,InvNo=?,InvDate=? where PurchaseId=?", cn)
+            AddTexts(cmd, cdat, cAdd, tno, crem, insu, fAmt, cin, fss, po_no, state, code, gstNo, bMob, fri, tcs, tds, Lcost, inv, invDat, cNo)
+            If cmd.ExecuteNonQuery() = 0 Then MsgBox(" Invalid PurchaseId Code.") Else MsgBox(" Successfully  Updated.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
+        If MessageBox.Show(" Confirm Delete ? Master, Item and Ledger data will be deleted permanently.", "Delete", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            For Each tb As String In {"PurchaseMaster", "PurchaseItem"}
+                cmd = New OleDbCommand("delete from " & tb & " where PurchaseId=?", cn)
+                AddTexts(cmd, cNo)
+                cmd.ExecuteNonQuery()
+            Next
+            ' Postings carry the purchase's voucher number, in the supplier's ledger and any other.
+            If Val(vno.Text) > 0 Then
+                For Each tb As String In tables.Concat({"L" & LedgerId(cBuy.Text), "Voucher"})
+                    Try
+                        cmd = New OleDbCommand("delete from " & tb & " where vNo=?", cn)
+                        AddTexts(cmd, vno)
+                        cmd.ExecuteNonQuery()
+                    Catch ex As Exception
+                    End Try
+                Next
+            End If
+            MsgBox(" Successfully Delete.")
+            new_inv_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub bsave_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bsave_1.Click
+        adp = New OleDbDataAdapter("select * from CommoLocation where Commodity=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
+        If adp.Fill(New DataSet, "cha") = 0 Then MsgBox(comm.Text & " Invalid Item. Create New Item & Location.") : Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("insert into PurchaseItem(PurchaseId," & ItemCols & ") values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            AddTexts(cmd, cNo, comm, uni, dis, qt, rat, amt, CGSTrat, costRate, CGSTamt, tblAmt, net, TyNa, SGSTrat, SGSTamt, IGSTrat, IGSTamt, hsn)
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+        showItem("select * from PurchaseItem where PurchaseId=?", cNo.Text)
+    End Sub
+
+    Private Sub delete_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles delete_item.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from PurchaseItem where PurchaseId=? and Commodity=?", cn)
+            AddTexts(cmd, cNo, comm)
+            If cmd.ExecuteNonQuery() = 0 Then MsgBox(comm.Text & " Item not Present.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+        showItem("select * from PurchaseItem where PurchaseId=?", cNo.Text)
+    End Sub
+
+    ''' <summary>Purchased items of dp1 to dp2: all, of the supplier cBuy, or of the item comm1.</summary>
+    Private Sub totPeri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totPeri.Click, totSeller.Click, totType.Click
+        st = "select ii.*,mm.Purchase_Date,mm.Buyer,mm.InvNo from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate(?) and cdate(?)"
+        If sender Is totPeri Then
+            showItem(st & " order by ii.PurchaseId", dp1.Text, dp2.Text)
+        Else
+            showItem(st & If(sender Is totSeller, " and Buyer=?", " and Commodity=?") & " order by ii.PurchaseId", dp1.Text, dp2.Text, If(sender Is totSeller, cBuy.Text, comm1.Text))
+        End If
+    End Sub
+
+    Private Sub cBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBuy.Click
+        adp = New OleDbDataAdapter("select LName from Ledger where gName='Sundry Creditors' order by ucase(LName)", cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        cBuy.Items.Clear()
+        For i = 0 To r - 1
+            cBuy.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    Private Sub cBuy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBuy.SelectedIndexChanged
+        adp = New OleDbDataAdapter("select * from Ledger where LName=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", cBuy.Text)
+        ds1 = New DataSet
+        If adp.Fill(ds1, "cha") = 0 Then Exit Sub
+        With ds1.Tables("cha").Rows(0)
+            cAdd.Text = .Item(6).ToString
+            bMob.Text = .Item(12).ToString
+            gstNo.Text = .Item(15).ToString
+            state.Text = .Item(16).ToString
+            code.Text = .Item(17).ToString
+        End With
+    End Sub
+
+    Private Sub comm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comm.Click
+        adp = New OleDbDataAdapter("select distinct Commodity from CommoLocation order by Commodity", cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        comm.Items.Clear()
+        For i = 0 To r - 1
+            comm.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    Private Sub comm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comm.SelectedIndexChanged
+        adp = New OleDbDataAdapter("select * from Commo where Commodity=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
+        ds1 = New DataSet
+        If adp.Fill(ds1, "cha") = 0 Then MsgBox("Invalid Product. Create New Item.") : Exit Sub
+        With ds1.Tables("cha").Rows(0)
+            uni.Text = .Item("Unit").ToString
+            hsn.Text = .Item("HSN_or_ACS").ToString
+            CGSTrat.Text = .Item("CGSTRate").ToString
+            SGSTrat.Text = .Item("SGSTRate").ToString
+            IGSTrat.Text = .Item("IGSTRate").ToString
+            costRate.Text = .Item("CostRate").ToString
+        End With
+    End Sub
+
+    Private Sub rat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rat.TextChanged
+        amt.Text = Format(Val(rat.Text) * Val(qt.Text), "0.00")
+    End Sub
+
+    ''' <summary>Cash makes Finalize post to the Cash ledger; Credit to the supplier in cBuy.</summary>
+    Private Sub rd11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rd11.Click, rd11.CheckedChanged, rd33.Click, rd33.CheckedChanged
+        If rd11.Checked Then cBuy.Text = "Cash" Else If rd33.Checked And (cBuy.Text = "Cash" Or cBuy.Text = "Direct Purchase") Then cBuy.Text = ""
+    End Sub
+
+    Private Sub creaSunCr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles creaSunCr.Click
+        Dim f As New LedgerEntry
+        f.rLi.Checked = True
+        f.leg.Text = cBuy.Text
+        f.grp.Text = "Sundry Creditors"
+        f.updat.Visible = False
+        f.Show()
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim f As New SetOpeningProduct
+        f.Show()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If LedgerId(cBuy.Text) = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") Else MsgBox(cBuy.Text & " Ledger Present.")
+    End Sub
+
+    ''' <summary>Prints this purchase: its master and item rows in PurchasePrint.</summary>
+    Private Sub print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles print.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from PurchasePrint", cn)
+            cmd.ExecuteNonQuery()
+            cmd = New OleDbCommand("insert into PurchasePrint select mm.*," & ItemCols & " from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=? AND mm.PurchaseId=ii.PurchaseId", cn)
+            AddTexts(cmd, cNo)
+            cmd.ExecuteNonQuery()
+            [Type] = "BillGstInComm"
+            stPrint = "select * from PurchasePrint"
+            Dim showRe As New RepotPRINT()
+            showRe.Show()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
 End Class
 End Namespace

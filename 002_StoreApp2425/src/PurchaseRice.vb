@@ -41,6 +41,8 @@ Partial Public Class PurchaseRice
     Friend WithEvents newPrint As Button
     Friend WithEvents Button9 As Button
     Friend WithEvents Button10 As Button
+    ''' <summary>The bank-transfer panel MainMenu hides; this form keeps no bank transfer.</summary>
+    Friend PanelBankto As New Panel
 
     ''' <summary>
     ''' This is private and starts at 0. Only code in this class can change it.

@@ -6,7 +6,7 @@ Namespace Global.StoreApp2425
 Partial Public Class PurchaseRiceReturn
     Inherits System.Windows.Forms.Form
 
-    Private Sub less_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub less_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dis.TextChanged
         Try
             ' VB turns both texts into Double here because of the numeric operand and the minus,
             ' so nothing is concatenated. For example, amt "1000" and dis "50" give "950". An
@@ -176,7 +176,7 @@ Partial Public Class PurchaseRiceReturn
             If party = "" Then
                 st = "insert into RateAmtTemp(iName,ToDate,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,HSN_or_ACS,mm.Return_Date,Unit,ii.ReturnId,Buyer,format(CGSTAmt+SGSTAmt+IGSTAmt,'0.00') as GstAmount,format(Qty,'0') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMasterRetu mm,PurchaseItemRetu ii where mm.ReturnId=ii.ReturnId and cdate(Return_Date) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')"
             Else
-                st = "insert into RateAmtTemp(iName,ToDate,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,HSN_or_ACS,mm.Return_Date,Unit,ii.ReturnId,Buyer,format(GSTAmt+SGSTAmt+IGSTAmt,'0.00') as GstAmount,format(Qty,'0') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMasterRetu mm,PurchaseItemRetu ii where mm.ReturnId=ii.ReturnId and cdate(Return_Date) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') and Buyer=?"
+                st = "insert into RateAmtTemp(iName,ToDate,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,HSN_or_ACS,mm.Return_Date,Unit,ii.ReturnId,Buyer,format(CGSTAmt+SGSTAmt+IGSTAmt,'0.00') as GstAmount,format(Qty,'0') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMasterRetu mm,PurchaseItemRetu ii where mm.ReturnId=ii.ReturnId and cdate(Return_Date) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') and Buyer=?"
             End If
             cmd = New OleDbCommand(st, cn)
             ' OLE DB parameters are positional. The single ? is Buyer, and it is only present when
@@ -222,7 +222,7 @@ Partial Public Class PurchaseRiceReturn
             Next
         End If
     End Sub
-    Private Sub dg2_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.CellContentClick
+    Private Sub dg2_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.CellContentClick, dg1.CellContentClick
 
     End Sub
     Private Sub dg2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg2.CellDoubleClick
@@ -240,12 +240,14 @@ Partial Public Class PurchaseRiceReturn
         Finally
         End Try
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click, dgSum.Click
         ' Only a partial selection is summed. Selecting the whole grid just reports the count.
-        Dim c As Integer = (dg2.GetCellCount(DataGridViewElementStates.Selected))
+        ' Sum of Selected Trans. adds up cells of dg2, Sum of Selected Item those of dg1.
+        Dim g As DataGridView = If(sender Is dgSum, dg1, dg2)
+        Dim c As Integer = (g.GetCellCount(DataGridViewElementStates.Selected))
         If c > 0 Then
             MessageBox.Show("No of cells selected=" & c)
-            If dg2.AreAllCellsSelected(True) = True Then
+            If g.AreAllCellsSelected(True) = True Then
                 MessageBox.Show("All cells are selected." & c, "Selected Cells")
             Else
                 Try
@@ -255,10 +257,10 @@ Partial Public Class PurchaseRiceReturn
                     addvalue = 0.0
 
                     For i As Integer = 0 To c - 1
-                        s.Append("Item " & (i + 1) & " : " & dg2.SelectedCells.Item(i).Value.ToString)
+                        s.Append("Item " & (i + 1) & " : " & g.SelectedCells.Item(i).Value.ToString)
                         ' Every selected cell must be numeric. One bad cell shows "Invalid Data."
                         ' and no total window opens.
-                        addvalue = addvalue + 0 + CDbl(dg2.SelectedCells.Item(i).Value.ToString)
+                        addvalue = addvalue + 0 + CDbl(g.SelectedCells.Item(i).Value.ToString)
                         s.Append(Environment.NewLine)
                     Next
                     ' Format rounds to five decimals and the text is converted back to Double. For
@@ -441,5 +443,298 @@ Partial Public Class PurchaseRiceReturn
     End Sub
 
 
+    ''' <summary>
+    ''' Lists ddd (its ? take v) in dg1. The rows start with the PurchaseItemRetu columns: Qty (4)
+    ''' is totalled in totQ and NetAmt (11) in totA, whose change refreshes fAmt.
+    ''' </summary>
+    Public Sub showItem(ByVal ddd As String, ByVal ParamArray v() As Object)
+        Try
+            adp = New OleDbDataAdapter(ddd, cn)
+            For Each x In v
+                adp.SelectCommand.Parameters.AddWithValue("?", x)
+            Next
+            dsDepo = New DataSet
+            r = adp.Fill(dsDepo, "cha")
+            co.Text = r
+            dg1.DataSource = dsDepo
+            dg1.DataMember = "cha"
+            Dim q, a As Double
+            For Each row As DataRow In dsDepo.Tables("cha").Rows
+                q += Val(row(4).ToString) : a += Val(row(11).ToString)
+            Next
+            totQ.Text = q
+            totA.Text = Format(a, "0.00")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    Function VoucherNo() As Long
+        adp = New OleDbDataAdapter("select max(vNo) from Voucher", cn)
+        Dim d As New DataSet
+        adp.Fill(d, "cha")
+        Return Val(d.Tables("cha").Rows(0).Item(0).ToString) + 1
+    End Function
+
+    ''' <summary>Takes the next voucher number into vno and books it in Voucher.</summary>
+    Public Sub VoucherSave()
+        vno.Text = VoucherNo()
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        cmd = New OleDbCommand("insert into Voucher values(?,?)", cn)
+        PurchaseRice.AddTexts(cmd, vno, cdat)
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    Private Sub amt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles amt.Click, rat.Leave
+        Try
+            amt.Text = Format((CDbl(rat.Text) * CDbl(qt.Text)), "0.00")
+        Catch ex As Exception
+            MsgBox("Wrong Data Input.")
+        End Try
+    End Sub
+
+    Private Sub rat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rat.TextChanged
+        amt.Text = Format(Val(rat.Text) * Val(qt.Text), "0.00")
+    End Sub
+
+    ''' <summary>Net = taxable + total tax, rounded to a whole number as in PurchaseRice.</summary>
+    Sub netCalcu()
+        Try
+            net.Text = Format(CLng(CDbl(tblAmt.Text) + 0 + CDbl(ttax.Text)), "0.00")
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ttax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ttax.TextChanged, ttax.Click, net.Leave, net.Click
+        netCalcu()
+    End Sub
+
+    ''' <summary>Cash or NEFT/RTGS (Direct Purchase) names the ledger Finalize posts to; Credit the supplier.</summary>
+    Private Sub rd11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rd11.Click, rd11.CheckedChanged, rd22.Click, rd22.CheckedChanged, rd33.Click, rd33.CheckedChanged
+        If rd11.Checked Then cBuy.Text = "Cash" Else If rd22.Checked Then cBuy.Text = "Direct Purchase" Else If rd33.Checked And (cBuy.Text = "Cash" Or cBuy.Text = "Direct Purchase") Then cBuy.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Saves the return's totals and posts it back to the supplier: the purchase's journal in
+    ''' reverse, the amount in the Debit column (Credit for Cash).
+    ''' </summary>
+    Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click, SAVE.Click
+        fAmt.Text = CDbl(totA.Text) + 0 + CDbl(insu.Text) + 0 + CDbl(fri.Text) + 0 + CDbl(tcs.Text) + 0 + CDbl(tds.Text)
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("update PurchaseMasterRetu set Freight=?,Issurance=?,NetAmount=?,LabourCost=?,TCS=?,TDS=? where ReturnId=?", cn)
+            PurchaseRice.AddTexts(cmd, fri, insu, fAmt, Lcost, tcs, tds, cNo)
+            cmd.ExecuteNonQuery()
+            Dim r1 As Integer = LedgerId(cBuy.Text)
+            If r1 = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") : Exit Sub
+            Dim c As Boolean = cBuy.Text = "Cash"
+            If cnLeg.State = ConnectionState.Closed Then cnLeg.Open()
+            Try
+                cmdLeg = New OleDbCommand("insert into L" & r1 & " values(?,?,?,?,'Purchase Return',?,?,?)", cnLeg)
+                For Each x In New Object() {CDbl(vno.Text), cdat.Text, If(c, "Dr", "Cr"), "Store-Purchase Return(No.-" & cNo.Text & ")", If(c, 0, CDbl(fAmt.Text)), If(c, CDbl(fAmt.Text), 0), "P.InvNo-" & inv.Text & "(" & invDat.Text & ")"}
+                    cmdLeg.Parameters.AddWithValue("?", x)
+                Next
+                cmdLeg.ExecuteNonQuery()
+            Catch ex As Exception
+                cmdLeg = New OleDbCommand("Update L" & r1 & " set Debit=?,Credit=? where vNo=?", cnLeg)
+                For Each x In New Object() {If(c, 0, CDbl(fAmt.Text)), If(c, CDbl(fAmt.Text), 0), CDbl(vno.Text)}
+                    cmdLeg.Parameters.AddWithValue("?", x)
+                Next
+                cmdLeg.ExecuteNonQuery()
+            End Try
+            MsgBox(" Successfully Ledger Saved.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cnLeg.Close()
+        End Try
+    End Sub
+
+    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click
+        If cNo.Text = "" Or cBuy.Text = "" Then MsgBox(" Empty ReturnId/Supplier.") : Exit Sub
+        If LedgerId(cBuy.Text) = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") : Exit Sub
+        Try
+            VoucherSave()
+            cmd = New OleDbCommand("insert into PurchaseMasterRetu values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            PurchaseRice.AddTexts(cmd, cNo, cdat, cBuy, cAdd, tno, crem, vno, insu, fAmt, cin, fss, po_no, state, code, gstNo, bMob, fri, tcs, tds, Lcost, inv, invDat)
+            cmd.ExecuteNonQuery()
+            pur_gb1.Visible = True
+            saveMaster.Visible = False
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub updat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updat.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("update PurchaseMasterRetu set Return_Date=?,BuyerAddress=?,Vehicle=?,Remark=?,Issurance=?,NetAmount=?,CIN=?,FSSAI=?,ChallanDetails=?,State=?,StateCode=?,VendorGST=?,Mobile=?,Freight=?,TCS=?,TDS=?,LabourCost=?,InvNo=?,InvDate=? where ReturnId=?", cn)
+            PurchaseRice.AddTexts(cmd, cdat, cAdd, tno, crem, insu, fAmt, cin, fss, po_no, state, code, gstNo, bMob, fri, tcs, tds, Lcost, inv, invDat, cNo)
+            If cmd.ExecuteNonQuery() = 0 Then MsgBox(" Invalid ReturnId Code.") Else MsgBox(" Successfully  Updated.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
+        If MessageBox.Show(" Confirm Delete ? Master, Item and Ledger data will be deleted permanently.", "Delete", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            For Each tb As String In {"PurchaseMasterRetu", "PurchaseItemRetu"}
+                cmd = New OleDbCommand("delete from " & tb & " where ReturnId=?", cn)
+                PurchaseRice.AddTexts(cmd, cNo)
+                cmd.ExecuteNonQuery()
+            Next
+            ' Postings carry the return's voucher number, in the supplier's ledger and any other.
+            If Val(vno.Text) > 0 Then
+                For Each tb As String In tables.Concat({"L" & LedgerId(cBuy.Text), "Voucher"})
+                    Try
+                        cmd = New OleDbCommand("delete from " & tb & " where vNo=?", cn)
+                        PurchaseRice.AddTexts(cmd, vno)
+                        cmd.ExecuteNonQuery()
+                    Catch ex As Exception
+                    End Try
+                Next
+            End If
+            MsgBox(" Successfully Delete.")
+            new_inv_Click(sender, e)
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Sub bsave_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bsave_1.Click
+        adp = New OleDbDataAdapter("select * from CommoLocation where Commodity=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
+        If adp.Fill(New DataSet, "cha") = 0 Then MsgBox(comm.Text & " Invalid Item. Create New Item & Location.") : Exit Sub
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("insert into PurchaseItemRetu(ReturnId," & PurchaseRice.ItemCols & ") values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", cn)
+            PurchaseRice.AddTexts(cmd, cNo, comm, uni, dis, qt, rat, amt, CGSTrat, costRate, CGSTamt, tblAmt, net, TyNa, SGSTrat, SGSTamt, IGSTrat, IGSTamt, hsn)
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+        showItem("select * from PurchaseItemRetu where ReturnId=?", cNo.Text)
+    End Sub
+
+    Private Sub delete_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles delete_item.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from PurchaseItemRetu where ReturnId=? and Commodity=?", cn)
+            PurchaseRice.AddTexts(cmd, cNo, comm)
+            If cmd.ExecuteNonQuery() = 0 Then MsgBox(comm.Text & " Item not Present.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+        showItem("select * from PurchaseItemRetu where ReturnId=?", cNo.Text)
+    End Sub
+
+    ''' <summary>Returned items of dp1 to dp2: all, of the supplier cBuy, or of the item comm1.</summary>
+    Private Sub totPeri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totPeri.Click, totSeller.Click, totType.Click
+        st = "select ii.*,mm.Return_Date,mm.Buyer,mm.InvNo from PurchaseMasterRetu mm,PurchaseItemRetu ii where mm.ReturnId=ii.ReturnId and cdate(Return_Date) between cdate(?) and cdate(?)"
+        If sender Is totPeri Then
+            showItem(st & " order by ii.ReturnId", dp1.Text, dp2.Text)
+        Else
+            showItem(st & If(sender Is totSeller, " and Buyer=?", " and Commodity=?") & " order by ii.ReturnId", dp1.Text, dp2.Text, If(sender Is totSeller, cBuy.Text, comm1.Text))
+        End If
+    End Sub
+
+    Private Sub cBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBuy.Click
+        adp = New OleDbDataAdapter("select LName from Ledger where gName='Sundry Creditors' order by ucase(LName)", cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        cBuy.Items.Clear()
+        For i = 0 To r - 1
+            cBuy.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    Private Sub cBuy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBuy.SelectedIndexChanged
+        adp = New OleDbDataAdapter("select * from Ledger where LName=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", cBuy.Text)
+        ds1 = New DataSet
+        If adp.Fill(ds1, "cha") = 0 Then Exit Sub
+        With ds1.Tables("cha").Rows(0)
+            cAdd.Text = .Item(6).ToString
+            bMob.Text = .Item(12).ToString
+            gstNo.Text = .Item(15).ToString
+            state.Text = .Item(16).ToString
+            code.Text = .Item(17).ToString
+        End With
+    End Sub
+
+    Private Sub comm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comm.Click
+        adp = New OleDbDataAdapter("select distinct Commodity from CommoLocation order by Commodity", cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        comm.Items.Clear()
+        For i = 0 To r - 1
+            comm.Items.Add(ds1.Tables("cha").Rows(i).Item(0).ToString)
+        Next
+    End Sub
+
+    Private Sub comm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comm.SelectedIndexChanged
+        adp = New OleDbDataAdapter("select * from Commo where Commodity=?", cn)
+        adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
+        ds1 = New DataSet
+        If adp.Fill(ds1, "cha") = 0 Then MsgBox("Invalid Product. Create New Item.") : Exit Sub
+        With ds1.Tables("cha").Rows(0)
+            uni.Text = .Item("Unit").ToString
+            hsn.Text = .Item("HSN_or_ACS").ToString
+            CGSTrat.Text = .Item("CGSTRate").ToString
+            SGSTrat.Text = .Item("SGSTRate").ToString
+            IGSTrat.Text = .Item("IGSTRate").ToString
+            costRate.Text = .Item("CostRate").ToString
+        End With
+    End Sub
+
+    Private Sub creaSunCr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles creaSunCr.Click
+        Dim f As New LedgerEntry
+        f.rLi.Checked = True
+        f.leg.Text = cBuy.Text
+        f.grp.Text = "Sundry Creditors"
+        f.updat.Visible = False
+        f.Show()
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim f As New SetOpeningProduct
+        f.Show()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        If LedgerId(cBuy.Text) = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") Else MsgBox(cBuy.Text & " Ledger Present.")
+    End Sub
+
+    ''' <summary>Prints this return: its master and item rows in PurchasePrint.</summary>
+    Private Sub print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles print.Click
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            cmd = New OleDbCommand("delete from PurchasePrint", cn)
+            cmd.ExecuteNonQuery()
+            cmd = New OleDbCommand("insert into PurchasePrint select mm.*," & PurchaseRice.ItemCols & " from PurchaseItemRetu ii,PurchaseMasterRetu mm where mm.ReturnId=? AND mm.ReturnId=ii.ReturnId", cn)
+            PurchaseRice.AddTexts(cmd, cNo)
+            cmd.ExecuteNonQuery()
+            Type = "BillGstInComm"
+            stPrint = "select * from PurchasePrint"
+            Dim ch As New RepotPRINT()
+            ch.Show()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        Finally
+            cn.Close()
+        End Try
+    End Sub
 End Class
 End Namespace

@@ -103,7 +103,7 @@ Partial Public Class PurchaseRiceReturn
                 lg(k + 1).fd6 = Format(Val(ds.Tables("cha").Rows(k).Item(6).ToString), "0.000")
                 lg(k + 1).fd7 = ds.Tables("cha").Rows(k).Item(7).ToString
                 lg(k + 1).fd8 = 0
-                st = "select  * from PurchaseMasterRetu where VNo=" & lg(k).fd0
+                st = "select  * from PurchaseMasterRetu where VNo=" & lg(k + 1).fd0
                 adp = New OleDbDataAdapter(st, cn)
                 Dim dsChQty As New DataSet : Dim ch As Integer : ch = adp.Fill(dsChQty, "cha")
                 ' With no PurchaseMasterRetu match, the buyer is blank and both numbers are 0,

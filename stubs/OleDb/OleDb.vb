@@ -183,7 +183,7 @@ Namespace Global.System.Data.OleDb
             Dim n As Integer
             Dim sql As String = CommandText
             ' Access fills INSERT INTO t SELECT * FROM s by column name, so s's names are listed.
-            Dim m = Global.System.Text.RegularExpressions.Regex.Match(sql, "^\s*insert\s+into\s+(\w+)\s+select\s+\*\s+from\s+(\w+)\s*$", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Dim m = Global.System.Text.RegularExpressions.Regex.Match(sql, "^\s*insert\s+into\s+(\w+)\s+select\s+\*\s+from\s+(\w+)(.*)$", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase Or Global.System.Text.RegularExpressions.RegexOptions.Singleline)
             If m.Success Then
                 Dim cols As New List(Of String)
                 Using q As New Global.Mono.Data.Sqlite.SqliteCommand("pragma table_info(""" & m.Groups(2).Value & """)", sc), rd = q.ExecuteReader()
@@ -191,7 +191,7 @@ Namespace Global.System.Data.OleDb
                         cols.Add("[" & rd.GetString(1) & "]")
                     End While
                 End Using
-                sql = "insert into " & m.Groups(1).Value & " (" & String.Join(",", cols) & ") select * from " & m.Groups(2).Value
+                sql = "insert into " & m.Groups(1).Value & " (" & String.Join(",", cols) & ") select * from " & m.Groups(2).Value & m.Groups(3).Value
             End If
             Dim c As New Global.Mono.Data.Sqlite.SqliteCommand(Rewrite(sql, n), sc)
             If n > Parameters.Values.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
@@ -347,7 +347,7 @@ Namespace Global.System.Data.OleDb
         Private Shared Function Tokenize(s As String) As List(Of String)
             Dim l As New List(Of String)
             Dim i = 0
-            Dim wordChar = Function(k As Integer) k < s.Length AndAlso (Char.IsLetterOrDigit(s(k)) OrElse s(k) = "_"c)
+            Dim wordChar = Function(k As Integer) k < s.Length AndAlso (Char.IsLetterOrDigit(s(k)) OrElse s(k) = "_"c OrElse Char.GetUnicodeCategory(s(k)) = Globalization.UnicodeCategory.NonSpacingMark OrElse Char.GetUnicodeCategory(s(k)) = Globalization.UnicodeCategory.SpacingCombiningMark)
             While i < s.Length
                 Dim c = s(i), j = i + 1
                 If Char.IsWhiteSpace(c) Then

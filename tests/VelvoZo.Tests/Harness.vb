@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.IO
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -44,8 +43,7 @@ Public Module Harness
 
     ''' <summary>Runs SQL with ? parameters on cn, for setting up rows a job needs.</summary>
     Public Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        Dim c As New OleDbCommand(sql, cn)
+        Dim c As Object = Make("OleDbCommand", sql)
         For Each v In values
             c.Parameters.AddWithValue("?", v)
         Next
@@ -53,7 +51,7 @@ Public Module Harness
     End Sub
 
     Public Function Rows(ByVal sql As String, ParamArray values() As Object) As DataRowCollection
-        Dim a As New OleDbDataAdapter(sql, cn)
+        Dim a As Object = Make("OleDbDataAdapter", sql)
         For Each v In values
             a.SelectCommand.Parameters.AddWithValue("?", v)
         Next
@@ -71,6 +69,12 @@ Public Module Harness
     ''' <summary>The last open form of a type, as a job opened it.</summary>
     Public Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Last
+    End Function
+
+    ' The program's own OleDb types (the stand-in compiled into VelvoZo) share their names with the
+    ' framework's, so they are reached through cn's assembly.
+    Private Function Make(ByVal kind As String, ByVal sql As String) As Object
+        Return Activator.CreateInstance(cn.GetType.Assembly.GetType("System.Data.OleDb." & kind), sql, cn)
     End Function
 
     ''' <summary>Shows a form as a user opens it (its Load runs) and lets it settle.</summary>

@@ -67,14 +67,14 @@ Public Class StartTests
         server.BeginGetContext(serve, Nothing)
         Try
             Dim m As New VelvoZo.MainMenu
-            Click(m.Button101)
-            Assert.Contains("Address File Not Found.", Messages)
-            File.WriteAllText("address", "127.0.0.1:18731")
             Dim typed = "wrong"
             OnDialog = Sub(f)
                            Dim gate = TryCast(f, AdvisedListDele)
                            If gate IsNot Nothing Then gate.pass.Text = typed : gate.ok.PerformClick()
                        End Sub
+            Click(m.Button101)
+            Assert.Contains("Address File Not Found.", Messages)
+            File.WriteAllText("address", "127.0.0.1:18731")
             Click(m.Button101)
             Assert.Contains("Unlock Failure.", Messages)
             typed = "secret"
