@@ -15,6 +15,9 @@ Public Module Harness
     Private WithEvents ticker As Timer
 
     Public Sub Start()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
         Messages.Clear()
         Answer = DialogResult.Yes
         OnDialog = Nothing

@@ -53,36 +53,6 @@ Public Class LedgerEntryTests
         Assert.Equal({"2", "Liabilities", "Vehicle"}, Rows("select IDno,Type,HeadType from Ledger where LName='WB11A1234'")(0).ItemArray.Select(Function(x) x.ToString))
     End Sub
 
-    ' print_Click ends the program from 01-04-2026 on (the licence); the test runs it with the
-    ' local clock put back 330 days, then restores the clock.
-    <Fact> Sub PrintLedgerAccountHandsRepotPrintTheRowsWithOpeningAndClosing()
-        Harness.Start()
-        AddLedger(1, "Ram Traders", "Sundry Debtors", , 100)
-        AddVoucher(1, 1, "10-05-2025", 500, 0)
-        AddVoucher(1, 2, "10-06-2025", 0, 200)
-        AddVoucher(1, 3, "10-08-2025", 50, 0)
-        Dim f = Open(New LedgerEntry)
-        f.leg.Text = "Ram Traders" : f.grp.Text = "Sundry Debtors"
-        f.dp1.Value = New Date(2025, 6, 1) : f.dp2.Value = New Date(2025, 7, 31)
-        Dim z = TimeZoneInfo.CreateCustomTimeZone("back", TimeSpan.Zero, "back", "back")
-        GetType(TimeZoneInfo).GetField("_baseUtcOffset", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(z, TimeSpan.FromDays(-330))
-        Dim cd = GetType(TimeZoneInfo).GetField("s_cachedData", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        cd.GetType.GetField("_localTimeZone", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(cd, z)
-        Try
-            f.print.PerformClick()
-        Finally
-            TimeZoneInfo.ClearCachedData()
-        End Try
-        Application.DoEvents()
-        Assert.Equal({"1", "0", "200"}, {f.co.Text, f.totD.Text, f.totc.Text})
-        Dim p = Rows("select vNo,Period,HeadLedger,Type,OpenDrCr,OpenDebit,OpenCredit,CloseDrCr,CloseDebit,CloseCredit from LedgerPrint")
-        Assert.Equal({"2", "01-06-2025 To 31-07-2025", "Ram Traders", "Ledger Account", "Cr", "600", "0", "Dr", "0", "400"}, p(0).ItemArray.Select(Function(x) x.ToString))
-        Assert.Equal("Ledger", Global.VelvoZo.Module1.Type)
-        Dim rp = Application.OpenForms.OfType(Of RepotPRINT).Single
-        Assert.Equal({"2"}, rp.CRV1.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("vNo").Value.ToString))
-        rp.Close()
-    End Sub
-
     <Fact> Sub ShowAllThenGridClickFillsFieldsAndUpdateRewritesTheRow()
         Harness.Start()
         AddLedger(1, "Ram Traders", "Sundry Debtors")

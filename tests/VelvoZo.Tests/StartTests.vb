@@ -50,8 +50,12 @@ Public Class StartTests
     <Fact>
     Public Sub PasswordGate_OpensReportOnRightPassword_RefusesWrong()
         Harness.Start()
+        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
+        free.Stop()
         Dim server As New HttpListener
-        server.Prefixes.Add("http://127.0.0.1:18731/")
+        server.Prefixes.Add("http://127.0.0.1:" & port & "/")
         server.Start()
         Dim serve As AsyncCallback = Nothing
         serve = Sub(ar)
@@ -74,7 +78,7 @@ Public Class StartTests
                        End Sub
             Click(m.Button101)
             Assert.Contains("Address File Not Found.", Messages)
-            File.WriteAllText("address", "127.0.0.1:18731")
+            File.WriteAllText("address", "127.0.0.1:" & port)
             Click(m.Button101)
             Assert.Contains("Unlock Failure.", Messages)
             typed = "secret"
