@@ -63,10 +63,14 @@ Public Module Harness
         Return d.Tables("t").Rows
     End Function
 
-    ''' <summary>Raises a control's Click as a user's click does, also on a form that is not shown.</summary>
-    Public Sub Click(ByVal c As Object)
-        c.GetType.GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    ''' <summary>Raises a control's event (On + ev) as a user's action does, also where the control is hidden.</summary>
+    Public Sub Raise(ByVal c As Object, ByVal ev As String, Optional ByVal a As EventArgs = Nothing)
+        c.GetType.GetMethod("On" & ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {If(a Is Nothing, GetType(EventArgs), a.GetType)}, Nothing).Invoke(c, {If(a, EventArgs.Empty)})
         Application.DoEvents()
+    End Sub
+
+    Public Sub Click(ByVal c As Object)
+        Raise(c, "Click")
     End Sub
 
     ''' <summary>The last open form of a type, as a job opened it.</summary>

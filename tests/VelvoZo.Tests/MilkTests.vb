@@ -4,11 +4,6 @@ Imports System.Reflection
 Public Class MilkTests
     Private Shared ReadOnly D0 As New Date(2025, 6, 1)
 
-    Private Shared Sub Raise(ByVal c As Object, ByVal ev As String, Optional ByVal a As EventArgs = Nothing)
-        c.GetType.GetMethod("On" & ev, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {If(a Is Nothing, GetType(EventArgs), a.GetType)}, Nothing).Invoke(c, {If(a, EventArgs.Empty)})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>A Sundry Creditors ledger with its voucher table, listed in tables.</summary>
     Private Shared Sub Ledger(ByVal id As Integer, ByVal name As String, ByVal head As String)
         Exec("insert into Ledger(IDno,LName,gName,HeadType,OpenDate,OpenDebit,OpenCredit,OpenCan) values(?,?,'Sundry Creditors',?,'01-04-2025',0,0,0)", id, name, head)

@@ -5,10 +5,6 @@ Imports StoreApp2425
 Public Class ProductionTests
     Private Shared ReadOnly D0 As New Date(2025, 6, 1)
 
-    Private Shared Sub Raise(ByVal c As Control, ByVal ev As String)
-        c.GetType.GetMethod("On" & ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function C(ByVal f As Form, ByVal name As String) As Control
         Return f.Controls.Find(name, True)(0)
     End Function

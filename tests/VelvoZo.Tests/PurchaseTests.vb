@@ -5,10 +5,6 @@ Imports System.IO
 Public Class PurchaseTests
     Private Shared ReadOnly D0 As New Date(2026, 2, 10)
 
-    Private Shared Sub Raise(ByVal c As Object, ByVal ev As String, Optional ByVal a As EventArgs = Nothing)
-        c.GetType.GetMethod("On" & ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(a, EventArgs.Empty)})
-    End Sub
-
     ''' <summary>The control of that name on either purchase form.</summary>
     Private Shared Function C(ByVal f As Form, ByVal n As String) As Control
         Return f.Controls.Find(n, True)(0)
@@ -194,7 +190,7 @@ Public Class PurchaseTests
         Dim le = Application.OpenForms.OfType(Of LedgerEntry).Last()
         Assert.Equal({"NEW SUPP", "Sundry Creditors"}, {le.leg.Text, le.grp.Text})
         Assert.True(le.rLi.Checked)
-        f.Button4.PerformClick()
+        Click(f.Button4)
         Assert.NotEmpty(Application.OpenForms.OfType(Of SetOpeningProduct))
     End Sub
 

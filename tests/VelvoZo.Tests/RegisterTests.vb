@@ -9,11 +9,6 @@ Public Class RegisterTests
         Return D0.AddDays(n).ToString("dd-MM-yyyy")
     End Function
 
-    Private Shared Sub Raise(ByVal c As Object, ByVal ev As String, Optional ByVal a As EventArgs = Nothing)
-        c.GetType.GetMethod("On" & ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(a, EventArgs.Empty)})
-        Application.DoEvents()
-    End Sub
-
     Private Shared Sub Period(ByVal f As Form, ByVal a As Integer, ByVal b As Integer)
         CType(f.Controls.Find("dp1", True)(0), DateTimePicker).Value = D0.AddDays(a)
         CType(f.Controls.Find("dp2", True)(0), DateTimePicker).Value = D0.AddDays(b)

@@ -3,10 +3,6 @@
 Public Class SaleOthersAttaGSTTests
     Private Shared ReadOnly D0 As New Date(2026, 2, 10)
 
-    Private Shared Sub Raise(ByVal c As Object, ByVal ev As String, Optional ByVal a As EventArgs = Nothing)
-        c.GetType.GetMethod("On" & ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(a, EventArgs.Empty)})
-    End Sub
-
     ''' <summary>A buyer ledger with its L(id) voucher table, and the product DTM_500 (rate 25, 12 per crate).</summary>
     Private Shared Sub Buyer(ByVal id As Integer, ByVal name As String, ByVal code As String, Optional ByVal grp As String = "Sundry Creditors", Optional ByVal limit As Double = 0)
         Exec("insert into Ledger (IDno, LName, gName, HeadType, Address, OpenDebit, OpenCredit, Phone, GSTIN, State, StateCode, OpenCrate, CreditLimit, Route) values (?,?,?,'','Kolkata',0,0,'98300','19AB',?,?,0,?,'R1')", id, name, grp, If(code = "19", "West Bengal", "Bihar"), code, limit)

@@ -3,10 +3,6 @@
 Public Class SaleReturnTests
     Private Shared ReadOnly D0 As New Date(2026, 2, 10)
 
-    Private Shared Sub Raise(ByVal c As Object, ByVal ev As String, Optional ByVal a As EventArgs = Nothing)
-        c.GetType.GetMethod("On" & ev, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(a, EventArgs.Empty)})
-    End Sub
-
     Private Shared Function Pick(ByVal c As ComboBox, ByVal s As String) As ComboBox
         c.SelectedIndex = c.Items.IndexOf(s)
         Return c
