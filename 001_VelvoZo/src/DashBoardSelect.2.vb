@@ -204,8 +204,9 @@ Partial Public Class DashBoardSelect
             Next
 
 
-            ' The totals are written into the last grid row.
-            Dim gr As DataGridViewRow = dg1.Rows(dg1.Rows.Count - 1)
+            ' The totals get a row of their own.
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim gr As DataGridViewRow = dg1.Rows(dg1.Rows.Count - 2)
             Dim t As Double = 0
             Dim ta As Double = 0
 

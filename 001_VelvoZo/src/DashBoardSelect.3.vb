@@ -145,9 +145,10 @@ Partial Public Class DashBoardSelect
             For ci = 5 To dg1.ColumnCount - 1
                 dg1.Columns(ci).Width = 170
             Next
-            ' The last grid row becomes the totals row. When it is summed, its own empty cell
-            ' throws and is skipped, so it is not counted into itself.
-            rc = dg1.Rows.Count - 1
+            ' An added row becomes the totals row. When it is summed, its own empty cells
+            ' are skipped, so it is not counted into itself.
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            rc = dg1.Rows.Count - 2
 
             Dim rg1 As DataGridViewRow, pTAmt As Double, rnT As Integer, pp As Double
             rg1 = dg1.Rows.Item(rc)
@@ -209,7 +210,7 @@ Partial Public Class DashBoardSelect
             adp = New OleDbDataAdapter(st, cn)
             adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
             adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
-            ds = New DataSet
+            ds = New DataSet : ds.Tables.Add("cha").Columns.Add("Invoice") ' as text, so it takes the TOTAL label
             dg1.DataSource = ds
             r = adp.Fill(ds, "cha")
             co.Text = r
@@ -224,7 +225,8 @@ Partial Public Class DashBoardSelect
             Next
             Tamt.Text = Format(TotalAmt, "0.00")
 
-            rc = dg1.Rows.Count - 1
+            ds.Tables("cha").Rows.Add()
+            rc = dg1.Rows.Count - 2
             rg = dg1.Rows.Item(rc)
             Dim rTAmt As Double, rnT As Integer
             rTAmt = 0
@@ -352,7 +354,7 @@ Partial Public Class DashBoardSelect
             adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
             adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
             adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
-            ds = New DataSet
+            ds = New DataSet : ds.Tables.Add("cha").Columns.Add("Invoice")
             dg1.DataSource = ds
             r = adp.Fill(ds, "cha")
             co.Text = r
@@ -361,10 +363,11 @@ Partial Public Class DashBoardSelect
             dg1.Columns(2).Width = 150
             dg1.Columns(3).Width = 200
             TotalAmt = 0
-            ' Tamt is left at 0.00 here. The per-column totals live in the grid's last row.
+            ' Tamt is left at 0.00 here. The per-column totals live in the grid's TOTAL row.
             Tamt.Text = Format(TotalAmt, "0.00")
 
-            rc = dg1.Rows.Count - 1
+            ds.Tables("cha").Rows.Add()
+            rc = dg1.Rows.Count - 2
             rg1 = dg1.Rows.Item(rc)
             rgrecAMT = 0
             rg1.Cells(0).Value = "  TOTAL ="
@@ -402,7 +405,7 @@ Partial Public Class DashBoardSelect
             adp.SelectCommand.Parameters.AddWithValue("?", tno.Text)
             adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
             adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
-            ds = New DataSet
+            ds = New DataSet : ds.Tables.Add("cha").Columns.Add("Invoice")
             dg1.DataSource = ds
             r = adp.Fill(ds, "cha")
             co.Text = r
@@ -416,7 +419,8 @@ Partial Public Class DashBoardSelect
             Next
             Tamt.Text = Format(TotalAmt, "0.00")
 
-            rc = dg1.Rows.Count - 1
+            ds.Tables("cha").Rows.Add()
+            rc = dg1.Rows.Count - 2
             Dim rg1 As DataGridViewRow, rgrecAMT As Double, rnT As Integer
             rg1 = dg1.Rows.Item(rc)
             rgrecAMT = 0

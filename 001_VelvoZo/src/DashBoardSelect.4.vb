@@ -368,9 +368,9 @@ Partial Public Class DashBoardSelect
             Dim ss As Integer
             Dim tcrt, qty As Double
             Dim n As DataGridViewRow
-            ' The last grid row, the blank new-row entry when adding rows is allowed, is reused as
-            ' the totals row.
-            ss = dg1.Rows.Count - 1
+            ' A row added above the blank new-row entry is the totals row.
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            ss = dg1.Rows.Count - 2
             n = dg1.Rows(ss)
             qty = 0
             tcrt = 0

@@ -181,7 +181,8 @@ Partial Public Class SaleOtherReturn
                 dg1.Columns.Item(i).Width = 170
             Next
 
-            Dim cnt As Integer = dg1.Rows.Count - 1
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim cnt As Integer = dg1.Rows.Count - 2
             Dim row1 As DataGridViewRow = dg1.Rows(cnt)
 
             Dim stot As Double = 0

@@ -129,8 +129,9 @@ Partial Public Class SaleOthersAttaGSTReturn
             Dim rowIndex As Integer
             Dim colIndex As Integer
 
-            ' The totals are written into the last grid row.
-            rowIndex = dg1.Rows.Count - 1
+            ' The totals are written into a row added for them.
+            dsDepo.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            rowIndex = dg1.Rows.Count - 2
 
             Dim row As DataGridViewRow
             Dim ddg As Double

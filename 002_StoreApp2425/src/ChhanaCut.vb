@@ -480,7 +480,7 @@ Public Class ChhanaCut
             Dim amt, ttPcs As Double
             ttPcs = 0
             amt = 0
-            For i = 0 To dg1.RowCount - 1
+            For i = 0 To dg1.RowCount - 2
                 amt = 0
                 ttPcs = 0
                 For p = 5 To dg1.ColumnCount - 2
@@ -498,12 +498,13 @@ Public Class ChhanaCut
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            Dim q As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim q As Integer = dg1.Rows.Count - 2
             Dim row As DataGridViewRow = dg1.Rows(q)
             Dim qty0 As Double = 0
             Dim amt0 As Double = 0
-            ' The last grid row becomes the total row. Its own cells are empty while being summed,
-            ' so they throw on ToString, the error is caught, and they add nothing.
+            ' The added row becomes the total row. Its own cells are empty while being summed,
+            ' so they add nothing.
             row.Cells(0).Value = "  TOTAL ="
             row.DefaultCellStyle.BackColor = Color.LightPink
             row.DefaultCellStyle.Font = New System.Drawing.Font("Tahoma", 9)
@@ -632,7 +633,7 @@ Public Class ChhanaCut
             Dim amt, ttPcs As Double
             ttPcs = 0
             amt = 0
-            For i = 0 To dg1.RowCount - 1
+            For i = 0 To dg1.RowCount - 2
                 amt = 0
                 ttPcs = 0
                 For p = 3 To dg1.ColumnCount - 2
@@ -649,7 +650,8 @@ Public Class ChhanaCut
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            Dim q As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim q As Integer = dg1.Rows.Count - 2
             Dim row As DataGridViewRow = dg1.Rows(q)
             Dim qty0 As Double = 0
             Dim amt0 As Double = 0
@@ -856,7 +858,8 @@ Public Class ChhanaCut
                 dg1.Rows(i).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
 
-            Dim q As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim q As Integer = dg1.Rows.Count - 2
             Dim row As DataGridViewRow = dg1.Rows(q)
             Dim qty0 As Double = 0
             Dim amt0 As Double = 0

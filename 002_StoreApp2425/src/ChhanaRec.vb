@@ -535,7 +535,7 @@ jmp:
             Dim k, tot As Double
             tot = 0
             k = 0
-            For i As Integer = 0 To dg1.RowCount - 1
+            For i As Integer = 0 To dg1.RowCount - 2
                 tot = 0
                 k = 0
                 For p = 5 To dg1.ColumnCount - 2
@@ -555,9 +555,9 @@ jmp:
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            ' The last grid row is the empty row for new entries; it is reused to show the column
-            ' totals.
-            Dim k22 As Integer = dg1.Rows.Count - 1
+            ' A row added above the empty new-entry row shows the column totals.
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim k22 As Integer = dg1.Rows.Count - 2
             Dim row As DataGridViewRow = dg1.Rows(k22)
             Dim tot2, tot3 As Double
             tot2 = 0 : tot3 = 0
@@ -683,7 +683,7 @@ jmp:
             Dim k, tot As Double
             tot = 0
             k = 0
-            For i As Integer = 0 To dg1.RowCount - 1
+            For i As Integer = 0 To dg1.RowCount - 2
                 tot = 0
                 k = 0
                 For p = 3 To dg1.ColumnCount - 2
@@ -701,7 +701,8 @@ jmp:
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            Dim k22 As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim k22 As Integer = dg1.Rows.Count - 2
             Dim row As DataGridViewRow = dg1.Rows(k22)
             Dim tot2, tot3 As Double
             tot2 = 0 : tot3 = 0
@@ -903,7 +904,8 @@ jmp:
                 dg1.Rows(i).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
 
-            Dim k22 As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim k22 As Integer = dg1.Rows.Count - 2
             Dim row As DataGridViewRow = dg1.Rows(k22)
             Dim tot2, tot3 As Double
             tot2 = 0 : tot3 = 0

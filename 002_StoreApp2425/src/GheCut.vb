@@ -388,7 +388,7 @@ Public Class GheCut
             dg1.Columns(4).Width = 70
             Dim stt3 As Double = 0
             Dim stt4 As Double = 0
-            For i As Integer = 0 To dg1.RowCount - 1
+            For i As Integer = 0 To dg1.RowCount - 2
                 stt3 = 0
                 stt4 = 0
                 For p = 5 To dg1.ColumnCount - 2
@@ -404,7 +404,8 @@ Public Class GheCut
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
             '''''''''''''''''''''''''''''''''''''''' Total of each column
-            Dim addRow0 As Integer = CInt(dg1.Rows.Count) - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim addRow0 As Integer = CInt(dg1.Rows.Count) - 2
             Dim workRow0 As DataGridViewRow = dg1.Rows(addRow0)
             Dim stt1 As Double = 0
             Dim stt2 As Double = 0
@@ -513,7 +514,7 @@ Public Class GheCut
             dg1.Columns(2).Width = 80
             Dim stt3 As Double = 0
             Dim stt4 As Double = 0
-            For i As Integer = 0 To dg1.RowCount - 1
+            For i As Integer = 0 To dg1.RowCount - 2
                 stt3 = 0
                 stt4 = 0
                 For p = 3 To dg1.ColumnCount - 2
@@ -529,7 +530,8 @@ Public Class GheCut
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
             '''''''''''''''''''''''''''''''''''''''' Total of each column
-            Dim addRow0 As Integer = CInt(dg1.Rows.Count) - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim addRow0 As Integer = CInt(dg1.Rows.Count) - 2
             Dim workRow0 As DataGridViewRow = dg1.Rows(addRow0)
             Dim stt1 As Double = 0
             Dim stt2 As Double = 0
@@ -698,7 +700,8 @@ Public Class GheCut
                 dg1.Rows(i).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
             '''''''''''''''''''''''''''''''''''''''' Total of each column
-            Dim addRow0 As Integer = CInt(dg1.Rows.Count) - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim addRow0 As Integer = CInt(dg1.Rows.Count) - 2
             Dim workRow0 As DataGridViewRow = dg1.Rows(addRow0)
             Dim stt1 As Double = 0
             Dim stt2 As Double = 0

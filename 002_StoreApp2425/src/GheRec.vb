@@ -501,7 +501,7 @@ Public Class GheRec
 
             Dim sumQty9 As Double = 0
             Dim sum9 As Double = 0
-            For k22 = 0 To dg1.RowCount - 1
+            For k22 = 0 To dg1.RowCount - 2
                 sumQty9 = 0
                 sum9 = 0
                 For p = 5 To dg1.ColumnCount - 2
@@ -517,7 +517,8 @@ Public Class GheRec
                 dg1.Rows(k22).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            RowTot = dg1.Rows(dg1.Rows.Count - 1)
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            RowTot = dg1.Rows(dg1.Rows.Count - 2)
             Dim sumC As Double = 0, sumC2 As Double = 0
             RowTot.Cells(0).Value = "  TOTAL ="
             RowTot.DefaultCellStyle.BackColor = Color.LightPink
@@ -647,7 +648,7 @@ Public Class GheRec
 
             Dim sumQty9 As Double = 0
             Dim sum9 As Double = 0
-            For k22 = 0 To dg1.RowCount - 1
+            For k22 = 0 To dg1.RowCount - 2
                 sumQty9 = 0
                 sum9 = 0
                 For p = 3 To dg1.ColumnCount - 2
@@ -663,7 +664,8 @@ Public Class GheRec
                 dg1.Rows(k22).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            RowTot = dg1.Rows(dg1.Rows.Count - 1)
+            ds1.Tables("cha").Rows.Add()
+            RowTot = dg1.Rows(dg1.Rows.Count - 2)
             Dim sumC As Double = 0, sumC2 As Double = 0
             RowTot.Cells(0).Value = "  TOTAL ="
             RowTot.DefaultCellStyle.BackColor = Color.LightPink
@@ -858,7 +860,8 @@ Public Class GheRec
                 dg1.Rows(k22).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
 
-            RowTot = dg1.Rows(dg1.Rows.Count - 1)
+            ds1.Tables("cha").Rows.Add()
+            RowTot = dg1.Rows(dg1.Rows.Count - 2)
             Dim sumC As Double = 0, sumC2 As Double = 0
             RowTot.Cells(0).Value = "  TOTAL ="
             RowTot.DefaultCellStyle.BackColor = Color.LightPink

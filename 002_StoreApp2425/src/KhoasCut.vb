@@ -473,7 +473,7 @@ Public Class KhoasCut
             Dim iQty As Double = 0
             ' The placeholder row is included. Its empty cells throw, and the inner Try skips
             ' them.
-            For i As Integer = 0 To dg1.RowCount - 1
+            For i As Integer = 0 To dg1.RowCount - 2
                 tQty = 0 : iQty = 0
                 For p = 5 To dg1.ColumnCount - 2
 
@@ -494,9 +494,10 @@ Public Class KhoasCut
             Next
 
             Dim dr As DataGridViewRow
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
             Dim intRowCount As Integer = dg1.Rows.Count
-            Dim eachRowCount As Integer = intRowCount - 1
-            ' The last grid row is the empty new-row placeholder. It is reused as the TOTAL row,
+            Dim eachRowCount As Integer = intRowCount - 2
+            ' A row added above the empty new-row placeholder is the TOTAL row,
             ' so column sums never overwrite a data row.
             dr = dg1.Rows(eachRowCount)
             Dim wslq As Double = 0
@@ -620,7 +621,7 @@ Public Class KhoasCut
             dg1.Columns(2).Width = 80
             Dim tQty As Double = 0
             Dim iQty As Double = 0
-            For i As Integer = 0 To dg1.RowCount - 1
+            For i As Integer = 0 To dg1.RowCount - 2
                 tQty = 0 : iQty = 0
                 For p = 3 To dg1.ColumnCount - 2
 
@@ -638,8 +639,9 @@ Public Class KhoasCut
 
             Next
             Dim dr As DataGridViewRow
+            ds1.Tables("cha").Rows.Add()
             Dim intRowCount As Integer = dg1.Rows.Count
-            Dim eachRowCount As Integer = intRowCount - 1
+            Dim eachRowCount As Integer = intRowCount - 2
             dr = dg1.Rows(eachRowCount)
             Dim wslq As Double = 0
             Dim wqt As Double = 0
@@ -827,8 +829,9 @@ Public Class KhoasCut
 
             Next
             Dim dr As DataGridViewRow
+            ds1.Tables("cha").Rows.Add()
             Dim intRowCount As Integer = dg1.Rows.Count
-            Dim eachRowCount As Integer = intRowCount - 1
+            Dim eachRowCount As Integer = intRowCount - 2
             dr = dg1.Rows(eachRowCount)
             Dim wslq As Double = 0
             Dim wqt As Double = 0

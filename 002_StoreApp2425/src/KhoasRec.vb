@@ -478,7 +478,7 @@ Public Class KhoasRec
             total2 = 0
             total = 0
 
-            For i = 0 To dg1.RowCount - 1
+            For i = 0 To dg1.RowCount - 2
                 total = 0
                 total2 = 0
                 For p = 5 To dg1.ColumnCount - 2
@@ -495,7 +495,8 @@ Public Class KhoasRec
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
             Dim rowc, colc As Integer
-            rowc = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            rowc = dg1.Rows.Count - 2
             Dim newRow As DataGridViewRow = dg1.Rows(rowc)
             total2 = 0
             total = 0
@@ -624,7 +625,7 @@ Public Class KhoasRec
 
             Dim total As Double = 0, total2 As Double = 0
 
-            For i = 0 To dg1.RowCount - 1
+            For i = 0 To dg1.RowCount - 2
                 total = 0
                 total2 = 0
                 For p = 3 To dg1.ColumnCount - 2
@@ -641,7 +642,8 @@ Public Class KhoasRec
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
             Next
             Dim rowc, colc As Integer
-            rowc = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            rowc = dg1.Rows.Count - 2
             Dim newRow As DataGridViewRow = dg1.Rows(rowc)
             total2 = 0
             total = 0
@@ -836,7 +838,8 @@ Public Class KhoasRec
                 dg1.Rows(i).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
             Dim rowc, colc As Integer
-            rowc = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            rowc = dg1.Rows.Count - 2
             Dim newRow As DataGridViewRow = dg1.Rows(rowc)
             total2 = 0
             total = 0

@@ -448,7 +448,7 @@ Public Class PaneerCut
             Dim h, hQty As Double
             hQty = 0D
             h = 0D
-            For L = 0 To dg1.RowCount - 1
+            For L = 0 To dg1.RowCount - 2
                 h = 0D
                 hQty = 0D
                 For p = 5 To dg1.ColumnCount - 2
@@ -467,9 +467,10 @@ Public Class PaneerCut
                 dg1(p, L).Style.BackColor = Color.LightPink
             Next
             Dim s As Integer
-            ' The last grid row is the empty new-row slot. It is reused as the TOTAL row and is
+            ' An empty row added above the new-row slot is the TOTAL row and is
             ' not a database row.
-            s = dg1.Rows.Count() - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            s = dg1.Rows.Count() - 2
             Dim row As DataGridViewRow = dg1.Rows(s)
             Dim t, v As Double
             t = 0
@@ -583,7 +584,7 @@ Public Class PaneerCut
             Dim h, hQty As Double
             hQty = 0D
             h = 0D
-            For L = 0 To dg1.RowCount - 1
+            For L = 0 To dg1.RowCount - 2
                 h = 0D
                 hQty = 0D
                 For p = 3 To dg1.ColumnCount - 2
@@ -601,8 +602,9 @@ Public Class PaneerCut
                 dg1(p, L).Style.BackColor = Color.LightPink
             Next
             Dim s As Integer
-            ' The last grid row is the empty new-row slot, reused here as the TOTAL row.
-            s = dg1.Rows.Count() - 1
+            ' An empty row added above the new-row slot is the TOTAL row here.
+            ds1.Tables("cha").Rows.Add()
+            s = dg1.Rows.Count() - 2
             Dim row As DataGridViewRow = dg1.Rows(s)
             Dim t, v As Double
             t = 0
@@ -784,8 +786,9 @@ Public Class PaneerCut
                 dg1(p + 1, L).Style.BackColor = Color.LightPink
             Next
             Dim s As Integer
-            ' The last grid row is the empty new-row slot, reused here as the TOTAL row.
-            s = dg1.Rows.Count() - 1
+            ' An empty row added above the new-row slot is the TOTAL row here.
+            ds1.Tables("cha").Rows.Add()
+            s = dg1.Rows.Count() - 2
             Dim row As DataGridViewRow = dg1.Rows(s)
             Dim t, v As Double
             t = 0

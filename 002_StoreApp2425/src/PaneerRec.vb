@@ -519,7 +519,7 @@ Public Class PaneerRec
             dg1.Columns(4).Width = 70
             Dim sumQty, sumPcs As Double
             sumQty = 0 : sumPcs = 0
-            For ii = 0 To dg1.RowCount - 1
+            For ii = 0 To dg1.RowCount - 2
                 sumQty = 0 : sumPcs = 0
                 For p = 5 To dg1.ColumnCount - 2
                     Try
@@ -535,9 +535,9 @@ Public Class PaneerRec
                 dg1.Rows(ii).Cells(p).Value = Format(sumQty, "0.00000")
                 dg1.Rows(ii).Cells(p).Style.BackColor = Color.LightPink
             Next
-            ' The last grid row is the new-row slot, so the TOTAL line is written into it rather
-            ' than into a table row. The column sums below read that row while it is still empty.
-            Dim lastRowIndex = dg1.Rows.Count - 1
+            ' The TOTAL line gets an empty row of its own, above the new-row slot. The column sums below read that row while it is still empty.
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim lastRowIndex = dg1.Rows.Count - 2
             Dim lastRow As DataGridViewRow = dg1.Rows(lastRowIndex)
             Dim sumqt, sumpcx As Double : sumqt = 0 : sumpcx = 0
             lastRow.Cells(0).Value = "  TOTAL ="
@@ -643,7 +643,7 @@ Public Class PaneerRec
             dg1.Columns(2).Width = 80
             Dim sumQty, sumPcs As Double
             sumQty = 0 : sumPcs = 0
-            For ii = 0 To dg1.RowCount - 1
+            For ii = 0 To dg1.RowCount - 2
                 sumQty = 0 : sumPcs = 0
                 For p = 3 To dg1.ColumnCount - 2
                     Try
@@ -658,7 +658,8 @@ Public Class PaneerRec
                 dg1.Rows(ii).Cells(p).Value = Format(sumQty, "0.00000")
                 dg1.Rows(ii).Cells(p).Style.BackColor = Color.LightPink
             Next
-            Dim lastRowIndex = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim lastRowIndex = dg1.Rows.Count - 2
             Dim lastRow As DataGridViewRow = dg1.Rows(lastRowIndex)
             Dim sumqt, sumpcx As Double : sumqt = 0 : sumpcx = 0
             lastRow.Cells(0).Value = "  TOTAL ="
@@ -836,7 +837,8 @@ Public Class PaneerRec
                 dg1.Rows(ii).Cells(p + 1).Value = Format(sumPcs, "0")
                 dg1.Rows(ii).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
-            Dim lastRowIndex = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim lastRowIndex = dg1.Rows.Count - 2
             Dim lastRow As DataGridViewRow = dg1.Rows(lastRowIndex)
             Dim sumqt, sumpcx As Double : sumqt = 0 : sumpcx = 0
             lastRow.Cells(0).Value = "  TOTAL ="

@@ -237,7 +237,7 @@ Partial Public Class ProcessMilk
             'Total Row Wise
             colP = 0
             u = 0
-            For rw = 0 To dg1.RowCount - 1
+            For rw = 0 To dg1.RowCount - 2
                 colP = 0
                 u = 0
                 ' Columns 0 to 3 are Type, BatchQty, BatchDate and ID, and TotalQty was added
@@ -260,7 +260,8 @@ Partial Public Class ProcessMilk
                 dg1.Rows(rw).Cells(p).Style.BackColor = Color.LightPink
             Next
             'Total Column Wise
-            rowT = dg1.Rows(dg1.Rows.Count - 1)
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            rowT = dg1.Rows(dg1.Rows.Count - 2)
             sum = 0
             sum1 = 0
             rowT.Cells(0).Value = "  TOTAL ="
@@ -471,7 +472,7 @@ Partial Public Class ProcessMilk
             'Total Row Wise
             colP = 0
             u = 0
-            For rw = 0 To dg1.RowCount - 1
+            For rw = 0 To dg1.RowCount - 2
                 colP = 0
                 u = 0
                 ' Here the fixed columns are only Type and BatchQty, so commodity columns start at
@@ -491,7 +492,8 @@ Partial Public Class ProcessMilk
                 dg1.Rows(rw).Cells(p).Style.BackColor = Color.LightPink
             Next
             'Total Column Wise
-            rowT = dg1.Rows(dg1.Rows.Count - 1)
+            ds1.Tables("cha").Rows.Add()
+            rowT = dg1.Rows(dg1.Rows.Count - 2)
             sum = 0
             sum1 = 0
             rowT.Cells(0).Value = "  TOTAL ="

@@ -218,7 +218,8 @@ jj:
 
             Next
 
-            Dim lastRow As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim lastRow As Integer = dg1.Rows.Count - 2
             Dim md As DataGridViewRow = dg1.Rows(lastRow)
             Dim l As Integer
 

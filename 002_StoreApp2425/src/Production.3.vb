@@ -122,7 +122,7 @@ Partial Public Class Production
             dg1.Columns(3).Width = 50
 
             Dim s2 As Double, s As Double
-            For j As Integer = 0 To dg1.RowCount - 1
+            For j As Integer = 0 To dg1.RowCount - 2
                 s2 = 0 : s = 0
                 ' Columns 0 to 3 are Type, BatchQty, BatchDate and ID. With 3 products there are 8
                 ' columns: p runs 4 to 6, then stands at 7 (TotalQty) once the loop ends.
@@ -141,9 +141,10 @@ Partial Public Class Production
                 dg1.Rows(j).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            ' The last grid row receives the label and the per-column sums, from column 4 through
+            ' An added row receives the label and the per-column sums, from column 4 through
             ' TotalQty.
-            Dim rowIndex As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim rowIndex As Integer = dg1.Rows.Count - 2
             Dim BatchQty As Double = 0, TotalQty As Double = 0
             Dim theRow = dg1.Rows(rowIndex)
             theRow.Cells(0).Value = "  TOTAL ="
@@ -274,7 +275,7 @@ Partial Public Class Production
             dg1.Columns(2).Width = 80
 
             Dim s2 As Double, s As Double
-            For j As Integer = 0 To dg1.RowCount - 1
+            For j As Integer = 0 To dg1.RowCount - 2
                 s2 = 0 : s = 0
                 ' The same pattern applies: after the loop, p is ColumnCount - 1, the TotalQty
                 ' column.
@@ -290,7 +291,8 @@ Partial Public Class Production
                 dg1.Rows(j).Cells(p).Style.BackColor = Color.LightPink
             Next
 
-            Dim rowIndex As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            Dim rowIndex As Integer = dg1.Rows.Count - 2
             Dim BatchQty As Double = 0, TotalQty As Double = 0
             Dim theRow = dg1.Rows(rowIndex)
             theRow.Cells(0).Value = "  TOTAL ="

@@ -169,7 +169,8 @@ AA:     Try
 
             Next
 
-            Dim dw As Integer = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim dw As Integer = dg1.Rows.Count - 2
             Dim nr As DataGridViewRow = dg1.Rows(dw)
             Dim s As Double = 0, c As Double = 0
             nr.Cells(0).Value = "  TOTAL ="

@@ -135,7 +135,7 @@ Partial Public Class Production_ExcSho
             Dim N As Integer
 
 
-            For j = 0 To dg1.RowCount - 1
+            For j = 0 To dg1.RowCount - 2
 
                 QtyTotal71 = 0
                 QtyTotal95 = 0
@@ -158,7 +158,8 @@ Partial Public Class Production_ExcSho
             Next
 
             'Total Row
-            N = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            N = dg1.Rows.Count - 2
 
             QtyRow = dg1.Rows(N)
 
@@ -315,7 +316,7 @@ Partial Public Class Production_ExcSho
             Dim N As Integer
 
 
-            For j = 0 To dg1.RowCount - 1
+            For j = 0 To dg1.RowCount - 2
 
                 QtyTotal71 = 0
                 QtyTotal95 = 0
@@ -337,7 +338,8 @@ Partial Public Class Production_ExcSho
             Next
 
             'Total Row
-            N = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add()
+            N = dg1.Rows.Count - 2
 
             QtyRow = dg1.Rows(N)
 

@@ -138,7 +138,8 @@ Partial Public Class Production_ExcSho
             Dim j, m As Integer
             Dim rw As DataGridViewRow
             Dim z, x As Double
-            m = dg1.Rows.Count - 1
+            ds1.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            m = dg1.Rows.Count - 2
             rw = dg1.Rows(m)
             z = 0
             x = 0

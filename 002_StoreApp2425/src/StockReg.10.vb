@@ -285,10 +285,9 @@ Partial Public Class StockReg
             dg1.Columns(10).Width = 80
             co2.Text = "No.of Record Found:" & r
 
-            ' Uses the last grid row as the totals row. When the grid allows adding rows this is
-            ' the empty new-row line. Otherwise it is a data row and its values would be
-            ' overwritten.
-            Dim maxR As Integer = dg1.Rows.Count - 1
+            ' Uses an empty row added above the new-row line as the totals row.
+            ds.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim maxR As Integer = dg1.Rows.Count - 2
             Dim dr As DataGridViewRow = dg1.Rows(maxR)
             Dim totQty As Double = 0
             Dim totAmt As Double = 0

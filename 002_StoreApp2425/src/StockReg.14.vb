@@ -336,11 +336,11 @@ Partial Public Class StockReg
             Dim n As Integer
             'to show total values
 
-            n = dg1.Rows.Count() - 1
+            ds.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            n = dg1.Rows.Count() - 2
 
             Dim dgr As DataGridViewRow
-            ' The totals go into the last grid row. That row must not be a data row, or its values
-            ' are overwritten.
+            ' The totals go into a row added for them.
             dgr = dg1.Rows(n)
             k = 0.0
             j = 0.0

@@ -159,8 +159,9 @@ Partial Public Class StockReg
 
             co2.Text = "No.of Record Found:" & rr
 
-            ' The totals are written into the last row of the grid.
-            Dim rowt As Integer : rowt = dg1.Rows.Count - 1
+            ' The totals are written into a row added for them.
+            cht.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            Dim rowt As Integer : rowt = dg1.Rows.Count - 2
             Dim row As DataGridViewRow : row = dg1.Rows(rowt) : Dim bot, tot As Double : bot = 0 : tot = 0
             row.Cells(0).Value = "  TOTAL =" : row.DefaultCellStyle.BackColor = Color.LightPink : row.DefaultCellStyle.Font = New Font("Tahoma", 9)
             ' Summing starts at column 2 so that Commodity and Unit are left out.

@@ -415,9 +415,10 @@ Partial Public Class StockReg
             Dim stotqty1, kount As Double
             Dim indx As Integer
 
-            ' The last grid row is used for the totals. Its label goes in column 0, and its cells
+            ' An added row is used for the totals. Its label goes in column 0, and its cells
             ' from column 2 onward are overwritten.
-            indx = dg1.Rows.Count - 1
+            ds.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
+            indx = dg1.Rows.Count - 2
             droww = dg1.Rows(indx)
             stotqty1 = 0
             kount = 0

@@ -73,6 +73,15 @@ Public Module Harness
         Raise(c, "Click")
     End Sub
 
+    ''' <summary>The report's totals row, just above the grid's new-row line: its label in column lc,
+    ''' v in column c, and no error box shown.</summary>
+    Public Sub Totals(ByVal g As DataGridView, ByVal c As Integer, ByVal v As Double, Optional ByVal lc As Integer = 0)
+        Dim t = g.Rows(g.Rows.Count - 2)
+        Assert.Equal("  TOTAL =", t.Cells(lc).Value)
+        Assert.Equal(v, CDbl(t.Cells(c).Value), 3)
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
+    End Sub
+
     ''' <summary>The last open form of a type, as a job opened it.</summary>
     Public Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Last

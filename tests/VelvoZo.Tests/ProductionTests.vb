@@ -111,6 +111,7 @@ Public Class ProductionTests
         f.Button1.PerformClick()
         Dim s = Rows("select ID, RAW_MILK from SaleRegTemp")
         Assert.Equal(100.0, CDbl(s(0)(1)))
+        Totals(f.dg1, 4, 100)
         f.Button3.PerformClick()
         Assert.Equal("DTM", Rows("select Type from SaleRegTemp")(0)(0))
         f.Button4.PerformClick()
@@ -209,6 +210,7 @@ Public Class ProductionTests
         Period(f)
         f.detail.PerformClick()
         Assert.Equal(50.0, CDbl(Rows("select D500 from SaleRegTemp where ID=1")(0)(0)))
+        Totals(f.dg1, 4, 50)
         f.Summa.PerformClick()
         Assert.Equal(50.0, CDbl(Rows("select D500 from SaleRegTemp where Type='DTM'")(0)(0)))
         f.Button4.PerformClick()
@@ -304,6 +306,7 @@ Public Class ProductionTests
         C(f, "Panel4").Visible = True
         Click(f, "detail")
         Assert.Equal(6.0, CDbl(Rows("select P500 from SaleRegTemp where ID=1")(0)(0)))
+        Totals(CType(C(f, "dg1"), DataGridView), 5, 6)
         Click(f, "Summa")
         Assert.Equal(6.0, CDbl(Rows("select P500 from SaleRegTemp")(0)(0)))
         Click(f, "Button4")
@@ -358,6 +361,7 @@ Public Class ProductionTests
         C(f, "Panel4").Visible = True
         Click(f, "detail")
         Assert.Equal(6.0, CDbl(Rows("select P500 from SaleRegTemp where ID=1")(0)(0)))
+        Totals(CType(C(f, "dg1"), DataGridView), 5, 6)
         Click(f, "Summa")
         Assert.Equal(6.0, CDbl(Rows("select P500 from SaleRegTemp")(0)(0)))
         If prod <> cut Then Exec("insert into " & prod & " values (1,'X 500GM','PCS',12,6,0,0,0,'')")
