@@ -271,7 +271,7 @@ Partial Public Class StockReg
 
             dg1.DataSource = ds : dg1.DataMember = "cha"
             dg1.Columns(0).Width = 300
-            dg1.Columns(1).Width = 1
+            dg1.Columns(1).Width = 5
             dg1.Columns(2).Width = 100
             ' Freezing column 3 also keeps columns 0–2 in place when scrolling sideways.
             dg1.Columns(3).Frozen = True

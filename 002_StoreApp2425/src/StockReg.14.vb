@@ -315,8 +315,8 @@ Partial Public Class StockReg
             dg1.DataMember = "cha"
 
             dg1.Columns(0).Width = 300
-            ' A width of 1 effectively hides the duplicate Unit column.
-            dg1.Columns(1).Width = 1
+            ' 5, the least width a column takes (1 throws), nearly hides the duplicate Unit column.
+            dg1.Columns(1).Width = 5
             dg1.Columns(2).Width = 100
 
             ' Freezing column 3 also freezes every column to its left, so name, unit and opening
