@@ -86,9 +86,14 @@ Public Class RegisterTests
         f.dg1.Rows(0).Cells(4).Selected = True : f.dg1.Rows(1).Cells(4).Selected = True
         f.dgSum.PerformClick()
         Assert.Contains("Total:(2) = 3.5", Opened(Of Sum_Display)().t1.Text)
-        ' The export has no Try around Process.Start("excel.exe"), which fails here once report.xls is written.
-        Assert.ThrowsAny(Of Exception)(Sub() f.exp_excel.PerformClick())
+        ' Run from the programs' folder, as the README runs them: the export starts excel.Exe there on report.xls.
+        Environment.CurrentDirectory = Path.Combine(AppContext.BaseDirectory, "../../../001_VelvoZo/src/bin")
+        f.exp_excel.PerformClick()
         Assert.Contains(Dt(-20), File.ReadAllText("report.xls"))
+        Dim viewer = Process.GetProcesses.FirstOrDefault(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
+            File.ReadAllText("/proc/" & p.Id & "/cmdline").EndsWith("excel.Exe" & vbNullChar & "report.xls" & vbNullChar))
+        Assert.NotNull(viewer)
+        viewer.Kill()
     End Sub
 
     <Fact>
