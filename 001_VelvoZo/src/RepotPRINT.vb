@@ -150,8 +150,8 @@ Public Class RepotPRINT
                             cmd = New OleDbCommand(st, cn)
                             cmd.ExecuteNonQuery()
 
-                            ' An INSERT ... SELECT without a column list maps by position. The
-                            ' select order must therefore match SalePrint's column order exactly.
+                            ' An INSERT ... SELECT without a column list fills, as in Access, the
+                            ' SalePrint columns of the same names.
                             ' The four MRP aliases only fill the PreDue/Rece columns. PreDueCrt
                             ' and PreDueAmt are overwritten below, while ReceCrt and ReceAmt keep
                             ' MRP.

@@ -255,8 +255,8 @@ Partial Public Class SaleOtherReturn
             st = "delete from SalePrint"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
-            ' No column list is given, so mm.* followed by these item columns must line up with
-            ' SalePrint's columns by position. MRP is repeated only to fill the four due and
+            ' No column list is given, so, as in Access, mm.* and these item columns fill
+            ' SalePrint's columns of the same names. MRP is repeated only to fill the four due and
             ' received columns.
             st = "insert into SalePrint select mm.*, Commodity, HSN, CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt  " & _
                 " from SaleItemProRetu ii,SaleMasterProRetu mm where mm.SaleReturnNo=? AND mm.SaleReturnNo=ii.SaleReturnNo"

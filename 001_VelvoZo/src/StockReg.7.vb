@@ -147,8 +147,8 @@ Partial Public Class StockReg
         st = "delete from PurchasePrint"
         cmd = New OleDbCommand(st, cn)
         cmd.ExecuteNonQuery()
-        ' The insert fills PurchasePrint by position: all PurchaseMaster columns, then the listed
-        ' item columns. The column indices read below depend on that order.
+        ' The insert fills PurchasePrint's columns by name, as Access does. The column indices read
+        ' below follow PurchasePrint's own column order.
         st = "insert into PurchasePrint select m.*,Commodity,Unit,GRNno,Qty,Rate,Amount,GSTRate,LessRate,GSTAmt,LessAmt,NetAmt,Location,SGSTRate,SGSTAmt,Comments  from PurchaseMaster m,PurchaseItem i where (m.PurchaseId=i.PurchaseId) order by Commodity,m.PurchaseId"
         cmd = New OleDbCommand(st, cn)
         cmd.ExecuteNonQuery()

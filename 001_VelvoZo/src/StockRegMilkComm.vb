@@ -50,8 +50,8 @@ Partial Public Class StockRegMilk
                 ' rows still run.
                 Try
 
-                    ' These positions count past m.*, so adding or removing a PurchaseMaster
-                    ' column shifts every index here.
+                    ' These positions are PurchasePrint's own columns, which the insert fills
+                    ' by name.
                     BillNo = ds1.Tables("cha").Rows(c).Item(21).ToString
                     unit = ds1.Tables("cha").Rows(c).Item(23).ToString
                     billdate = ds1.Tables("cha").Rows(c).Item(24).ToString

@@ -363,8 +363,8 @@ Partial Public Class PurchaseRice
             cmd.ExecuteNonQuery()
 
 
-            ' The insert has no column list, so mm.* followed by these item columns must line up
-            ' with PurchasePrint's columns by position.
+            ' The insert has no column list, so, as in Access, mm.* and these item columns fill
+            ' PurchasePrint's columns of the same names.
             st = "insert into PurchasePrint select mm.*, Commodity, Unit, Discount, Qty, Rate, Amount, CGSTRate, ItemCostRate, " & _
                 "CGSTAmt, TaxableAmt, NetAmt, SiteName, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, HSN_or_ACS  from PurchaseItem ii, " & _
                 "PurchaseMaster mm where cdate(Purchase_Date) between cdate('" & dp1.Text & "') and " & _

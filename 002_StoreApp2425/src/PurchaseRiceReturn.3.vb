@@ -187,8 +187,8 @@ Partial Public Class PurchaseRiceReturn
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             st = "delete from PurchasePrint" : cmd = New OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
-            ' The INSERT has no column list, so PurchasePrint's columns must match, in order,
-            ' all master columns followed by the item columns listed here. Each return item
+            ' The INSERT has no column list, so, as in Access, the master columns and the item
+            ' columns listed here fill PurchasePrint's columns of the same names. Each return item
             ' becomes one row.
             st = "insert into PurchasePrint select mm.*, Commodity, Unit, Discount, Qty, Rate, Amount, CGSTRate, ItemCostRate, CGSTAmt," & _
                 " TaxableAmt, NetAmt, SiteName, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, HSN_or_ACS " & _

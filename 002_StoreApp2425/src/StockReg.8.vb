@@ -291,8 +291,8 @@ ne:
         st = "delete from PurchasePrint"
         cmd = New OleDb.OleDbCommand(st, cn)
         cmd.ExecuteNonQuery()
-        ' Rows hold all PurchaseMaster columns followed by the listed item columns. The positional
-        ' reads below (21, 23, 24, 25, 27, 30, 33) depend on that layout.
+        ' The insert fills PurchasePrint's columns by name, as Access does. The positional reads
+        ' below (21, 23, 24, 25, 27, 30, 33) follow PurchasePrint's own column order.
         st = "insert into PurchasePrint select m.*,Commodity,Unit,GRNno,Qty,Rate,Amount,GSTRate,LessRate,GSTAmt,LessAmt,NetAmt,Location,SGSTRate,SGSTAmt,Comments  from PurchaseMaster m,PurchaseItem i where (m.PurchaseId=i.PurchaseId) order by Commodity,m.PurchaseId"
         cmd = New OleDb.OleDbCommand(st, cn)
         cmd.ExecuteNonQuery()

@@ -182,16 +182,24 @@ Namespace Global.System.Data.OleDb
         Friend Function Make(sc As Global.Mono.Data.Sqlite.SqliteConnection) As Global.Mono.Data.Sqlite.SqliteCommand
             Dim n As Integer
             Dim sql As String = CommandText
-            ' Access fills INSERT INTO t SELECT * FROM s by column name, so s's names are listed.
-            Dim m = Global.System.Text.RegularExpressions.Regex.Match(sql, "^\s*insert\s+into\s+(\w+)\s+select\s+\*\s+from\s+(\w+)(.*)$", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase Or Global.System.Text.RegularExpressions.RegexOptions.Singleline)
+            ' Access fills INSERT INTO t SELECT ... by column name, so where every name the select
+            ' gives is a column of t, the names are listed (otherwise SQLite fills by position).
+            Dim m = Global.System.Text.RegularExpressions.Regex.Match(sql, "^\s*insert\s+into\s+(\w+)\s+(select\b.*)$", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase Or Global.System.Text.RegularExpressions.RegexOptions.Singleline)
             If m.Success Then
-                Dim cols As New List(Of String)
-                Using q As New Global.Mono.Data.Sqlite.SqliteCommand("pragma table_info(""" & m.Groups(2).Value & """)", sc), rd = q.ExecuteReader()
+                Dim cols As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase), names As New List(Of String)
+                Using q As New Global.Mono.Data.Sqlite.SqliteCommand("pragma table_info(""" & m.Groups(1).Value & """)", sc), rd = q.ExecuteReader()
                     While rd.Read()
-                        cols.Add("[" & rd.GetString(1) & "]")
+                        cols.Add(rd.GetString(1))
                     End While
                 End Using
-                sql = "insert into " & m.Groups(1).Value & " (" & String.Join(",", cols) & ") select * from " & m.Groups(2).Value & m.Groups(3).Value
+                Dim s As New OleDbCommand(m.Groups(2).Value, Connection)
+                s.Parameters.Values.AddRange(Parameters.Values)
+                Using q = s.Make(sc), rd = q.ExecuteReader(CommandBehavior.SchemaOnly)
+                    For k As Integer = 0 To rd.FieldCount - 1
+                        names.Add(rd.GetName(k))
+                    Next
+                End Using
+                If names.All(Function(x) cols.Remove(x)) Then sql = "insert into " & m.Groups(1).Value & " ([" & String.Join("],[", names) & "]) " & m.Groups(2).Value
             End If
             Dim c As New Global.Mono.Data.Sqlite.SqliteCommand(Rewrite(sql, n), sc)
             If n > Parameters.Values.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
@@ -287,7 +295,10 @@ Namespace Global.System.Data.OleDb
             Dim retype = Sub(i As Integer)
                              If i >= t.Count OrElse Not isWord(t(i)) OrElse Not Types.ContainsKey(t(i)) Then Return
                              Dim counter = Types(t(i)).Contains("AUTOINCREMENT")
-                             t(i) = Types(t(i))
+                             ' A Number column refuses text that is no number ('abc'), as Access does; ''
+                             ' stays, as the forms write it from empty boxes.
+                             Dim nm = t(nx(i, -1)), check = If({"DOUBLE", "INTEGER"}.Contains(Types(t(i))), " CHECK(typeof(" & nm & ")<>'text' or " & nm & "='')", "")
+                             t(i) = Types(t(i)) & check
                              Dim k = nx(i, 1)
                              If tok(k) = "(" Then
                                  Dim e = match(k, 1)
