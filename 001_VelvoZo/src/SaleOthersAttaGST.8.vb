@@ -612,7 +612,7 @@ Partial Public Class SaleOthersAttaGST
             pcVou.Text = Val(m("CreditForPCVou").ToString)
             If lna.Text = "Cash" Then rd11.Checked = True Else rd33.Checked = True
             showItem("select  * from SaleItem where Invoice=?", cNo.Text)
-            If m("NetAmt").ToString <> "" Then rOff.Text = m("RoundOff").ToString : fAmt.Text = m("NetAmt").ToString
+            If Val(m("NetAmt").ToString) <> 0 Then rOff.Text = m("RoundOff").ToString : fAmt.Text = m("NetAmt").ToString
             pur_gb1.Visible = True
             panPrint.Visible = m("Status").ToString = "y"
         Catch ex As Exception

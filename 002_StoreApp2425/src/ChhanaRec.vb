@@ -189,6 +189,7 @@ Public Class ChhanaRec
                 MsgBox("No Batch Found for 'CHHANA'")
                 ' With no CHHANA batch in ProcessMaster the form closes, also when reached from
                 ' Load.
+                Me.WindowState = FormWindowState.Normal ' Mono's Show reads a maximized form's handle after Load, which Close disposes
                 Me.Close()
             End If
             co.Text = 0

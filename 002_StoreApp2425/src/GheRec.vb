@@ -170,6 +170,7 @@ Public Class GheRec
             Next
             If r = 0 Then
                 MsgBox("No Batch Found for 'GHEE'")
+                Me.WindowState = FormWindowState.Normal ' Mono's Show reads a maximized form's handle after Load, which Close disposes
                 Me.Close()
             End If
 

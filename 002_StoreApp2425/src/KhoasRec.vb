@@ -153,6 +153,7 @@ Public Class KhoasRec
             Next
             If r = 0 Then
                 MsgBox("No Batch Found for 'KHOA'")
+                Me.WindowState = FormWindowState.Normal ' Mono's Show reads a maximized form's handle after Load, which Close disposes
                 Me.Close()
             End If
             co.Text = 0

@@ -767,6 +767,7 @@ l2:
         For Each c As Control In flds()
             If TypeOf c Is TextBox Or TypeOf c Is ComboBox Then c.Text = ""
         Next
+        state.Text = "West Bengal" : code.Text = "19"
         dg1.DataSource = Nothing
         LedgerEntry_Load(sender, e)
     End Sub

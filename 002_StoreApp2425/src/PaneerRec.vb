@@ -188,6 +188,7 @@ Public Class PaneerRec
                 MsgBox("No Batch Found for 'PANEER'")
                 ' This also runs from Load, so with no PANEER batch the form closes as soon as it
                 ' opens.
+                Me.WindowState = FormWindowState.Normal ' Mono's Show reads a maximized form's handle after Load, which Close disposes
                 Me.Close()
             End If
             co.Text = 0

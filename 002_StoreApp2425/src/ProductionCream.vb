@@ -221,6 +221,7 @@ Public Class ProductionCream
             ' The form closes when no SKIM MILK batch exists, since nothing can be selected.
             If r = 0 Then
                 MsgBox("No Batch Found for 'SKIM MILK'")
+                Me.WindowState = FormWindowState.Normal ' Mono's Show reads a maximized form's handle after Load, which Close disposes
                 Me.Close()
             End If
             co.Text = 0

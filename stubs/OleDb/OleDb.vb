@@ -173,7 +173,9 @@ Namespace Global.System.Data.OleDb
         Public Function ExecuteNonQuery() As Integer
             Return Connection.Use(Function(sc)
                                       Using c = Make(sc)
-                                          Return c.ExecuteNonQuery()
+                                          ' As the framework's OleDb: -1 for CREATE, DROP and ALTER, which change no rows.
+                                          Dim n As Integer = c.ExecuteNonQuery()
+                                          Return If(Global.System.Text.RegularExpressions.Regex.IsMatch(CommandText, "^\s*(create|drop|alter)\s", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase), -1, n)
                                       End Using
                                   End Function)
         End Function

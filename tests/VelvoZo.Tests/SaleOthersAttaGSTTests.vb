@@ -220,6 +220,7 @@ Public Class SaleOthersAttaGSTTests
         Pick(d.comm, "DTM_500") : d.Button5.PerformClick() : Totals(d.dg1, 12, 1087.5)
         d.Button1.PerformClick() : Totals(d.dg1, 1, 44)
         Exec("update Ledger set UnderSalesman='S1'") : d.sMan.Text = "S1" : d.Button11.PerformClick() : Totals(d.dg1, 1, 44)
+        Assert.DoesNotContain("Duplicate or Empty Product Code.", Messages)
         d.Button3.PerformClick()
         Assert.Equal("1087.50", d.Tamt.Text)
         Totals(d.dg1, 4, 1087.5)
