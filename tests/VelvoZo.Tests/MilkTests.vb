@@ -5,7 +5,7 @@ Public Class MilkTests
     Private Shared ReadOnly D0 As New Date(2025, 6, 1)
 
     ''' <summary>A Sundry Creditors ledger with its voucher table, listed in tables.</summary>
-    Private Shared Sub Ledger(ByVal id As Integer, ByVal name As String, ByVal head As String)
+    Friend Shared Sub Ledger(ByVal id As Integer, ByVal name As String, ByVal head As String)
         Exec("insert into Ledger(IDno,LName,gName,HeadType,OpenDate,OpenDebit,OpenCredit,OpenCan) values(?,?,'Sundry Creditors',?,'01-04-2025',0,0,0)", id, name, head)
         Exec("create table L" & id & " (vNo Number, vDate Text, DrCr Text, Lname Text, vType Text, Debit Number, Credit Number, Remark Text)")
         loadTables()

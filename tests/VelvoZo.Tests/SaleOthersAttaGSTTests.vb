@@ -4,7 +4,7 @@ Public Class SaleOthersAttaGSTTests
     Private Shared ReadOnly D0 As New Date(2026, 2, 10)
 
     ''' <summary>A buyer ledger with its L(id) voucher table, and the product DTM_500 (rate 25, 12 per crate).</summary>
-    Private Shared Sub Buyer(ByVal id As Integer, ByVal name As String, ByVal code As String, Optional ByVal grp As String = "Sundry Creditors", Optional ByVal limit As Double = 0)
+    Friend Shared Sub Buyer(ByVal id As Integer, ByVal name As String, ByVal code As String, Optional ByVal grp As String = "Sundry Creditors", Optional ByVal limit As Double = 0)
         Exec("insert into Ledger (IDno, LName, gName, HeadType, Address, OpenDebit, OpenCredit, Phone, GSTIN, State, StateCode, OpenCrate, CreditLimit, Route) values (?,?,?,'','Kolkata',0,0,'98300','19AB',?,?,0,?,'R1')", id, name, grp, If(code = "19", "West Bengal", "Bihar"), code, limit)
         Exec("create table L" & id & " (vNo Number, vDate Text, DrCr Text, Lname Text, vType Text, Debit Number, Credit Number, Remark Text)")
         If Rows("select * from Commo").Count = 0 Then Exec("insert into Commo values ('DTM_500',25,1000,'01-01-2026','0401',2.5,2.5,5,'PC','D5',30,12,0,0,0)")

@@ -49,9 +49,7 @@ Public Class SchemaTests
     <Fact>
     Public Sub MilkPurchase_SavingALoadedBillAgainIsRefused()
         Harness.Start()
-        Exec("insert into Ledger(IDno,LName,gName,HeadType,OpenDate,OpenDebit,OpenCredit,OpenCan) values(1,'RAM','Sundry Creditors','Farmer','01-04-2025',0,0,0)")
-        Exec("create table L1 (vNo Number, vDate Text, DrCr Text, Lname Text, vType Text, Debit Number, Credit Number, Remark Text)")
-        loadTables()
+        MilkTests.Ledger(1, "RAM", "Farmer")
         Dim f = Open(New MilkPurchase)
         f.rdat.Value = D0 : f.rBuy.Text = "RAM" : f.bmc.Text = "BMC1" : f.shi.Text = "Morning"
         f.qt.Text = "103.2" : Raise(f.qt, "Leave")

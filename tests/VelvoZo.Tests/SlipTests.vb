@@ -8,10 +8,7 @@ Public Class SlipTests
     <Fact>
     Public Sub SaleInvoice_ReopenedBeforeFinalizeShowsAndPostsItsAmount()
         Harness.Start()
-        Exec("insert into Ledger (IDno, LName, gName, HeadType, State, StateCode, OpenDebit, OpenCredit, OpenCrate) values (1,'RAM STORE','Sundry Creditors','','West Bengal','19',0,0,0)")
-        Exec("create table L1 (vNo Number, vDate Text, DrCr Text, Lname Text, vType Text, Debit Number, Credit Number, Remark Text)")
-        Exec("insert into Commo values ('DTM_500',25,1000,'01-01-2026','0401',2.5,2.5,5,'PC','D5',30,12,0,0,0)")
-        loadTables()
+        SaleOthersAttaGSTTests.Buyer(1, "RAM STORE", "19")
         Dim f = Open(New SaleOthersAttaGST)
         f.cnew.PerformClick()
         f.cdat.Value = D0
