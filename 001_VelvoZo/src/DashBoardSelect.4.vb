@@ -137,9 +137,9 @@ Partial Public Class DashBoardSelect
 
             st = "insert into SalePrint select mm.*, Commodity, Unit, Discount, Qty, Rate, Amount, CGSTRate, ItemCostRate, CGSTAmt, TaxableAmt, NetAmt, SiteName, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, HSN_or_ACS  from PurchaseItem ii, PurchaseMaster mm where cdate(Purchase_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') AND mm.PurchaseId=ii.PurchaseId"
 
-            ' This INSERT has no column list, so SalePrint's columns must match mm.* followed by
-            ' these expressions in exactly this order. The MRP aliases only fill positions for the
-            ' four due/receipt columns.
+            ' This INSERT has no column list, so, as in Access, mm.* and these expressions fill the
+            ' SalePrint columns of the same names. The MRP aliases only fill the four due/receipt
+            ' columns.
             st = "insert into SalePrint select mm.*, Commodity, HSN, (CRATE+Box) as CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, FreightPC, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt   from SaleItem ii,SaleMaster mm where cdate(Invoice_Date) between cdate(?) and cdate(?) AND  mm.Invoice=ii.Invoice"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dp1.Text)

@@ -19,9 +19,9 @@ Partial Public Class DashBoardSelect
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             st = "insert into SalePrint select mm.*, Commodity, Unit, Discount, Qty, Rate, Amount, CGSTRate, ItemCostRate, CGSTAmt, TaxableAmt, NetAmt, SiteName, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, HSN_or_ACS  from PurchaseItem ii, PurchaseMaster mm where cdate(Purchase_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') AND mm.PurchaseId=ii.PurchaseId"
-            ' With no column list, SalePrint's columns must match SaleMaster's columns followed by
-            ' this list, in this order. CRATE stores CRATE+Box, and MRP is copied into the four
-            ' PreDue/Rece columns.
+            ' With no column list, SaleMaster's columns and this list fill, as in Access, the
+            ' SalePrint columns of the same names. CRATE stores CRATE+Box, and MRP is copied into
+            ' the four PreDue/Rece columns.
             st = "insert into SalePrint select mm.*, Commodity, HSN, (CRATE+Box) as CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, FreightPC, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt   from SaleItem ii,SaleMaster mm where cdate(Invoice_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') AND  mm.Invoice=ii.Invoice"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()

@@ -57,9 +57,9 @@ Partial Public Class MainMenu
                     st = "delete from LedgerPrint"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
-                    ' SELECT * copies every column of L<lno> by position, so L<n> must have
-                    ' LedgerPrint's leading columns in the same order. lno is an Integer, so the
-                    ' table name is always L followed by digits.
+                    ' SELECT * copies every column of L<lno>, as in Access, into LedgerPrint's
+                    ' columns of the same names. lno is an Integer, so the table name is always L
+                    ' followed by digits.
                     st = "insert into LedgerPrint SELECT * from L" & lno
                     cmd = New OleDbCommand(st, cn)
                     r = cmd.ExecuteNonQuery

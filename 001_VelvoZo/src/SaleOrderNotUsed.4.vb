@@ -439,9 +439,9 @@ Partial Public Class SaleOrderNotUsed
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            ' Insert has no column list, so the select must match SalePrint's column order. The
-            ' item columns are filled from Note1 and Discount only as placeholders, one row per
-            ' invoice.
+            ' Insert has no column list, so, as in Access, the select fills SalePrint's columns of
+            ' the same names. The item columns are filled from Note1 and Discount only as
+            ' placeholders, one row per invoice.
             st = "insert into SalePrint select *,Note1 as Commodity, Note1 as HSN, Note1 as KgBag, Discount as Bags, Discount as Qty, Discount as Rate, Discount as Amount, Note1 as BatchNo from SaleMaster where  cdate(Invoice_Date) between cdate(?) and cdate(?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dp1.Text)
@@ -524,7 +524,7 @@ Partial Public Class SaleOrderNotUsed
             cmd.ExecuteNonQuery()
 
             ' Loads the single invoice in cNo. The PreDue and Rece columns are aliased from Less
-            ' only to fill positions and are overwritten below.
+            ' only to fill those columns and are overwritten below.
             st = "insert into SalePrint select mm.*, Commodity, HSN, CRATE, Box, PC, MRP, Rate, Amount, Less, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, RateType, Less as PreDueCrt, Less as ReceCrt, Less as PreDueAmt, Less as ReceAmt   from SaleItem ii,SaleMaster mm where mm.Invoice=? AND mm.Invoice=ii.Invoice"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", Val(cNo.Text))

@@ -301,9 +301,9 @@ Partial Public Class SaleOthersAttaGST
             st = "delete from SalePrint"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
-            ' The insert has no column list, so this select must match SalePrint's column
-            ' order. The four "MRP as ..." columns only reserve space and are overwritten
-            ' below.
+            ' The insert has no column list, so, as in Access, it fills the SalePrint columns
+            ' of the same names. The four "MRP as ..." columns only fill the PreDue/Rece
+            ' columns and are overwritten below.
             st = "insert into SalePrint select mm.*, Commodity, HSN, CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, FreightPC, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt   from SaleItem ii,SaleMaster mm where mm.Invoice=? AND mm.Invoice=ii.Invoice"
             cmd = New OleDbCommand(st, cn)
             ' CDbl throws on a non-numeric invoice number, which lands in the outer handler.

@@ -808,6 +808,7 @@ l2:
             ws.SaveAs("report.xls")
             xlApp.Quit()
             MsgBox("You can find the file report.xls")
+            Process.Start("excel.Exe", "report.xls")
         Catch ex As Exception
         End Try
     End Sub

@@ -277,8 +277,8 @@ Public Class LedgerEntryTests
         Dim f = Open(New LedgerEntry)
         f.idno.Text = "1"
         f.Button17.PerformClick()
-        f.exp_excel.PerformClick()
-        Dim lines = File.ReadAllLines(Path.Combine(Path.GetTempPath(), "report.xls"))
+        RegisterTests.ExportFromBin(f.exp_excel)
+        Dim lines = File.ReadAllLines("report.xls")
         Assert.Equal({"vNo", "vDate"}, lines(0).Split(vbTab).Take(2))
         Assert.Equal({"1", "10-05-2025"}, lines(1).Split(vbTab).Take(2))
         f.dg1.ClearSelection()

@@ -86,10 +86,15 @@ Public Class RegisterTests
         f.dg1.Rows(0).Cells(4).Selected = True : f.dg1.Rows(1).Cells(4).Selected = True
         f.dgSum.PerformClick()
         Assert.Contains("Total:(2) = 3.5", Opened(Of Sum_Display)().t1.Text)
-        ' Run from the programs' folder, as the README runs them: the export starts excel.Exe there on report.xls.
-        Environment.CurrentDirectory = Path.Combine(AppContext.BaseDirectory, "../../../001_VelvoZo/src/bin")
-        f.exp_excel.PerformClick()
+        ExportFromBin(f.exp_excel)
         Assert.Contains(Dt(-20), File.ReadAllText("report.xls"))
+    End Sub
+
+    ''' <summary>Presses an export from the programs' folder, as the README runs them, and checks
+    ''' that it started excel.Exe there on report.xls (then ends it).</summary>
+    Friend Shared Sub ExportFromBin(ByVal export As Button)
+        Environment.CurrentDirectory = Path.Combine(AppContext.BaseDirectory, "../../../001_VelvoZo/src/bin")
+        export.PerformClick()
         Dim viewer = Process.GetProcesses.FirstOrDefault(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
             File.ReadAllText("/proc/" & p.Id & "/cmdline").EndsWith("excel.Exe" & vbNullChar & "report.xls" & vbNullChar))
         Assert.NotNull(viewer)
