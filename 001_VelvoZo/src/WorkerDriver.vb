@@ -1,10 +1,10 @@
 ''' <summary>
-''' Opened from the Driver Entry menu item, which only creates and shows it; its caption is that control's.
+''' Opened from the Driver Entry menu item; its caption is that control's. Enters the workers of WorkerDriver.
 ''' </summary>
 Public Class WorkerDriver
-    Inherits System.Windows.Forms.Form
+    Inherits WorkerEntry
 
     Public Sub New()
-        Text = "Driver Entry"
+        MyBase.New("WorkerDriver", "Driver Entry")
     End Sub
 End Class

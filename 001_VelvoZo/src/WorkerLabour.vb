@@ -1,10 +1,10 @@
 ''' <summary>
-''' Opened from the Labour Entry menu item, which only creates and shows it; its caption is that control's.
+''' Opened from the Labour Entry menu item; its caption is that control's. Enters the workers of WorkerLabour.
 ''' </summary>
 Public Class WorkerLabour
-    Inherits System.Windows.Forms.Form
+    Inherits WorkerEntry
 
     Public Sub New()
-        Text = "Labour Entry"
+        MyBase.New("WorkerLabour", "Labour Entry")
     End Sub
 End Class

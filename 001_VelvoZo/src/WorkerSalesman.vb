@@ -1,10 +1,10 @@
 ''' <summary>
-''' Opened from the Salesman Entry menu item, which only creates and shows it; its caption is that control's.
+''' Opened from the Salesman Entry menu item; its caption is that control's. Enters the workers of WorkerSales.
 ''' </summary>
 Public Class WorkerSalesman
-    Inherits System.Windows.Forms.Form
+    Inherits WorkerEntry
 
     Public Sub New()
-        Text = "Salesman Entry"
+        MyBase.New("WorkerSales", "Salesman Entry")
     End Sub
 End Class

@@ -1,10 +1,10 @@
 ''' <summary>
-''' Opened from the Staff Entry menu item, which only creates and shows it; its caption is that control's.
+''' Opened from the Staff Entry menu item; its caption is that control's. Enters the workers of WorkerStaff.
 ''' </summary>
 Public Class WorkerStaff
-    Inherits System.Windows.Forms.Form
+    Inherits WorkerEntry
 
     Public Sub New()
-        Text = "Staff Entry"
+        MyBase.New("WorkerStaff", "Staff Entry")
     End Sub
 End Class
