@@ -11,6 +11,11 @@ Partial Public Class MainMenu
         f.Show()
     End Sub
 
+    Private Sub CreditLimitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreditLimitToolStripMenuItem.Click
+        Dim f As New CreditLimitUpdate
+        f.Show()
+    End Sub
+
     Private Sub Button86_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button86.Click
         Dim f As New MilkTransfer
         f.Show()

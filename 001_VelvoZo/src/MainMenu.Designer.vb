@@ -60,6 +60,7 @@ Partial Class MainMenu
         Me.DataBackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.RefreshToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BuyerSettingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CreditLimitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SaleToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.TrialBalanceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.JournalRegisterToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
@@ -410,7 +411,7 @@ Partial Class MainMenu
         '
         'ToolsToolStripMenuItem
         '
-        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UserHandleToolStripMenuItem, Me.SupportToolStripMenuItem, Me.DataBackupToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.BuyerSettingToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.UserHandleToolStripMenuItem, Me.SupportToolStripMenuItem, Me.DataBackupToolStripMenuItem, Me.RefreshToolStripMenuItem, Me.BuyerSettingToolStripMenuItem, Me.CreditLimitToolStripMenuItem})
         Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
         Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(62, 25)
         Me.ToolsToolStripMenuItem.Text = "&Tools"
@@ -445,6 +446,12 @@ Partial Class MainMenu
         Me.BuyerSettingToolStripMenuItem.Name = "BuyerSettingToolStripMenuItem"
         Me.BuyerSettingToolStripMenuItem.Size = New System.Drawing.Size(183, 26)
         Me.BuyerSettingToolStripMenuItem.Text = "Buyer Setting"
+        '
+        'CreditLimitToolStripMenuItem
+        '
+        Me.CreditLimitToolStripMenuItem.Name = "CreditLimitToolStripMenuItem"
+        Me.CreditLimitToolStripMenuItem.Size = New System.Drawing.Size(183, 26)
+        Me.CreditLimitToolStripMenuItem.Text = "Credit Limit"
         '
         'SaleToolStripMenuItem1
         '
@@ -1965,6 +1972,7 @@ Partial Class MainMenu
     Friend WithEvents DataBackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RefreshToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BuyerSettingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreditLimitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaleToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TrialBalanceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents JournalRegisterToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
