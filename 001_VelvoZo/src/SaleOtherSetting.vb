@@ -41,13 +41,18 @@ Public Class SaleOtherSetting
         cdisp_Click(sender, e)
     End Sub
 
+    ''' <summary>The eight term boxes, in CommoSaleSet's column order after Buyer and Commodity.</summary>
+    Private Function Terms() As TextBox()
+        Return New TextBox() {crRat, bxRat, pcRat, leaP, freP, samP, proC, creC}
+    End Function
+
     ''' <summary>
     ''' The ten CommoSaleSet values in table column order, as the readers take them by position.
     ''' </summary>
     Private Sub AddSetParameters(c As OleDbCommand)
         c.Parameters.AddWithValue("?", bNam.Text)
         c.Parameters.AddWithValue("?", cnam.Text)
-        For Each t As TextBox In New TextBox() {crRat, bxRat, pcRat, leaP, freP, samP, proC, creC}
+        For Each t As TextBox In Terms()
             c.Parameters.AddWithValue("?", Val(t.Text))
         Next
     End Sub
@@ -144,7 +149,7 @@ Public Class SaleOtherSetting
             With dg1.Rows(e.RowIndex)
                 cnam.Text = .Cells(1).Value.ToString
                 Dim k As Integer = 2
-                For Each t As TextBox In New TextBox() {crRat, bxRat, pcRat, leaP, freP, samP, proC, creC}
+                For Each t As TextBox In Terms()
                     t.Text = .Cells(k).Value.ToString
                     k = k + 1
                 Next
@@ -158,7 +163,7 @@ Public Class SaleOtherSetting
         bNam.Text = ""
         bAdd.Text = ""
         cnam.Text = ""
-        For Each t As TextBox In New TextBox() {crRat, bxRat, pcRat, leaP, freP, samP, proC, creC}
+        For Each t As TextBox In Terms()
             t.Text = 0
         Next
         dg1.DataSource = New DataSet

@@ -82,6 +82,11 @@ Public Module Harness
         Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
     End Sub
 
+    ''' <summary>Picks a list's item by its text, as a user's choice does.</summary>
+    Public Sub Pick(ByVal c As ComboBox, ByVal s As String)
+        c.SelectedIndex = c.Items.IndexOf(s)
+    End Sub
+
     ''' <summary>The last open form of a type, as a job opened it.</summary>
     Public Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Last

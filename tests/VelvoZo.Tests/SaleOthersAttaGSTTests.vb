@@ -11,28 +11,34 @@ Public Class SaleOthersAttaGSTTests
         loadTables()
     End Sub
 
-    Private Shared Function Pick(ByVal c As ComboBox, ByVal s As String) As ComboBox
-        c.SelectedIndex = c.Items.IndexOf(s)
-        Return c
-    End Function
-
     ''' <summary>Order 1 for RAM STORE: 2 crates and 6 extra of DTM_500, saved and finalized.</summary>
     Private Shared Function Invoice(Optional ByVal finalize As Boolean = True) As SaleOthersAttaGST
         Buyer(1, "RAM STORE", "19")
         Exec("insert into CommoSaleSet values ('RAM STORE','DTM_500',300,0,25,0,0,0,0,1.5)")
         Dim f = Open(New SaleOthersAttaGST)
-        f.cnew.PerformClick()
-        f.cdat.Value = D0
-        Pick(f.bNam, "RAM STORE")
-        f.saveMaster.PerformClick()
-        Pick(f.comm, "DTM_500")
-        f.crt.Text = "2" : Raise(f.crt, "Leave")
-        f.Epc.Text = "6" : Raise(f.Epc, "Leave")
-        Raise(f.bas, "Click")
-        f.bsave_1.PerformClick()
+        Order(f, "RAM STORE")
+        Item(f, "DTM_500", "2", "6")
         If finalize Then f.finalS.PerformClick()
         Return f
     End Function
+
+    ''' <summary>A new invoice dated D0 for the buyer, its order saved.</summary>
+    Friend Shared Sub Order(ByVal f As SaleOthersAttaGST, ByVal buyer As String)
+        f.cnew.PerformClick()
+        f.cdat.Value = D0
+        Pick(f.bNam, buyer)
+        f.saveMaster.PerformClick()
+    End Sub
+
+    ''' <summary>An item line of crt crates (and pc extra pieces, when given), saved.</summary>
+    Friend Shared Sub Item(ByVal f As SaleOthersAttaGST, ByVal comm As String, ByVal crt As String, Optional ByVal pc As String = Nothing)
+        Pick(f.comm, comm)
+        f.crt.Text = crt : Raise(f.crt, "Leave")
+        If pc IsNot Nothing Then f.Epc.Text = pc
+        Raise(f.Epc, "Leave")
+        Raise(f.bas, "Click")
+        f.bsave_1.PerformClick()
+    End Sub
 
     <Fact>
     Public Sub BuyerSelect_StateCode19TakesCgstSgstElseIgst()

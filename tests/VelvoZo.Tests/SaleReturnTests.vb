@@ -3,11 +3,6 @@
 Public Class SaleReturnTests
     Private Shared ReadOnly D0 As New Date(2026, 2, 10)
 
-    Private Shared Function Pick(ByVal c As ComboBox, ByVal s As String) As ComboBox
-        c.SelectedIndex = c.Items.IndexOf(s)
-        Return c
-    End Function
-
     Private Shared Function Cells(ByVal sql As String) As String()
         Return Rows(sql)(0).ItemArray.Select(Function(x) x.ToString).ToArray
     End Function

@@ -2,31 +2,10 @@
 ''' (CreditLimitUpdate), and its terms per product through Buyer Setting (SaleOtherSetting), as the
 ''' GST sale invoice SaleOthersAttaGST then uses them.</summary>
 Public Class SaleSetupTests
-    Private Shared ReadOnly D0 As New Date(2026, 2, 10)
-
     ''' <summary>DTM_500 (rate 25, 12 per crate) and DTM_1000 (rate 50, 6 per crate).</summary>
     Private Shared Sub Products()
         Exec("insert into Commo values ('DTM_500',25,1000,'01-01-2026','0401',2.5,2.5,5,'PC','D5',30,12,0,0,0)")
         Exec("insert into Commo values ('DTM_1000',50,1000,'01-01-2026','0401',2.5,2.5,5,'PC','D10',60,6,0,0,0)")
-    End Sub
-
-    Private Shared Sub Pick(ByVal c As ComboBox, ByVal s As String)
-        c.SelectedIndex = c.Items.IndexOf(s)
-    End Sub
-
-    ''' <summary>A new invoice dated D0 for the buyer picked in f, its order saved.</summary>
-    Private Shared Sub Order(ByVal f As SaleOthersAttaGST)
-        f.cnew.PerformClick()
-        f.cdat.Value = D0
-        f.saveMaster.PerformClick()
-    End Sub
-
-    Private Shared Sub Item(ByVal f As SaleOthersAttaGST, ByVal comm As String, ByVal crt As String)
-        Pick(f.comm, comm)
-        f.crt.Text = crt : Raise(f.crt, "Leave")
-        Raise(f.Epc, "Leave")
-        Raise(f.bas, "Click")
-        f.bsave_1.PerformClick()
     End Sub
 
     <Fact>
@@ -40,9 +19,8 @@ Public Class SaleSetupTests
         le.ladd.Text = "Kolkata" : le.creat.PerformClick()
         Assert.Equal({0.0, 0.0}, Rows("select CreditLimit, BillLimit from Ledger where LName='NEW SHOP'")(0).ItemArray.Select(Function(x) CDbl(x)))
         Dim g = Open(New SaleOthersAttaGST)
-        Pick(g.bNam, "NEW SHOP")
-        Order(g)
-        Item(g, "DTM_500", "2")
+        SaleOthersAttaGSTTests.Order(g, "NEW SHOP")
+        SaleOthersAttaGSTTests.Item(g, "DTM_500", "2")
         g.finalS.PerformClick()
         Assert.Contains("BILL Limit=0. Finalize not Possible.", Messages)
         Dim m As New VelvoZo.MainMenu
@@ -89,11 +67,11 @@ Public Class SaleSetupTests
         s.pcRat.Text = "19" : s.cupdat.PerformClick()
         Assert.Equal("2", s.co.Text)
         Assert.Equal(New Object() {"RAM STORE", "DTM_500", 228.0, 0.0, 19.0, 2.0, 1.0, 1.0, 5.0, 1.5}, Rows("select * from CommoSaleSet where Commodity='DTM_500'")(0).ItemArray)
-        Order(g)
+        SaleOthersAttaGSTTests.Order(g, "RAM STORE")
         Pick(g.comm, "DTM_500")
         Assert.Equal({"19", "2", "1", "1", "5"}, {g.rat.Text, g.lea.Text, g.pcFre.Text, g.pcSam.Text, g.pro.Text})
-        Item(g, "DTM_500", "2")
-        Item(g, "DTM_1000", "1")
+        SaleOthersAttaGSTTests.Item(g, "DTM_500", "2")
+        SaleOthersAttaGSTTests.Item(g, "DTM_1000", "1")
         Dim i = Rows("select Commodity, Rate, Amount, LeakageLess, FreePC, SamplePC, PromoDisc from SaleItem order by Commodity")
         Assert.Equal(New Object() {"DTM_1000", 270.0, 270.0, 0.0, 2.0, 0.0, 0.0}, i(0).ItemArray)
         Assert.Equal(New Object() {"DTM_500", 228.0, 456.0, 9.12, 1.0, 1.0, 10.0}, i(1).ItemArray)
