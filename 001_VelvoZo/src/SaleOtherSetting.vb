@@ -53,7 +53,7 @@ Public Class SaleOtherSetting
         c.Parameters.AddWithValue("?", bNam.Text)
         c.Parameters.AddWithValue("?", cnam.Text)
         For Each t As TextBox In Terms()
-            c.Parameters.AddWithValue("?", Val(t.Text))
+            c.Parameters.AddWithValue("?", t.Text)
         Next
     End Sub
 
@@ -85,16 +85,14 @@ Public Class SaleOtherSetting
             Try
                 If bNam.Text.Trim = "" Or cnam.Text.Trim = "" Then MsgBox("Empty Data.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
-                ' The row of this buyer and product is replaced by a delete and then an insert.
-                st = "delete from CommoSaleSet where Buyer=? and Commodity=?"
+                st = "update CommoSaleSet set CrateRate=?, BoxRate=?, PCRate=?, LeakPer=?, FreePC=?, SamplePC=?, PromoPerCrate=?, CreditPerCrate=? where Buyer=? and Commodity=?"
                 cmd = New OleDbCommand(st, cn)
+                For Each t As TextBox In Terms()
+                    cmd.Parameters.AddWithValue("?", t.Text)
+                Next
                 cmd.Parameters.AddWithValue("?", bNam.Text)
                 cmd.Parameters.AddWithValue("?", cnam.Text)
                 If cmd.ExecuteNonQuery() = 0 Then MsgBox("Setting not present. Save New.") : Exit Sub
-                st = "insert into CommoSaleSet values(?,?,?,?,?,?,?,?,?,?)"
-                cmd = New OleDbCommand(st, cn)
-                AddSetParameters(cmd)
-                cmd.ExecuteNonQuery()
                 MsgBox(" Successfully Setting Updated.")
                 cdisp_Click(sender, e)
             Catch ex As Exception

@@ -24,11 +24,11 @@ Public Class WorkerEntry
     Private Sub InsertWorker()
         st = "insert into " & tbl & " (ID, ECode, WName, RatePerDay, RateOT, WeeklyOff) values(?,?,?,?,?,?)"
         cmd = New OleDbCommand(st, cn)
-        cmd.Parameters.AddWithValue("?", Val(wid.Text))
+        cmd.Parameters.AddWithValue("?", wid.Text)
         cmd.Parameters.AddWithValue("?", ecod.Text)
         cmd.Parameters.AddWithValue("?", wnam.Text)
-        cmd.Parameters.AddWithValue("?", Val(rat.Text))
-        cmd.Parameters.AddWithValue("?", Val(ratOT.Text))
+        cmd.Parameters.AddWithValue("?", rat.Text)
+        cmd.Parameters.AddWithValue("?", ratOT.Text)
         cmd.Parameters.AddWithValue("?", woff.Text)
         cmd.ExecuteNonQuery()
     End Sub
@@ -39,7 +39,7 @@ Public Class WorkerEntry
                 If wid.Text.Trim = "" Or wnam.Text.Trim = "" Then MsgBox("Empty ID or Name.") : Exit Sub
                 st = "select * from " & tbl & " where ID=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", Val(wid.Text))
+                adp.SelectCommand.Parameters.AddWithValue("?", wid.Text)
                 If adp.Fill(New DataSet, "cha") <> 0 Then MsgBox("ID already present.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
                 InsertWorker()
@@ -57,12 +57,15 @@ Public Class WorkerEntry
             Try
                 If wid.Text.Trim = "" Or wnam.Text.Trim = "" Then MsgBox("Empty ID or Name.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
-                ' The worker's row is replaced by a delete and then an insert.
-                st = "delete from " & tbl & " where ID=?"
+                st = "update " & tbl & " set ECode=?, WName=?, RatePerDay=?, RateOT=?, WeeklyOff=? where ID=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", Val(wid.Text))
+                cmd.Parameters.AddWithValue("?", ecod.Text)
+                cmd.Parameters.AddWithValue("?", wnam.Text)
+                cmd.Parameters.AddWithValue("?", rat.Text)
+                cmd.Parameters.AddWithValue("?", ratOT.Text)
+                cmd.Parameters.AddWithValue("?", woff.Text)
+                cmd.Parameters.AddWithValue("?", wid.Text)
                 If cmd.ExecuteNonQuery() = 0 Then MsgBox("ID not present. Save New.") : Exit Sub
-                InsertWorker()
                 MsgBox(" Successfully Updated.")
                 cdisp_Click(sender, e)
             Catch ex As Exception
@@ -82,7 +85,7 @@ Public Class WorkerEntry
                 If cn.State = ConnectionState.Closed Then cn.Open()
                 st = "delete from " & tbl & " where ID=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", Val(wid.Text))
+                cmd.Parameters.AddWithValue("?", wid.Text)
                 cmd.ExecuteNonQuery()
                 MsgBox(" Successfully Deleted.")
                 cdisp_Click(sender, e)

@@ -375,6 +375,10 @@ l2:
         End If
     End Sub
     Private Sub buyerSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles buyerSet.Click
+        Dim b As New SaleOtherSetting
+        b.bNam.Text = leg.Text
+        b.bAdd.Text = ladd.Text
+        b.Show()
     End Sub
     Private Sub rou_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rou.Click
         ' This pick list and the ones below reload on each click and rely on Fill to open the
