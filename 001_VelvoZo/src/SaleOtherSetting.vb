@@ -47,14 +47,14 @@ Public Class SaleOtherSetting
     End Function
 
     ''' <summary>
-    ''' The ten CommoSaleSet values in table column order, as the readers take them by position.
+    ''' The eight terms as typed, then Buyer and Commodity, as the insert and the update take them.
     ''' </summary>
     Private Sub AddSetParameters(c As OleDbCommand)
-        c.Parameters.AddWithValue("?", bNam.Text)
-        c.Parameters.AddWithValue("?", cnam.Text)
         For Each t As TextBox In Terms()
             c.Parameters.AddWithValue("?", t.Text)
         Next
+        c.Parameters.AddWithValue("?", bNam.Text)
+        c.Parameters.AddWithValue("?", cnam.Text)
     End Sub
 
     Private Sub csave_Click(sender As Object, e As EventArgs) Handles csave.Click
@@ -67,7 +67,7 @@ Public Class SaleOtherSetting
                 adp.SelectCommand.Parameters.AddWithValue("?", cnam.Text)
                 If adp.Fill(New DataSet, "cha") <> 0 Then MsgBox("Setting already present for the Buyer and Product.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
-                st = "insert into CommoSaleSet values(?,?,?,?,?,?,?,?,?,?)"
+                st = "insert into CommoSaleSet (CrateRate, BoxRate, PCRate, LeakPer, FreePC, SamplePC, PromoPerCrate, CreditPerCrate, Buyer, Commodity) values(?,?,?,?,?,?,?,?,?,?)"
                 cmd = New OleDbCommand(st, cn)
                 AddSetParameters(cmd)
                 cmd.ExecuteNonQuery()
@@ -87,11 +87,7 @@ Public Class SaleOtherSetting
                 If cn.State = ConnectionState.Closed Then cn.Open()
                 st = "update CommoSaleSet set CrateRate=?, BoxRate=?, PCRate=?, LeakPer=?, FreePC=?, SamplePC=?, PromoPerCrate=?, CreditPerCrate=? where Buyer=? and Commodity=?"
                 cmd = New OleDbCommand(st, cn)
-                For Each t As TextBox In Terms()
-                    cmd.Parameters.AddWithValue("?", t.Text)
-                Next
-                cmd.Parameters.AddWithValue("?", bNam.Text)
-                cmd.Parameters.AddWithValue("?", cnam.Text)
+                AddSetParameters(cmd)
                 If cmd.ExecuteNonQuery() = 0 Then MsgBox("Setting not present. Save New.") : Exit Sub
                 MsgBox(" Successfully Setting Updated.")
                 cdisp_Click(sender, e)

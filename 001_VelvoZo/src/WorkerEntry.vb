@@ -21,17 +21,14 @@ Public Class WorkerEntry
         Me.Close()
     End Sub
 
-    Private Sub InsertWorker()
-        st = "insert into " & tbl & " (ID, ECode, WName, RatePerDay, RateOT, WeeklyOff) values(?,?,?,?,?,?)"
-        cmd = New OleDbCommand(st, cn)
-        cmd.Parameters.AddWithValue("?", wid.Text)
-        cmd.Parameters.AddWithValue("?", ecod.Text)
-        cmd.Parameters.AddWithValue("?", wnam.Text)
-        cmd.Parameters.AddWithValue("?", rat.Text)
-        cmd.Parameters.AddWithValue("?", ratOT.Text)
-        cmd.Parameters.AddWithValue("?", woff.Text)
-        cmd.ExecuteNonQuery()
-    End Sub
+    ''' <summary>Runs the insert or the update with the worker's boxes as typed, the ID last.</summary>
+    Private Function WriteWorker(ByVal sql As String) As Integer
+        cmd = New OleDbCommand(sql, cn)
+        For Each t As Control In {ecod, wnam, rat, ratOT, woff, wid}
+            cmd.Parameters.AddWithValue("?", t.Text)
+        Next
+        Return cmd.ExecuteNonQuery()
+    End Function
 
     Private Sub csave_Click(sender As Object, e As EventArgs) Handles csave.Click
         Try
@@ -42,7 +39,7 @@ Public Class WorkerEntry
                 adp.SelectCommand.Parameters.AddWithValue("?", wid.Text)
                 If adp.Fill(New DataSet, "cha") <> 0 Then MsgBox("ID already present.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
-                InsertWorker()
+                WriteWorker("insert into " & tbl & " (ECode, WName, RatePerDay, RateOT, WeeklyOff, ID) values(?,?,?,?,?,?)")
                 cdisp_Click(sender, e)
             Catch ex As Exception
                 MsgBox(ex.ToString)
@@ -57,15 +54,7 @@ Public Class WorkerEntry
             Try
                 If wid.Text.Trim = "" Or wnam.Text.Trim = "" Then MsgBox("Empty ID or Name.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
-                st = "update " & tbl & " set ECode=?, WName=?, RatePerDay=?, RateOT=?, WeeklyOff=? where ID=?"
-                cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", ecod.Text)
-                cmd.Parameters.AddWithValue("?", wnam.Text)
-                cmd.Parameters.AddWithValue("?", rat.Text)
-                cmd.Parameters.AddWithValue("?", ratOT.Text)
-                cmd.Parameters.AddWithValue("?", woff.Text)
-                cmd.Parameters.AddWithValue("?", wid.Text)
-                If cmd.ExecuteNonQuery() = 0 Then MsgBox("ID not present. Save New.") : Exit Sub
+                If WriteWorker("update " & tbl & " set ECode=?, WName=?, RatePerDay=?, RateOT=?, WeeklyOff=? where ID=?") = 0 Then MsgBox("ID not present. Save New.") : Exit Sub
                 MsgBox(" Successfully Updated.")
                 cdisp_Click(sender, e)
             Catch ex As Exception
