@@ -265,6 +265,20 @@ Public Class Attendence
                 Exit Sub
             End If
 
+            Dim vcheck As Integer = 0
+            For Each row As DataGridViewRow In dg1.Rows
+                Try
+                    Dim ch As Boolean = Convert.ToBoolean(row.Cells("checkBoxColumn").Value)
+                    If ch = False Then Continue For
+                    vcheck = 1
+                Catch ex As Exception
+                End Try
+            Next
+            If vcheck = 0 Then
+                MsgBox("Row Not Selected.")
+                Exit Sub
+            End If
+
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
             End If
@@ -286,24 +300,11 @@ Public Class Attendence
                 cmd.ExecuteNonQuery()
             End If
 
-            Dim vcheck As Integer = 0
-            For Each row As DataGridViewRow In dg1.Rows
-                Try
-                    Dim ch As Boolean = Convert.ToBoolean(row.Cells("checkBoxColumn").Value)
-                    If ch = False Then Continue For
-                    vcheck = 1
-                Catch ex As Exception
-                End Try
-            Next
-            If vcheck = 0 Then
-                MsgBox("Row Not Selected.")
-                Exit Sub
-            End If
             vcheck = 0
             Dim ce As Integer = 0
             For Each row As DataGridViewRow In dg1.Rows
                 Try
-
+                    If row.IsNewRow Then Continue For
                     Dim check As Boolean = Convert.ToBoolean(row.Cells("checkBoxColumn").Value)
                     Dim edat, eti, eti2, wee, time, ent, eaddr As String
                     ' Grid column 0 is the Present check box, so grid column k holds table column
@@ -330,7 +331,6 @@ Public Class Attendence
                         time = "" : eaddr = "" : pres = "Not" : tyme = 0
                     Else
                         vcheck = 1
-                        ce = ce + 1
                     End If
                     ' OLE DB binds the ? markers by position, not by name, so the AddWithValue
                     ' calls must stay in WorkerAttend's column order. The trailing '' fills the
@@ -350,7 +350,9 @@ Public Class Attendence
                     cmd.Parameters.AddWithValue("?", tit)
                     cmd.Parameters.AddWithValue("?", CDbl(tor))
                     cmd.ExecuteNonQuery()
+                    If check Then ce = ce + 1
                 Catch ex As Exception
+                    MsgBox("Row Not Saved. " & ex.Message)
                 End Try
             Next
             If vcheck = 0 Then
@@ -475,12 +477,13 @@ Public Class Attendence
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
-        Dim xlApp As Microsoft.Office.Interop.Excel.Application
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
         Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
         Dim misValue As Object = System.Reflection.Missing.Value
         Dim i, j As Integer
 
+        Try
         xlApp = New Microsoft.Office.Interop.Excel.Application
         xlWorkBook = xlApp.Workbooks.Add(misValue)
         ' This relies on the new workbook's first sheet being named Sheet1.
@@ -497,30 +500,40 @@ Public Class Attendence
                 ' A leading apostrophe makes Excel keep the text as typed, so dates and codes are
                 ' not converted. The match on dat ignores case, so JobDate is caught.
                 If dg1.Columns(j).HeaderText.ToLower().Contains("dat") Then
-                    xlWorkSheet.Cells(i + 2, j + 1) = "'" & dg1(j, i).Value.ToString()
+                    xlWorkSheet.Cells(i + 2, j + 1) = "'" & Convert.ToString(dg1(j, i).Value)
                 Else
-                    xlWorkSheet.Cells(i + 2, j + 1) = dg1(j, i).Value.ToString()
+                    xlWorkSheet.Cells(i + 2, j + 1) = Convert.ToString(dg1(j, i).Value)
                 End If
 
                 If dg1.Columns(j).HeaderText.ToLower().Contains("code") Then
-                    xlWorkSheet.Cells(i + 2, j + 1) = "'" & dg1(j, i).Value.ToString()
+                    xlWorkSheet.Cells(i + 2, j + 1) = "'" & Convert.ToString(dg1(j, i).Value)
                 End If
             Next
         Next
 
         xlWorkSheet.Cells.EntireColumn.AutoFit()
-        ' The file name has no folder, and the same bare name is passed to excel.exe below, so
-        ' both must resolve to the same folder.
-        xlWorkSheet.SaveAs("report.xls")
+        ' The file is saved in the current working folder, and the same full path is passed to
+        ' excel.exe below.
+        Dim rpt As String = Path.Combine(Directory.GetCurrentDirectory(), "report.xls")
+        xlWorkSheet.SaveAs(rpt)
         xlWorkBook.Close()
         xlApp.Quit()
 
         releaseObject(xlApp)
+        xlApp = Nothing
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
 
         MsgBox("You can find the file report.xls")
-        System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+        System.Diagnostics.Process.Start("excel.Exe", """" & rpt & """")
+        Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+                releaseObject(xlApp)
+            End If
+            MsgBox(ex.ToString())
+        End Try
     End Sub
 
     Private Sub dgSum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgSum.Click

@@ -57,9 +57,13 @@ Public Class WorkerTests
         a.selectAll.PerformClick()
         a.dg1.Rows(0).Cells(9).Value = 2
         a.btnsave.PerformClick()
+        a.BtnAtt.PerformClick() : a.Button2.PerformClick() : a.btnsave.PerformClick()
+        Assert.Contains("Row Not Selected.", Messages)
         a.typ.Text = "Labour"
         Assert.Equal({"Mohan"}, a.eNam.Items.Cast(Of String))
         a.BtnAtt.PerformClick()
+        RegisterTests.ExportFromBin(a.exp_excel)
+        Assert.Contains("Mohan", IO.File.ReadAllText("report.xls"))
         a.selectAll.PerformClick()
         a.btnsave.PerformClick()
         Assert.Equal(3, Rows("select * from WorkerAttend where Present='Present'").Count)
