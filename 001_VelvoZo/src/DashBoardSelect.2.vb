@@ -5,10 +5,11 @@ Partial Public Class DashBoardSelect
     Inherits System.Windows.Forms.Form
 
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As Excel.Application = Nothing
         Try
             ' Missing.Value leaves the template argument out, so Add creates a blank workbook.
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim xlApp As New Excel.Application
+            xlApp = New Excel.Application
             Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Add(misValue)
             Dim xlWorkSheet1 As Excel.Worksheet = xlWorkBook.Sheets("sheet1")
             Dim row As Integer
@@ -34,16 +35,23 @@ Partial Public Class DashBoardSelect
                 Next
             Next
             xlWorkSheet1.Cells.EntireColumn.AutoFit()
-            xlWorkSheet1.SaveAs("report.xls")
+            xlWorkSheet1.SaveAs(IO.Path.GetFullPath("report.xls"))
             ' The workbook is closed and Excel is quit before the COM references are released.
             xlWorkBook.Close()
             xlApp.Quit()
             releaseObject(xlApp)
+            xlApp = Nothing
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet1)
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+                releaseObject(xlApp)
+            End If
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
