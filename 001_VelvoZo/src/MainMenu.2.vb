@@ -179,10 +179,9 @@ Partial Public Class MainMenu
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
 
-                ' The Ledger row is read again. When exactly one of its two opening figures is
-                ' nonzero, or both are zero, the computed opening is replaced by the Ledger's own
-                ' date and figure. Errors here are only shown, and the loop goes on to the next
-                ' buyer.
+                ' The Ledger row is read again, and the computed opening is replaced by the Ledger's
+                ' own date and figures; when both are nonzero both are stored, labelled by the
+                ' larger side. Errors here are only shown, and the loop goes on to the next buyer.
                 c_op_val = 0 : c_op_cr = 0
                 Try
                     st = "select * from Ledger where LName='" & Replace(an, "'", "''") & "'"
@@ -200,6 +199,8 @@ Partial Public Class MainMenu
                             st = "update LedgerPrint set OpenDate='" & Replace(opdate, "'", "''") & "',OpenDrCr='Cr',OpenDebit=" & c_op_val & ",OpenCredit=0"
                         ElseIf c_op_cr = 0 And c_op_val = 0 Then
                             st = "update LedgerPrint set OpenDate='" & Replace(opdate, "'", "''") & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                        Else
+                            st = "update LedgerPrint set OpenDate='" & Replace(opdate, "'", "''") & "',OpenDrCr='" & IIf(c_op_val > c_op_cr, "Cr", "Dr") & "',OpenDebit=" & c_op_val & ",OpenCredit=" & c_op_cr
                         End If
 
                         cmd = New OleDbCommand(st, cn)
@@ -211,8 +212,8 @@ Partial Public Class MainMenu
 
                 ds_C = New DataSet
                 ' Rows are ordered by converting vDate with cdate, so the printed ledger runs in
-                ' date order rather than text order.
-                st = "select * from LedgerPrint order by cdate(vDate)"
+                ' date order rather than text order. The placeholder's blank date is not converted.
+                st = "select * from LedgerPrint order by iif(vDate='',null,cdate(vDate))"
                 stPrint = st
                 adp = New OleDbDataAdapter(st, cn)
                 r = adp.Fill(ds_C, "INV")
@@ -322,8 +323,7 @@ abc:        Next i
                 cmd.ExecuteNonQuery()
 
                 ' As in the buyer pass, the Ledger's own opening figures and date replace the
-                ' computed opening when exactly one figure is nonzero or both are zero; errors are
-                ' shown and the loop continues.
+                ' computed opening; errors are shown and the loop continues.
                 c_op_val_sl = 0 : c_op_cr_sl = 0
                 Try
                     st = "select * from Ledger where LName='" & Replace(brandname, "'", "''") & "'"
@@ -343,6 +343,8 @@ abc:        Next i
 
                         ElseIf c_op_cr_sl = 0 And c_op_val_sl = 0 Then
                             st = "update LedgerPrint set OpenDate='" & Replace(opdate, "'", "''") & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                        Else
+                            st = "update LedgerPrint set OpenDate='" & Replace(opdate, "'", "''") & "',OpenDrCr='" & IIf(c_op_val_sl > c_op_cr_sl, "Cr", "Dr") & "',OpenDebit=" & c_op_val_sl & ",OpenCredit=" & c_op_cr_sl
                         End If
 
                         cmd = New OleDbCommand(st, cn)
@@ -355,7 +357,7 @@ abc:        Next i
                 End Try
 
                 ds_openSl = New DataSet
-                st = "select * from LedgerPrint order by cdate(vDate)"
+                st = "select * from LedgerPrint order by iif(vDate='',null,cdate(vDate))"
                 stPrint = st
                 adp = New OleDbDataAdapter(st, cn)
 
