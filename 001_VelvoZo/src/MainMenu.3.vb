@@ -137,14 +137,15 @@ Partial Public Class MainMenu
                             Ocredit = dtOB.Tables("cha").Rows(0).Item(9).ToString
                             ' Only credit gives 'Dr' with OpenCredit, and only debit gives 'Cr'
                             ' with OpenDebit. Both zero clears the label and amounts. When both
-                            ' are non-zero no branch assigns st, so the command reruns the Ledger
-                            ' select and the totB values from above remain.
+                            ' are non-zero both amounts are stored, labelled by the larger side.
                             If Odebit = 0 And Not Ocredit = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & Ocredit
                             ElseIf Ocredit = 0 And Not Odebit = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & Odebit & ",OpenCredit=0"
                             ElseIf Ocredit = 0 And Odebit = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='" & IIf(Odebit > Ocredit, "Cr", "Dr") & "',OpenDebit=" & Odebit & ",OpenCredit=" & Ocredit
                             End If
                             cmd = New OleDbCommand(st, cn)
                             ' oD, the master's column 7, fills the single ? for OpenDate.
@@ -160,7 +161,7 @@ Partial Public Class MainMenu
                     dtLL = New DataSet()
                     ' Rows are ordered by vDate converted with cdate. stPrint is reassigned after
                     ' the loop, so the value that finally remains is the SalePrint query.
-                    st = "select * from LedgerPrint order by cdate(vDate)"
+                    st = "select * from LedgerPrint order by iif(vDate='',null,cdate(vDate))"
                     stPrint = st
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(dtLL, "INV")
@@ -308,7 +309,7 @@ Partial Public Class MainMenu
                         dtOB = New DataSet()
                         r = adp.Fill(dtOB, "cha")
                         ' When a Ledger row exists its opening figures replace the closing
-                        ' balance, using the same three branches as the receivable statement.
+                        ' balance, using the same branches as the receivable statement.
                         If Not r = 0 Then
                             Dim oD As String
                             oD = dtOB.Tables("cha").Rows(0).Item(7).ToString
@@ -320,6 +321,8 @@ Partial Public Class MainMenu
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & Odebit & ",OpenCredit=0"
                             ElseIf Ocredit = 0 And Odebit = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='" & IIf(Odebit > Ocredit, "Cr", "Dr") & "',OpenDebit=" & Odebit & ",OpenCredit=" & Ocredit
                             End If
                             cmd = New OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("@OpenDate", oD)
@@ -330,7 +333,7 @@ Partial Public Class MainMenu
                     End Try
 
                     dtLL = New DataSet()
-                    st = "select * from LedgerPrint order by cdate(vDate)"
+                    st = "select * from LedgerPrint order by iif(vDate='',null,cdate(vDate))"
                     stPrint = st
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(dtLL, "INV")
