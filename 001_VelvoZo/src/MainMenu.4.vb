@@ -84,11 +84,15 @@ Partial Public Class MainMenu
                 Dim aaa As String = srr.ReadToEnd()
                 srr.Close()
                 Dim url As String = "http://" & aaa & "/DairySuper.txt"
-                Dim wc As New System.Net.WebClient()
-                Dim strm As System.IO.Stream = wc.OpenRead(url)
-                Dim sr As New System.IO.StreamReader(strm)
-                Dim downloadFile As String = sr.ReadToEnd()
-                sr.Close()
+                Dim downloadFile As String
+                Using wc As New System.Net.WebClient()
+                    Using strm As System.IO.Stream = wc.OpenRead(url)
+                        Using sr As New System.IO.StreamReader(strm)
+                            downloadFile = sr.ReadToEnd()
+                            sr.Close()
+                        End Using
+                    End Using
+                End Using
 
                 If MyPass <> downloadFile Then
                     MsgBox("Unlock Failure.")
