@@ -315,8 +315,8 @@ Partial Public Class MainMenu
     Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
         Dim ob As New CommonExp
         ob.CommonExp_Load(sender, e)
-        ob.Text = "Courier && Post Expenses"
-        ob.ti.Text = "Courier & Post Expenses"
+        ob.Text = "Courier & Post Expenses"
+        ob.ti.Text = "Courier && Post Expenses"
         ob.lna.Text = "Courier & Post Expenses"
         ob.Show()
     End Sub
@@ -503,7 +503,7 @@ Partial Public Class MainMenu
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim ob As New CommonExp
         ob.CommonExp_Load(sender, e)
-        ob.Text = "Insurance && Pollution Exp."
+        ob.Text = "Insurance & Pollution Exp."
         ob.ti.Text = "Insurance && Pollution Exp."
         ' lna is cleared instead of receiving the caption.
         ob.lna.Text = ""
@@ -557,7 +557,7 @@ Partial Public Class MainMenu
         Dim obj As New CommonExp
         obj.CommonExp_Load(sender, e)
         obj.Text = "Payment for Advance & Deposits"
-        obj.ti.Text = "Payment for Advance & Deposits"
+        obj.ti.Text = "Payment for Advance && Deposits"
         obj.lna.Text = "<Advance & Deposits>"
         ' Same as the Sundry Creditors payment, but with the Advance & Deposits group and
         ' placeholder.
