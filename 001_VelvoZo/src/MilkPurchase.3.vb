@@ -18,11 +18,11 @@ Partial Public Class MilkPurchase
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
-        ' Any failure, including a cell whose Value is Nothing, ends the export without a message.
+        ' Any failure, including a cell whose Value is Nothing, ends the export with a message.
+        Dim xlex As Excel.Application = Nothing
+        Dim xlWB As Excel.Workbook = Nothing
+        Dim xlWS As Excel.Worksheet = Nothing
         Try
-            Dim xlex As Excel.Application
-            Dim xlWB As Excel.Workbook
-            Dim xlWS As Excel.Worksheet
 
             Dim misValue As Object = System.Reflection.Missing.Value
 
@@ -57,16 +57,26 @@ Partial Public Class MilkPurchase
             Next
 
             xlWS.Cells.EntireColumn.AutoFit()
-            xlWS.SaveAs("report.xls")
+            Dim reportPath As String = System.IO.Path.GetFullPath("report.xls")
+            xlWS.SaveAs(reportPath)
             xlWB.Close()
             xlex.Quit()
             releaseObject(xlex)
             releaseObject(xlWB)
             releaseObject(xlWS)
-            MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            xlex = Nothing
+            MsgBox("You can find the file " & reportPath)
+            Process.Start("excel.Exe", """" & reportPath & """")
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+        Finally
+            If xlex IsNot Nothing Then
+                xlex.DisplayAlerts = False
+                xlex.Quit()
+                releaseObject(xlex)
+                releaseObject(xlWB)
+                releaseObject(xlWS)
+            End If
         End Try
     End Sub
 
@@ -332,7 +342,7 @@ Partial Public Class MilkPurchase
                 cMon.Items.Add(mon(i) & CStr(y))
             Next
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -410,9 +420,10 @@ Partial Public Class MilkPurchase
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", newVno)
             cmd.Parameters.AddWithValue("?", rdat.Text)
-            Dim n As Integer = cmd.ExecuteNonQuery()
+            r = cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            r = 0
         Finally
         End Try
     End Sub
