@@ -104,9 +104,9 @@ Partial Public Class MilkPurchase
                 ' to OpenCredit as 'Dr'. Each UPDATE has no WHERE, so every LedgerPrint row
                 ' carries the same opening figures.
                 If OB > 0 Then
-                    st = "update LedgerPrint set OpenDate='" & dp1.Text & "',OpenDrCr='Cr',OpenDebit=" & OB & ",OpenCredit=0"
+                    st = "update LedgerPrint set OpenDate='" & dp1.Text & "',OpenDrCr='Cr',OpenDebit=" & SqlNum(OB) & ",OpenCredit=0"
                 Else
-                    st = "update LedgerPrint set OpenDate='" & dp1.Text & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & Math.Abs(OB)
+                    st = "update LedgerPrint set OpenDate='" & dp1.Text & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & SqlNum(Math.Abs(OB))
                 End If
 
                 cmd = New OleDb.OleDbCommand(st, cn)
@@ -115,8 +115,7 @@ Partial Public Class MilkPurchase
                 openDR = 0
                 openCR = 0
                 ' When the ledger's OpenDate is on or after dp1, its stored opening figures
-                ' replace the computed balance. If both are nonzero, no branch matches, and st
-                ' still holds the previous UPDATE, which runs again.
+                ' replace the computed balance. If both are nonzero, both figures are stored as they are.
                 Try
                     st = "select * from Ledger where LName=? and cdate('" & dp1.Text & "')<=cdate(OpenDate) "
                     adp = New OleDbDataAdapter(st, cn)
@@ -128,11 +127,13 @@ Partial Public Class MilkPurchase
                         openDR = chkL.Tables("cha").Rows(0)(8).ToString
                         openCR = chkL.Tables("cha").Rows(0)(9).ToString
                         If openDR = 0 And openCR <> 0 Then
-                            st = "update LedgerPrint set OpenDate='" & temDt & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & openCR
+                            st = "update LedgerPrint set OpenDate='" & temDt & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & SqlNum(openCR)
                         ElseIf openCR = 0 And openDR <> 0 Then
-                            st = "update LedgerPrint set OpenDate='" & temDt & "',OpenDrCr='Cr',OpenDebit=" & openDR & ",OpenCredit=0"
+                            st = "update LedgerPrint set OpenDate='" & temDt & "',OpenDrCr='Cr',OpenDebit=" & SqlNum(openDR) & ",OpenCredit=0"
                         ElseIf openCR = 0 And openDR = 0 Then
                             st = "update LedgerPrint set OpenDate='" & temDt & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                        Else
+                            st = "update LedgerPrint set OpenDate='" & temDt & "',OpenDrCr='',OpenDebit=" & SqlNum(openDR) & ",OpenCredit=" & SqlNum(openCR)
                         End If
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.ExecuteNonQuery()
@@ -166,7 +167,7 @@ Partial Public Class MilkPurchase
                 ' np is credits minus debits. For example, credits 900 and debits 300 give 600.
                 np = crr - drr
                 st = "Update SalePrint set NetAmt=" & drr & ",LessAmt=" & crr & ",Amount=" & np & " where Buyer=?"
-                st = "Update SalePrint set NetAmt=" & crr & ",LessAmt=" & drr & ",Amount=" & np & " where Buyer=?"
+                st = "Update SalePrint set NetAmt=" & SqlNum(crr) & ",LessAmt=" & SqlNum(drr) & ",Amount=" & SqlNum(np) & " where Buyer=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", ll)
                 cmd.ExecuteNonQuery()
@@ -216,12 +217,12 @@ Partial Public Class MilkPurchase
 
         m = 0 : qt = 0 : t = 0
 
-        ' An empty or non-numeric cell makes CDbl throw, and this handler has no Try. Column 5 is
+        ' An empty or non-numeric cell counts as zero. Column 5 is
         ' quantity and column 7 is amount.
         For i = 0 To r - 1
-            m = m + CDbl(dsDepo.Tables("cha").Rows(i).Item(4).ToString)
-            qt = qt + CDbl(dsDepo.Tables("cha").Rows(i).Item(5).ToString)
-            t = t + CDbl(dsDepo.Tables("cha").Rows(i).Item(7).ToString)
+            m = m + Val(dsDepo.Tables("cha").Rows(i).Item(4).ToString)
+            qt = qt + Val(dsDepo.Tables("cha").Rows(i).Item(5).ToString)
+            t = t + Val(dsDepo.Tables("cha").Rows(i).Item(7).ToString)
         Next
         totalM.Text = qt
         totalAmt.Text = t
@@ -409,8 +410,8 @@ Partial Public Class MilkPurchase
                 ' OLE DB parameters are positional. The four AddWithValue calls must keep the
                 ' order of the ? marks: date, supplier, remark, then fd9. The other values are
                 ' written straight into the SQL text.
-                st = "INSERT INTO WheatLedgerPrint VALUES(?,?,'',?," & ar(j2).fd0 & ",?," & ar(j2).fd10 & "," & ar(j2).fd11 & "," _
-                    & ar(j2).fd5 & "," & ar(j2).fd6 & "," & ar(j2).fd8 & ",'','','','')"
+                st = "INSERT INTO WheatLedgerPrint VALUES(?,?,'',?," & ar(j2).fd0 & ",?," & SqlNum(ar(j2).fd10) & "," & SqlNum(ar(j2).fd11) & "," _
+                    & SqlNum(ar(j2).fd5) & "," & SqlNum(ar(j2).fd6) & "," & SqlNum(ar(j2).fd8) & ",'','','','')"
 
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", ar(j2).fd1)
@@ -444,5 +445,9 @@ Partial Public Class MilkPurchase
         End Try
 
     End Sub
+
+    Private Function SqlNum(ByVal v As Double) As String
+        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 End Class
