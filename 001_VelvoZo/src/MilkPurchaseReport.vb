@@ -76,12 +76,12 @@ Public Class MilkPurchaseReport
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlexcel As Excel.Application = Nothing
+        Dim xlWorkBook As Excel.Workbook = Nothing
+        Dim xlWorkSheet As Excel.Worksheet = Nothing
         Try
 
 
-            Dim xlexcel As Excel.Application
-            Dim xlWorkBook As Excel.Workbook
-            Dim xlWorkSheet As Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
             Dim row, col As Integer
 
@@ -112,7 +112,7 @@ Public Class MilkPurchaseReport
                 Next
             Next
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlWorkBook.Close()
             xlexcel.Quit()
 
@@ -120,11 +120,22 @@ Public Class MilkPurchaseReport
             releaseObject(xlexcel)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            xlexcel = Nothing
 
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If xlexcel IsNot Nothing Then
+                Try
+                    xlexcel.DisplayAlerts = False
+                    xlexcel.Quit()
+                Catch
+                End Try
+                If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+                If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+                releaseObject(xlexcel)
+            End If
+            MsgBox(ex.ToString)
         End Try
     End Sub
     ''' <summary>
@@ -236,14 +247,14 @@ Public Class MilkPurchaseReport
                     ' starts alike write the same columns, and the later row wins, while the MONTH
                     ' totals still count both.
                     Dim date1 As String = dat.Substring(0, 2)
-                    st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & milk & ", " & date1 & "_FatKG=" & fat & ", " & date1 & "_SnfKG=" & snf & ", " & date1 & "_Amount=" & amt & "  where CENTER_NAME=?"
+                    st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                     cmd = New OleDbCommand(st, cn)
                     AddParams(cmd, sup)
                     cmd.ExecuteNonQuery()
                 Next
                 ' SLNO follows the supplier order of the first query, which is sorted by name. The
                 ' MONTH figures are sums of the rounded daily values.
-                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & tmilk & ", MONTH_FatKG=" & tfat & ", MONTH_SnfKG=" & tsnf & ", MONTH_Amount=" & ttfat & " where CENTER_NAME=?"
+                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, sup)
                 cmd.ExecuteNonQuery()
@@ -366,6 +377,8 @@ Public Class MilkPurchaseReport
             ElseIf shi1.Text <> "" And shi2.Text <> "" Then
                 st = "select PurchaseDate, sum(Qty), sum(KgFat), sum(KgSnf), sum(Amount)  from MilkReceive where BMC=? and ((PurchaseDate=? and PurchaseShift=?) or (PurchaseDate=? and PurchaseShift=?)) group by PurchaseDate"
                 args = {bmc.Text, dp1.Text, shi1.Text, dp2.Text, shi2.Text}
+            Else
+                Exit Sub
             End If
             adp = New OleDbDataAdapter(st, cn)
             AddParams(adp.SelectCommand, args)
@@ -387,12 +400,12 @@ Public Class MilkPurchaseReport
                 tsnf = tsnf + snf
                 ttfat = ttfat + amt
                 Dim date1 As String = dat.Substring(0, 2)
-                st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & milk & ", " & date1 & "_FatKG=" & fat & ", " & date1 & "_SnfKG=" & snf & ", " & date1 & "_Amount=" & amt & "  where CENTER_NAME=?"
+                st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, bmc.Text)
                 cmd.ExecuteNonQuery()
             Next
-            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & tmilk & ", MONTH_FatKG=" & tfat & ", MONTH_SnfKG=" & tsnf & ", MONTH_Amount=" & ttfat & " where CENTER_NAME=?"
+            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
             cmd = New OleDbCommand(st, cn)
             AddParams(cmd, bmc.Text)
             cmd.ExecuteNonQuery()
@@ -666,6 +679,10 @@ Public Class MilkPurchaseReport
         ' RateFind runs first, so a rate typed into Mrat by hand is replaced whenever the chart
         ' has a match.
         RateFind()
+        If Not IsNumeric(Mrat.Text) Then
+            MsgBox("Rate Not Found.")
+            Exit Sub
+        End If
         Mamt.Text = Math.Floor(CDbl(Mrat.Text) * CDbl(qt.Text))
         ' Excess paid is the purchase amount minus the chart value for the same kg. For example,
         ' 33000 paid against 31765 gives 1235, which over 1000.5 kg is 1.23 per kg.
@@ -759,12 +776,12 @@ Public Class MilkPurchaseReport
                     tsnf = tsnf + snf
                     ttfat = ttfat + amt
                     Dim date1 As String = dat.Substring(0, 2)
-                    st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & milk & ", " & date1 & "_FatKG=" & fat & ", " & date1 & "_SnfKG=" & snf & ", " & date1 & "_Amount=" & amt & "  where CENTER_NAME=?"
+                    st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                     cmd = New OleDbCommand(st, cn)
                     AddParams(cmd, sup)
                     cmd.ExecuteNonQuery()
                 Next
-                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & tmilk & ", MONTH_FatKG=" & tfat & ", MONTH_SnfKG=" & tsnf & ", MONTH_Amount=" & ttfat & " where CENTER_NAME=?"
+                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, sup)
                 cmd.ExecuteNonQuery()
@@ -891,12 +908,12 @@ Public Class MilkPurchaseReport
                 tsnf = tsnf + snf
                 ttfat = ttfat + amt
                 Dim date1 As String = dat.Substring(0, 2)
-                st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & milk & ", " & date1 & "_FatKG=" & fat & ", " & date1 & "_SnfKG=" & snf & ", " & date1 & "_Amount=" & amt & "  where CENTER_NAME=?"
+                st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, bmc.Text)
                 cmd.ExecuteNonQuery()
             Next
-            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & tmilk & ", MONTH_FatKG=" & tfat & ", MONTH_SnfKG=" & tsnf & ", MONTH_Amount=" & ttfat & " where CENTER_NAME=?"
+            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
             cmd = New OleDbCommand(st, cn)
             AddParams(cmd, bmc.Text)
             cmd.ExecuteNonQuery()
@@ -954,5 +971,9 @@ Public Class MilkPurchaseReport
         End Try
 
     End Sub
+
+    Private Function SqlNum(ByVal v As Double) As String
+        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 End Class
