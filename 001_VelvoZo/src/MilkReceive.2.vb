@@ -157,7 +157,7 @@ Partial Public Class MilkReceive
             fatQ = 0
             snfQ = 0
 
-            ' With no sampled rows the sums stay 0, so the percentages below divide 0 by 0.
+            ' With no sampled rows the sums stay 0, so the percentages below are shown as 0.
             If h = 0 Then
             Else
 
@@ -174,8 +174,8 @@ Partial Public Class MilkReceive
 
             qtLT3.Text = Format(qtLT, "0.000")
             qt3.Text = Format(qt, "0.000")
-            fatP3.Text = Format(fatQ * 100 / qt, "0.00")
-            snfP3.Text = Format(snfQ * 100 / qt, "0.00")
+            fatP3.Text = Format(If(qt = 0, 0.0, fatQ * 100 / qt), "0.00")
+            snfP3.Text = Format(If(qt = 0, 0.0, snfQ * 100 / qt), "0.00")
             fatQ3.Text = Format(fatQ, "0.00000")
             snfQ3.Text = Format(snfQ, "0.00000")
 
@@ -238,8 +238,8 @@ Partial Public Class MilkReceive
 
             qtLT5.Text = Format(qtLT1Rec, "0.000")
             qt5.Text = Format(qt1Rec, "0.000")
-            fatP5.Text = Format(fatQ1Rec * 100 / qt1Rec, "0.00")
-            snfP5.Text = Format(snfQ1Rec * 100 / qt1Rec, "0.00")
+            fatP5.Text = Format(If(qt1Rec = 0, 0.0, fatQ1Rec * 100 / qt1Rec), "0.00")
+            snfP5.Text = Format(If(qt1Rec = 0, 0.0, snfQ1Rec * 100 / qt1Rec), "0.00")
             fatQ5.Text = Format(fatQ1Rec, "0.00000")
             snfQ5.Text = Format(snfQ1Rec, "0.00000")
 
