@@ -78,21 +78,22 @@ Public Class MilkReturnStore
             End If
             ' An update is a delete followed by a full insert under the same TransferNo. The
             ' delete must run first, or the insert would clash with the existing number.
+            st = "insert into MilkStoreReturn values(?,?,?,?,?,?,?,?,?,?,?,?)"
+            Dim insCmd As New OleDb.OleDbCommand(st, cn)
+            addReturnValues(insCmd)
             st = "delete from MilkStoreReturn where TransferNo=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))
             cmd.ExecuteNonQuery()
 
-            st = "insert into MilkStoreReturn values(?,?,?,?,?,?,?,?,?,?,?,?)"
-            cmd = New OleDb.OleDbCommand(st, cn)
-            addReturnValues(cmd)
+            cmd = insCmd
             cmd.ExecuteNonQuery()
             MsgBox(" Successfully  Updated.")
             cdisp_Click(sender, e)
         Catch ex As Exception
-            MsgBox("Duplicate Data Input.")
+            MsgBox("Duplicate Data Input." & Environment.NewLine & ex.Message)
         Finally
-
+            cn.Close()
         End Try
     End Sub
 
@@ -326,8 +327,13 @@ Public Class MilkReturnStore
 
         Dim missValue = System.Reflection.Missing.Value
         Dim oExcel As New Microsoft.Office.Interop.Excel.Application
-        Dim oBook As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add(missValue)
-        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = oBook.Sheets("sheet1")
+        Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks = oExcel.Workbooks
+        Dim oBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+        Dim reportPath As String = IO.Path.GetFullPath("report.xls")
+        Try
+            oBook = oBooks.Add(missValue)
+            oSheet = oBook.Sheets("sheet1")
 
         ' worksheet header
         For i = 0 To dg1.ColumnCount - 1
@@ -356,18 +362,24 @@ Public Class MilkReturnStore
 
         ' Saving the modified Excel file of current user 
         oSheet.Cells.EntireColumn.AutoFit()
-        oSheet.SaveAs("report.xls")
+            oExcel.DisplayAlerts = False
+            oSheet.SaveAs(reportPath)
+        Finally
+            If oBook IsNot Nothing Then oBook.Close(False)
+            'Release the references...
+            oExcel.Quit()
+            ' Excel is quit before the COM references are released.
+            releaseObject(oSheet)
+            releaseObject(oBook)
+            releaseObject(oBooks)
+            releaseObject(oExcel)
+            GC.WaitForPendingFinalizers()
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+        End Try
 
-        oBook.Close()
-        'Release the references...
-        oExcel.Quit()
-        ' Excel is quit before the COM references are released.
-        releaseObject(oExcel)
-        releaseObject(oBook)
-        releaseObject(oSheet)
-
-        MsgBox("You can find the file report.xls")
-        System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+        MsgBox("You can find the file " & reportPath)
+        System.Diagnostics.Process.Start("excel.Exe", """" & reportPath & """")
     End Sub
 
 
