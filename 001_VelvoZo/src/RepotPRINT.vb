@@ -225,7 +225,7 @@ Public Class RepotPRINT
                             Dim cnt As Integer = adp.Fill(ds1, "cha")
                             Dim HSN As String = ""
                             ' HSN and PerPC are declared outside the loop. A commodity missing
-                            ' from Commo reuses the previous row's values, or 0 for the first row.
+                            ' from Commo reuses the previous row's HSN, and its PerPC is 0.
                             Dim PerPC As Integer = 0
                             Dim j As Integer
                             ' The loop runs once per item row, so a commodity on several rows
@@ -247,6 +247,8 @@ Public Class RepotPRINT
                                     ' indexes depend on that table's column order.
                                     HSN = ds2.Tables("cha").Rows(0).Item(9).ToString
                                     PerPC = ds2.Tables("cha").Rows(0).Item(11).ToString
+                                Else
+                                    PerPC = 0
                                 End If
 
                                 ' Multiplication binds before subtraction. With PC=50, PerPC=12
