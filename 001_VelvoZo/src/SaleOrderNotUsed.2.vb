@@ -41,13 +41,13 @@ Partial Public Class SaleOrderNotUsed
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim i As Integer
         Dim j As Integer
+        Dim m_objExcel As Excel.Application = Nothing
+        Dim m_objBooks As Excel.Workbook = Nothing
+        Dim m_objSheet As Excel.Worksheet = Nothing
         Try
 
 
-            Dim m_objExcel As Excel.Application
             Dim m_objOpt As Object
-            Dim m_objBooks As Excel.Workbook
-            Dim m_objSheet As Excel.Worksheet
 
 
             ' Missing.Value fills optional COM parameters, so Excel applies its own defaults.
@@ -94,8 +94,9 @@ Partial Public Class SaleOrderNotUsed
             m_objSheet.Cells.EntireColumn.AutoFit()
 
 
-            ' The save and the later Process.Start both use the bare relative name report.xls.
-            m_objSheet.SaveAs("report.xls")
+            ' The save and the later Process.Start both use the same full path to report.xls.
+            Dim m_strFile As String = Path.GetFullPath("report.xls")
+            m_objSheet.SaveAs(m_strFile)
 
 
             ' The workbook is closed and Excel quits before the COM references are released, so
@@ -109,10 +110,18 @@ Partial Public Class SaleOrderNotUsed
 
             MsgBox("You can find the file report.xls")
 
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & m_strFile & """")
 
         Catch ex As Exception
-
+            Try
+                If m_objBooks IsNot Nothing Then m_objBooks.Close(False, System.Reflection.Missing.Value, System.Reflection.Missing.Value)
+                If m_objExcel IsNot Nothing Then m_objExcel.Quit()
+            Catch
+            End Try
+            If m_objSheet IsNot Nothing Then releaseObject(m_objSheet)
+            If m_objBooks IsNot Nothing Then releaseObject(m_objBooks)
+            If m_objExcel IsNot Nothing Then releaseObject(m_objExcel)
+            MsgBox("  Excel Export Error " + ex.ToString)
         End Try
     End Sub
 
