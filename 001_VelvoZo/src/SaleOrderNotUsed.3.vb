@@ -338,6 +338,7 @@ Partial Public Class SaleOrderNotUsed
                 Exit Sub
             End If
             VoucherSave()
+            If r = 0 Then Exit Sub
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
             End If
@@ -484,11 +485,12 @@ Partial Public Class SaleOrderNotUsed
 
                         ' If the insert fails, the row with the same vNo is updated with the
                         ' amount instead, so finalising again does not stop at the failed insert.
+                        ' With no such row, the insert's error is raised.
                         st = "Update L" & f & " set Debit=? where vNo=?"
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("?", CDbl(fAmt.Text))
                         cmd.Parameters.AddWithValue("?", CDbl(vno.Text))
-                        cmd.ExecuteNonQuery()
+                        If cmd.ExecuteNonQuery() = 0 Then Throw
 
                     End Try
 
@@ -520,7 +522,7 @@ Partial Public Class SaleOrderNotUsed
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("?", CDbl(fAmt.Text))
                         cmd.Parameters.AddWithValue("?", CDbl(vno.Text))
-                        cmd.ExecuteNonQuery()
+                        If cmd.ExecuteNonQuery() = 0 Then Throw
 
                     End Try
 
@@ -560,7 +562,7 @@ Partial Public Class SaleOrderNotUsed
     End Sub
 
     Private Sub ttax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ttax.Click
-        ttax.Text = Format(Val(CDbl(CGSTamt.Text) + CDbl(0) + CDbl(SGSTamt.Text) + CDbl(0) + CDbl(IGSTamt.Text)), "0.00")
+        ttax.Text = Format(Val(CGSTamt.Text) + CDbl(0) + Val(SGSTamt.Text) + CDbl(0) + Val(IGSTamt.Text), "0.00")
 
         netCalcu()
 
@@ -582,7 +584,11 @@ Partial Public Class SaleOrderNotUsed
     Private Sub less_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dis.Leave
 
         ' Base = amount - discount, recalculated when the discount field loses focus.
-        bas.Text = CDbl(amt.Text) - CDbl(0) - CDbl(dis.Text)
+        Try
+            bas.Text = CDbl(amt.Text) - CDbl(0) - Val(dis.Text)
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub less_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dis.TextChanged
@@ -619,16 +625,19 @@ Partial Public Class SaleOrderNotUsed
         Catch ex As Exception
 
         End Try
-        ' The total tax is the sum of the three amounts at 2 decimals. For example, 25 + 25 + 0
-        ' gives 50.00.
-        ttax.Text = Format(Val(CDbl(CGSTamt.Text) + CDbl(0) + CDbl(SGSTamt.Text) + CDbl(0) + CDbl(IGSTamt.Text)), "0.00")
+        ' The total tax is the sum of the three amounts at 2 decimals, a blank amount counting
+        ' as 0. For example, 25 + 25 + 0 gives 50.00.
+        ttax.Text = Format(Val(CGSTamt.Text) + CDbl(0) + Val(SGSTamt.Text) + CDbl(0) + Val(IGSTamt.Text), "0.00")
+        Try
+            Dim gt As Double
+            ' Gross = base + total tax, rounded to 2 decimals through a format string. For
+            ' example, 1000 + 50 gives 1050.
+            gt = Format(CDbl(bas.Text) + CDbl(0) + (CDbl(ttax.Text)), "0.00")
 
-        Dim gt As Double
-        ' Gross = base + total tax, rounded to 2 decimals through a format string. For example,
-        ' 1000 + 50 gives 1050.
-        gt = Format(CDbl(bas.Text) + CDbl(0) + (CDbl(ttax.Text)), "0.00")
+            gtot.Text = gt
+        Catch ex As Exception
 
-        gtot.Text = gt
+        End Try
 
 
     End Sub
