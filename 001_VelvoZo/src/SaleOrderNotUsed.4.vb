@@ -40,12 +40,12 @@ Partial Public Class SaleOrderNotUsed
     End Sub
 
     ''' <summary>
-    ''' Shared by all three amount boxes, so changing any one of them recomputes the total. If any
-    ''' amount is blank or not a number, CDbl throws and the total keeps its previous value.
+    ''' Shared by all three amount boxes, so changing any one of them recomputes the total. An
+    ''' amount that is blank or not a number counts as 0.
     ''' </summary>
     Private Sub CGSTamt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CGSTamt.TextChanged, SGSTamt.TextChanged, IGSTamt.TextChanged
         Try
-            ttax.Text = CDbl(CGSTamt.Text) + 0 + CDbl(SGSTamt.Text) + 0 + CDbl(IGSTamt.Text)
+            ttax.Text = Val(CGSTamt.Text) + 0 + Val(SGSTamt.Text) + 0 + Val(IGSTamt.Text)
         Catch ex As Exception
 
         End Try
@@ -290,6 +290,10 @@ Partial Public Class SaleOrderNotUsed
                 oBal = ds1.Tables("cha").Rows(0).Item(8).ToString
                 opnCrt = ds1.Tables("cha").Rows(0).Item(18).ToString
                 bAdd.Text = ds1.Tables("cha").Rows(0).Item(6).ToString
+                gstNo.Text = ""
+                state.Text = ""
+                code.Text = ""
+                bMob.Text = ""
             End If
 
             ' When the address or GST number is blank, the first SaleMaster row for this buyer
@@ -367,7 +371,7 @@ Partial Public Class SaleOrderNotUsed
             adp.SelectCommand.Parameters.AddWithValue("?", bNam.Text)
             dsDepo = New DataSet
 
-            dg1.DataSource = dsDepo
+            dg2.DataSource = dsDepo
 
             r = adp.Fill(dsDepo, "cha")
             ' Shows the number of return rows for this buyer.
