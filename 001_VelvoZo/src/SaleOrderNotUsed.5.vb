@@ -136,6 +136,10 @@ Partial Public Class SaleOrderNotUsed
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             Dim SaleID As Integer = LedgerId(bNam.Text)
+            If SaleID = 0 Then
+                MsgBox(bNam.Text & " invalid Ledger.")
+                Exit Sub
+            End If
             'following Sale collect all the parties in LedgerPrint  between given dates.
             st = "SELECT * from L" & SaleID & " order by cdate(vDate),vNo"
             adp = New OleDbDataAdapter(st, cn)
@@ -257,9 +261,9 @@ Partial Public Class SaleOrderNotUsed
     End Sub
 
     Private Sub bas_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles bas.Click, bas.Leave
-        ' Basic equals amount less discount, for example 1000 - 50 = 950. Both texts must be
-        ' numeric.
-        bas.Text = amt.Text - 0 - (dis.Text)
+        ' Basic equals amount less discount, for example 1000 - 50 = 950. The amount must be
+        ' numeric; an empty discount counts as 0.
+        bas.Text = amt.Text - 0 - Val(dis.Text)
 
     End Sub
 
@@ -278,11 +282,11 @@ Partial Public Class SaleOrderNotUsed
     Private Sub Tamt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tamt.TextChanged
         Dim un As Double
         Dim ur As Integer
-        ' Assigning the text to an Integer rounds it, with halves going to the even number.
+        ' Assigning the amount to an Integer rounds it, with halves going to the even number.
         ' 1234.56 gives 1235, so rOff is -0.44 and fAmt is 1235. 1234.40 gives rOff 0.40 and fAmt
-        ' 1234.
-        un = Tamt.Text
-        ur = Tamt.Text
+        ' 1234. A blank or partly typed total is read through Val, so "" counts as 0.
+        un = Val(Tamt.Text)
+        ur = un
         rOff.Text = Format(un - ur, "0.00")
         fAmt.Text = (un) - (rOff.Text)
     End Sub
@@ -409,6 +413,7 @@ Partial Public Class SaleOrderNotUsed
             r = cmd.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.ToString)
+            r = 0
         End Try
     End Sub
 
