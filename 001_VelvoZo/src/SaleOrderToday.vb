@@ -38,8 +38,12 @@ Public Class SaleOrderToday
         For i = 0 To r - 1
             ' Item(3) and Item(4) are Crate and PC, and values convert to Double through their
             ' text.
-            crty += dsDepo.Tables("cha").Rows(i).Item(3).ToString()
-            pjty += dsDepo.Tables("cha").Rows(i).Item(4).ToString()
+            If Not IsDBNull(dsDepo.Tables("cha").Rows(i).Item(3)) Then
+                crty += dsDepo.Tables("cha").Rows(i).Item(3).ToString()
+            End If
+            If Not IsDBNull(dsDepo.Tables("cha").Rows(i).Item(4)) Then
+                pjty += dsDepo.Tables("cha").Rows(i).Item(4).ToString()
+            End If
         Next
         crt.Text = crty
         pc.Text = pjty
