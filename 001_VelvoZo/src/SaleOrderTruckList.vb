@@ -83,7 +83,7 @@ Public Class SaleOrderTruckList
             MsgBox(" Successfully Save.")
             ' The grid is reloaded with every entry for the saved date, matched on the same text
             ' that was stored.
-            st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text + "'"
+            st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text.Replace("'", "''") + "'"
             dispItem(st)
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -146,11 +146,12 @@ Public Class SaleOrderTruckList
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles disp.Click
-        st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text + "' order by Vehicle"
+        st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text.Replace("'", "''") + "' order by Vehicle"
         dispItem(st)
     End Sub
 
     Private Sub updat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updat.Click
+        Dim tr As OleDb.OleDbTransaction = Nothing
         Try
             If km.Text = "" Or tno.Text = "" Or dNam.Text = "" Or dMob.Text = "" Then
                 MsgBox(" Empty Date.")
@@ -160,14 +161,17 @@ Public Class SaleOrderTruckList
             ' Update removes every row for this date and vehicle, then inserts one row from the
             ' form. A date and vehicle pair therefore ends up as a single entry, whatever the
             ' count before.
+            tr = cn.BeginTransaction()
             st = "delete from SaleDeliveryVList where DeliveryDate=? and Vehicle=?"
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tr
             cmd.Parameters.AddWithValue("?", cdat.Text)
             cmd.Parameters.AddWithValue("?", tno.Text)
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleDeliveryVList VALUES(?,?,?,?,?,?,?,?,?)"
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tr
             cmd.Parameters.AddWithValue("?", cdat.Text)
             cmd.Parameters.AddWithValue("?", tno.Text.Trim)
             cmd.Parameters.AddWithValue("?", dNam.Text.Trim)
@@ -178,12 +182,15 @@ Public Class SaleOrderTruckList
             cmd.Parameters.AddWithValue("?", rat.Text)
             cmd.Parameters.AddWithValue("?", drem.Text)
             cmd.ExecuteNonQuery()
+            tr.Commit()
+            tr = Nothing
 
-            st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text + "'"
+            st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text.Replace("'", "''") + "'"
             dispItem(st)
             MsgBox(" Successfully Updated.")
 
         Catch ex As Exception
+            If tr IsNot Nothing Then tr.Rollback()
             MsgBox(ex.ToString)
         Finally
             cn.Close()
@@ -204,7 +211,7 @@ Public Class SaleOrderTruckList
             cmd.Parameters.AddWithValue("?", cdat.Text)
             cmd.Parameters.AddWithValue("?", tno.Text)
             cmd.ExecuteNonQuery()
-            st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text + "' order by Vehicle"
+            st = "select * from SaleDeliveryVList where DeliveryDate='" + cdat.Text.Replace("'", "''") + "' order by Vehicle"
             dispItem(st)
             MsgBox(" Successfully Updated.")
 
@@ -276,12 +283,15 @@ Public Class SaleOrderTruckList
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim excelApplication As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim excelWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim excelWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
 
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim excelApplication As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application()
-            Dim excelWorkBook As Microsoft.Office.Interop.Excel.Workbook = excelApplication.Workbooks.Add(misValue)
-            Dim excelWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = CType(excelWorkBook.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
+            excelApplication = New Microsoft.Office.Interop.Excel.Application()
+            excelWorkBook = excelApplication.Workbooks.Add(misValue)
+            excelWorkSheet = CType(excelWorkBook.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
             For i As Integer = 0 To dg1.ColumnCount - 1
                 excelWorkSheet.Cells(1, i + 1) = dg1.Columns(i).HeaderText
             Next
@@ -303,17 +313,25 @@ Public Class SaleOrderTruckList
                 Next
             Next
             excelWorkSheet.Cells.EntireColumn.AutoFit()
-            excelWorkSheet.SaveAs("report.xls")
+            excelWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             excelWorkBook.Close()
             excelApplication.Quit()
             ' Each COM object is released so the Excel process can exit after Quit.
             releaseObject(excelApplication)
             releaseObject(excelWorkBook)
             releaseObject(excelWorkSheet)
+            excelWorkSheet = Nothing
+            excelWorkBook = Nothing
+            excelApplication = Nothing
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            If excelWorkBook IsNot Nothing Then excelWorkBook.Close(False)
+            If excelApplication IsNot Nothing Then excelApplication.Quit()
+            If excelApplication IsNot Nothing Then releaseObject(excelApplication)
+            If excelWorkBook IsNot Nothing Then releaseObject(excelWorkBook)
+            If excelWorkSheet IsNot Nothing Then releaseObject(excelWorkSheet)
         End Try
     End Sub
 
