@@ -45,6 +45,7 @@ Partial Public Class SaleOtherReturn
             r = cmd.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.ToString)
+            r = 0
         End Try
     End Sub
     Private Sub comm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comm.Click
@@ -102,7 +103,7 @@ Partial Public Class SaleOtherReturn
             End If
 
         Catch ex As Exception
-            MsgBox("Opening Balance not set.")
+            MsgBox(ex.ToString)
         End Try
     End Sub
     Public Sub stockComm(ByVal chh As String) ' Parameter is comm Name Text
@@ -258,6 +259,7 @@ Partial Public Class SaleOtherReturn
                 Exit Sub
             End If
             VoucherSave()
+            If r = 0 Then Exit Sub
             If cn.State = ConnectionState.Closed Then cn.Open()
             st = "INSERT INTO SaleMasterProRetu VALUES(?,?,?,?" & _
                             ",?,?,?,0,0,?" & _
@@ -317,7 +319,6 @@ Partial Public Class SaleOtherReturn
     End Sub
     Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click
         Dim dor As String = bNam.Text
-        Dim fnamt As Double = fAmt.Text
         Dim [to] As Integer = 0
         [to] = LedgerId(dor)
         If [to] = 0 Then
@@ -327,6 +328,8 @@ Partial Public Class SaleOtherReturn
         If toHead.Text = "" Then toHead.Text = "Owner A/c"
         Call netCalcu()
         Call finalAmt()
+        Dim fnamt As Double
+        Double.TryParse(fAmt.Text, fnamt)
         Try
 
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -351,7 +354,7 @@ Partial Public Class SaleOtherReturn
                     st = "Update L" & [to] & " set Credit=" & fnamt & " where vNo=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", vno.Text)
-                    cmd.ExecuteNonQuery()
+                    If cmd.ExecuteNonQuery() = 0 Then Throw
 
                 End Try
             End If
@@ -373,7 +376,7 @@ Partial Public Class SaleOtherReturn
                     st = "Update L" & [to] & " set Debit=? where vNo=" & vn
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", TotProAmt.Text)
-                    cmd.ExecuteNonQuery()
+                    If cmd.ExecuteNonQuery() = 0 Then Throw
                 End Try
             End If
             MsgBox(" Successfully Ledger Saved.")
@@ -391,7 +394,7 @@ Partial Public Class SaleOtherReturn
     End Sub
 
     Private Sub ttax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ttax.Click
-        ttax.Text = Format(Val(CGSTamt.Text + 0 + SGSTamt.Text + 0 + IGSTamt.Text), "0.00")
+        ttax.Text = Format(Val(CGSTamt.Text) + 0 + Val(SGSTamt.Text) + 0 + Val(IGSTamt.Text), "0.00")
         Call netCalcu()
     End Sub
 
