@@ -38,15 +38,15 @@ Partial Public Class SaleOtherReturn
         Catch ex As Exception
         End Try
 
-        ' The "+ 0" makes VB add the text fields as numbers. Without it, String + String would
-        ' join them, so 12.5 and 12.5 would give "12.512.5" instead of 25. Unlike the three tax
-        ' steps above, this line has no Try, so an empty or non-numeric amount throws out of
-        ' netCalcu.
-        ttax.Text = Format(Val(CGSTamt.Text + 0 + SGSTamt.Text + 0 + IGSTamt.Text), "0.00")
+        ' Each amount is read through Val, so an empty or non-numeric amount counts as 0.
+        ttax.Text = Format(Val(CGSTamt.Text) + 0 + Val(SGSTamt.Text) + 0 + Val(IGSTamt.Text), "0.00")
         ' Format returns text that is converted back into the Double tt, so gtot shows 105.5
-        ' rather than 105.50.
-        tt = Format((bas.Text) + 0 + ttax.Text, "0.00")
-        gtot.Text = tt
+        ' rather than 105.50. A blank or non-numeric bas leaves gtot as it was.
+        Try
+            tt = Format((bas.Text) + 0 + ttax.Text, "0.00")
+            gtot.Text = tt
+        Catch ex As Exception
+        End Try
 
     End Sub
 
@@ -108,7 +108,7 @@ Partial Public Class SaleOtherReturn
     End Sub
     Private Sub CGSTamt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CGSTamt.TextChanged, SGSTamt.TextChanged, IGSTamt.TextChanged
         Try
-            ttax.Text = CGSTamt.Text + 0 + SGSTamt.Text + 0 + IGSTamt.Text
+            ttax.Text = Val(CGSTamt.Text) + 0 + Val(SGSTamt.Text) + 0 + Val(IGSTamt.Text)
         Catch ex As Exception
 
         End Try
@@ -216,7 +216,7 @@ Partial Public Class SaleOtherReturn
             ' is embedded and parsed by cdate in the database, so the pickers' display format must
             ' be one it reads as a date.
             st = "insert into SalePrint(SaleReturnNo,D_BASIC,CGSTAmt,SGSTAmt,IGSTAmt,AmtAfterTax,Invoice_Date,Buyer,BuyerAddress)" & _
-       " select ii.Invoice,sum(D_BASIC),sum(CGSTAmt),sum(SGSTAmt),sum(IGSTAmt),sum(AmtAfterTax),Invoice_Date,Buyer,BuyerAddress" & _
+       " select ii.SaleReturnNo,sum(D_BASIC),sum(CGSTAmt),sum(SGSTAmt),sum(IGSTAmt),sum(AmtAfterTax),Return_Date,Buyer,BuyerAddress" & _
           " from SaleItemProRetu ii,SaleMasterProRetu mm where cdate(Return_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
           " AND mm.SaleReturnNo=ii.SaleReturnNo and ii.TotalTax<>0 group by ii.SaleReturnNo,Return_Date,Buyer,BuyerAddress"
             cmd = New OleDbCommand(st, cn)
@@ -339,12 +339,11 @@ Partial Public Class SaleOtherReturn
     Private Sub Tamt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tamt.TextChanged
         Dim Tamt1 As Double
         Dim Tamt2 As Integer
-        Tamt1 = Tamt.Text
-        ' Assigning text to an Integer rounds half to even. 105.6 gives 106 and rOff -0.40, and
-        ' 105.4 gives 105 and rOff 0.40. 105.5 gives 106, but 104.5 gives 104. With at most two
-        ' decimals in Tamt, fAmt equals the whole amount. There is no Try, so an empty Tamt
-        ' throws.
-        Tamt2 = Tamt.Text
+        Tamt1 = Val(Tamt.Text)
+        ' Assigning the amount to an Integer rounds half to even. 105.6 gives 106 and rOff -0.40,
+        ' and 105.4 gives 105 and rOff 0.40. 105.5 gives 106, but 104.5 gives 104. With at most
+        ' two decimals in Tamt, fAmt equals the whole amount. Val reads an empty Tamt as 0.
+        Tamt2 = Tamt1
         rOff.Text = Format((Tamt1 - Tamt2), "0.00")
         fAmt.Text = (Tamt1 - rOff.Text)
     End Sub
@@ -395,11 +394,14 @@ Partial Public Class SaleOtherReturn
     End Sub
 
     ''' <summary>
-    ''' Pieces = crates × pieces per crate, e.g. 5 × 24 = 120. There is no Try, so a blank field
-    ''' throws.
+    ''' Pieces = crates × pieces per crate, e.g. 5 × 24 = 120. A blank field leaves pc as it
+    ''' was.
     ''' </summary>
     Private Sub crt_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles crt.Leave, pc.Click
-        pc.Text = (crt.Text * perC.Text)
+        Try
+            pc.Text = (crt.Text * perC.Text)
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub crt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles crt.TextChanged
