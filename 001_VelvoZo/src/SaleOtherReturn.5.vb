@@ -90,9 +90,10 @@ Partial Public Class SaleOtherReturn
                 Dim rc As Integer = adp.Fill(dsc, "cha")
                 If rc <> 0 Then
                     ' The column name is the value at index 9 of the matching Commo row, not the
-                    ' commodity name. If Commo has no row for the commodity, comCode stays empty.
+                    ' commodity name. If Commo has no row or an empty code, the commodity name is used.
                     comCode = dsc.Tables("cha").Rows(0).Item(9).ToString
                 End If
+                If comCode = "" Then comCode = CommoId
                 ' With two commodities whose codes are A1 and B2, the statement grows to "CREATE
                 ' TABLE SalePartyReport(Buyer text, A1 NUMBER Default 0, B2 NUMBER Default
                 ' 0,TotalPC Number)".
@@ -147,6 +148,7 @@ Partial Public Class SaleOtherReturn
                         If rc <> 0 Then
                             comCode = dsc.Tables("cha").Rows(0).Item(9).ToString
                         End If
+                        If comCode = "" Then comCode = CommoId
                         st = "update  SalePartyReport  set " & comCode & "=" & pc & " where Buyer='" & pName & "'"
                         ' Adds to the current cell instead of overwriting it, so several return
                         ' lines of one commodity for the same buyer accumulate. This relies on the
@@ -348,8 +350,10 @@ Partial Public Class SaleOtherReturn
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        ' The conversion runs before the Try, so an empty or non-numeric amount raises an
-        ' exception out of this handler.
+        ' An empty or non-numeric amount is reported and nothing is posted.
+        If Not IsNumeric(ToAmt.Text) Then
+            MsgBox("Invalid Amount :" & ToAmt.Text) : Exit Sub
+        End If
         Dim TotAmt As Double = ToAmt.Text
         Dim lid As Integer
         lid = 0
@@ -380,11 +384,11 @@ Partial Public Class SaleOtherReturn
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
 
-                    ' If the insert fails for any reason, the row already stored under this
-                    ' voucher number gets its Debit set to the amount instead.
+                    ' If the insert fails, the row already stored under this voucher number gets
+                    ' its Debit set to the amount instead; with no such row the insert error is raised.
                     st = "Update L" & lid & " set Debit=" & TotAmt & " where vNo=" & Val(vno.Text) & ""
                     cmd = New OleDbCommand(st, cn)
-                    cmd.ExecuteNonQuery()
+                    If cmd.ExecuteNonQuery() = 0 Then Throw
                 End Try
             End If
 
