@@ -25,11 +25,12 @@ Partial Public Class SaleOthersAttaGST
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim Exc As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim ExcBok As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim ExcSet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Dim Exner As Object = Reflection.Missing.Value
-            Dim Exc As New Microsoft.Office.Interop.Excel.Application
-            Dim ExcBok As Microsoft.Office.Interop.Excel.Workbook
-            Dim ExcSet As Microsoft.Office.Interop.Excel.Worksheet
+            Exc = New Microsoft.Office.Interop.Excel.Application
             ExcBok = Exc.Workbooks.Add(Exner)
             ExcSet = ExcBok.Sheets("sheet1")
             For i As Integer = 0 To dg1.ColumnCount - 1
@@ -55,7 +56,8 @@ Partial Public Class SaleOthersAttaGST
                 Next
             Next
             ExcSet.Cells.EntireColumn.AutoFit()
-            ExcSet.SaveAs("report.xls")
+            Dim repFile As String = System.IO.Path.GetFullPath("report.xls")
+            ExcSet.SaveAs(repFile)
             ExcBok.Close()
             Exc.Quit()
             ' Quit the application before releasing the COM objects; otherwise Excel can keep
@@ -63,9 +65,18 @@ Partial Public Class SaleOthersAttaGST
             releaseObject(Exc)
             releaseObject(ExcBok)
             releaseObject(ExcSet)
+            Exc = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & repFile & """")
         Catch ex As Exception
+            MsgBox("  Export Error " & ex.Message)
+            If Exc IsNot Nothing Then
+                Exc.DisplayAlerts = False
+                Exc.Quit()
+                releaseObject(ExcSet)
+                releaseObject(ExcBok)
+                releaseObject(Exc)
+            End If
         End Try
     End Sub
 
