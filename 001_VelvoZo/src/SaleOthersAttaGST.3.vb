@@ -198,7 +198,7 @@ Partial Public Class SaleOthersAttaGST
                 End If
 
             End If
-            ' A failing query in this block is swallowed. The closing figures below are then built
+            ' A failing query in this block is reported. The closing figures below are then built
             ' from whatever totals were gathered before the failure.
             Try
 
@@ -402,6 +402,7 @@ Partial Public Class SaleOthersAttaGST
                     End If
                 End If
             Catch ex As Exception
+                MsgBox("Opening Balance may be incomplete." & ex.ToString)
             End Try
             ' Example: opening 100 + production 500 + returns 20 − sales and leakage 410 −
             ' reprocessed 5 − damaged 3 = 202 pieces.
