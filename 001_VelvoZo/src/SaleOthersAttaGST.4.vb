@@ -162,7 +162,7 @@ Partial Public Class SaleOthersAttaGST
             ri = r
             For i As Integer = 1 To total_days - 1
 
-                Dim new_date As String = st_Date.AddDays(i).ToString.Substring(0, 10)
+                Dim new_date As String = st_Date.AddDays(i).ToString("dd-MM-yyyy")
 
                 If (p < ri) Then
                     dsp = ds.Tables("cha").Rows(p).Item(0).ToString
@@ -336,6 +336,7 @@ Partial Public Class SaleOthersAttaGST
                     Dim ibcRecva As Double = recvamt
                     st = "SELECT * from L" & ob
                     adp = New OleDbDataAdapter(st, cn)
+                    ds2 = New DataSet
                     r = adp.Fill(ds2, "INV")
                     saleamt = 0
                     recvamt = 0
