@@ -184,7 +184,9 @@ Partial Public Class SaleOthersAttaGST
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", fAmt.Text)
                 cmd.Parameters.AddWithValue("?", vno.Text)
-                cmd.ExecuteNonQuery()
+                If cmd.ExecuteNonQuery() = 0 Then
+                    Throw
+                End If
             End Try
 
             ' A cash sale also posts the same amount to the Cash ledger under the same voucher
@@ -205,7 +207,9 @@ Partial Public Class SaleOthersAttaGST
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", fAmt.Text)
                     cmd.Parameters.AddWithValue("?", vno.Text)
-                    cmd.ExecuteNonQuery()
+                    If cmd.ExecuteNonQuery() = 0 Then
+                        Throw
+                    End If
                 End Try
             End If
 
@@ -230,7 +234,9 @@ Partial Public Class SaleOthersAttaGST
                         st = "Update L" & L & " set Credit=? where vNo=" & v
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("?", TotProAmt.Text)
-                        cmd.ExecuteNonQuery()
+                        If cmd.ExecuteNonQuery() = 0 Then
+                            Throw
+                        End If
                     End Try
 
                 End If
