@@ -7,6 +7,7 @@ Partial Public Class SaleOthersAttaGST
             st1 = CDbl(bas.Text) * CDbl(CGSTrat.Text) / 100
             CGSTamt.Text = st1
         Catch ex As Exception
+            CGSTamt.Text = 0
 
         End Try
         Try
@@ -14,6 +15,7 @@ Partial Public Class SaleOthersAttaGST
             st1 = CDbl(bas.Text) * CDbl(SGSTrat.Text) / 100
             SGSTamt.Text = st1
         Catch ex As Exception
+            SGSTamt.Text = 0
 
         End Try
         Try
@@ -21,12 +23,16 @@ Partial Public Class SaleOthersAttaGST
             st1 = CDbl(bas.Text) * CDbl(IGSTrat.Text) / 100
             IGSTamt.Text = st1
         Catch ex As Exception
+            IGSTamt.Text = 0
 
         End Try
-        ttax.Text = Format(Val(CDbl(CGSTamt.Text) + 0 + CDbl(SGSTamt.Text) + 0 + CDbl(IGSTamt.Text)), "0.00")
-        Dim f As Double
-        f = Format(CDbl(bas.Text) + 0 + CDbl(ttax.Text), "0.00")
-        gtot.Text = f
+        Try
+            ttax.Text = Format(Val(CDbl(CGSTamt.Text) + 0 + CDbl(SGSTamt.Text) + 0 + CDbl(IGSTamt.Text)), "0.00")
+            Dim f As Double
+            f = Format(CDbl(bas.Text) + 0 + CDbl(ttax.Text), "0.00")
+            gtot.Text = f
+        Catch ex As Exception
+        End Try
     End Sub
     Private Sub fAmt_TextChanged(sender As Object, e As System.EventArgs) Handles fAmt.TextChanged
 
@@ -50,6 +56,7 @@ Partial Public Class SaleOthersAttaGST
             st1 = CDbl(bas.Text) * CDbl(CGSTrat.Text) / 100
             CGSTamt.Text = Format(st1, "0.00")
         Catch ex As Exception
+            CGSTamt.Text = 0
 
         End Try
 
@@ -61,6 +68,7 @@ Partial Public Class SaleOthersAttaGST
             st1 = CDbl(bas.Text) * CDbl(SGSTrat.Text) / 100
             SGSTamt.Text = Format(st1, "0.00")
         Catch ex As Exception
+            SGSTamt.Text = 0
 
         End Try
 
@@ -72,6 +80,7 @@ Partial Public Class SaleOthersAttaGST
             st1 = CDbl(bas.Text) * CDbl(IGSTrat.Text) / 100
             IGSTamt.Text = Format(st1, "0.00")
         Catch ex As Exception
+            IGSTamt.Text = 0
 
         End Try
 
@@ -325,11 +334,13 @@ Partial Public Class SaleOthersAttaGST
                 reader.Close()
                 Dim address As String = "http://" + data + "/Dairysh.txt"
 
-                Dim myWebClient As New System.Net.WebClient
-                Dim myStream As System.IO.Stream = myWebClient.OpenRead(address)
-                reader = New System.IO.StreamReader(myStream)
-                data = reader.ReadToEnd()
-                reader.Close()
+                Using myWebClient As New System.Net.WebClient
+                    Using myStream As System.IO.Stream = myWebClient.OpenRead(address)
+                        reader = New System.IO.StreamReader(myStream)
+                        data = reader.ReadToEnd()
+                        reader.Close()
+                    End Using
+                End Using
 
                 If MyPass <> data Then
                     MsgBox("Unlock Failure.")
