@@ -120,8 +120,10 @@ Partial Public Class SaleOthersAttaGST
                 adp.SelectCommand.Parameters.AddWithValue("?", kgStr)
                 Dim ds As New DataSet
                 Dim rp As Integer = adp.Fill(ds, "cha")
-                ' When a commodity has no Commo row, sCd and b keep the values from the previous
-                ' commodity in the loop. b is 0 only before the first.
+                ' When a commodity has no Commo row, sCd and b are cleared, so b is 0 for that
+                ' commodity.
+                sCd = ""
+                b = 0
                 If rp <> 0 Then
                     sCd = ds.Tables("cha").Rows(0).Item(9).ToString
                     ' Column 11 of Commo is converted to Integer when stored in b, so a fractional
@@ -182,7 +184,7 @@ Partial Public Class SaleOthersAttaGST
 
             ' Cash-ledger sales and Direct Sale buyers are left out, so only credit parties reach
             ' the dues list.
-            st = "insert into SalePrint(Buyer,NetAmt) select Buyer,sum(NetAmt) from SaleItem ii,SaleMaster mm where cdate(Invoice_Date) between cdate(?) and cdate(?) AND mm.Invoice=ii.Invoice and Ledger<>'Cash' AND Buyer<>'Direct Sale'  group by Buyer"
+            st = "insert into SalePrint(Buyer,NetAmt) select Buyer,sum(NetAmt) from (select distinct mm.Invoice,Buyer,NetAmt from SaleItem ii,SaleMaster mm where cdate(Invoice_Date) between cdate(?) and cdate(?) AND mm.Invoice=ii.Invoice and Ledger<>'Cash' AND Buyer<>'Direct Sale') as t  group by Buyer"
 
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dp1.Text)
@@ -316,8 +318,8 @@ Partial Public Class SaleOthersAttaGST
             r = adp.Fill(dsO1, "cha")
             If r <> 0 Then
                 ledType = dsO1.Tables("cha").Rows(0).Item(7).ToString
-                Opn = dsO1.Tables("cha").Rows(0).Item(8).ToString
-                Openlss = dsO1.Tables("cha").Rows(0).Item(9).ToString
+                Opn = Val(dsO1.Tables("cha").Rows(0).Item(8).ToString)
+                Openlss = Val(dsO1.Tables("cha").Rows(0).Item(9).ToString)
             End If
             dsf = New DataSet
 
@@ -493,15 +495,19 @@ Partial Public Class SaleOthersAttaGST
 
     Private Sub Tamt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tamt.TextChanged, fAmt.Click
         Dim d1 As Double, d2 As Integer
-        d1 = CDbl(Tamt.Text) - CDbl(lessFrei.Text)
-        ' d2 is an Integer, so this assignment rounds to the nearest rupee, with halves going to
-        ' the even rupee. rOff is the signed difference: 1050.60 gives d2 1051 and rOff -0.40,
-        ' while 1050.40 gives rOff 0.40.
-        d2 = CDbl(Tamt.Text) - CDbl(lessFrei.Text)
-        rOff.Text = Format(d1 - d2, "0.00")
-        ' fAmt ends up as the whole-rupee figure, e.g. 1050.60 - (-0.40) = 1051. Both Tamt and
-        ' lessFrei must hold numbers, since CDbl throws on anything else.
-        fAmt.Text = d1 - CDbl(rOff.Text)
+        Try
+            d1 = CDbl(Tamt.Text) - CDbl(lessFrei.Text)
+            ' d2 is an Integer, so this assignment rounds to the nearest rupee, with halves going
+            ' to the even rupee. rOff is the signed difference: 1050.60 gives d2 1051 and rOff
+            ' -0.40, while 1050.40 gives rOff 0.40.
+            d2 = CDbl(Tamt.Text) - CDbl(lessFrei.Text)
+            rOff.Text = Format(d1 - d2, "0.00")
+            ' fAmt ends up as the whole-rupee figure, e.g. 1050.60 - (-0.40) = 1051. Both Tamt
+            ' and lessFrei must hold numbers; otherwise rOff and fAmt keep their values.
+            fAmt.Text = d1 - CDbl(rOff.Text)
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub SGSTrat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SGSTrat.TextChanged
