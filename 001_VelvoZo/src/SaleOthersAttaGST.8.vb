@@ -149,22 +149,22 @@ Partial Public Class SaleOthersAttaGST
         Try
             Dim Total As Double = 0
             If (Val(crt.Text) <> 0) Then
-                ' A bad or zero perC here is swallowed, so Total stays 0 and the amount shows
-                ' 0.00 with no message.
+                ' A bad or empty perC here is passed on to the outer handler, which reports
+                ' it.
                 Try
                     Total = Format(((rat.Text * crt.Text) + (Epc.Text * rat.Text / perC.Text)), "0.00")
                 Catch ex As Exception
-
+                    Throw
                 End Try
             Else
                 If (Val(box.Text) <> 0) Then
                     Try
                         Total = Format(((rat.Text * box.Text) + (Epc.Text * rat.Text / perC.Text)), "0.00")
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 Else
-                    ' Only this pieces path reports bad input, through the outer handler.
+                    ' This pieces path also reports bad input through the outer handler.
                     Total = rat.Text * pc.Text
                 End If
             End If
@@ -214,11 +214,13 @@ Partial Public Class SaleOthersAttaGST
         If (r = 0) Then
             MsgBox(" Invalid Party Data.")
             bAdd.Text = ""
+            dCrt.Text = ""
+            dAmt.Text = ""
         Else
             ' Ledger columns 8, 9 and 18 are the amount and crate starting figures for the
             ' party.
-            Dim vamb As Double = ds1.Tables("cha").Rows(0).Item(8).ToString
-            Dim obamr As Double = ds1.Tables("cha").Rows(0).Item(9).ToString
+            Dim vamb As Double = Val(ds1.Tables("cha").Rows(0).Item(8).ToString)
+            Dim obamr As Double = Val(ds1.Tables("cha").Rows(0).Item(9).ToString)
             ' The crate count is kept as a whole number.
             Dim obcrat As Integer = ds1.Tables("cha").Rows(0).Item(18).ToString
 
@@ -355,6 +357,7 @@ Partial Public Class SaleOthersAttaGST
             Dim rata As String = ""
             Dim LeakPC As Integer = 0
             For i = 0 To n - 1
+                LeakPC = 0
                 Dim commName As String = ds1.Tables("cha").Rows(i).Item(0).ToString
                 st = "select * from Commo where Commodity=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -541,6 +544,7 @@ Partial Public Class SaleOthersAttaGST
             r = cmd.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.ToString)
+            r = 0
         End Try
     End Sub
 
