@@ -11,9 +11,9 @@ Partial Public Class SaleOthersAttaGSTReturn
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             st = "select  ii.*, mm.Return_Date, mm.Vehicle, mm.DriverName  from SaleMasterRetu mm, SaleItemRetu ii where mm.ReturnID=ii.ReturnID and Buyer='" & bNam.Text & "' and cdate(Return_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')  order by ii.ReturnID"
-            ' Buyers are taken only from SaleItemRetu, so a buyer with no return rows never gets a
-            ' line in this report.
-            st = "select  distinct Buyer from SaleItemRetu order by 1"
+            ' Buyers are taken from SaleItemRetu and SaleMaster, so a buyer with despatches but no
+            ' return rows still gets a line in this report.
+            st = "select Buyer from SaleItemRetu union select Buyer from SaleMaster order by 1"
             Dim da As Integer
 
             adp = New OleDbDataAdapter(st, cn)
@@ -41,6 +41,7 @@ Partial Public Class SaleOthersAttaGSTReturn
                 nbq = 0
                 pq = 0
                 rq = 0
+                sd = ""
 
                 Dim i As Integer
                 st = "select * from Ledger where Lname=?"
