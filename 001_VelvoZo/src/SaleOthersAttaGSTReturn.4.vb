@@ -25,8 +25,8 @@ Partial Public Class SaleOthersAttaGSTReturn
         ' Ledger columns are read by position: 8 is the opening balance, 9 is the value of the
         ' opening crates and 18 is the crate count carried in. Changing the Ledger column order
         ' changes these figures.
-        prviousOBal = CDbl(ds1.Tables("cha").Rows(0).Item(8).ToString)
-        PreviousOBalCratevalue = CDbl(ds1.Tables("cha").Rows(0).Item(9).ToString)
+        prviousOBal = Val(ds1.Tables("cha").Rows(0).Item(8).ToString)
+        PreviousOBalCratevalue = Val(ds1.Tables("cha").Rows(0).Item(9).ToString)
         Dim totdueCrate, dueCrate, lastinvCrate, salecrate As Long
         lastinvCrate = CInt(ds1.Tables("cha").Rows(0).Item(18).ToString)
         st = "select sum(Crate) from SaleMaster mm, SaleItem ii where mm.Invoice=ii.Invoice and Buyer=? and cdate(Invoice_Date)<= cdate(?)"
@@ -259,10 +259,12 @@ Partial Public Class SaleOthersAttaGSTReturn
                     pcode = dscmo.Tables("cha").Rows(0).Item(9).ToString
                     ' A code already present in the CREATE statement is skipped with a message, so
                     ' the same column is not declared twice.
-                    If s.Contains(pcode) Then MsgBox(prod & " has duplicate Code.") : Continue For
+                    If s.Contains(", " & pcode & " NUMBER ") Then MsgBox(prod & " has duplicate Code.") : Continue For
                 Else
                     MsgBox(prod & " not found")
                 End If
+                ' Without a code, the column is named after the product, as the updates below do.
+                If pcode = "" Then pcode = prod
 
                 s = s & ", " & pcode & " NUMBER Default 0"
             Next
@@ -321,6 +323,7 @@ Partial Public Class SaleOthersAttaGSTReturn
                         If r5 <> 0 Then
                             prod = ds9.Tables("cha").Rows(0).Item(9).ToString
                         End If
+                        If prod = "" Then prod = pcat
                         If r5 = 0 Then
                             MsgBox(pcat & "," & prod)
                         End If
