@@ -5,11 +5,14 @@ Partial Public Class SaleOthersAttaGSTReturn
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim c As Integer
         Dim i As Integer
+        Dim xlApp As Excel.Application = Nothing
+        Dim xlWorkBook As Excel.Workbook = Nothing
+        Dim xlWorkSheet As Excel.Worksheet = Nothing
         Try
             Dim misvalue As Object = System.Reflection.Missing.Value
-            Dim xlApp As Excel.Application = New Excel.Application
-            Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Add(misvalue)
-            Dim xlWorkSheet As Excel.Worksheet = xlWorkBook.Sheets("sheet1")
+            xlApp = New Excel.Application
+            xlWorkBook = xlApp.Workbooks.Add(misvalue)
+            xlWorkSheet = xlWorkBook.Sheets("sheet1")
 
             For c = 0 To dg1.ColumnCount - 1
                 xlWorkSheet.Cells(1, c + 1) = dg1.Columns(c).HeaderText
@@ -39,16 +42,29 @@ Partial Public Class SaleOthersAttaGSTReturn
             Next
 
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
-            xlWorkBook.Close()
-            xlApp.Quit()
-            releaseObject(xlApp)
-            releaseObject(xlWorkBook)
-            releaseObject(xlWorkSheet)
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
+            closeExcel(xlApp, xlWorkBook, xlWorkSheet)
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            closeExcel(xlApp, xlWorkBook, xlWorkSheet)
+        End Try
+    End Sub
+
+    Private Sub closeExcel(ByRef xlApp As Excel.Application, ByRef xlWorkBook As Excel.Workbook, ByRef xlWorkSheet As Excel.Worksheet)
+        Try
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+        Finally
+            If xlApp IsNot Nothing Then xlApp.Quit()
+            If xlApp IsNot Nothing Then releaseObject(xlApp)
+            If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+            If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+            xlApp = Nothing
+            xlWorkBook = Nothing
+            xlWorkSheet = Nothing
         End Try
     End Sub
 
