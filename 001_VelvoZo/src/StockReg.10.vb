@@ -90,7 +90,7 @@ Partial Public Class StockReg
                         End If
                     End If
 
-                    ' Any failing query in this block is swallowed. The item still gets a row,
+                    ' Any failing query in this block is shown. The item still gets a row,
                     ' holding only the totals gathered before the failure.
                     Try
                         ' OLE DB ignores parameter names and binds the ? markers by position, so
@@ -312,7 +312,7 @@ Partial Public Class StockReg
                             End If
                         End If
                     Catch ex As Exception
-
+                        MsgBox(ex.ToString)
                     End Try
                     ' Example: opening 100, production 50, returns 5, issues 80, reprocessed 3 and
                     ' damaged 2 give 100 + 50 + 5 - 80 - 3 - 2 = 70. Cases follow the same shape:
@@ -535,7 +535,7 @@ Partial Public Class StockReg
                             End If
                         End If
                     Catch ex As Exception
-                        ' Unlike the opening block, a failure here is shown. The item is still
+                        ' As in the opening block, a failure here is shown. The item is still
                         ' written, with partial period totals.
                         MsgBox(ex.ToString)
                     End Try
