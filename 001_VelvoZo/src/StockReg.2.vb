@@ -77,13 +77,14 @@ Partial Public Class StockReg
     End Sub
 
     Private Sub exp_excel_Click(sender As System.Object, e As System.EventArgs) Handles exp_excel.Click
-        ' Any failure ends the export without a message.
+        ' Any failure ends the export with a message and closes Excel.
+        Dim xlapp As Excel.Application = Nothing
+        Dim xlWorkBook As Excel.Workbook = Nothing
+        Dim xlWorkSheet As Excel.Worksheet = Nothing
         Try
             Dim i, j As Integer
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim xlapp As New Excel.Application
-            Dim xlWorkBook As Excel.Workbook
-            Dim xlWorkSheet As Excel.Worksheet
+            xlapp = New Excel.Application
             xlWorkBook = xlapp.Workbooks.Add(misValue)
             xlWorkSheet = xlWorkBook.Sheets("sheet1")
             For i = 0 To dg1.ColumnCount - 1
@@ -115,16 +116,25 @@ Partial Public Class StockReg
                 Next
             Next
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            Dim savedFile As String = System.IO.Path.GetFullPath("report.xls")
+            xlWorkSheet.SaveAs(savedFile)
             xlWorkBook.Close()
             xlapp.Quit()
             releaseObject(xlapp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & savedFile & """")
         Catch ex As Exception
-
+            Try
+                If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+                If xlapp IsNot Nothing Then xlapp.Quit()
+            Catch
+            End Try
+            If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+            If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+            If xlapp IsNot Nothing Then releaseObject(xlapp)
+            MsgBox("Export failed: " & ex.Message)
         End Try
 
 
