@@ -241,6 +241,7 @@ Partial Public Class StockReg
         Dim stee, stee2, stee4 As String
 
         Dim itty As String
+        Dim commFailed As Boolean = False
 
 
         If cnam.Text = "" Then
@@ -261,6 +262,7 @@ Partial Public Class StockReg
             startDat = ds1.Tables("cha").Rows(0)(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
 
@@ -289,11 +291,13 @@ Partial Public Class StockReg
         ' The Finally above reset the cursor, so it is set again for the second pass.
         Me.Cursor = Cursors.WaitCursor
         For shin = 1 To arr.Length - 1
-            ' A failure for one entry is ignored so the other locations are still processed.
+            ' A failure for one entry is reported, and the other locations are still processed.
             Try
                 stee4 = arr(shin)
                 stockCommNew(stee4)
             Catch ex22 As Exception
+                commFailed = True
+                MsgBox(ex22.ToString)
             End Try
         Next
 
@@ -312,7 +316,7 @@ Partial Public Class StockReg
                 cmd.Parameters.AddWithValue("?", itty)
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Not commFailed Then MsgBox("Successfully Stock Register Created.")
         Catch ex3 As Exception
             MsgBox(ex3.ToString)
         Finally

@@ -228,6 +228,7 @@ Partial Public Class StockReg
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
             Me.Cursor = Cursors.Default
