@@ -101,9 +101,9 @@ Partial Public Class StockReg
             p = 1
             k1 = r
             For i = 1 To k - 1
-                ' Takes the first 10 characters of the default date-time text. A day only matches
+                ' Writes the day as dd-MM-yyyy text. A day only matches
                 ' a stored row when its SDate text has exactly this form.
-                dat = SDate.AddDays(i).ToString.Substring(0, 10)
+                dat = SDate.AddDays(i).ToString("dd-MM-yyyy")
 
                 ' Once every stored row is used, the remaining days get the day's own date and
                 ' zero movement, so they match and carry the balance forward.
@@ -387,6 +387,7 @@ Partial Public Class StockReg
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
 
