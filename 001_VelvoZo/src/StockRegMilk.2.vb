@@ -66,12 +66,13 @@ Partial Public Class StockRegMilk
         End Try
     End Sub
     Private Sub exp_excel_Click(sender As Object, e As EventArgs) Handles exp_excel.Click
+        Dim misValue As Object = System.Reflection.Missing.Value
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
 
-            Dim misValue As Object = System.Reflection.Missing.Value
-            Dim xlApp As Microsoft.Office.Interop.Excel.Application
-            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
-            Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Dim reportPath As String = Path.GetFullPath("report.xls")
 
             xlApp = New Microsoft.Office.Interop.Excel.ApplicationClass
             xlWorkBook = xlApp.Workbooks.Add(misValue)
@@ -105,7 +106,7 @@ Partial Public Class StockRegMilk
 
             xlWorkSheet.Cells.EntireColumn.AutoFit()
 
-            xlWorkSheet.SaveAs("report.xls", misValue, misValue, misValue, misValue, misValue, misValue, misValue, misValue, misValue)
+            xlWorkSheet.SaveAs(reportPath, misValue, misValue, misValue, misValue, misValue, misValue, misValue, misValue, misValue)
             xlWorkBook.Close(misValue, misValue, misValue)
             xlApp.Quit()
 
@@ -113,12 +114,20 @@ Partial Public Class StockRegMilk
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            xlApp = Nothing
 
-            MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            MsgBox("You can find the file " & reportPath)
+            Process.Start("excel.Exe", """" & reportPath & """")
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If xlApp IsNot Nothing Then
+                If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False, misValue, misValue)
+                xlApp.Quit()
+                releaseObject(xlApp)
+                releaseObject(xlWorkBook)
+                releaseObject(xlWorkSheet)
+            End If
         End Try
 
     End Sub
