@@ -11,6 +11,7 @@ Partial Public Class StockRegMilk
         Dim mOpeQty As Double = 0.0
         Dim mOpe As Double = 0.0
         Dim recs As Integer
+        Dim tbl As String = StockTable(lnam, lchh)
         ds1 = New DataSet
         st = "select * from CommoLocation  where Commodity=? and Location=?"
         adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -25,16 +26,16 @@ Partial Public Class StockRegMilk
 
         Me.Cursor = Cursors.WaitCursor
         Try
-            st = "CREATE TABLE Stock" & lnam & "_" & lchh & "(SDate text primary key,OpeBag number,OpeQty number,OpeRat number," & _
+            st = "CREATE TABLE " & tbl & "(SDate text primary key,OpeBag number,OpeQty number,OpeRat number," & _
               "OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number,IssBag number,IssQty number,IssRat number,IssAmt number)"
 
             cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
         Catch ex As Exception
-            st = "delete from Stock" & lnam & "_" & lchh
+            st = "delete from " & tbl
             cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
         End Try
 
-        st = "insert into Stock" & lnam & "_" & lchh & " values('" & startDat & "'," & mOpe & "," & mOpeQty & "," & mOpeRat & "," & mOpeRat * mOpeQty & ",0,0,0,0,0,0,0,0)"
+        st = "insert into " & tbl & " values('" & startDat & "'," & mOpe & "," & mOpeQty & "," & mOpeRat & "," & mOpeRat * mOpeQty & ",0,0,0,0,0,0,0,0)"
         cmd = New OleDb.OleDbCommand(st, cn)
         rs = cmd.ExecuteNonQuery()
 
@@ -53,10 +54,10 @@ Partial Public Class StockRegMilk
             Dim purRat As String = 0
             Dim purAmt As String = 0
 
-            st = "Update Stock" & lnam & "_" & lchh & " set PurQty=PurQty+" & purQty & ",PurAmt=PurAmt+" & purQty & " where  SDate='" & purDate & "'"
+            st = "Update " & tbl & " set PurQty=PurQty+" & purQty & ",PurAmt=PurAmt+" & purQty & " where  SDate='" & purDate & "'"
             cmd = New OleDb.OleDbCommand(st, cn) : rs = cmd.ExecuteNonQuery()
             If rs = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & purDate & "',0,0,0,0," & 0 & "," & purQty & "," & 0 & "," & purQty & ",0,0,0,0)"
+                st = "insert into " & tbl & " values('" & purDate & "',0,0,0,0," & 0 & "," & purQty & "," & 0 & "," & purQty & ",0,0,0,0)"
                 cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
             End If
         Next
@@ -77,10 +78,10 @@ Partial Public Class StockRegMilk
             Dim purRat As String = 0
             Dim purAmt As String = 0
 
-            st = "Update Stock" & lnam & "_" & lchh & " set PurQty=PurQty+" & purQty & ",PurRat=PurRat+" & purQty & " where  SDate='" & purDate & "'"
+            st = "Update " & tbl & " set PurQty=PurQty+" & purQty & ",PurRat=PurRat+" & purQty & " where  SDate='" & purDate & "'"
             cmd = New OleDb.OleDbCommand(st, cn) : rs = cmd.ExecuteNonQuery()
             If rs = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & purDate & "',0,0,0,0," & 0 & "," & purQty & "," & purQty & "," & 0 & ",0,0,0,0)"
+                st = "insert into " & tbl & " values('" & purDate & "',0,0,0,0," & 0 & "," & purQty & "," & purQty & "," & 0 & ",0,0,0,0)"
                 cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
             End If
         Next
@@ -98,10 +99,10 @@ Partial Public Class StockRegMilk
             Dim purBag As String = 0
             Dim purQty As String = 0
             purQty = ds2.Tables("cha").Rows(i).Item(1).ToString
-            st = "Update Stock" & lnam & "_" & lchh & " set IssQty=IssQty+" & purQty & ",IssAmt=IssAmt+" & purQty & " where  SDate='" & purDate & "'"
+            st = "Update " & tbl & " set IssQty=IssQty+" & purQty & ",IssAmt=IssAmt+" & purQty & " where  SDate='" & purDate & "'"
             cmd = New OleDb.OleDbCommand(st, cn) : rs = cmd.ExecuteNonQuery()
             If rs = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & purDate & "',0,0,0,0,0,0,0,0," & 0 & "," & purQty & "," & 0 & "," & purQty & ")"
+                st = "insert into " & tbl & " values('" & purDate & "',0,0,0,0,0,0,0,0," & 0 & "," & purQty & "," & 0 & "," & purQty & ")"
                 cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
             End If
         Next
@@ -119,10 +120,10 @@ Partial Public Class StockRegMilk
             Dim TrfQty As String = ds.Tables("cha").Rows(i).Item(1).ToString
             Dim purRat As String = 0
             Dim purAmt As String = 0
-            st = "Update Stock" & lnam & "_" & lchh & " set IssQty=IssQty+" & TrfQty & ",IssRat=IssRat+" & TrfQty & " where  SDate='" & purDate & "'"
+            st = "Update " & tbl & " set IssQty=IssQty+" & TrfQty & ",IssRat=IssRat+" & TrfQty & " where  SDate='" & purDate & "'"
             cmd = New OleDb.OleDbCommand(st, cn) : rs = cmd.ExecuteNonQuery()
             If rs = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & purDate & "',0,0,0,0,0,0,0,0," & 0 & "," & TrfQty & "," & TrfQty & "," & 0 & ")"
+                st = "insert into " & tbl & " values('" & purDate & "',0,0,0,0,0,0,0,0," & 0 & "," & TrfQty & "," & TrfQty & "," & 0 & ")"
                 cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
             End If
         Next
@@ -142,12 +143,18 @@ Partial Public Class StockRegMilk
             Dim purRat As String = 0
             Dim purAmt As String = 0
 
-            st = "Update Stock" & lnam & "_" & lchh & " set IssBag=IssBag+" & purQty & ",IssQty=IssQty+" & purQty & " where  SDate='" & purDate & "'"
+            st = "Update " & tbl & " set IssBag=IssBag+" & purQty & ",IssQty=IssQty+" & purQty & " where  SDate='" & purDate & "'"
             cmd = New OleDb.OleDbCommand(st, cn) : rs = cmd.ExecuteNonQuery()
             If rs = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & purDate & "',0,0,0,0,0,0,0,0," & purQty & "," & purQty & "," & 0 & "," & 0 & ")"
+                st = "insert into " & tbl & " values('" & purDate & "',0,0,0,0,0,0,0,0," & purQty & "," & purQty & "," & 0 & "," & 0 & ")"
                 cmd = New OleDb.OleDbCommand(st, cn) : cmd.ExecuteNonQuery()
             End If
         Next
     End Sub
+
+    Private Function StockTable(ByVal lnam As String, ByVal lchh As String) As String
+        Dim nam As String = "Stock" & lnam & "_" & lchh
+        If nam.IndexOf("]"c) >= 0 Then Throw New ArgumentException("Invalid stock table name")
+        Return "[" & nam & "]"
+    End Function
 End Class
