@@ -158,17 +158,21 @@ Partial Public Class StockRegMilk
             C(0).cloQty = C(0).opeQty + C(0).purQty - C(0).issQty
             C(0).cloRat = C(0).opeRat + C(0).purRat - C(0).issRat
             C(0).cloAmt = C(0).opeAmt + C(0).purAmt - C(0).issAmt
-            ' p is the next unused fetched row. It only advances when that row's date matches the
-            ' day being built, so rows must be in date order.
+            ' p is the next unused fetched row. It advances when that row's date matches the day
+            ' being built, or past rows dated up to that day that match no built day, so rows must
+            ' be in date order.
             p = 1
             Dim cc As Integer = r
             For i = 1 To u - 1
                 Dim b1, b2 As String
                 Dim d3 As Date = d1.AddDays(i)
-                ' Matching is by text, so SDate must be stored in the same form as this
-                ' 10-character prefix.
-                b1 = d3.ToString.Substring(0, 10)
+                ' Matching is by text, so SDate must be stored in the same dd-MM-yyyy form as
+                ' this day.
+                b1 = d3.ToString("dd-MM-yyyy")
                 Dim purBag, purQty, purRat, purAmt, issBag, issQty, issRat, issAmt, sdat1 As String
+                While p < cc AndAlso ds.Tables("cha").Rows(p)(0).ToString <> b1 AndAlso CDate(ds.Tables("cha").Rows(p)(0).ToString) <= d3
+                    p += 1
+                End While
                 If p < cc Then
                     sdat1 = ds.Tables("cha").Rows(p)(0).ToString
                     purBag = ds.Tables("cha").Rows(p)(5).ToString
@@ -206,11 +210,22 @@ Partial Public Class StockRegMilk
                     C(i).issQty = issQty
                     C(i).issRat = issRat
                     C(i).issAmt = issAmt
+                    p += 1
+                    While p < cc AndAlso ds.Tables("cha").Rows(p)(0).ToString = b1
+                        C(i).purBag = C(i).purBag + ds.Tables("cha").Rows(p)(5).ToString
+                        C(i).purQty = C(i).purQty + ds.Tables("cha").Rows(p)(6).ToString
+                        C(i).purRat = C(i).purRat + ds.Tables("cha").Rows(p)(7).ToString
+                        C(i).purAmt = C(i).purAmt + ds.Tables("cha").Rows(p)(8).ToString
+                        C(i).issBag = C(i).issBag + ds.Tables("cha").Rows(p)(9).ToString
+                        C(i).issQty = C(i).issQty + ds.Tables("cha").Rows(p)(10).ToString
+                        C(i).issRat = C(i).issRat + ds.Tables("cha").Rows(p)(11).ToString
+                        C(i).issAmt = C(i).issAmt + ds.Tables("cha").Rows(p)(12).ToString
+                        p += 1
+                    End While
                     C(i).cloBag = C(i).opeBag + C(i).purBag - C(i).issBag
                     C(i).cloQty = C(i).opeQty + C(i).purQty - C(i).issQty
                     C(i).cloRat = C(i).opeRat + C(i).purRat - C(i).issRat
                     C(i).cloAmt = C(i).opeAmt + C(i).purAmt - C(i).issAmt
-                    p += 1
                 Else
                     C(i).purBag = 0
                     C(i).purQty = 0
@@ -231,7 +246,7 @@ Partial Public Class StockRegMilk
             For i = 0 To u - 1
                 Try
 
-                    st = "insert into Stock" & chh & "Temp values(?," & C(i).opeBag & "," & C(i).opeQty & "," & C(i).opeRat & "," & C(i).opeAmt & "," & C(i).purBag & "," & C(i).purQty & "," & C(i).purRat & "," & C(i).purAmt & "," & C(i).issBag & "," & C(i).issQty & "," & C(i).issRat & "," & C(i).issAmt & "," & C(i).cloBag & "," & C(i).cloQty & "," & C(i).cloRat & "," & C(i).cloAmt & ")"
+                    st = "insert into Stock" & chh & "Temp values(?," & SqlNum(C(i).opeBag) & "," & SqlNum(C(i).opeQty) & "," & SqlNum(C(i).opeRat) & "," & SqlNum(C(i).opeAmt) & "," & SqlNum(C(i).purBag) & "," & SqlNum(C(i).purQty) & "," & SqlNum(C(i).purRat) & "," & SqlNum(C(i).purAmt) & "," & SqlNum(C(i).issBag) & "," & SqlNum(C(i).issQty) & "," & SqlNum(C(i).issRat) & "," & SqlNum(C(i).issAmt) & "," & SqlNum(C(i).cloBag) & "," & SqlNum(C(i).cloQty) & "," & SqlNum(C(i).cloRat) & "," & SqlNum(C(i).cloAmt) & ")"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", C(i).sdat)
                     cmd.ExecuteNonQuery()
