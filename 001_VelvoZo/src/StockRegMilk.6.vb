@@ -29,7 +29,7 @@ Partial Public Class StockRegMilk
                 cmd.ExecuteNonQuery()
 
             Catch ex As Exception
-                st = "Create Table CommoLocationTemp select * from CommoLocation"
+                st = "select * into CommoLocationTemp from CommoLocation"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
 
@@ -71,7 +71,7 @@ Partial Public Class StockRegMilk
                 ' into "". In that case the opening quantity and the opening rate both stay 0.
                 If ds7.Tables("cha").Rows(0).Item(0).ToString <> "" Then
                     open = ds7.Tables("cha").Rows(0).Item(0).ToString
-                    st = "select * from CommoNot where Commodity='" & iItem & "'"
+                    st = "select * from CommoNot where Commodity in (select Commodity from CommoLocation where Commodity&' * '&Location='" & iItem & "')"
                     adp = New OleDbDataAdapter(st, cn)
                     Dim ds8 As New DataSet
                     Dim tme2 As Integer = adp.Fill(ds8, "cha")
