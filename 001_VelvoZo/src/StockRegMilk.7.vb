@@ -259,15 +259,15 @@ Partial Public Class StockRegMilk
                         ' must follow the table's column order, in groups of four (litres,
                         ' qty, fat, snf): opening, receipts, flush, returns, transfer in,
                         ' production, processing, transfer out, closing.
-                        st = "insert into MilkStockTemp values(?,''," & openltr & "," & openqty & "," & openfat & "," & opensnf & "," &
-                            recltr & "," & recqty & "," & recfat & "," & recsnf & "," &
-                            flushltr & "," & flushqty & "," & flushfat & "," & flushsnf & "," &
-                            retltr & "," & retqty & "," & retfat & "," & retsnf & "," &
-                            trinltr & "," & trinqty & "," & trinfat & "," & trinsnf & "," &
-                            prodltr & "," & prodqty & "," & prodfat & "," & prodsnf & "," &
-                            procltr & "," & procqty & "," & procfat & "," & procsnf & "," &
-                            troutltr & "," & troutqty & "," & troutfat & "," & troutsnf & "," &
-                            qtyltr & "," & qty & "," & fat & "," & snf & ")"
+                        st = "insert into MilkStockTemp values(?,''," & SqlNum(openltr) & "," & SqlNum(openqty) & "," & SqlNum(openfat) & "," & SqlNum(opensnf) & "," &
+                            SqlNum(recltr) & "," & SqlNum(recqty) & "," & SqlNum(recfat) & "," & SqlNum(recsnf) & "," &
+                            SqlNum(flushltr) & "," & SqlNum(flushqty) & "," & SqlNum(flushfat) & "," & SqlNum(flushsnf) & "," &
+                            SqlNum(retltr) & "," & SqlNum(retqty) & "," & SqlNum(retfat) & "," & SqlNum(retsnf) & "," &
+                            SqlNum(trinltr) & "," & SqlNum(trinqty) & "," & SqlNum(trinfat) & "," & SqlNum(trinsnf) & "," &
+                            SqlNum(prodltr) & "," & SqlNum(prodqty) & "," & SqlNum(prodfat) & "," & SqlNum(prodsnf) & "," &
+                            SqlNum(procltr) & "," & SqlNum(procqty) & "," & SqlNum(procfat) & "," & SqlNum(procsnf) & "," &
+                            SqlNum(troutltr) & "," & SqlNum(troutqty) & "," & SqlNum(troutfat) & "," & SqlNum(troutsnf) & "," &
+                            SqlNum(qtyltr) & "," & SqlNum(qty) & "," & SqlNum(fat) & "," & SqlNum(snf) & ")"
 
                         cmd = New OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("?", ass)
@@ -332,5 +332,9 @@ Partial Public Class StockRegMilk
         End Try
 
     End Sub
+
+    Private Function SqlNum(ByVal v As Double) As String
+        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 End Class
