@@ -58,7 +58,7 @@ Partial Public Class StockRegMilk
                     da = New DataSet
                     r4 = adp.Fill(da, "cha")
 
-                    If r4 <> 0 Then : valOpen = da.Tables("cha").Rows(0).Item(0).ToString : valOpen1 = da.Tables("cha").Rows(0).Item(1).ToString : valOpen2 = da.Tables("cha").Rows(0).Item(2).ToString : valOpen3 = da.Tables("cha").Rows(0).Item(3).ToString : End If
+                    If r4 <> 0 AndAlso da.Tables("cha").Rows(0).Item(0).ToString <> "" Then : valOpen = da.Tables("cha").Rows(0).Item(0).ToString : valOpen1 = da.Tables("cha").Rows(0).Item(1).ToString : valOpen2 = da.Tables("cha").Rows(0).Item(2).ToString : valOpen3 = da.Tables("cha").Rows(0).Item(3).ToString : End If
 
                     st = "select Sum(StoreQty), Sum(StoreKgFat), Sum(StoreKgSnf), Sum(StoreQtyLtr) from MilkReceiveItem"
 
@@ -165,7 +165,7 @@ Partial Public Class StockRegMilk
                     ' quantity, fat and SNF. The groups are opening, receipts, flush, returns,
                     ' transfers in, by milk, processing, transfers out and net, giving 38 values.
                     ' The grid indexes below depend on this order.
-                    st = "insert into MilkStockTemp values('',''," & valOpen3 & "," & valOpen & "," & valOpen1 & "," & valOpen2 & "," & valRec3 & "," & valRec & "," & valRec1 & "," & valRec2 & "," & valFlush3 & "," & valFlush & "," & valFlush1 & "," & valFlush2 & "," & valReturn3 & "," & valReturn & "," & valReturn1 & "," & valReturn2 & "," & valTransIn3 & "," & valTransIn & "," & valTransIn1 & "," & valTransIn2 & "," & valByMilk3 & "," & valByMilk & "," & valByMilk1 & "," & valByMilk2 & "," & valProcess3 & "," & valProcess & "," & valProcess1 & "," & valProcess2 & "," & valTransOut3 & "," & valTransOut & "," & valTransOut1 & "," & valTransOut2 & "," & totValQty4 & "," & totValNonComm & "," & totValQty2 & "," & totValQty3 & ")"
+                    st = "insert into MilkStockTemp values('',''," & SqlNum(valOpen3) & "," & SqlNum(valOpen) & "," & SqlNum(valOpen1) & "," & SqlNum(valOpen2) & "," & SqlNum(valRec3) & "," & SqlNum(valRec) & "," & SqlNum(valRec1) & "," & SqlNum(valRec2) & "," & SqlNum(valFlush3) & "," & SqlNum(valFlush) & "," & SqlNum(valFlush1) & "," & SqlNum(valFlush2) & "," & SqlNum(valReturn3) & "," & SqlNum(valReturn) & "," & SqlNum(valReturn1) & "," & SqlNum(valReturn2) & "," & SqlNum(valTransIn3) & "," & SqlNum(valTransIn) & "," & SqlNum(valTransIn1) & "," & SqlNum(valTransIn2) & "," & SqlNum(valByMilk3) & "," & SqlNum(valByMilk) & "," & SqlNum(valByMilk1) & "," & SqlNum(valByMilk2) & "," & SqlNum(valProcess3) & "," & SqlNum(valProcess) & "," & SqlNum(valProcess1) & "," & SqlNum(valProcess2) & "," & SqlNum(valTransOut3) & "," & SqlNum(valTransOut) & "," & SqlNum(valTransOut1) & "," & SqlNum(valTransOut2) & "," & SqlNum(totValQty4) & "," & SqlNum(totValNonComm) & "," & SqlNum(totValQty2) & "," & SqlNum(totValQty3) & ")"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
