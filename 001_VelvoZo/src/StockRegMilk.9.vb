@@ -74,11 +74,13 @@ Partial Public Class StockRegMilk
                 ' This local ds1 shadows the form-level ds1 that is bound to the grid.
                 Dim ds1 As New DataSet
                 l = adp.Fill(ds1, "cha")
-                ' Only the first matching CommoLocation row is read. Column 2 gives opening stock
-                ' and column 4 gives com. In modes 0 and 3, other sites' opening rows are ignored.
+                ' Column 2 gives opening stock, summed over every matching CommoLocation row, and
+                ' column 4 of the first row gives com. In modes 0 and 3 this covers all sites.
                 If Not l = 0 Then
                     com = ds1.Tables("cha").Rows(0).Item(4).ToString
-                    openingStock = CDbl(ds1.Tables("cha").Rows(0).Item(2).ToString)
+                    For Each r As DataRow In ds1.Tables("cha").Rows
+                        openingStock = openingStock + CDbl(r.Item(2).ToString)
+                    Next
                 End If
 
                 If flagin = 0 Then st = "select Sum(Qty) from PurchaseItem  where Commodity=?"
@@ -218,8 +220,8 @@ Partial Public Class StockRegMilk
                 ' the message below.
                 stPrint = com1 & " => Purchase Qty=" & purchase & System.Environment.NewLine & "Issue Qty=" & processa & System.Environment.NewLine & "Damage Qty=" & shortage & System.Environment.NewLine & "Balance Qty=" & cl
 
-                ' If one item's insert throws, the error is swallowed and the loop goes on, so
-                ' that item is simply absent from the temp table.
+                ' If one item's insert throws, the error is shown and the loop goes on, so
+                ' that item is absent from the temp table.
                 Try
                     st = "insert into Issue_ItemTemp values(0,'" & com1 & "','" & com & "','" & site & "'," & purchase & "," & purchaseRetu & "," & siteTositeTo1 & "," & processa & "," & purchase1 & "," & siteotosite & "," & shortage & "," & cl & ",0,'')"
                     ' OleDb parameters bind by position, so they must be added in the order com1,
@@ -232,7 +234,7 @@ Partial Public Class StockRegMilk
                     cmd.Parameters.AddWithValue("?", site)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    MsgBox("Could not add " & com1 & " to the stock summary. " & ex.Message)
                 End Try
             Next
             ' Rows where all four of these quantity columns are zero are dropped before the
