@@ -23,9 +23,10 @@ Public Class ChhanaCut
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim i As Integer
         Dim j As Integer
+        Dim excel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim missing = System.Reflection.Missing.Value
-            Dim excel As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application
+            excel = New Microsoft.Office.Interop.Excel.Application
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = excel.Workbooks.Add(missing)
             Dim ws As Microsoft.Office.Interop.Excel.Worksheet = wb.Sheets("sheet1")
             For i = 0 To dg1.ColumnCount - 1
@@ -50,17 +51,25 @@ Public Class ChhanaCut
                 Next j
             Next i
             ws.Cells.EntireColumn.AutoFit()
-            ' The file name has no folder, so Excel decides where report.xls is written.
-            ws.SaveAs("report.xls")
+            ' report.xls is written to the working directory under its full path.
+            Dim fileName As String = System.IO.Path.GetFullPath("report.xls")
+            ws.SaveAs(fileName)
             wb.Close()
             excel.Quit()
             ' The COM objects are released so the Excel process can end after Quit.
             releaseObject(excel)
+            excel = Nothing
             releaseObject(wb)
             releaseObject(ws)
-            MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            MsgBox("You can find the file " & fileName)
+            Process.Start("excel.Exe", """" & fileName & """")
         Catch ex As Exception
+            If excel IsNot Nothing Then
+                excel.DisplayAlerts = False
+                excel.Quit()
+                releaseObject(excel)
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -132,9 +141,10 @@ Public Class ChhanaCut
             rate3.Text = 0
             mrp3.Text = 0
             ' The stock panel is refreshed last, after the fields are reset. Any error in the
-            ' steps above skips it silently.
+            ' steps above skips it and is shown.
             PanBlockStock()
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
 
 
@@ -404,7 +414,7 @@ Public Class ChhanaCut
                 ' Every distinct product code cut in a batch in the date range becomes a numeric
                 ' column defaulting to 0. The per-batch updates below can then add to it without a
                 ' null check.
-                s1 = s1 & ", " & s11 & " NUMBER default 0"
+                s1 = s1 & ", [" & s11 & "] NUMBER default 0"
             Next
             s1 = s1 & ")"
             cmd = New OleDbCommand(s1, cn)
@@ -438,10 +448,9 @@ Public Class ChhanaCut
                     Dim iQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim iGm As Double = iQty
 
-                    ' Product codes are used directly as column names here and in the CREATE
-                    ' TABLE. A code that is not a valid column identifier makes the statement
-                    ' fail, and the outer Catch shows the message.
-                    st = "Update SaleRegTemp set " & pNyme & "=" & pNyme & "+" & iQty & " where ID=" & batcNyme
+                    ' Product codes, in brackets, are used as column names here and in the CREATE
+                    ' TABLE.
+                    st = "Update SaleRegTemp set [" & pNyme & "]=[" & pNyme & "]+" & iQty & " where ID=" & batcNyme
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
@@ -561,7 +570,7 @@ Public Class ChhanaCut
             s1 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1
                 Dim s11 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                s1 = s1 & ", " & s11 & " NUMBER default 0"
+                s1 = s1 & ", [" & s11 & "] NUMBER default 0"
             Next
             s1 = s1 & ")"
             cmd = New OleDbCommand(s1, cn)
@@ -594,12 +603,13 @@ Public Class ChhanaCut
                     Dim iQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim iGm As Double = iQty
 
-                    ' The temp table has one row per Type and Shift, but this update matches on
-                    ' Type alone. Each product quantity is therefore added to every Shift row of
-                    ' that batch's Type.
-                    st = "Update SaleRegTemp set " & pNyme & "=" & pNyme & "+" & iQty & " where Type='" & ttype & "'"
+                    ' The temp table has one row per Type and Shift, and this update matches on
+                    ' both, so each product quantity is added to the batch's own Type and Shift
+                    ' row.
+                    st = "Update SaleRegTemp set [" & pNyme & "]=[" & pNyme & "]+" & iQty & " where Type='" & ttype & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i1).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -758,7 +768,7 @@ Public Class ChhanaCut
                 ' Each product code adds a weight column and a matching "_PCS" column right after
                 ' it. The row-total loop below depends on that alternating layout starting at
                 ' column 3.
-                s1 = s1 & ", " & s11 & " NUMBER default 0, " & s12 & " NUMBER default 0 "
+                s1 = s1 & ", [" & s11 & "] NUMBER default 0, [" & s12 & "] NUMBER default 0 "
             Next
             s1 = s1 & ")"
             cmd = New OleDbCommand(s1, cn)
@@ -790,8 +800,9 @@ Public Class ChhanaCut
                     Dim iQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim iPcs As Long = dsDepo.Tables("cha").Rows(k).Item(2).ToString
 
-                    st = "Update SaleRegTemp set " & pNyme & "=" & pNyme & "+" & iQty & "," & pNyme & "_PCS=" & pNyme & "_PCS+" & iPcs & " where Type='" & ttype & "'"
+                    st = "Update SaleRegTemp set [" & pNyme & "]=[" & pNyme & "]+" & iQty & ",[" & pNyme & "_PCS]=[" & pNyme & "_PCS]+" & iPcs & " where Type='" & ttype & "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i1).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -837,7 +848,7 @@ Public Class ChhanaCut
                         If dg1.Rows(i).Cells(p).Value.ToString <> "" Then
                             ' Column parity decides which total a cell goes into, so the product
                             ' columns must keep the layout created above.
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 amtq = amtq + Val(dg1.Rows(i).Cells(p).Value.ToString)
                             Else
                                 ttPcs = ttPcs + Val(dg1.Rows(i).Cells(p).Value.ToString)
@@ -1016,13 +1027,13 @@ Public Class ChhanaCut
         ' "500GM" product gives 6 kg. Names with none of these sizes get 0, which save3 then
         ' refuses.
         If (comm3.Text.Contains("1000GM")) Then
-            qt3.Text = pcs3.Text * 1
+            qt3.Text = Val(pcs3.Text) * 1
         ElseIf (comm3.Text.Contains("500GM")) Then
-            qt3.Text = pcs3.Text * 0.5
+            qt3.Text = Val(pcs3.Text) * 0.5
         ElseIf (comm3.Text.Contains("200GM")) Then
-            qt3.Text = pcs3.Text * 0.2
+            qt3.Text = Val(pcs3.Text) * 0.2
         ElseIf (comm3.Text.Contains("100GM")) Then
-            qt3.Text = pcs3.Text * 0.1
+            qt3.Text = Val(pcs3.Text) * 0.1
         Else
             qt3.Text = 0
         End If
@@ -1035,7 +1046,7 @@ Public Class ChhanaCut
     Private Sub rate3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rate3.Leave, amt3.Click
         ' Amount equals quantity times rate. For example, 6 kg at 250 gives 1500.00. This also
         ' runs when amt3 is clicked.
-        amt3.Text = Format(qt3.Text * rate3.Text, "0.00")
+        amt3.Text = Format(Val(qt3.Text) * Val(rate3.Text), "0.00")
     End Sub
 
     Private Sub rate3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rate3.TextChanged
