@@ -26,13 +26,16 @@ Public Class ChhanaRec
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim i As Integer
         Dim j As Integer
-        ' Any failure here, including a cell whose Value is Nothing, ends the export with no
-        ' message.
+        ' Any failure here, including a cell whose Value is Nothing, ends the export with an
+        ' error message.
+        Dim app As Excel.Application = Nothing
+        Dim book As Excel.Workbook = Nothing
+        Dim sheet As Excel.Worksheet = Nothing
         Try
             Dim missing As Object = Reflection.Missing.Value
-            Dim app As Excel.Application = New Excel.Application
-            Dim book As Excel.Workbook = app.Workbooks.Add(missing)
-            Dim sheet As Excel.Worksheet = CType(book.Sheets("sheet1"), Excel.Worksheet)
+            app = New Excel.Application
+            book = app.Workbooks.Add(missing)
+            sheet = CType(book.Sheets("sheet1"), Excel.Worksheet)
 
             For i = 0 To dg1.ColumnCount - 1
                 sheet.Cells(1, i + 1) = dg1.Columns(i).HeaderText
@@ -55,15 +58,25 @@ Public Class ChhanaRec
                 Next
             Next
             sheet.Cells.EntireColumn.AutoFit()
-            sheet.SaveAs("report.xls")
+            Dim fileName As String = System.IO.Path.GetFullPath("report.xls")
+            sheet.SaveAs(fileName)
             book.Close()
             app.Quit()
             releaseObject(app)
             releaseObject(book)
             releaseObject(sheet)
-            MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            MsgBox("You can find the file " & fileName)
+            System.Diagnostics.Process.Start("excel.Exe", """" & fileName & """")
         Catch ex As Exception
+            Try
+                If book IsNot Nothing Then book.Close(False)
+                If app IsNot Nothing Then app.Quit()
+            Catch
+            End Try
+            If sheet IsNot Nothing Then releaseObject(sheet)
+            If book IsNot Nothing Then releaseObject(book)
+            If app IsNot Nothing Then releaseObject(app)
+            MsgBox("Export failed. " & ex.Message)
         End Try
 
 
@@ -202,7 +215,7 @@ Public Class ChhanaRec
             BfatK.Text = 0
             BsnfK.Text = 0
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
     '=================================================================================================================
@@ -240,9 +253,9 @@ Public Class ChhanaRec
                 adp = New OleDbDataAdapter(st, cn)
                 Dim ds2 As New DataSet
                 r = adp.Fill(ds2, "cha")
-                ' When the batch has no receive, this returns before dispMaster, so dg1 still
-                ' shows its earlier contents.
-                If r = 0 Then Npc.Text = 0 : Nwt.Text = 0 : Brem.Text = "" : MsgBox("No Receive Done.") : Exit Sub
+                ' When the batch has no receive, dg1 is cleared and this returns before
+                ' dispMaster.
+                If r = 0 Then Npc.Text = 0 : Nwt.Text = 0 : Brem.Text = "" : dg1.DataSource = New DataSet : MsgBox("No Receive Done.") : Exit Sub
 
                 ' ChhanaRec columns are read as ID, pieces, weight, remark, the same order the
                 ' inserts below use.
@@ -636,7 +649,8 @@ jmp:
             For i = 0 To k - 1
                 bid = ds.Tables("cha").Rows(i)(0).ToString
                 ' Column 3 of ProcessMaster is the Type, the same field shown in Bty when a batch
-                ' is selected. The update below matches rows on it through a parameter.
+                ' is selected. The update below matches rows on it and on the Shift in column 4
+                ' through parameters.
                 cid = ds.Tables("cha").Rows(i)(3).ToString
                 st = "select  ProductCode, Qty from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & bid
                 adp = New OleDbDataAdapter(st, cn)
@@ -651,9 +665,10 @@ jmp:
                     vv = dsDepo.Tables("cha").Rows(m)(1).ToString
                     kv = vv
 
-                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & " where Type=?"
+                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & " where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", cid)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i)(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -841,9 +856,10 @@ jmp:
                     vv = dsDepo.Tables("cha").Rows(m)(1).ToString
                     vpcs = dsDepo.Tables("cha").Rows(m)(2).ToString
 
-                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & "," & QuoteName(cc & "_PCS") & "=" & QuoteName(cc & "_PCS") & "+" & vpcs & " where Type=?"
+                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & "," & QuoteName(cc & "_PCS") & "=" & QuoteName(cc & "_PCS") & "+" & vpcs & " where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", cid)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i)(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -884,7 +900,7 @@ jmp:
                 For p = 3 To dg1.ColumnCount - 3
                     Try
                         If dg1.Rows(i).Cells(p).Value.ToString <> "" Then
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 tot += Val(dg1.Rows(i).Cells(p).Value.ToString)
                             Else
                                 totKg += Val(dg1.Rows(i).Cells(p).Value.ToString)
@@ -985,6 +1001,8 @@ jmp:
                 End If
                 If cn.State = ConnectionState.Closed Then cn.Open()
 
+                Dim pcs As Double = CDbl(Npc.Text)
+                Dim wt As Double = CDbl(Nwt.Text)
                 ' The existing receive row is removed first so re-inserting the same ID does not
                 ' leave two rows. The delete and insert run as separate commands.
                 st = "delete from  ChhanaRec where Id=" & Val(cNo.Text)
@@ -994,8 +1012,8 @@ jmp:
 
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", Val(cNo.Text))
-                cmd.Parameters.AddWithValue("?", CDbl(Npc.Text))
-                cmd.Parameters.AddWithValue("?", CDbl(Nwt.Text))
+                cmd.Parameters.AddWithValue("?", pcs)
+                cmd.Parameters.AddWithValue("?", wt)
                 cmd.Parameters.AddWithValue("?", Brem.Text)
                 cmd.ExecuteNonQuery()
 
