@@ -23,8 +23,8 @@ Public Class GheCut
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         ' Export Grid data in the excel
+        Dim xlexcel As Excel.Application = Nothing
         Try
-            Dim xlexcel As Excel.Application
             Dim xlWorkBook As Excel.Workbook
             Dim xlWorkSheet As Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
@@ -53,17 +53,23 @@ Public Class GheCut
             Next
 
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlWorkBook.Close()
             xlexcel.Quit()
             releaseObject(xlexcel)
+            xlexcel = Nothing
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
 
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            If xlexcel IsNot Nothing Then
+                xlexcel.DisplayAlerts = False
+                xlexcel.Quit()
+                releaseObject(xlexcel)
+            End If
         End Try
 
     End Sub
@@ -132,7 +138,7 @@ Public Class GheCut
             mrp3.Text = 0
             GHEEBlockStock()
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
     Public Sub GHEEBlockStock()
@@ -482,10 +488,11 @@ Public Class GheCut
                     Dim c2 As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim dblitem As Double = c2
                     Dim col As String = QuoteColumn(c1)
-                    st = "Update SaleRegTemp set " + col + "=" + col + "+? where Type=?"
+                    st = "Update SaleRegTemp set " + col + "=" + col + "+? where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Qty", dblitem)
                     cmd.Parameters.AddWithValue("@Type", Type)
+                    cmd.Parameters.AddWithValue("@Shift", ds4.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -642,11 +649,12 @@ Public Class GheCut
                     Dim dblitem As Double = c2
                     Dim col As String = QuoteColumn(c1)
                     Dim pcsCol As String = QuoteColumn(c1 + "_PCS")
-                    st = "Update SaleRegTemp set " + col + "=" + col + "+?," + pcsCol + "=" + pcsCol + "+? where Type=?"
+                    st = "Update SaleRegTemp set " + col + "=" + col + "+?," + pcsCol + "=" + pcsCol + "+? where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Qty", dblitem)
                     cmd.Parameters.AddWithValue("@Pcs", c4)
                     cmd.Parameters.AddWithValue("@Type", Type)
+                    cmd.Parameters.AddWithValue("@Shift", ds4.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -684,7 +692,7 @@ Public Class GheCut
                 For p = 3 To dg1.ColumnCount - 3
                     Try
                         If dg1.Rows(i).Cells(p).Value.ToString <> "" Then
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 stt3 = stt3 + Val(dg1.Rows(i).Cells(p).Value.ToString)
                             Else
                                 stt4 = stt4 + Val(dg1.Rows(i).Cells(p).Value.ToString)
@@ -800,7 +808,7 @@ Public Class GheCut
     End Sub
     Private Sub dele3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele3.Click
         If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete",
-            MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+            MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
         Else : Try
                 If cn.State = ConnectionState.Closed Then cn.Open()
                 If cNo.Text = "" Then
@@ -828,13 +836,13 @@ Public Class GheCut
     End Sub
     Private Sub pcs3_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pcs3.Leave
         If comm3.Text.Contains("1000GM") Then
-            qt3.Text = pcs3.Text * 1.0
+            qt3.Text = Val(pcs3.Text) * 1.0
         ElseIf comm3.Text.Contains("500GM") Then
-            qt3.Text = pcs3.Text * 0.5
+            qt3.Text = Val(pcs3.Text) * 0.5
         ElseIf comm3.Text.Contains("200GM") Then
-            qt3.Text = pcs3.Text * 0.2
+            qt3.Text = Val(pcs3.Text) * 0.2
         ElseIf comm3.Text.Contains("100GM") Then
-            qt3.Text = pcs3.Text * 0.1
+            qt3.Text = Val(pcs3.Text) * 0.1
         Else
             qt3.Text = 0
         End If
@@ -844,7 +852,7 @@ Public Class GheCut
     End Sub
 
     Private Sub rate3_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rate3.Leave, amt3.Click
-        amt3.Text = Format(qt3.Text * rate3.Text, "0.00")
+        amt3.Text = Format(Val(qt3.Text) * Val(rate3.Text), "0.00")
     End Sub
     Private Sub rate3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rate3.TextChanged
 
@@ -900,7 +908,7 @@ Public Class GheCut
     End Sub
     Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
         If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete",
-            MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+            MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
         Else : Try
                 If cn.State = ConnectionState.Closed Then cn.Open()
                 If cNo.Text = "" Then
