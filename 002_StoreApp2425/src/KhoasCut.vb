@@ -22,12 +22,12 @@ Public Class KhoasCut
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Dim i As Integer
             Dim j As Integer
-            Dim xlApp As Microsoft.Office.Interop.Excel.Application
-            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
-            Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
             xlApp = New Microsoft.Office.Interop.Excel.Application
             xlWorkBook = xlApp.Workbooks.Add(misValue)
@@ -55,16 +55,29 @@ Public Class KhoasCut
                 Next
             Next
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            Dim reportPath As String = Path.GetFullPath("report.xls")
+            xlWorkSheet.SaveAs(reportPath)
             xlWorkBook.Close()
             xlApp.Quit()
             ' The COM objects are released after Quit so no reference to Excel stays held.
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
-            MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            xlApp = Nothing
+            MsgBox("You can find the file " & reportPath)
+            System.Diagnostics.Process.Start("excel.Exe", """" & reportPath & """")
         Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                Try
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                Catch
+                End Try
+                If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+                If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+                releaseObject(xlApp)
+            End If
+            MsgBox("Export Error. " + ex.ToString)
         End Try
     End Sub
     Private Sub PanCutMasterInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -136,10 +149,11 @@ Public Class KhoasCut
             qt3.Text = 0
             rate3.Text = 0
             mrp3.Text = 0
-            ' Stock is refreshed last. Any earlier error is swallowed by the empty Catch, so the
+            ' Stock is refreshed last. Any earlier error is shown by the Catch below, and the
             ' stock boxes then keep their old values.
             KHOABlockStock()
         Catch ex As Exception
+            MsgBox("Loading Error. " + ex.ToString)
         End Try
 
     End Sub
@@ -390,14 +404,13 @@ Public Class KhoasCut
             r = adp.Fill(ds1, "cha")
             Dim str As String
             str = ""
-            ' Each product code is used as a column name exactly as stored. Codes must therefore
-            ' be usable, distinct column names. One bad code stops the report at CREATE TABLE, and
-            ' the message box shows the error.
+            ' Each product code, in brackets, is used as a column name. A failure stops the
+            ' report at CREATE TABLE, and the message box shows the error.
             str = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             Dim s As String
             For i = 0 To r - 1
                 s = ds1.Tables("cha").Rows(i).Item(0).ToString
-                str = str + ", " + s + " NUMBER default 0"
+                str = str + ", [" + s + "] NUMBER default 0"
             Next
             str = str + ")"
             cmd = New OleDbCommand(str, cn)
@@ -433,7 +446,7 @@ Public Class KhoasCut
                     a = CDbl(qty)
                     ' Adds this line's quantity to the product's column in the batch row. Two
                     ' lines with the same code in one batch add up, e.g. 2.5 + 1.5 = 4.
-                    st = "Update SaleRegTemp set " + pcode + "=" + pcode + "+" + qty + " where ID=" + nm
+                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where ID=" + nm
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -553,7 +566,7 @@ Public Class KhoasCut
             Dim s As String
             For i = 0 To r - 1
                 s = ds1.Tables("cha").Rows(i).Item(0).ToString
-                str = str + ", " + s + " NUMBER default 0"
+                str = str + ", [" + s + "] NUMBER default 0"
             Next
             str = str + ")"
             cmd = New OleDbCommand(str, cn)
@@ -587,10 +600,11 @@ Public Class KhoasCut
                     pcode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     a = CDbl(qty)
-                    ' Rows are matched on Type alone. Item 3 of the ProcessMaster row supplies the
-                    ' value.
-                    st = "Update SaleRegTemp set " + pcode + "=" + pcode + "+" + qty + " where Type='" + nm1 + "'"
+                    ' Rows are matched on Type and Shift. Item 3 of the ProcessMaster row supplies the
+                    ' Type value.
+                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where Type='" + nm1 + "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -728,7 +742,7 @@ Public Class KhoasCut
                 s = ds1.Tables("cha").Rows(i).Item(0).ToString
                 p = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
                 ' Each code gets a quantity column and a code_PCS column placed side by side.
-                str = str + ", " + s + " NUMBER default 0, " + p + " NUMBER default 0 "
+                str = str + ", [" + s + "] NUMBER default 0, [" + p + "] NUMBER default 0 "
             Next
             str = str + ")"
             cmd = New OleDbCommand(str, cn)
@@ -764,8 +778,9 @@ Public Class KhoasCut
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     pcs = dsDepo.Tables("cha").Rows(j).Item(2).ToString
                     ' Weight and pieces for the same product are added in one statement.
-                    st = "Update SaleRegTemp set " + pcode + "=" + pcode + "+" + qty + "," + pcode + "_PCS=" + pcode + "_PCS+" & pcs & " where Type='" + nm1 + "'"
+                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + ",[" + pcode + "_PCS]=[" + pcode + "_PCS]+" & pcs & " where Type='" + nm1 + "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -809,7 +824,7 @@ Public Class KhoasCut
 
                     Try
                         If dg1.Rows(i).Cells(p).Value.ToString <> "" Then
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 tQty = tQty + (Val(dg1.Rows(i).Cells(p).Value.ToString))
                             Else
                                 tpcs = tpcs + Val(dg1.Rows(i).Cells(p).Value.ToString)
@@ -990,13 +1005,13 @@ Public Class KhoasCut
         ' Converts the piece count to kg using the pack size in the name. For example, 12 pcs of
         ' 500GM = 6 kg. Any other name gives 0, which save3_Click rejects as empty.
         If comm3.Text.Contains("1000GM") Then
-            qt3.Text = pcs3.Text * 1.0
+            qt3.Text = Val(pcs3.Text) * 1.0
         ElseIf comm3.Text.Contains("500GM") Then
-            qt3.Text = pcs3.Text * 0.5
+            qt3.Text = Val(pcs3.Text) * 0.5
         ElseIf comm3.Text.Contains("200GM") Then
-            qt3.Text = pcs3.Text * 0.2
+            qt3.Text = Val(pcs3.Text) * 0.2
         ElseIf comm3.Text.Contains("100GM") Then
-            qt3.Text = pcs3.Text * 0.1
+            qt3.Text = Val(pcs3.Text) * 0.1
         Else
             qt3.Text = 0
         End If
@@ -1008,7 +1023,7 @@ Public Class KhoasCut
     Private Sub rate3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rate3.Leave, amt3.Click
         ' Amount = weight x rate, e.g. 6 x 250 = 1500.00. It is also recalculated when the amount
         ' box is clicked.
-        amt3.Text = Format(qt3.Text * rate3.Text, "0.00")
+        amt3.Text = Format(Val(qt3.Text) * Val(rate3.Text), "0.00")
     End Sub
 
     Private Sub rate3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rate3.TextChanged
