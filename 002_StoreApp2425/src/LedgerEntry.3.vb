@@ -58,8 +58,8 @@ Partial Public Class LedgerEntry
                     ' Column 7 goes into OpenDate, and columns 8 and 9 become the opening debit
                     ' and credit.
                     dg1 = ds3.Tables("cha").Rows(0).Item(7).ToString
-                    op2 = ds3.Tables("cha").Rows(0).Item(8).ToString
-                    cls2 = ds3.Tables("cha").Rows(0).Item(9).ToString
+                    op2 = Val(ds3.Tables("cha").Rows(0).Item(8).ToString)
+                    cls2 = Val(ds3.Tables("cha").Rows(0).Item(9).ToString)
 
                     Dim dg, Cg As Double
                     dg = 0
@@ -138,6 +138,7 @@ l2:
                 Exit Sub
             End If
 
+            Dim ok As Boolean = False
             For i As Integer = 0 To tables.Length - 1 'my table is refered by a string array
                 ' Errors are swallowed per table, so a table that lacks these columns does not
                 ' stop the remaining updates.
@@ -148,12 +149,17 @@ l2:
                     ' Val turns a non-numeric voucher number into 0.
                     cmd.Parameters.AddWithValue("?", Val(vno.Text))
                     cmd.ExecuteNonQuery()
+                    ok = True
 
                 Catch ex As Exception
 
                 End Try
             Next
-            MsgBox("'Voucher Type' Updated Successfully.")
+            If ok Then
+                MsgBox("'Voucher Type' Updated Successfully.")
+            Else
+                MsgBox("'Voucher Type' Not Updated.")
+            End If
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -301,8 +307,8 @@ l2:
                         GoTo l2
                     End If
                     dg1 = ds3.Tables("cha").Rows(0).Item(7).ToString
-                    op2 = ds3.Tables("cha").Rows(0).Item(8).ToString
-                    cls2 = ds3.Tables("cha").Rows(0).Item(9).ToString
+                    op2 = Val(ds3.Tables("cha").Rows(0).Item(8).ToString)
+                    cls2 = Val(ds3.Tables("cha").Rows(0).Item(9).ToString)
 
                     Dim dg, Cg As Double
                     dg = 0
@@ -688,12 +694,15 @@ l2:
             If sender Is Button4 Then
                 Call New SetOpeningProduct().deleteVoucher(Val(vno.Text))
             Else
+                Dim ok As Boolean = False
                 For Each tb As String In tables
                     Try
                         exe("delete from " & tb & " where vDate=?", vdat.Text)
+                        ok = True
                     Catch ex As Exception
                     End Try
                 Next
+                If Not ok Then MsgBox("Voucher Not Removed.") : Exit Sub
             End If
             MsgBox("Voucher Removed.")
         Finally
@@ -798,8 +807,9 @@ l2:
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim xlApp As New Microsoft.Office.Interop.Excel.Application
+            xlApp = New Microsoft.Office.Interop.Excel.Application
             Dim ws As Microsoft.Office.Interop.Excel.Worksheet = xlApp.Workbooks.Add(System.Reflection.Missing.Value).Sheets("sheet1")
             For j As Integer = 0 To dg1.ColumnCount - 1
                 Dim h As String = dg1.Columns(j).HeaderText
@@ -809,11 +819,13 @@ l2:
                     ws.Cells(i + 2, j + 1) = If(h.ToLower.Contains("dat") Or h.ToLower.Contains("code"), "'", "") & dg1(j, i).Value.ToString
                 Next
             Next
-            ws.SaveAs("report.xls")
+            ws.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlApp.Quit()
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            If xlApp IsNot Nothing Then xlApp.DisplayAlerts = False : xlApp.Quit()
+            MsgBox(ex.ToString)
         End Try
     End Sub
 

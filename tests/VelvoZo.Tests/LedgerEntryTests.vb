@@ -179,11 +179,16 @@ Public Class LedgerEntryTests
         AddLedger(1, "Ram Traders", "Sundry Debtors", , 100)
         AddVoucher(1, 1, "10-05-2025", 40, 0)
         AddVoucher(1, 2, "11-05-2025", 0, 25)
+        ' A ledger whose opening credit is blank still gets its row.
+        AddLedger(2, "Shyam Stores", "Sundry Debtors")
+        Exec("update Ledger set OpenCredit=null where IDno=2")
+        AddVoucher(2, 3, "12-05-2025", 10, 0)
         Dim f = Open(New LedgerEntry)
         f.grp.Text = "Sundry Debtors"
         f.grpBal.Visible = True
         f.grpBal.PerformClick()
         Assert.Equal({"Ram Traders", "140", "25", "115"}, {"Ledger", "CloseDebit", "CloseCredit", "Balance"}.Select(Function(c) f.dg1.Rows(0).Cells(c).Value.ToString))
+        Assert.Equal({"Shyam Stores", "10", "0", "10"}, {"Ledger", "CloseDebit", "CloseCredit", "Balance"}.Select(Function(c) f.dg1.Rows(1).Cells(c).Value.ToString))
     End Sub
 
     <Fact> Sub HeadBasedLedgerAndBalance()
