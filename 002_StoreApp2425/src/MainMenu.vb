@@ -707,11 +707,13 @@ Public Class MainMenu
                 reader.Close()
 
                 Dim link As String = "http://" & kdf & "/DairySuper.txt"
-                Dim url As New System.Net.WebClient
-                Dim File As System.IO.Stream = url.OpenRead(link)
-                reader = New System.IO.StreamReader(File)
-                kdf = reader.ReadToEnd
-                reader.Close()
+                Using url As New System.Net.WebClient
+                    Using File As System.IO.Stream = url.OpenRead(link)
+                        reader = New System.IO.StreamReader(File)
+                        kdf = reader.ReadToEnd
+                        reader.Close()
+                    End Using
+                End Using
                 If MyPass <> kdf Then
                     MsgBox("Unlock Failure.")
                     Exit Sub
