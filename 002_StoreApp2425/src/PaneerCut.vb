@@ -18,13 +18,15 @@ Public Class PaneerCut
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim excelApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim excelWkbk As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim excelWk As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Dim i As Integer
             Dim j As Integer
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim excelApp As New Microsoft.Office.Interop.Excel.Application
-            Dim excelWkbk As Microsoft.Office.Interop.Excel.Workbook = excelApp.Workbooks.Add(misValue)
-            Dim excelWk As Microsoft.Office.Interop.Excel.Worksheet
+            excelApp = New Microsoft.Office.Interop.Excel.Application
+            excelWkbk = excelApp.Workbooks.Add(misValue)
             excelWk = excelWkbk.Sheets("sheet1")
             For i = 0 To dg1.ColumnCount - 1
                 ' Row 1 holds headers. Excel cells are 1-based, so grid cell (j, i) goes to row i
@@ -47,16 +49,26 @@ Public Class PaneerCut
                 Next
             Next
             excelWk.Cells.EntireColumn.AutoFit()
-            excelWk.SaveAs("report.xls")
+            Dim fileName As String = Path.GetFullPath("report.xls")
+            excelWk.SaveAs(fileName)
             excelWkbk.Close()
             excelApp.Quit()
             ' Each COM object is released so the Excel process can end after Quit.
             releaseObject(excelApp)
             releaseObject(excelWkbk)
             releaseObject(excelWk)
-            MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            excelApp = Nothing
+            MsgBox("You can find the file " & fileName)
+            Process.Start("excel.Exe", """" & fileName & """")
         Catch ee As Exception
+            MsgBox("Export error. " & ee.ToString)
+            If excelApp IsNot Nothing Then
+                excelApp.DisplayAlerts = False
+                excelApp.Quit()
+                releaseObject(excelApp)
+                releaseObject(excelWkbk)
+                releaseObject(excelWk)
+            End If
         End Try
     End Sub
 
@@ -133,7 +145,7 @@ Public Class PaneerCut
             PanBlockStock()
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
     Public Sub PanBlockStock()
@@ -380,12 +392,11 @@ Public Class PaneerCut
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
             Dim st3 As String = ""
-            ' Product codes become column names directly, so each must be a valid, unique column
-            ' name.
+            ' Product codes, in brackets, become column names.
             st3 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For j = 0 To r - 1
                 cm = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st3 = st3 & ", " & cm & " NUMBER default 0"
+                st3 = st3 & ", [" & cm & "] NUMBER default 0"
             Next
             st3 = st3 & ")"
             cmd = New OleDb.OleDbCommand(st3, cn)
@@ -412,7 +423,7 @@ Public Class PaneerCut
                     on1 = dsDepo.Tables("cha").Rows(L).Item(0).ToString
                     Dim c1 As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
                     Dim c11 As Double = c1
-                    st = "Update SaleRegTemp set " & on1 & "=" & on1 & "+? where ID=?"
+                    st = "Update SaleRegTemp set [" & on1 & "]=[" & on1 & "]+? where ID=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", c11)
                     cmd.Parameters.AddWithValue("?", CInt(key))
@@ -522,7 +533,7 @@ Public Class PaneerCut
             st3 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For j = 0 To r - 1
                 cm = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st3 = st3 & ", " & cm & " NUMBER default 0"
+                st3 = st3 & ", [" & cm & "] NUMBER default 0"
             Next
             st3 = st3 & ")"
             cmd = New OleDb.OleDbCommand(st3, cn)
@@ -549,12 +560,13 @@ Public Class PaneerCut
                     on1 = dsDepo.Tables("cha").Rows(L).Item(0).ToString
                     Dim c1 As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
                     Dim c11 As Double = c1
-                    ' Quantities are added to every report row whose Type equals the batch's
-                    ' fourth ProcessMaster column.
-                    st = "Update SaleRegTemp set " & on1 & "=" & on1 & "+? where Type=?"
+                    ' Quantities are added to the report row whose Type equals the batch's
+                    ' fourth ProcessMaster column and whose Shift equals the batch's Shift.
+                    st = "Update SaleRegTemp set [" & on1 & "]=[" & on1 & "]+? where Type=? and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", c11)
                     cmd.Parameters.AddWithValue("?", on2)
+                    cmd.Parameters.AddWithValue("?", dsc.Tables("cha").Rows(k).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -690,7 +702,7 @@ Public Class PaneerCut
                 cm = ds1.Tables("cha").Rows(j).Item(0).ToString
                 key1 = ds1.Tables("cha").Rows(j).Item(0).ToString & "_PCS"
                 ' Each product gets a weight column followed by its _PCS pieces column.
-                st3 = st3 & ", " & cm & " NUMBER default 0, " & key1 & " NUMBER default 0 "
+                st3 = st3 & ", [" & cm & "] NUMBER default 0, [" & key1 & "] NUMBER default 0 "
             Next
             st3 = st3 & ")"
             cmd = New OleDb.OleDbCommand(st3, cn)
@@ -718,12 +730,13 @@ Public Class PaneerCut
                     Dim c1 As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
                     Dim c11 As Double = c1
                     Dim c2 As Long = dsDepo.Tables("cha").Rows(L).Item(2).ToString
-                    ' Weight and pieces are added in one statement to rows with the batch's Type.
-                    st = "Update SaleRegTemp set " & on1 & "=" & on1 & "+?," & on1 & "_PCS=" & on1 & "_PCS+? where Type=?"
+                    ' Weight and pieces are added in one statement to the row with the batch's Type and Shift.
+                    st = "Update SaleRegTemp set [" & on1 & "]=[" & on1 & "]+?,[" & on1 & "_PCS]=[" & on1 & "_PCS]+? where Type=? and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", c11)
                     cmd.Parameters.AddWithValue("?", c2)
                     cmd.Parameters.AddWithValue("?", on2)
+                    cmd.Parameters.AddWithValue("?", dsc.Tables("cha").Rows(k).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -768,7 +781,7 @@ Public Class PaneerCut
                             ' From index 3 on, columns alternate between a product weight column
                             ' and its _PCS column, so the parity of p splits them into two running
                             ' sums.
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 h = h + Val(dg1(p, L).Value.ToString)
                             Else
                                 hQty = hQty + Val(dg1(p, L).Value.ToString)
@@ -900,7 +913,7 @@ Public Class PaneerCut
     End Sub
 
     Private Sub dele3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele3.Click
-        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             If cNo.Text = "" Then
@@ -931,14 +944,14 @@ Public Class PaneerCut
         ' Pack weight comes from the size written in the product name. Example: 12 pieces of a
         ' 500GM product give 6 kg. Any other name gives 0.
         If comm3.Text.Contains("1000GM") Then
-            qt3.Text = pcs3.Text * 1.0
+            qt3.Text = Val(pcs3.Text) * 1.0
 
         ElseIf comm3.Text.Contains("500GM") Then
-            qt3.Text = pcs3.Text * 0.5
+            qt3.Text = Val(pcs3.Text) * 0.5
         ElseIf comm3.Text.Contains("200GM") Then
-            qt3.Text = pcs3.Text * 0.2
+            qt3.Text = Val(pcs3.Text) * 0.2
         ElseIf comm3.Text.Contains("100GM") Then
-            qt3.Text = pcs3.Text * 0.1
+            qt3.Text = Val(pcs3.Text) * 0.1
         Else
             qt3.Text = 0
         End If
@@ -949,7 +962,7 @@ Public Class PaneerCut
 
     Private Sub rate3_Leave(sender As Object, e As EventArgs) Handles rate3.Leave, amt3.Click
         ' Amount is weight times cost rate. Example: 6 × 250 = 1500.00.
-        amt3.Text = Format((qt3.Text * rate3.Text), "0.00")
+        amt3.Text = Format((Val(qt3.Text) * Val(rate3.Text)), "0.00")
     End Sub
 
     Private Sub rate3_TextChanged(sender As Object, e As EventArgs) Handles rate3.TextChanged
@@ -1010,7 +1023,7 @@ Public Class PaneerCut
     End Sub
 
     Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
-        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             If cNo.Text = "" Then
