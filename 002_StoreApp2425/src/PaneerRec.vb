@@ -17,10 +17,12 @@ Public Class PaneerRec
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
-        ' Any failure ends the export silently, because the Catch below is empty.
+        ' Any failure ends the export with a message from the Catch below.
+        Dim excel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim missValue As Object = System.Reflection.Missing.Value
-            Dim excel As New Microsoft.Office.Interop.Excel.Application
+            excel = New Microsoft.Office.Interop.Excel.Application
+            excel.DisplayAlerts = False
             Dim wBk As Microsoft.Office.Interop.Excel.Workbook = excel.Workbooks.Add(missValue)
             Dim wSh As Microsoft.Office.Interop.Excel.Worksheet = wBk.Sheets("sheet1")
             '---------------------------
@@ -49,18 +51,25 @@ Public Class PaneerRec
             '-----------------------------
             wSh.Cells.EntireColumn.AutoFit()
             ' Every export uses the same file name, report.xls.
-            wSh.SaveAs("report.xls")
+            Dim reportPath As String = System.IO.Path.GetFullPath("report.xls")
+            wSh.SaveAs(reportPath)
             wBk.Close()
             ' Excel is told to quit before the COM references are released, so no live workbook is
             ' left behind the released wrappers.
             excel.Quit()
             releaseObject(excel)
+            excel = Nothing
             releaseObject(wBk)
             releaseObject(wSh)
-            MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            MsgBox("You can find the file " & reportPath)
+            System.Diagnostics.Process.Start("excel.Exe", """" & reportPath & """")
         Catch ex As Exception
-
+            MsgBox("Export failed. " & ex.Message)
+            Try
+                If excel IsNot Nothing Then excel.Quit()
+            Catch
+            End Try
+            If excel IsNot Nothing Then releaseObject(excel)
         End Try
     End Sub
 
@@ -197,7 +206,7 @@ Public Class PaneerRec
             Bty.Text = ""
             Bqt.Text = 0 : BfatP.Text = 0 : BsnfP.Text = 0 : BfatK.Text = 0 : BsnfK.Text = 0
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
@@ -248,6 +257,7 @@ Public Class PaneerRec
                     Npc.Text = 0
                     Nwt.Text = 0
                     Brem.Text = ""
+                    dg1.DataSource = New DataSet
                     MsgBox("No Receive Done.")
                     Exit Try
                 End If
@@ -454,10 +464,9 @@ Public Class PaneerRec
             qq = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For i = 0 To r - 1				                        ' Table Created
                 RateEnd = ds1.Tables("cha").Rows(i).Item(0).ToString
-                ' Each product code becomes a column name as it stands, so a code must be a valid
-                ' Access identifier. The default of 0 lets the later updates add to the column,
-                ' because a NULL start would stay NULL.
-                qq = qq + ", " + RateEnd + " NUMBER default 0"
+                ' Each product code, in brackets, becomes a column name. The default of 0 lets the
+                ' later updates add to the column, because a NULL start would stay NULL.
+                qq = qq + ", [" + RateEnd + "] NUMBER default 0"
             Next
             qq = qq + ")"
             cmd = New OleDb.OleDbCommand(qq, cn)
@@ -485,7 +494,7 @@ Public Class PaneerRec
                     ' Each cut-item quantity is added into its product column on the batch's row.
                     ' Several items with the same code for one batch accumulate. Item 0 of
                     ' ProcessMaster is the batch ID.
-                    st = "Update SaleRegTemp set " & RecCode & "=" & RecCode & "+" & qq1 & " where ID=" & RecType
+                    st = "Update SaleRegTemp set [" & RecCode & "]=[" & RecCode & "]+" & qq1 & " where ID=" & RecType
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -585,7 +594,7 @@ Public Class PaneerRec
             qq = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1				                        ' Table Created
                 RateEnd = ds1.Tables("cha").Rows(i).Item(0).ToString
-                qq = qq + ", " + RateEnd + " NUMBER default 0"
+                qq = qq + ", [" + RateEnd + "] NUMBER default 0"
             Next
             qq = qq + ")"
             cmd = New OleDb.OleDbCommand(qq, cn)
@@ -614,8 +623,9 @@ Public Class PaneerRec
                     RecCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
                     qq1 = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim RecQT As Double = qq1
-                    st = "Update SaleRegTemp set " & RecCode & "=" & RecCode & "+" & qq1 & " where Type='" & RecShift & "'"
+                    st = "Update SaleRegTemp set [" & RecCode & "]=[" & RecCode & "]+" & qq1 & " where Type='" & RecShift & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(j).Item(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -750,7 +760,7 @@ Public Class PaneerRec
                 ' Each code gets a twin column with a _PCS suffix right after it. The row totals
                 ' rely on this pairing order.
                 qqq = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
-                qq = qq + ", " + RateEnd + " NUMBER default 0, " + qqq + " NUMBER default 0 "
+                qq = qq + ", [" + RateEnd + "] NUMBER default 0, [" + qqq + "] NUMBER default 0 "
             Next
             qq = qq + ")"
             cmd = New OleDb.OleDbCommand(qq, cn)
@@ -778,8 +788,9 @@ Public Class PaneerRec
                     ' A piece count that is not a whole number fails this conversion and ends the
                     ' build with the message below.
                     Dim sss As Int64 = dsDepo.Tables("cha").Rows(k).Item(2).ToString
-                    st = "Update SaleRegTemp set " & RecCode & "=" & RecCode & "+" & qq1 & "," & RecCode & "_PCS=" & RecCode & "_PCS+" & sss & " where Type='" & RecShift & "'"
+                    st = "Update SaleRegTemp set [" & RecCode & "]=[" & RecCode & "]+" & qq1 & ",[" & RecCode & "_PCS]=[" & RecCode & "_PCS]+" & sss & " where Type='" & RecShift & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(j).Item(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -818,10 +829,10 @@ Public Class PaneerRec
                     Try
                         If dg1.Rows(ii).Cells(p).Value.ToString <> "" Then
                             ' Product columns come in pairs from index 3, with quantity first.
-                            ' Even indexes are quantities and odd ones are piece counts, which
+                            ' Odd indexes are quantities and even ones are piece counts, which
                             ' holds only while Type, Shift and BatchQty stay the first three
                             ' columns.
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 sumQty = sumQty + Val(dg1.Rows(ii).Cells(p).Value.ToString)
                             Else
                                 sumPcs = sumPcs + Val(dg1.Rows(ii).Cells(p).Value.ToString)
@@ -906,8 +917,10 @@ Public Class PaneerRec
             Try
                 If cNo.Text = "" Or Npc.Text.Trim = "0" Or Nwt.Text = "0" Then MsgBox("Empty Field Data.") : Exit Sub
                 If cn.State = ConnectionState.Closed Then cn.Open()
-                ' Delete and insert are separate commands with no transaction. If the insert
-                ' throws, the old PanRec row is already gone.
+                ' The boxes are converted before the old PanRec row is deleted, so a value that is
+                ' not a number deletes nothing.
+                Dim recPcs As Double = CDbl(Npc.Text)
+                Dim recWt As Double = CDbl(Nwt.Text)
                 st = "delete from  PanRec where Id=?"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))
@@ -915,8 +928,8 @@ Public Class PaneerRec
                 st = "insert into PanRec values (?,?,?,?)"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))
-                cmd.Parameters.AddWithValue("?", CDbl(Npc.Text))
-                cmd.Parameters.AddWithValue("?", CDbl(Nwt.Text))
+                cmd.Parameters.AddWithValue("?", recPcs)
+                cmd.Parameters.AddWithValue("?", recWt)
                 cmd.Parameters.AddWithValue("?", Brem.Text)
                 cmd.ExecuteNonQuery()
                 MsgBox(" Successfully Updated.")
@@ -932,8 +945,8 @@ Public Class PaneerRec
     End Sub
 
     Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
-        ' Only a No answer stops here; Yes and Cancel both go on to delete.
-        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+        ' Only a Yes answer goes on to delete; No and Cancel both stop here.
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             ' Exit Sub here still passes through Finally, so the connection opened above is
