@@ -286,7 +286,7 @@ jj:
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
-            cnLeg.Close()
+            cn.Close()
         End Try
     End Sub
 
@@ -393,7 +393,7 @@ SKIP:
     Private Sub dele3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele3.Click
         If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, _
      MessageBoxIcon.Question, _
-     MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+     MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
         End If
         Try
