@@ -242,9 +242,12 @@ Partial Public Class ProcessMilk
 
     Private Sub Bqt_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bqt.Leave
 
-        ' Kilograms to litres at 1.032 kg per litre, so 103.2 kg gives 100 L. Bqt must hold a
-        ' number when focus leaves it, since CDbl raises on other text.
-        BqtLtr.Text = CDbl(Bqt.Text) / 1.032
+        ' Kilograms to litres at 1.032 kg per litre, so 103.2 kg gives 100 L. If Bqt is empty
+        ' or non-numeric, BqtLtr keeps its old value with no message.
+        Try
+            BqtLtr.Text = CDbl(Bqt.Text) / 1.032
+        Catch ex As Exception
+        End Try
 
     End Sub
 
@@ -254,8 +257,11 @@ Partial Public Class ProcessMilk
 
     Private Sub qt_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt.Leave
 
-        ' Same 1.032 conversion as Bqt_Leave, with the same need for numeric text.
-        qtLtr.Text = CDbl(qt.Text) / 1.032
+        ' Same 1.032 conversion as Bqt_Leave; empty or non-numeric text leaves qtLtr as it was.
+        Try
+            qtLtr.Text = CDbl(qt.Text) / 1.032
+        Catch ex As Exception
+        End Try
 
     End Sub
 
