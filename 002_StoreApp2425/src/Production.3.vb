@@ -43,9 +43,9 @@ Partial Public Class Production
             ' If no product codes are found, r is 0 and the table holds only the fixed columns.
             For i As Integer = 0 To r - 1
                 Dim col As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                ' The product code is used as the column name as it stands. "default 0" makes the
+                ' The product code, in brackets, is the column name. "default 0" makes the
                 ' later "column + ?" updates start from zero instead of null.
-                Item = Item + ", " + col + " NUMBER default 0"
+                Item = Item + ", [" + col + "] NUMBER default 0"
             Next
             Item = Item + ")"
             cmd = New OleDbCommand(Item, cn)
@@ -86,7 +86,7 @@ Partial Public Class Production
                     ' A column name cannot be a parameter, so the product code is joined into the
                     ' SQL. Adding to the current value lets several Production rows for the same
                     ' product and batch accumulate.
-                    st = "Update SaleRegTemp set " & dep & "=" & dep & "+? where ID=?"
+                    st = "Update SaleRegTemp set [" & dep & "]=[" & dep & "]+? where ID=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@qty", depno)
                     cmd.Parameters.AddWithValue("@id", CDbl(schno))
@@ -202,7 +202,7 @@ Partial Public Class Production
             "(Type text, BatchQty NUMBER"
             For i As Integer = 0 To r - 1
                 Dim col As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                Item = Item + ", " + col + " NUMBER default 0"
+                Item = Item + ", [" + col + "] NUMBER default 0"
             Next
             Item = Item + ")"
             cmd = New OleDbCommand(Item, cn)
@@ -240,7 +240,7 @@ Partial Public Class Production
                     Dim depno2 As String = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     depno = CDbl(depno2)
                     ' Matching on Type adds every batch of that type into the single grouped row.
-                    st = "Update SaleRegTemp set " & dep & "=" & dep & "+? where Type=?"
+                    st = "Update SaleRegTemp set [" & dep & "]=[" & dep & "]+? where Type=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@qty", depno)
                     cmd.Parameters.AddWithValue("@type", stype)
