@@ -44,7 +44,7 @@ Partial Public Class Production
 
                 ' Each distinct code adds a quantity column and a code_PCS column. Both default to
                 ' 0, so the additive updates below start from zero rather than Null.
-                tb = tb & ", " & c & " NUMBER default 0, " & d & " NUMBER default 0 "
+                tb = tb & ", [" & c & "] NUMBER default 0, [" & d & "] NUMBER default 0 "
 
             Next
 
@@ -88,8 +88,8 @@ Partial Public Class Production
 
                     ' Item(3) of the ProcessMaster row is matched against Type, the column filled
                     ' by the grouped insert above. Product codes are placed in the text as column
-                    ' names, so each code must be usable as an Access column name.
-                    st = "Update SaleRegTemp set " & prodCode & "=" & prodCode & "+" & qty & "," & prodCode & "_PCS=" & prodCode & "_PCS+" & Pcs & " where Type=?"
+                    ' names, in brackets, so codes with digits, spaces or hyphens also work.
+                    st = "Update SaleRegTemp set [" & prodCode & "]=[" & prodCode & "]+" & qty & ",[" & prodCode & "_PCS]=[" & prodCode & "_PCS]+" & Pcs & " where Type=?"
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Type", bqty)
@@ -398,7 +398,10 @@ AA:     Try
     Private Sub qt3_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt3.Leave, qt.Click
 
         ' For example, 10 in qt3 gives 10.32 in qt. Clicking qt runs this again.
-        qt.Text = 1.032 * qt3.Text
+        Try
+            qt.Text = 1.032 * qt3.Text
+        Catch ex As Exception
+        End Try
 
     End Sub
 
@@ -420,7 +423,7 @@ AA:     Try
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
 
-            If cNo.Text = "" Or stack.Text.Trim = "" Or wstLtr.Text.Trim = "0" Then
+            If cNo.Text = "" Or stack.Text.Trim = "" Or wstLtr.Text.Trim = "0" Or wstLtr.Text.Trim = Format(0, "0.000") Then
                 MsgBox("Empty Field Data - Stack/Qty.")
                 Exit Sub
             End If
