@@ -23,10 +23,11 @@ Partial Public Class Production
             Dim valDef As Object = System.Reflection.Missing.Value
 
             Dim xlApp As Microsoft.Office.Interop.Excel.Application
-            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
-            Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
 
             xlApp = New Microsoft.Office.Interop.Excel.ApplicationClass()
+            Try
             xlWorkBook = xlApp.Workbooks.Add(valDef)
             xlWorkSheet = xlWorkBook.Sheets("sheet1")
 
@@ -65,19 +66,21 @@ Partial Public Class Production
             Next
 
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
-            xlWorkBook.Close()
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
+            Finally
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
             xlApp.Quit()
 
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            End Try
 
             MsgBox("You can find the file report.xls")
 
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
