@@ -218,7 +218,7 @@ Partial Public Class Production_ExcSho
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(dss, "mat_req")
             ' The row count also sets how many rows are summed below. Any error in this method is
-            ' swallowed, so the totals and differences keep their old values.
+            ' reported, and the totals and differences are cleared.
             co3.Text = r
             dg3.DataSource = dss
             dg3.DataMember = "mat_req"
@@ -242,6 +242,11 @@ Partial Public Class Production_ExcSho
             Dfat.Text = Format((CDbl(Pfat.Text) - CDbl(Rfat.Text)), "0.00")
             Dsnf.Text = Format((CDbl(Psnf.Text) - CDbl(Rsnf.Text)), "0.00")
         Catch ex As Exception
+            Pfat.Text = ""
+            Psnf.Text = ""
+            Dfat.Text = ""
+            Dsnf.Text = ""
+            MsgBox(" Production Error" & ex.ToString)
         End Try
     End Sub
     Public Sub dispItemProduct(ByVal ss As String)
@@ -299,7 +304,7 @@ Partial Public Class Production_ExcSho
             End If
 
             ' Cells 1 to 14 are copied by position into the product fields. A failure in any of
-            ' them stops the copy at that cell, with no message.
+            ' them stops the copy at that cell, with a message.
             comm3.Text = dg1.Rows(e.RowIndex).Cells(1).Value
             uni3.Text = dg1.Rows(e.RowIndex).Cells(2).Value
             pcs3.Text = dg1.Rows(e.RowIndex).Cells(3).Value
@@ -321,7 +326,7 @@ Partial Public Class Production_ExcSho
                 Pts.Text = 0
             End Try
         Catch ex As Exception
-
+            MsgBox("Improper Data" & ex.ToString)
         Finally
 
         End Try
