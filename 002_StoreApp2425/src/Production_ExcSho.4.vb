@@ -37,7 +37,7 @@ Partial Public Class Production_ExcSho
             For g = 0 To r - 1
                 i = ds1.Tables("cha").Rows(g).Item(0).ToString
                 j = ds1.Tables("cha").Rows(g).Item(0).ToString + "_PCS"
-                h = h & ", " & i & " NUMBER default 0, " & j & " NUMBER default 0 "
+                h = h & ", [" & i & "] NUMBER default 0, [" & j & "] NUMBER default 0 "
             Next
             h = h & ")"
             cmd = New OleDbCommand(h, cn)
@@ -70,7 +70,7 @@ Partial Public Class Production_ExcSho
                     i2 = dsDepo.Tables("cha").Rows(p2).Item(0).ToString
                     q2 = dsDepo.Tables("cha").Rows(p2).Item(1).ToString
                     pc2 = dsDepo.Tables("cha").Rows(p2).Item(2).ToString
-                    st = "Update SaleRegTemp set " & i2 & "=" & i2 & "+" & q2 & "," & i2 & "_PCS=" & i2 & "_PCS+" & pc2 & " where Type='" & Ty & "'"
+                    st = "Update SaleRegTemp set [" & i2 & "]=[" & i2 & "]+" & q2 & ",[" & i2 & "_PCS]=[" & i2 & "_PCS]+" & pc2 & " where Type='" & Ty & "'"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -255,7 +255,7 @@ Partial Public Class Production_ExcSho
 
     Private Sub dele3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele3.Click
         ''
-        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
             Exit Sub
         End If
         Try ''-------------------
@@ -328,7 +328,10 @@ Partial Public Class Production_ExcSho
 
     End Sub
     Private Sub qt3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles qt3.Leave, qt.Click
-        qt.Text = 1.032 * qt3.Text
+        Try
+            qt.Text = 1.032 * qt3.Text
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub qt3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt3.TextChanged
@@ -347,7 +350,7 @@ Partial Public Class Production_ExcSho
 
         Try ''-------------------------------------------------
             Try
-                If cNo.Text = "" Or stack.Text.Trim = "" Or wstLtr.Text.Trim = "0" Then
+                If cNo.Text = "" Or stack.Text.Trim = "" Or wstLtr.Text.Trim = "0" Or wstLtr.Text.Trim = Format(0, "0.000") Then
                     MsgBox("Empty Field Data - Stack/Qty.")
                     Exit Sub
                 End If
