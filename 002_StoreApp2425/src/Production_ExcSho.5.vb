@@ -80,7 +80,7 @@ Partial Public Class Production_ExcSho
             End Try
 
         Catch ex As Exception
-
+            MsgBox("Improper Data" & ex.ToString)
         Finally
 
         End Try
