@@ -25,8 +25,11 @@ Partial Public Class Production_ExcSho
             Dim j As Integer
             Dim misValue As Object = System.Reflection.Missing.Value
             Dim xlApp As New Excel.Application
-            Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Add(misValue)
-            Dim xlWorkSheet1 As Excel.Worksheet = xlWorkBook.Sheets("sheet1")
+            Dim xlWorkBook As Excel.Workbook = Nothing
+            Dim xlWorkSheet1 As Excel.Worksheet = Nothing
+            Try
+            xlWorkBook = xlApp.Workbooks.Add(misValue)
+            xlWorkSheet1 = xlWorkBook.Sheets("sheet1")
 
             ' Excel cells are 1-based, so row 1 holds the headers and grid row i lands on sheet
             ' row i + 2.
@@ -58,19 +61,21 @@ Partial Public Class Production_ExcSho
                 Next
             Next
             xlWorkSheet1.Cells.EntireColumn.AutoFit()
-            xlWorkSheet1.SaveAs("report.xls")
-            xlWorkBook.Close()
+            xlWorkSheet1.SaveAs(IO.Path.GetFullPath("report.xls"))
+            Finally
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
             xlApp.Quit()
             ' Released only after Close and Quit, so the Excel process can end once the references
-            ' are gone.
+            ' are gone. This also runs when the export fails.
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet1)
+            End Try
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            MsgBox("The export to report.xls failed: " & ex.Message)
 
         End Try
     End Sub
