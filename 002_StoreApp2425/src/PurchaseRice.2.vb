@@ -23,8 +23,8 @@ Partial Public Class PurchaseRice
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
 
+        Dim excel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim excel As Microsoft.Office.Interop.Excel.Application
             Dim wBook As Microsoft.Office.Interop.Excel.Workbook
             Dim wSheet As Microsoft.Office.Interop.Excel.Worksheet
 
@@ -61,15 +61,18 @@ Partial Public Class PurchaseRice
             ' Column widths are fitted only after every cell is filled, so the widest value
             ' counts.
             wSheet.Cells.EntireColumn.AutoFit()
-            wSheet.SaveAs("report.xls")
+            wSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             wBook.Close()
             excel.Quit()
             releaseObject(excel)
             releaseObject(wBook)
             releaseObject(wSheet)
+            excel = Nothing
             MsgBox("You can find the file report.xls")
-            Diagnostics.Process.Start("excel.Exe", "report.xls")
+            Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            If excel IsNot Nothing Then excel.DisplayAlerts = False : excel.Quit() : releaseObject(excel)
+            MsgBox(" Export Error " + ex.ToString)
         End Try
 
     End Sub
