@@ -281,6 +281,7 @@ Public Class SetOpeningProduct
     End Sub
 
     Private Sub cupdat_Click(sender As Object, e As EventArgs) Handles cupdat.Click
+        Dim tr As OleDbTransaction = Nothing
         Try
             Try
                 If cnam.Text = "" Or pCode.Text = "" Then MsgBox("Empty Data.") : Exit Sub
@@ -289,25 +290,29 @@ Public Class SetOpeningProduct
                 If cn.State = ConnectionState.Closed Then cn.Open()
                 ' The row is replaced by a delete and then an insert, keyed on the name in cnam.
                 ' If the name is edited first, the old row stays and a second row is added.
+                tr = cn.BeginTransaction()
                 st = "delete from Commo where Commodity=?"
-                cmd = New OleDbCommand(st, cn)
+                cmd = New OleDbCommand(st, cn, tr)
                 cmd.Parameters.AddWithValue("@Commodity", cnam.Text)
                 cmd.ExecuteNonQuery()
 
                 ' Same positional insert as a new save, so the replaced row takes every column
                 ' from the form, not only the fields the user edited.
                 st = "insert into Commo values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
-                cmd = New OleDbCommand(st, cn)
+                cmd = New OleDbCommand(st, cn, tr)
                 AddCommoParameters(cmd)
                 cmd.ExecuteNonQuery()
+                tr.Commit()
 
                 MsgBox(" Successfully Commodity Updated.")
                 cdisp_Click(sender, e)
             Catch ex As Exception
+                If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
                 MsgBox("Duplicate Data Input.")
             End Try
 
         Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -490,8 +495,7 @@ Public Class SetOpeningProduct
                 MsgBox("Invalid Work.")
             End If
         Catch ex As Exception
-            MsgBox("Opening Balance not set.")
-            qty11.Text = 0
+            MsgBox(ex.ToString)
         End Try
     End Sub
 

@@ -314,6 +314,9 @@ Public Class PurchaseTests
         Dim f = Product("GHEE_1KG")
         f.rat.Text = "550" : f.cupdat.PerformClick()
         Assert.Equal(550.0, Rows("select * from Commo")(0)("Rate"))
+        ' An update the table refuses (text in a number box) keeps the product as it was.
+        f.rat.Text = "abc" : f.cupdat.PerformClick()
+        Assert.Equal(550.0, Rows("select * from Commo")(0)("Rate"))
         f.cdele.PerformClick()
         Assert.Equal(0, Rows("select * from Commo").Count)
     End Sub
