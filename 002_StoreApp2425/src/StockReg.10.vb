@@ -232,8 +232,8 @@ Partial Public Class StockReg
                         ' through val(Comments).
                         costRate = Format(costRate * stQty, "0.00")
                         stPrint = Commo & " => Purchase Qty=" & prQty & ", Issue Qty=" & isQty & ", Damage Qty=" & dgQty & ", Stock Qty=" & stQty
-                        ' If the insert fails, that commodity and site is left out of the report
-                        ' and the loop carries on.
+                        ' If the insert fails, that commodity and site is left out of the report,
+                        ' a message names it, and the loop carries on.
                         Try
                             ' The values go in by column position, so their order must match the
                             ' table's column order. The three ? marks take Commo, unit and
@@ -243,7 +243,7 @@ Partial Public Class StockReg
                                 "," & InvNum(retQty) & "," & InvNum(StQty2) & "," & InvNum(dgQty) & "," & InvNum(stQty) & "," & InvNum(newIssueQty) & ",'" & InvNum(costRate) & "')"
                             cmd = New OleDbCommand(st, cn) : AddTextParams(cmd, Commo, unit, SiteName) : cmd.ExecuteNonQuery()
                         Catch ex As Exception
-
+                            MsgBox("Could not add " & Commo & " (" & SiteName & ") to the report; totals exclude it." & vbCrLf & ex.Message)
                         End Try
                     End If
 
