@@ -221,10 +221,10 @@ Partial Public Class StockReg
                          "Damage Qty=" & v9 & Environment.NewLine & _
                          "Balance Qty=" & v1
                 Try
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & v7 & "," & v5 & "," & v2 & "," & v3 & "," & v6 & "," & v4 & "," & v9 & "," & v1 & ",0,'')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & InvNum(v7) & "," & InvNum(v5) & "," & InvNum(v2) & "," & InvNum(v3) & "," & InvNum(v6) & "," & InvNum(v4) & "," & InvNum(v9) & "," & InvNum(v1) & ",0,'')"
                     ' The values must follow the Issue_ItemTemp column order. The three "?" take
                     ' the item, boun and site in that order.
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & v7 & "," & v5 & "," & v2 & "," & v3 & "," & v6 & "," & v4 & "," & v9 & "," & v1 & "," & OBQty & ",'')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & InvNum(v7) & "," & InvNum(v5) & "," & InvNum(v2) & "," & InvNum(v3) & "," & InvNum(v6) & "," & InvNum(v4) & "," & InvNum(v9) & "," & InvNum(v1) & "," & InvNum(OBQty) & ",'')"
 
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", eid)
@@ -233,7 +233,7 @@ Partial Public Class StockReg
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
-
+                    MsgBox(eid & ": " & ex.Message)
                 End Try
             Next
 
@@ -288,6 +288,10 @@ Partial Public Class StockReg
         com.Parameters.AddWithValue("?", eid)
         If flagin = 1 Or flagin = 2 Then com.Parameters.AddWithValue("?", em)
     End Sub
+
+    Private Function InvNum(ByVal d As Double) As String
+        Return d.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
     Private Sub God_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles God.SelectedIndexChanged
 
