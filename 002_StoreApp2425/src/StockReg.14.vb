@@ -189,7 +189,7 @@ Partial Public Class StockReg
                 End If
 
 
-                st = "select Sum(Qty) from SiteToSiteItem i,SiteToSiteMaster m  where m.ID=i.ID and Commodity=?"
+                st = "select Sum(Qty) from SiteToSiteItem i,SiteToSiteMaster m  where m.ID=i.ID and ToSite<>'FACTORY' and Commodity=?"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("@Commodity", com)
                 Dim r1 As Integer
@@ -198,7 +198,7 @@ Partial Public Class StockReg
                 j = 0.0
                 If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then j = ds1.Tables("cha").Rows(0).Item(0).ToString
 
-                st = "select Sum(Qty) from SiteToSiteItem i,SiteToSiteMaster m  where m.ID=i.ID and Commodity=?"
+                st = "select Sum(Qty) from SiteToSiteItem i,SiteToSiteMaster m  where m.ID=i.ID and FromSite<>'FACTORY' and Commodity=?"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("@Commodity", com)
                 Dim r3 As Integer
@@ -261,8 +261,8 @@ Partial Public Class StockReg
                 ' stPrint keeps only the last commodity processed. It is shown only when the
                 ' grouped query returns no rows.
                 stPrint = com & " => Purchase Qty=" & pur & ", Issue Qty=" & j1 & ", Damage Qty=" & s2 & ", Stock Qty=" & bal
-                ' A failed insert is ignored, and that commodity simply does not appear in the
-                ' totals.
+                ' If the insert fails, that commodity is left out of the totals and a message names
+                ' it.
                 Try
                     ' The values bind by position, so their order has to follow the column order
                     ' of Issue_ItemTemp.
@@ -288,7 +288,7 @@ Partial Public Class StockReg
                     cmd.Parameters.AddWithValue("@p14", CStr(valuation))
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    MsgBox("Could not add " & com & " to the report; totals exclude it." & vbCrLf & ex.Message)
                 End Try
             Next
             ' Removes commodities with no opening, purchase, issue, balance or transfer-in, so
