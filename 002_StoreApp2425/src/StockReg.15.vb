@@ -23,7 +23,7 @@ Partial Public Class StockReg
             ' cursor is reset.
             adp = New OleDbDataAdapter(st, cn) : cht = New DataSet : Dim rr As Integer = adp.Fill(cht, "cha") : If rr = 0 Then MsgBox("No Stock Present for the Item.") : Exit Sub
             For k As Integer = 0 To rr - 1
-                Dim openStock, purc, prcsc, bal, issc, puc, purrc, exp, issuretC As Double : openStock = 0 : purc = 0 : prcsc = 0 : bal = 0 : issc = 0 : puc = 0 : purrc = 0 : exp = 0 : Dim ko As Integer
+                Dim openStock, purc, prcsc, bal, issc, puc, purrc, exp, issuretC As Double : openStock = 0 : purc = 0 : prcsc = 0 : bal = 0 : issc = 0 : puc = 0 : purrc = 0 : exp = 0 : issuretC = 0 : Dim ko As Integer
                 Dim com, Loc, un As String : com = cht.Tables("cha").Rows(k).Item(0).ToString()
                 Loc = "" : un = ""
                 ' These five commodities get no row at all, so they never appear in the register
@@ -70,7 +70,7 @@ Partial Public Class StockReg
                         ' Inflows add and outflows subtract. For example, 10 opening + 5 purchased
                         ' + 2 returned in - 1 purchase return - 4 issued - 0.5 shortage = 11.500.
                         bal = Format((openStock + puc + issuretC + purc - purrc - issc - prcsc - exp), "0.000")
-                    Catch ex As Exception : MsgBox(ex.ToString())
+                    Catch ex As Exception : MsgBox(ex.ToString()) : Exit Sub
                     End Try
                     Try
                         ' The balance before dp1 becomes this period's opening. Every movement
