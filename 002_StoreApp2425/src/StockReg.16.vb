@@ -64,7 +64,7 @@ Partial Public Class StockReg
                     Dim location As String
                     location = ds2.Tables("cha").Rows(c).Item(0).ToString
                     ' First pass: the balance as at the day before dp1. If it fails, the error is
-                    ' shown and the loop goes on to the range pass.
+                    ' shown and this site is skipped.
                     Try
                         s1 = 0
                         s3 = 0
@@ -195,6 +195,7 @@ Partial Public Class StockReg
                         i1 = Format(s7 + s1 + s3 + s4 - s5 - s8 - s6 - ramt1, "0.000")
                     Catch ex As Exception
                         MsgBox(ex.ToString)
+                        Continue For
                     End Try
 
                     Try
@@ -369,7 +370,7 @@ Partial Public Class StockReg
                     ' table's column order. The three "?" marks are bound below in that order. The
                     ' value is stored as quoted text, and the display query reads it back with
                     ' val(Comments).
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & CStr(s1) & "," & CStr(s3) & "," & CStr(s4) & "," & CStr(s8) & "," & CStr(s5) & "," & CStr(s6) & "," & CStr(ramt1) & "," & CStr(i1) & "," & CStr(s7) & ",'" & CStr(rate1) & "')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & InvNum(s1) & "," & InvNum(s3) & "," & InvNum(s4) & "," & InvNum(s8) & "," & InvNum(s5) & "," & InvNum(s6) & "," & InvNum(ramt1) & "," & InvNum(i1) & "," & InvNum(s7) & ",'" & InvNum(rate1) & "')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", itcode)
                     cmd.Parameters.AddWithValue("?", unit)
