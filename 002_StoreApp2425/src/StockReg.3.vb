@@ -206,6 +206,7 @@ Partial Public Class StockReg
         If r <> 0 Then
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
+            cn.Close()
             MsgBox("Opening Data Not Present.")
             Exit Sub
         End If
@@ -243,7 +244,10 @@ Partial Public Class StockReg
                 stockCommNew(comm)
 
             Catch ex As Exception
-
+                MsgBox(ex.ToString)
+                cn.Close()
+                Me.Cursor = Cursors.Default
+                Exit Sub
             End Try
 
 
