@@ -83,7 +83,8 @@ Partial Public Class StockReg
                     otherCost = IssRece.Tables("cha").Rows(i)(15).ToString
                     totalCost = IssRece.Tables("cha").Rows(i)(16).ToString
 
-                    st = "Insert into RateAmtTempNew values(?,?," & iss & "," & recei & "," & bal & "," & net & "," & comPrice & "," & comHamali & "," & issAmt & "," & hamali & "," & tpcost & "," & loadcost & "," & Claim & "," & Insurance & "," & distcost & "," & InCome & "," & otherCost & "," & totalCost & ",'',?,'','','','','')"
+                    Dim inv As IFormatProvider = System.Globalization.CultureInfo.InvariantCulture
+                    st = "Insert into RateAmtTempNew values(?,?," & iss.ToString(inv) & "," & recei.ToString(inv) & "," & bal.ToString(inv) & "," & net.ToString(inv) & "," & comPrice.ToString(inv) & "," & comHamali.ToString(inv) & "," & issAmt.ToString(inv) & "," & hamali.ToString(inv) & "," & tpcost.ToString(inv) & "," & loadcost.ToString(inv) & "," & Claim.ToString(inv) & "," & Insurance.ToString(inv) & "," & distcost.ToString(inv) & "," & InCome.ToString(inv) & "," & otherCost.ToString(inv) & "," & totalCost.ToString(inv) & ",'',?,'','','','','')"
                     cmd = New OleDbCommand(st, cn)
                     ' Parameter order is item, site, then the stock date for the third
                     ' placeholder.
@@ -140,16 +141,23 @@ Partial Public Class StockReg
     Private Sub StockAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ReDim arr(0)
         Dim s As Integer = 0
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        ds1 = New DataSet
-        st = "select * from CommoLocation"
-        adp = New OleDbDataAdapter(st, cn)
-        r = adp.Fill(ds1, "cha")
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            ds1 = New DataSet
+            st = "select * from CommoLocation"
+            adp = New OleDbDataAdapter(st, cn)
+            r = adp.Fill(ds1, "cha")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            cn.Close()
+            Exit Sub
+        End Try
         If r <> 0 Then
             ' startDat comes from column 3 of the first row returned.
             startDat = ds1.Tables("cha").Rows(0)(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
         Dim Loc, item As String
@@ -183,6 +191,7 @@ Partial Public Class StockReg
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
             Cursor = Cursors.Default
@@ -190,14 +199,16 @@ Partial Public Class StockReg
         ' The wait cursor is set after the Finally above has reset it, so it covers the rebuild
         ' loop.
         Cursor = Cursors.WaitCursor
-        ' A failure in one register is ignored and the loop goes on with the rest.
+        ' A failure in one register is shown, that register is left out of the stock list and
+        ' the loop goes on with the rest.
         For s = 1 To arr.Length - 1
             Try
                 '*****************************************************************
                 stockCommNew(arr(s))
 
             Catch ex As Exception
-
+                MsgBox(ex.ToString)
+                arr(s) = ""
             End Try
         Next
         Try
@@ -209,13 +220,14 @@ Partial Public Class StockReg
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             For s = 1 To arr.Length - 1
+                If arr(s) = "" Then Continue For
                 '*****************************************************************
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", arr(s))
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Array.IndexOf(arr, "", 1) < 0 Then MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -247,6 +259,7 @@ Partial Public Class StockReg
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
         stockCopyLocatNew()
         '*************************************************************************
@@ -275,6 +288,7 @@ Partial Public Class StockReg
             startDat = ds1.Tables("cha").Rows(0)(3).ToString
         Else
             MsgBox("Opening Balance Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
         Dim Loc, item As String
@@ -296,6 +310,7 @@ Partial Public Class StockReg
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
             Cursor = Cursors.Default
@@ -306,7 +321,8 @@ Partial Public Class StockReg
                 '*****************************************************************
                 stockCommNew(arr(s))
             Catch ex As Exception
-
+                MsgBox(ex.ToString)
+                arr(s) = ""
             End Try
         Next
         Try
@@ -315,13 +331,14 @@ Partial Public Class StockReg
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             For s = 1 To arr.Length - 1
+                If arr(s) = "" Then Continue For
                 '*****************************************************************
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", arr(s))
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Array.IndexOf(arr, "", 1) < 0 Then MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -350,6 +367,7 @@ Partial Public Class StockReg
             startDat = ds1.Tables("cha").Rows(0)(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
         Try
@@ -362,6 +380,7 @@ Partial Public Class StockReg
             arr(s) = Loc + "_" + item
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
             Cursor = Cursors.Default
@@ -371,6 +390,8 @@ Partial Public Class StockReg
             Try
                 stockCommNew(arr(s))
             Catch ex As Exception
+                MsgBox(ex.ToString)
+                arr(s) = ""
             End Try
         Next
         Try
@@ -379,13 +400,13 @@ Partial Public Class StockReg
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             For s = 1 To arr.Length - 1
-
+                If arr(s) = "" Then Continue For
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", arr(s))
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Array.IndexOf(arr, "", 1) < 0 Then MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
