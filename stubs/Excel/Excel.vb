@@ -43,6 +43,9 @@ Namespace Global.Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>Whether Excel asks before overwriting a file. Nothing asks here; kept and ignored.</summary>
+        Public Property DisplayAlerts As Boolean = True
+
         ''' <summary>Ends the program. There is nothing to end here.</summary>
         Public Sub Quit()
         End Sub

@@ -45,6 +45,12 @@ Namespace Global.System.Data.OleDb
             _state = ConnectionState.Closed
         End Sub
 
+        ' A transaction on the open connection; closing the connection rolls back what was not committed.
+        Public Function BeginTransaction() As OleDbTransaction
+            If _state <> ConnectionState.Open Then Throw New InvalidOperationException("BeginTransaction requires an open and available Connection.")
+            Return New OleDbTransaction(Me, _sqlite.BeginTransaction())
+        End Function
+
         ' Runs f on the SQLite connection; a closed connection is opened for the call and closed again.
         Friend Function Use(Of T)(f As Func(Of Global.Mono.Data.Sqlite.SqliteConnection, T)) As T
             If _state = ConnectionState.Open Then Return f(_sqlite)
@@ -160,14 +166,41 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    Public NotInheritable Class OleDbTransaction
+        Friend ReadOnly Inner As Global.Mono.Data.Sqlite.SqliteTransaction
+        ' The connection until the transaction is committed or rolled back, then Nothing.
+        Public Property Connection As OleDbConnection
+
+        Friend Sub New(connection As OleDbConnection, inner As Global.Mono.Data.Sqlite.SqliteTransaction)
+            Me.Connection = connection
+            Me.Inner = inner
+        End Sub
+
+        Public Sub Commit()
+            Inner.Commit()
+            Connection = Nothing
+        End Sub
+
+        Public Sub Rollback()
+            Inner.Rollback()
+            Connection = Nothing
+        End Sub
+    End Class
+
     Public NotInheritable Class OleDbCommand
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New(cmdText As String, connection As OleDbConnection)
             CommandText = cmdText
             Me.Connection = connection
+        End Sub
+
+        Public Sub New(cmdText As String, connection As OleDbConnection, transaction As OleDbTransaction)
+            Me.New(cmdText, connection)
+            Me.Transaction = transaction
         End Sub
 
         Public Function ExecuteNonQuery() As Integer
@@ -204,6 +237,7 @@ Namespace Global.System.Data.OleDb
                 If names.All(Function(x) cols.Remove(x)) Then sql = "insert into " & m.Groups(1).Value & " ([" & String.Join("],[", names) & "]) " & m.Groups(2).Value
             End If
             Dim c As New Global.Mono.Data.Sqlite.SqliteCommand(Rewrite(sql, n), sc)
+            If Transaction IsNot Nothing Then c.Transaction = Transaction.Inner
             If n > Parameters.Values.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
             For k As Integer = 0 To n - 1
                 c.Parameters.AddWithValue("@p" & k, Bind(Parameters.Values(k)))
