@@ -222,8 +222,8 @@ Partial Public Class LedgerEntry
             r = adp.Fill(ds4, "cha")
             If r <> 0 Then
                 Dim ld As String = ds4.Tables("cha").Rows(0).Item(7).ToString
-                opD = ds4.Tables("cha").Rows(0).Item(8).ToString
-                opC = ds4.Tables("cha").Rows(0).Item(9).ToString
+                opD = Val(ds4.Tables("cha").Rows(0).Item(8).ToString)
+                opC = Val(ds4.Tables("cha").Rows(0).Item(9).ToString)
             End If
             ds5 = New DataSet
             st = "SELECT * from L" & lid & " where cdate(vDate)< cdate('" & dp1.Text & "')"
@@ -262,8 +262,8 @@ Partial Public Class LedgerEntry
                 r = adp.Fill(ds4, "cha")
                 If r <> 0 Then
                     Dim ld As String = ds4.Tables("cha").Rows(0).Item(7).ToString
-                    opD = ds4.Tables("cha").Rows(0).Item(8).ToString
-                    opC = ds4.Tables("cha").Rows(0).Item(9).ToString
+                    opD = Val(ds4.Tables("cha").Rows(0).Item(8).ToString)
+                    opC = Val(ds4.Tables("cha").Rows(0).Item(9).ToString)
                     If opD = 0 And opC <> 0 Then
                         st = "update LedgerPrint set OpenDate='" & ld & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & opC
                     ElseIf opC = 0 And opD <> 0 Then
