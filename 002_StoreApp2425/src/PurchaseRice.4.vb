@@ -187,10 +187,9 @@ Partial Public Class PurchaseRice
             If r <> 0 Then
 
                 address = co.Tables("cha").Rows(0).Item(7).ToString
-                ' These values arrive as strings and are converted to Double. An empty value
-                ' throws and ends in the Selection Error message.
-                OpeningCr = co.Tables("cha").Rows(0).Item(8).ToString
-                OpeningDr = co.Tables("cha").Rows(0).Item(9).ToString
+                ' These values arrive as strings; Val turns an empty value into 0.
+                OpeningCr = Val(co.Tables("cha").Rows(0).Item(8).ToString)
+                OpeningDr = Val(co.Tables("cha").Rows(0).Item(9).ToString)
             End If
 
             Dim dsTemp As New DataSet

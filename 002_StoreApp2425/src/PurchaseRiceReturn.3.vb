@@ -36,8 +36,8 @@ Partial Public Class PurchaseRiceReturn
                 ' Columns are read by position (7, 8 and 9), so this depends on the column
                 ' order of the Ledger table.
                 CrOrDr = dsCha.Tables("cha").Rows(0).Item(7).ToString
-                obal = dsCha.Tables("cha").Rows(0).Item(8).ToString
-                bal = dsCha.Tables("cha").Rows(0).Item(9).ToString
+                obal = Val(dsCha.Tables("cha").Rows(0).Item(8).ToString)
+                bal = Val(dsCha.Tables("cha").Rows(0).Item(9).ToString)
             End If
 
             dsBal = New DataSet
