@@ -34,10 +34,11 @@ Partial Public Class PurchaseRiceReturn
 
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
 
+        Dim objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
 
             Dim missing As Object = System.Type.Missing
-            Dim objExcel As New Microsoft.Office.Interop.Excel.Application
+            objExcel = New Microsoft.Office.Interop.Excel.Application
             Dim objBook As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Add(missing)
             Dim objsheet As Microsoft.Office.Interop.Excel.Worksheet = objBook.Sheets("sheet1")
 
@@ -70,7 +71,7 @@ Partial Public Class PurchaseRiceReturn
             Next
 
             objsheet.Cells.EntireColumn.AutoFit()
-            objsheet.SaveAs("report.xls")
+            objsheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             objBook.Close()
             objExcel.Quit()
             ' The workbook is closed and Excel quit before the references are released, so no
@@ -78,10 +79,12 @@ Partial Public Class PurchaseRiceReturn
             releaseObject(objExcel)
             releaseObject(objBook)
             releaseObject(objsheet)
+            objExcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If objExcel IsNot Nothing Then objExcel.DisplayAlerts = False : objExcel.Quit() : releaseObject(objExcel)
+            MsgBox(ex.ToString)
         End Try
     End Sub
 

@@ -68,8 +68,8 @@ Partial Public Class StockReg
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As Excel.Application = Nothing
         Try
-            Dim xlApp As Excel.Application
             Dim xlWorkBook As Excel.Workbook
             Dim xlWorkSheet As Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
@@ -106,18 +106,20 @@ Partial Public Class StockReg
                 Next
             Next
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlWorkBook.Close()
             xlApp.Quit()
 
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            xlApp = Nothing
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            If xlApp IsNot Nothing Then xlApp.DisplayAlerts = False : xlApp.Quit() : releaseObject(xlApp)
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
