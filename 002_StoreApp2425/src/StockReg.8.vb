@@ -226,13 +226,14 @@ Partial Public Class StockReg
                 Try
                     ' Values are positional and must follow the column order of Issue_ItemTemp.
                     ' The seventh value carries transfers in plus milk returns and expiries.
-                    st = "insert into Issue_ItemTemp values(" & grno & ",?,?,?," & Purchase & "," & Receive & "," & (Newissue + MilkReturn) & "," & Issue & "," & Purchase_Return & "," & Transferstock & "," & damage & "," & stock & "," & opst & ",'')"
+                    st = "insert into Issue_ItemTemp values(" & grno & ",?,?,?," & InvNum(Purchase) & "," & InvNum(Receive) & "," & InvNum(Newissue + MilkReturn) & "," & InvNum(Issue) & "," & InvNum(Purchase_Return) & "," & InvNum(Transferstock) & "," & InvNum(damage) & "," & InvNum(stock) & "," & InvNum(opst) & ",'')"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Commodity", item)
                     cmd.Parameters.AddWithValue("@Unit", code)
                     cmd.Parameters.AddWithValue("@Location", sitnm)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
+                    MsgBox("Could not add " & item & " (" & sitnm & ") to the report; totals exclude it." & vbCrLf & ex.Message)
                 End Try
 ne:
             Next
