@@ -228,7 +228,7 @@ Partial Public Class Production
         Rsnf.Text = Format(Snf, "0.00")
     End Sub
     Sub dispItemOther(ByVal ss As String)
-        ' Failures are swallowed, so the four total boxes may keep the previous batch's values.
+        ' Failures are reported, and the four total boxes are cleared.
         Try
             Dim r1 As Integer
             Dim Fat As Double = 0
@@ -260,7 +260,11 @@ Partial Public Class Production
             Dfat.Text = Format(Pfat.Text - Rfat.Text, "0.00")
             Dsnf.Text = Format(Psnf.Text - Rsnf.Text, "0.00")
         Catch ex As Exception
-
+            Pfat.Text = ""
+            Psnf.Text = ""
+            Dfat.Text = ""
+            Dsnf.Text = ""
+            MsgBox(" Production Error" & ex.ToString)
         End Try
     End Sub
     Sub dispItemProduct(ByVal ss As String)
@@ -311,7 +315,7 @@ Partial Public Class Production
                 Exit Sub
             End If
             ' Cell positions follow the Production layout that dispItemProduct binds. The first
-            ' failing cell stops the copy and leaves the remaining boxes unchanged.
+            ' failing cell stops the copy with a message and leaves the remaining boxes unchanged.
             comm3.Text = dg1.Rows(e.RowIndex).Cells(1).Value
             uni3.Text = dg1.Rows(e.RowIndex).Cells(2).Value
             pcs3.Text = dg1.Rows(e.RowIndex).Cells(3).Value
@@ -332,6 +336,7 @@ Partial Public Class Production
                 Pts.Text = 0
             End Try
         Catch ex1 As Exception
+            MsgBox("Improper Data" & ex1.ToString)
         Finally
         End Try
     End Sub
