@@ -22,9 +22,9 @@ Public Class ProductionCream
         End Try
     End Sub
     Private Sub exp_excel_Click(sender As Object, e As EventArgs) Handles exp_excel.Click
+        Dim oExcel As Excel.Application = Nothing
         Try
             Dim misValue As Object = Reflection.Missing.Value
-            Dim oExcel As Excel.Application
             Dim oBook As Excel.Workbook
             Dim oSheet As Excel.Worksheet
 
@@ -62,20 +62,22 @@ Public Class ProductionCream
             Next
             ''*********** Formatting Excel Sheet **********
             oSheet.Cells.EntireColumn.AutoFit()
-            ' The file name has no folder, so the file lands in Excel's current directory. The
-            ' same bare name is passed when reopening it below.
-            oSheet.SaveAs("report.xls", Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value)
+            ' The file is saved and reopened by its full path in the current folder.
+            oSheet.SaveAs(IO.Path.GetFullPath("report.xls"), Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value, Reflection.Missing.Value)
             ' Close the workbook.
             CType(oBook, Excel._Workbook).Close(misValue, misValue, misValue)
             ' Close Excel.
             oExcel.Quit()
             ' Release the Excel objects.
             releaseObject(oExcel)
+            oExcel = Nothing
             releaseObject(oBook)
             releaseObject(oSheet)
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            MsgBox(ex.ToString)
+            If oExcel IsNot Nothing Then oExcel.DisplayAlerts = False : oExcel.Quit() : releaseObject(oExcel)
         End Try
     End Sub
   
