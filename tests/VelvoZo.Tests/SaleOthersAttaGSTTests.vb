@@ -79,6 +79,10 @@ Public Class SaleOthersAttaGSTTests
         Raise(f.bas, "Click")
         Assert.Equal("37.50", f.ttax.Text)
         Assert.Equal("787.5", f.gtot.Text)
+        f.CGSTrat.Text = "NIL" : Raise(f.bas, "Click")
+        Assert.Equal({"0", "18.75", "768.75"}, {f.CGSTamt.Text, f.ttax.Text, f.gtot.Text})
+        f.bas.Text = "750/-" : Raise(f.ttax, "Click")
+        Assert.Equal("0.00", f.ttax.Text)
     End Sub
 
     <Fact>
@@ -120,6 +124,15 @@ Public Class SaleOthersAttaGSTTests
     End Sub
 
     <Fact>
+    Public Sub PrintBill_LineWithNoProductRowKeepsAllItsPieces()
+        Harness.Start()
+        Dim f = Invoice()
+        Exec("insert into SaleItem (Invoice, Commodity, Crate, PC) values (1,'ZZ_OLD',1,15)")
+        f.Button6.PerformClick()
+        Assert.Equal({6.0, 15.0}, Rows("select Amount from SalePrint order by Commodity").Cast(Of DataRow).Select(Function(x) CDbl(x(0))))
+    End Sub
+
+    <Fact>
     Public Sub RoundOff_FromTotalAndTypedByUser()
         Harness.Start()
         Dim f = Open(New SaleOthersAttaGST)
@@ -129,6 +142,8 @@ Public Class SaleOthersAttaGSTTests
         f.rOff.Text = "0.60"
         Assert.Equal("1050", f.fAmt.Text)
         f.lessFrei.Text = "50" : Raise(f.lessFrei, "Leave")
+        Assert.Equal("1001", f.fAmt.Text)
+        f.Tamt.Text = ""
         Assert.Equal("1001", f.fAmt.Text)
     End Sub
 
@@ -145,6 +160,21 @@ Public Class SaleOthersAttaGSTTests
         Assert.Contains("Credit-Limit Exceeded for the Party.", Messages)
         Assert.Equal("500", f.dAmt.Text)
         Assert.Equal(0, Rows("select * from SaleMaster").Count)
+    End Sub
+
+    <Fact>
+    Public Sub SaveOrder_DebtorWithASettledLedgerIsNotStopped()
+        Harness.Start()
+        Buyer(1, "RAM STORE", "19", "Sundry Debtors", 5000)
+        Dim day = Function(n As Integer) Date.Today.AddDays(n).ToString("dd-MM-yyyy")
+        Exec("insert into SaleMaster (Invoice, Invoice_Date, Buyer, NetAmt) values (9,?,'RAM STORE',200)", day(-2))
+        Exec("insert into L1 values (1,?,'Cr','x','Journal',100,0,'')", day(-1))
+        Exec("insert into L1 values (2,?,'Cr','x','Sale Journal',200,0,'')", day(-2))
+        Exec("insert into L1 values (3,?,'Dr','x','Receipt',0,300,'')", day(-5))
+        OnDialog = Sub(d) d.Close()
+        Order(Open(New SaleOthersAttaGST), "RAM STORE")
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("1-Days Before"))
+        Assert.Equal(2, Rows("select * from SaleMaster").Count)
     End Sub
 
     <Fact>
