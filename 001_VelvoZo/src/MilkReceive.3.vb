@@ -517,8 +517,9 @@ Partial Public Class MilkReceive
     ''' as text by a leading apostrophe.
     ''' </summary>
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim oExcel As New Microsoft.Office.Interop.Excel.Application
+            oExcel = New Microsoft.Office.Interop.Excel.Application
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook = oExcel.Workbooks.Add(System.Reflection.Missing.Value)
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = oBook.Sheets("sheet1")
             For j As Integer = 0 To dg1.ColumnCount - 1
@@ -528,12 +529,14 @@ Partial Public Class MilkReceive
                     oSheet.Cells(i + 2, j + 1) = If(h.ToLower.Contains("dat") Or h.ToLower.Contains("code"), "'", "") & dg1.Item(j, i).Value.ToString
                 Next
             Next
-            oSheet.SaveAs("report.xls")
+            oSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             oBook.Close()
-            oExcel.Quit()
+            oExcel.Quit() : oExcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            If oExcel IsNot Nothing Then oExcel.DisplayAlerts = False : oExcel.Quit() : oExcel = Nothing : GC.Collect()
+            MsgBox(ex.ToString)
         End Try
     End Sub
 End Class
