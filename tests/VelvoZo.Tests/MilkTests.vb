@@ -402,6 +402,7 @@ Public Class MilkTests
         f.Button4.PerformClick()
         Assert.Equal({"154.800", "103.200", "51.600"}, {f.qt2.Text, f.qt5.Text, f.qt4.Text})
         Assert.Equal("50.000", f.qtLT4.Text)
+        Assert.Equal({"0.00", "0.00"}, {f.fatP3.Text, f.snfP3.Text})
         Assert.Equal(1, f.dg2.RowCount - 1)
         f.Button6.PerformClick()
         Dim p = Rows("select Rece_Qty, Issue_Qty, Balance_Qty from PurchaseTemp order by SLNO")

@@ -49,6 +49,8 @@ Public Class RegisterTests
         f.crem.Text = "r2" : f.cupdat.PerformClick()
         Assert.Contains(" Successfully  Updated.", Messages)
         Assert.Equal("r2", Rows("select Remark from MilkStoreReturn where TransferNo=1")(0)(0))
+        f.rat.Text = "x" : f.cupdat.PerformClick()
+        Assert.Equal("r2", Rows("select Remark from MilkStoreReturn where TransferNo=1")(0)(0))
         f.refre.PerformClick()
         Assert.Equal("2", f.cNo.Text)
         f.cNo.SelectedIndex = 0
@@ -122,6 +124,17 @@ Public Class RegisterTests
         f.Button4.PerformClick()
         Assert.Equal("", f.God.Text)
         Assert.Equal(0, f.dg1.ColumnCount)
+        ' Under a comma-decimal regional setting the fractions still reach MilkStockTemp.
+        Dim ci = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            f.details.PerformClick()
+            Assert.Equal(1060.0, CDbl(Rows("select CloseQtyLtr from MilkStockTemp where SiteName='A'")(0)(0)))
+            f.summery.PerformClick()
+            Assert.Equal(1660.0, CDbl(Rows("select CloseQtyLtr from MilkStockTemp")(0)(0)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ci
+        End Try
     End Sub
 
     <Fact>
@@ -321,6 +334,8 @@ Public Class RegisterTests
         Assert.Equal("4800", f.Mamt.Text)
         Assert.Equal("200", f.exAmt.Text)
         Assert.Equal("1.33", f.exRat.Text)
+        f.shi1.Text = "M" : f.Button1.PerformClick()
+        Assert.Equal(1, Rows("select * from MilkPurchaseMonth").Count)
         f.refre.PerformClick()
         Assert.Equal("", f.bmc.Text)
         Assert.Equal("0", f.kgq.Text)
