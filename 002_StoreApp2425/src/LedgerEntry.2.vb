@@ -270,6 +270,8 @@ Partial Public Class LedgerEntry
                         st = "update LedgerPrint set OpenDate='" & ld & "',OpenDrCr='Cr',OpenDebit=" & opD & ",OpenCredit=0"
                     ElseIf opC = 0 And opD = 0 Then
                         st = "update LedgerPrint set OpenDate='" & ld & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                    Else
+                        st = "update LedgerPrint set OpenDate='" & ld & "',OpenDrCr='" & IIf(opD > opC, "Cr", "Dr") & "',OpenDebit=" & opD & ",OpenCredit=" & opC
                     End If
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
