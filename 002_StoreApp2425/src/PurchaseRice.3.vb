@@ -66,7 +66,9 @@ Partial Public Class PurchaseRice
                     cmdLeg = New OleDbCommand(st, cnLeg)
                     cmdLeg.Parameters.AddWithValue("?", CDbl(fAmt.Text))
                     cmdLeg.Parameters.AddWithValue("?", CDbl(vno.Text))
-                    cmdLeg.ExecuteNonQuery()
+                    If cmdLeg.ExecuteNonQuery() = 0 Then
+                        Throw
+                    End If
 
                 End Try
 
@@ -88,7 +90,9 @@ Partial Public Class PurchaseRice
                     cmdLeg.Parameters.AddWithValue("?", CDbl(fAmt.Text))
                     cmdLeg.Parameters.AddWithValue("?", "P.InvNo-" & inv.Text & "(" & invDat.Text & ")")
                     cmdLeg.Parameters.AddWithValue("?", CDbl(vno.Text))
-                    cmdLeg.ExecuteNonQuery()
+                    If cmdLeg.ExecuteNonQuery() = 0 Then
+                        Throw
+                    End If
 
                 End Try
             End If
