@@ -20,13 +20,13 @@ Partial Public Class SaleOtherReturn
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
-
+        Dim excel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim wBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim wSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Dim opt As Object
             opt = System.Reflection.Missing.Value
-            Dim excel As New Microsoft.Office.Interop.Excel.Application
-            Dim wBook As Microsoft.Office.Interop.Excel.Workbook
-            Dim wSheet As Microsoft.Office.Interop.Excel.Worksheet
+            excel = New Microsoft.Office.Interop.Excel.Application
             wBook = excel.Workbooks.Add(opt)
             wSheet = wBook.Sheets("sheet1")
             For zi As Integer = 0 To dg1.ColumnCount - 1
@@ -54,16 +54,24 @@ Partial Public Class SaleOtherReturn
             Next
             wSheet.Cells.EntireColumn.AutoFit()
 
-            wSheet.SaveAs(("report.xls"))
+            wSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             wBook.Close()
             excel.Quit()
             releaseObject(excel)
             releaseObject(wBook)
             releaseObject(wSheet)
+            excel = Nothing
             MsgBox("You can find the file " + ("report.xls"))
-            System.Diagnostics.Process.Start("excel.Exe", ("report.xls"))
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            If excel IsNot Nothing Then
+                excel.DisplayAlerts = False
+                excel.Quit()
+                releaseObject(excel)
+                releaseObject(wBook)
+                releaseObject(wSheet)
+            End If
         End Try
 
 
