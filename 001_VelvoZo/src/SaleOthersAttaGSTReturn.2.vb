@@ -79,7 +79,7 @@ Partial Public Class SaleOthersAttaGSTReturn
             st = "select  ii.*, mm.Return_Date, mm.Vehicle, mm.DriverName  from SaleMasterRetu mm, SaleItemRetu ii where mm.ReturnID=ii.ReturnID" + _
             " and Buyer='" + bNam.Text + "' and cdate(Return_Date) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')" + _
             "  order by ii.ReturnID"
-            st = "select  distinct Buyer from SaleItemRetu order by 1"
+            st = "select Buyer from SaleItemRetu union select Buyer from SaleMaster order by 1"
 
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds2 = New DataSet
