@@ -98,6 +98,35 @@ Public Class SaleReturnTests
         Assert.Equal({"1", "3", "36", "900.00"}, {f.co2.Text, f.Tcrt.Text, f.Tpc.Text, f.Tamt.Text})
     End Sub
 
+    ''' <summary>Blank tax amount and total boxes count as 0.</summary>
+    <Fact>
+    Public Sub ProductReturn_BlankBoxesCountAsZero()
+        Harness.Start()
+        Dim f = SavedReturn()
+        Pick(f.comm, "DTM_500")
+        f.IGSTamt.Text = "" : f.CGSTamt.Text = "15" : f.SGSTamt.Text = "15"
+        Assert.Equal("30", f.ttax.Text)
+        f.Tamt.Text = ""
+        Assert.Equal("0", f.fAmt.Text)
+    End Sub
+
+    ''' <summary>The party-wise return report: a product without a code gets a column named after it.</summary>
+    <Fact>
+    Public Sub ProductReturn_PartyReportKeepsProductWithoutCode()
+        Harness.Start()
+        Ledger(1, "RAM STORE")
+        Exec("insert into SaleMasterProRetu (SaleReturnNo, Return_Date, Buyer, Invoice) values (1,'10-02-2026','RAM STORE',1)")
+        Exec("insert into SaleItemProRetu (SaleReturnNo, Commodity, Crate, PC) values (1,'DTM_500',3,36)")
+        Exec("insert into SaleItemProRetu (SaleReturnNo, Commodity, Crate, PC) values (1,'CURD',5,60)")
+        Exec("insert into Commo (Commodity) values ('CURD')")
+        Dim f = Open(New SaleOtherReturn)
+        f.dp1.Value = D0.AddDays(-1) : f.dp2.Value = D0.AddDays(1)
+        f.Button2.PerformClick()
+        Assert.Equal({"RAM STORE", "60", "36", "96"}, Cells("select Buyer, CURD, D5, TotalPC from SalePartyReport"))
+        RegisterTests.ExportFromBin(f.exp_excel)
+        Assert.Contains("RAM STORE", IO.File.ReadAllText("report.xls"))
+    End Sub
+
     ''' <summary>Crate return 1 by vehicle WB01 and DRIVER A: 35 crates back from RAM STORE.</summary>
     Private Shared Function CrateReturn() As SaleOthersAttaGSTReturn
         Ledger(1, "RAM STORE", , , 10)
@@ -160,6 +189,40 @@ Public Class SaleReturnTests
         Dim f = CrateReturn()
         f.Button2.PerformClick()
         Assert.Equal({"RAM STORE", "10", "40", "35", "15"}, f.dg1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value.ToString))
+        RegisterTests.ExportFromBin(f.exp_excel)
+        Assert.Contains("RAM STORE", IO.File.ReadAllText("report.xls"))
+    End Sub
+
+    ''' <summary>SHYAM STORE, with no ledger and no crate return, took 3 crates before the period:
+    ''' both balances list it, and the periodic one rolls its opening forward though RAM STORE's
+    ''' ledger opens on dp1.</summary>
+    <Fact>
+    Public Sub CrateReturn_BalancesListBuyersWithoutReturns()
+        Harness.Start()
+        Dim f = CrateReturn()
+        Exec("insert into SaleMaster (Invoice, Invoice_Date, Buyer, ExtraCrate) values (2,'20-12-2025','SHYAM STORE',0)")
+        Exec("insert into SaleItem (Invoice, Commodity, Crate) values (2,'DTM_500',3)")
+        f.Button2.PerformClick()
+        Assert.Equal({"SHYAM STORE", "0", "3", "0", "3"}, f.dg1.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value.ToString))
+        f.dp1.Value = New Date(2026, 1, 1) : f.dp2.Value = D0
+        f.Button6.PerformClick()
+        Assert.Equal({"RAM STORE", "10", "40", "35", "15"}, f.dg1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value.ToString))
+        Assert.Equal({"SHYAM STORE", "3", "0", "0", "3"}, f.dg1.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value.ToString))
+    End Sub
+
+    ''' <summary>The allowed-return report gives each product its column: D5 though D50 came first,
+    ''' and ZZZ, which has no Commo row, under its own name.</summary>
+    <Fact>
+    Public Sub CrateReturn_AllowedReturnReportKeepsEveryProduct()
+        Harness.Start()
+        Dim f = CrateReturn()
+        Exec("insert into Commo (Commodity, ProductCode, UnitWeight) values ('AAA','D50',0)")
+        For Each x In {"AAA|6", "DTM_500|4", "ZZZ|2"}
+            Exec("insert into SaleItemRetu (ReturnID, Buyer, Commodity, PC, Action) values (1,'RAM STORE',?,?,'Allowed')", x.Split("|"c)(0), CInt(x.Split("|"c)(1)))
+        Next
+        f.dp1.Value = D0.AddDays(-1) : f.dp2.Value = D0.AddDays(1)
+        f.Button12.PerformClick()
+        Assert.Equal({"6", "4", "2", "12"}, Cells("select D50, D5, ZZZ, TotalPC from SalePartyReport where Buyer='RAM STORE'"))
     End Sub
 
     <Fact>
@@ -240,6 +303,37 @@ Public Class SaleReturnTests
         Assert.Equal("3", f.co.Text)
         f.totPeri.PerformClick()
         Assert.Equal("3", f.co.Text)
+    End Sub
+
+    ''' <summary>Blank discount, tax amount and total boxes count as 0 instead of stopping the form.</summary>
+    <Fact>
+    Public Sub OrderEntry_BlankBoxesCountAsZero()
+        Harness.Start()
+        Dim f = Orders()
+        f.amt.Text = "1000" : f.dis.Text = ""
+        Raise(f.dis, "Leave")
+        Raise(f.bas, "Leave")
+        Assert.Equal("1000", f.bas.Text)
+        f.IGSTamt.Text = "" : f.CGSTamt.Text = "25" : f.SGSTamt.Text = "25"
+        Assert.Equal("50", f.ttax.Text)
+        f.CGSTrat.Text = "2.5" : f.SGSTrat.Text = "2.5" : f.IGSTrat.Text = ""
+        Raise(f.ttax, "Click")
+        Assert.Equal({"50.00", "1050"}, {f.ttax.Text, f.gtot.Text})
+        f.Tamt.Text = ""
+    End Sub
+
+    ''' <summary>Picking another party on a loaded order keeps its item lines and drops the first
+    ''' party's GST number.</summary>
+    <Fact>
+    Public Sub OrderEntry_PartyPickKeepsItemsAndDropsOldGst()
+        Harness.Start()
+        Dim f = Orders()
+        Ledger(2, "SHYAM STORE")
+        Exec("update SaleMaster set BuyerGST='19AB'")
+        Pick(f.cNo, "1")
+        Assert.Equal("19AB", f.gstNo.Text)
+        f.bNam.Items.Add("SHYAM STORE") : Pick(f.bNam, "SHYAM STORE")
+        Assert.Equal({"", "CURD"}, {f.gstNo.Text, f.dg1.Rows(1).Cells(1).Value.ToString})
     End Sub
 
     ''' <summary>The form writes SaleMaster in its 21-column and SaleItem in its 23-column layout; the
