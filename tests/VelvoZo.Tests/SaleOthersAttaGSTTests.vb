@@ -202,6 +202,17 @@ Public Class SaleOthersAttaGSTTests
         Assert.Equal("1", g.cNo.Text)
     End Sub
 
+    ''' <summary>Today's orders skip an item line with no crates or pieces in their totals.</summary>
+    <Fact>
+    Public Sub TodayOrdersSkipEmptyCratesAndPieces()
+        Harness.Start()
+        Dim f = Invoice()
+        Exec("insert into SaleItem (Invoice, Commodity) values (1,'DTM_500')")
+        f.Button11.PerformClick()
+        Dim t = Opened(Of SaleOrderToday)()
+        Assert.Equal({"2", "30"}, {t.crt.Text, t.pc.Text})
+    End Sub
+
     <Fact>
     Public Sub ListsReportsAndGstHsnOutput()
         Harness.Start()
