@@ -18,12 +18,13 @@ Public Class GheRec
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim exApp As Excel.ApplicationClass = Nothing
         Try
             Dim i, j As Integer
 
             Dim missing As Object = System.Reflection.Missing.Value
 
-            Dim exApp As New Excel.ApplicationClass()
+            exApp = New Excel.ApplicationClass()
             Dim exBook As Excel.Workbook = exApp.Workbooks.Add(missing)
             Dim exSheet As Excel.Worksheet = exBook.Sheets("sheet1")
 
@@ -48,18 +49,25 @@ Public Class GheRec
 
             exSheet.Cells.EntireColumn.AutoFit()
 
-            exSheet.SaveAs("report.xls")
+            exSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             exBook.Close()
             exApp.Quit()
 
             releaseObject(exApp)
+            exApp = Nothing
             releaseObject(exBook)
             releaseObject(exSheet)
 
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
+            MsgBox(ex.ToString)
+            If exApp IsNot Nothing Then
+                exApp.DisplayAlerts = False
+                exApp.Quit()
+                releaseObject(exApp)
+            End If
         End Try
     End Sub
     Private Sub PanRecInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -186,7 +194,7 @@ Public Class GheRec
             BsnfK.Text = 0
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -229,6 +237,7 @@ Public Class GheRec
                     Npc.Text = 0
                     Nwt.Text = 0
                     Brem.Text = ""
+                    dg1.DataSource = New DataSet
                     MsgBox("No Receive Done.") : Exit Sub
                 End If
                 Npc.Text = ds2.Tables("cha").Rows(0).Item(1).ToString
@@ -614,8 +623,9 @@ Public Class GheRec
                     ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
                     ssu2 = ssu
 
-                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & " where Type='" & hh & "'"
+                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & " where Type='" & hh & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -801,8 +811,9 @@ Public Class GheRec
                     ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
                     ssu2 = dsDepo.Tables("cha").Rows(l).Item(2).ToString
 
-                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & "," & cod & "_PCS=" & cod & "_PCS+" & ssu2 & " where Type='" & hh & "'"
+                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & "," & cod & "_PCS=" & cod & "_PCS+" & ssu2 & " where Type='" & hh & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -844,7 +855,7 @@ Public Class GheRec
                 For p = 3 To dg1.ColumnCount - 3
                     Try
                         If dg1.Rows(k22).Cells(p).Value.ToString <> "" Then
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 sumQty9 = sumQty9 + Val(dg1.Rows(k22).Cells(p).Value.ToString)
                             Else
                                 sum9 = sum9 + Val(dg1.Rows(k22).Cells(p).Value.ToString)
@@ -936,6 +947,8 @@ Public Class GheRec
 
             If cn.State = ConnectionState.Closed Then cn.Open()
 
+            Dim pcs As Double = CDbl(Npc.Text)
+            Dim wt As Double = CDbl(Nwt.Text)
             st = "delete from  GHEERec where Id=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("@ID", CLng(cNo.Text))
@@ -944,8 +957,8 @@ Public Class GheRec
             st = "insert into GHEERec values (?,?,?,?)"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("@ID", CLng(cNo.Text))
-            cmd.Parameters.AddWithValue("@JarPcs", CDbl(Npc.Text))
-            cmd.Parameters.AddWithValue("@JarWt", CDbl(Nwt.Text))
+            cmd.Parameters.AddWithValue("@JarPcs", pcs)
+            cmd.Parameters.AddWithValue("@JarWt", wt)
             cmd.Parameters.AddWithValue("@Remark", Brem.Text)
             cmd.ExecuteNonQuery()
             MsgBox(" Successfully Updated.")
@@ -961,7 +974,7 @@ Public Class GheRec
 
     Private Sub cDELETE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cDELETE.Click
 
-        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+        If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
 
         Else
             Try

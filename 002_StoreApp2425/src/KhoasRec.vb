@@ -18,9 +18,10 @@ Public Class KhoasRec
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As Microsoft.Office.Interop.Excel.ApplicationClass = Nothing
         Try
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim xlApp As New Microsoft.Office.Interop.Excel.ApplicationClass
+            xlApp = New Microsoft.Office.Interop.Excel.ApplicationClass
             Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add(misValue)
             Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = xlWorkBook.Sheets("sheet1")
             Dim i, j As Integer
@@ -45,16 +46,23 @@ Public Class KhoasRec
 
 
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
 
             xlWorkBook.Close()
             xlApp.Quit()
             releaseObject(xlApp)
+            xlApp = Nothing
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            MsgBox(ex.ToString)
+            If xlApp IsNot Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+                releaseObject(xlApp)
+            End If
         End Try
     End Sub
 
@@ -168,7 +176,7 @@ Public Class KhoasRec
             BfatK.Text = 0
             BsnfK.Text = 0
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -212,6 +220,7 @@ Public Class KhoasRec
                     Npc.Text = 0
                     Nwt.Text = 0
                     Brem.Text = ""
+                    dg1.DataSource = New DataSet
                     MsgBox("No Receive Done.")
                     Exit Sub
                 End If
@@ -595,9 +604,10 @@ Public Class KhoasRec
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     qty3 = qty2
-                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & " where Type='" & tp2 & "'"
+                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & " where Type='" & tp2 & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -777,9 +787,10 @@ Public Class KhoasRec
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     pcs = dsDepo.Tables("cha").Rows(i).Item(2).ToString
-                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & "," & pcd & "_PCS=" & pcd & "_PCS+" & pcs & " where Type='" & tp2 & "'"
+                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & "," & pcd & "_PCS=" & pcd & "_PCS+" & pcs & " where Type='" & tp2 & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -820,7 +831,7 @@ Public Class KhoasRec
 
                     Try
                         If Not dg1.Rows(i).Cells(p).Value.ToString = "" Then
-                            If p Mod 2 = 0 Then
+                            If p Mod 2 = 1 Then
                                 total = total + Val(dg1.Rows(i).Cells(p).Value.ToString)
                             Else
                                 total2 = total2 + Val(dg1.Rows(i).Cells(p).Value.ToString)
@@ -926,6 +937,8 @@ Public Class KhoasRec
                 Exit Sub
             End If
             If cn.State = ConnectionState.Closed Then cn.Open()
+            Dim pcs As Double = CDbl(Npc.Text)
+            Dim wt As Double = CDbl(Nwt.Text)
             st = "delete from  KHOARec where Id=?"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))
@@ -934,8 +947,8 @@ Public Class KhoasRec
             st = "insert into KHOARec values (?,?,?,?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", CDbl(cNo.Text))
-            cmd.Parameters.AddWithValue("?", CDbl(Npc.Text))
-            cmd.Parameters.AddWithValue("?", CDbl(Nwt.Text))
+            cmd.Parameters.AddWithValue("?", pcs)
+            cmd.Parameters.AddWithValue("?", wt)
             cmd.Parameters.AddWithValue("?", Brem.Text)
             cmd.ExecuteNonQuery()
             MsgBox(" Successfully Updated.")

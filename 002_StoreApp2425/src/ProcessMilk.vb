@@ -21,8 +21,8 @@ Partial Public Class ProcessMilk
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlapp As Excel.Application = Nothing
         Try
-            Dim xlapp As Excel.Application
             Dim xlwb As Excel.Workbook
             Dim xlws As Excel.Worksheet
             Dim missingtype As Object = System.Type.Missing
@@ -51,16 +51,23 @@ Partial Public Class ProcessMilk
                 Next
             Next
             xlws.Cells.EntireColumn.AutoFit()
-            xlws.SaveAs("report.xls")
+            xlws.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlwb.Close()
             xlapp.Quit()
             ' Each COM reference is released so the Excel process can exit after Quit.
             releaseObject(xlapp)
+            xlapp = Nothing
             releaseObject(xlwb)
             releaseObject(xlws)
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            MsgBox(ex.ToString)
+            If xlapp IsNot Nothing Then
+                xlapp.DisplayAlerts = False
+                xlapp.Quit()
+                releaseObject(xlapp)
+            End If
         End Try
     End Sub
 
