@@ -52,6 +52,10 @@ Public Class ProductionTests
         Assert.Equal("0.00", f.waterQ.Text)
         Assert.Equal("b1", f.Brem.Text)
         Assert.Equal("DTM", f.Bty.Text)
+        Dim ltr = f.BqtLtr.Text
+        f.Bqt.Text = "1032 kg" : Raise(f.Bqt, "Leave")
+        f.qt.Text = "100 kg" : Raise(f.qt, "Leave")
+        Assert.Equal(ltr, f.BqtLtr.Text)
     End Sub
 
     <Fact>
@@ -85,6 +89,10 @@ Public Class ProductionTests
         Assert.Equal("KG", o(0)(0))
         Assert.Equal(60.0, CDbl(o(0)(2)))
         Assert.Equal("60.00", f.inDcost.Text)
+        Harness.Answer = DialogResult.Cancel
+        f.dele3.PerformClick()
+        Assert.Equal(1, Rows("select * from ProcessItemOther").Count)
+        Harness.Answer = DialogResult.Yes
         f.dele3.PerformClick()
         Assert.Equal(0, Rows("select * from ProcessItemOther").Count)
         f.Button5.PerformClick()
@@ -278,6 +286,10 @@ Public Class ProductionTests
         Dim m = Rows("select CuttingDate, Shift, RecLooseWt, Remark from " & master & " where ID=1")
         Assert.Equal("01-06-2025", m(0)(0))
         Pick(f, "comm3", brand & " 500GM")
+        C(f, "pcs3").Text = "" : Raise(C(f, "pcs3"), "Leave")
+        Assert.Equal("0", C(f, "qt3").Text)
+        C(f, "qt3").Text = "" : Raise(C(f, "rate3"), "Leave")
+        Assert.Equal("0.00", C(f, "amt3").Text)
         C(f, "pcs3").Text = "12" : Raise(C(f, "pcs3"), "Leave")
         Assert.Equal("6", C(f, "qt3").Text)
         Raise(C(f, "rate3"), "Leave")
@@ -315,6 +327,11 @@ Public Class ProductionTests
         Assert.Equal("0.000", C(f, "woQty").Text)
         Pick(f, "cNo", "1")
         Pick(f, "comm3", brand & " 500GM")
+        Harness.Answer = DialogResult.Cancel
+        Click(f, "dele3") : Click(f, "cDELETE")
+        Assert.Equal(1, Rows("select * from " & item).Count)
+        Assert.Equal(1, Rows("select * from " & master).Count)
+        Harness.Answer = DialogResult.Yes
         Click(f, "dele3")
         Assert.Equal(0, Rows("select * from " & item).Count)
         Click(f, "cDELETE")
@@ -367,8 +384,44 @@ Public Class ProductionTests
         If prod <> cut Then Exec("insert into " & prod & " values (1,'X 500GM','PCS',12,6,0,0,0,'')")
         Click(f, "Button4")
         Assert.Equal(12.0, CDbl(Rows("select P500_PCS from SaleRegTemp")(0)(0)))
+        C(f, "Nwt").Text = "250 kg" : Click(f, "updat")
+        Harness.Answer = DialogResult.Cancel
+        Click(f, "cDELETE")
+        Assert.Equal(1, Rows("select * from " & rec).Count)
+        Harness.Answer = DialogResult.Yes
         Click(f, "cDELETE")
         Assert.Equal(0, Rows("select * from " & rec).Count)
+    End Sub
+
+    ''' <summary>Two batches of one Type, in shifts A and B: the summaries add each batch only to its
+    ''' own shift's row, and the pieces report totals kilograms in TotalQty and pieces in TotalPcs.</summary>
+    <Theory>
+    <InlineData("ChhanaCut", "CHHANA", "ChhanaCutItem", "ChhanaCutItem")>
+    <InlineData("PaneerCut", "PANEER", "PanCutItem", "PanCutItem")>
+    <InlineData("GheCut", "GHEE", "GHEECutItem", "GHEECutItem")>
+    <InlineData("KhoasCut", "KHOA", "KHOACutItem", "KHOACutItem")>
+    <InlineData("ChhanaRec", "CHHANA", "ProdChhanaCutItem", "ProdChhanaCutItem")>
+    <InlineData("PaneerRec", "PANEER", "ProdPanCutItem", "ProdPanCutItem")>
+    <InlineData("GheRec", "GHEE", "GHEECutItem", "ProdPanCutItem")>
+    <InlineData("KhoasRec", "KHOA", "KHOACutItem", "ProdPanCutItem")>
+    Public Sub Summaries_KeepShiftsApartAndKilogramsFromPieces(ByVal form As String, ByVal type As String, ByVal cut As String, ByVal prod As String)
+        Harness.Start()
+        Exec("insert into Commo (Commodity, ProductCode) values ('X 500GM','P500')")
+        For id = 1 To 2
+            Exec("insert into ProcessMaster (ID, BatchDate, Type, Shift, BatchQty) values (?,'01-06-2025',?,?,100)", id, type, If(id = 1, "A", "B"))
+            For Each t As String In New String() {cut, prod}.Distinct()
+                Exec("insert into " & t & " values (?,'X 500GM','PCS',?,?,0,0,0,'')", id, 10 * id, 5 * id)
+            Next
+        Next
+        Dim f = NewForm(form)
+        Period(f)
+        C(f, "Panel4").Visible = True
+        Click(f, "Summa")
+        Assert.Equal(5.0, CDbl(Rows("select P500 from SaleRegTemp where Shift='A'")(0)(0)))
+        Click(f, "Button4")
+        Assert.Equal(10.0, CDbl(Rows("select P500_PCS from SaleRegTemp where Shift='A'")(0)(0)))
+        Totals(CType(C(f, "dg1"), DataGridView), 5, 15)
+        Totals(CType(C(f, "dg1"), DataGridView), 6, 30)
     End Sub
 
     ''' <summary>SUGAR: opening 10 at FACTORY and 3 at SITE2, 5 purchased at 40 on D0.</summary>
