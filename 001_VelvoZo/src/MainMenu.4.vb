@@ -89,7 +89,6 @@ Partial Public Class MainMenu
                     Using strm As System.IO.Stream = wc.OpenRead(url)
                         Using sr As New System.IO.StreamReader(strm)
                             downloadFile = sr.ReadToEnd()
-                            sr.Close()
                         End Using
                     End Using
                 End Using

@@ -1,6 +1,6 @@
 Imports StoreApp2425
 
-''' <summary>Slips found by use (issue 20): a sale invoice reopened before Finalize, the receive
+''' <summary>Slips found by use: a sale invoice reopened before Finalize, the receive
 ''' forms that close in Load, and LedgerEntry's Refresh, driven through their controls.</summary>
 Public Class SlipTests
     Private Shared ReadOnly D0 As New Date(2026, 2, 10)
