@@ -446,8 +446,4 @@ Partial Public Class MilkPurchase
 
     End Sub
 
-    Private Function SqlNum(ByVal v As Double) As String
-        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
-    End Function
-
 End Class

@@ -972,8 +972,4 @@ Public Class MilkPurchaseReport
 
     End Sub
 
-    Private Function SqlNum(ByVal v As Double) As String
-        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
-    End Function
-
 End Class

@@ -159,4 +159,10 @@ Module Module1
 
 
     End Function
+
+    ''' <summary>A number as SQL text, with a point as the decimal separator whatever the regional
+    ''' setting.</summary>
+    Function SqlNum(ByVal v As Double) As String
+        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 End Module

@@ -333,8 +333,4 @@ Partial Public Class StockRegMilk
 
     End Sub
 
-    Private Function SqlNum(ByVal v As Double) As String
-        Return v.ToString(System.Globalization.CultureInfo.InvariantCulture)
-    End Function
-
 End Class

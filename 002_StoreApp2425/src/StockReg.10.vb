@@ -239,8 +239,8 @@ Partial Public Class StockReg
                             ' table's column order. The three ? marks take Commo, unit and
                             ' SiteName in that order. Transfer-in and the milk return/expiry total
                             ' are stored together in one value.
-                            st = "insert into Issue_ItemTemp values(" & grn & ",?,?,?," & InvNum(prQty) & "," & InvNum(rptQty) & "," & InvNum(StQty1 + Expiry) & "," & InvNum(isQty) & _
-                                "," & InvNum(retQty) & "," & InvNum(StQty2) & "," & InvNum(dgQty) & "," & InvNum(stQty) & "," & InvNum(newIssueQty) & ",'" & InvNum(costRate) & "')"
+                            st = "insert into Issue_ItemTemp values(" & grn & ",?,?,?," & SqlNum(prQty) & "," & SqlNum(rptQty) & "," & SqlNum(StQty1 + Expiry) & "," & SqlNum(isQty) & _
+                                "," & SqlNum(retQty) & "," & SqlNum(StQty2) & "," & SqlNum(dgQty) & "," & SqlNum(stQty) & "," & SqlNum(newIssueQty) & ",'" & SqlNum(costRate) & "')"
                             cmd = New OleDbCommand(st, cn) : AddTextParams(cmd, Commo, unit, SiteName) : cmd.ExecuteNonQuery()
                         Catch ex As Exception
                             MsgBox("Could not add " & Commo & " (" & SiteName & ") to the report; totals exclude it." & vbCrLf & ex.Message)

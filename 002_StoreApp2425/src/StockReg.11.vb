@@ -221,10 +221,10 @@ Partial Public Class StockReg
                          "Damage Qty=" & v9 & Environment.NewLine & _
                          "Balance Qty=" & v1
                 Try
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & InvNum(v7) & "," & InvNum(v5) & "," & InvNum(v2) & "," & InvNum(v3) & "," & InvNum(v6) & "," & InvNum(v4) & "," & InvNum(v9) & "," & InvNum(v1) & ",0,'')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(v7) & "," & SqlNum(v5) & "," & SqlNum(v2) & "," & SqlNum(v3) & "," & SqlNum(v6) & "," & SqlNum(v4) & "," & SqlNum(v9) & "," & SqlNum(v1) & ",0,'')"
                     ' The values must follow the Issue_ItemTemp column order. The three "?" take
                     ' the item, boun and site in that order.
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & InvNum(v7) & "," & InvNum(v5) & "," & InvNum(v2) & "," & InvNum(v3) & "," & InvNum(v6) & "," & InvNum(v4) & "," & InvNum(v9) & "," & InvNum(v1) & "," & InvNum(OBQty) & ",'')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(v7) & "," & SqlNum(v5) & "," & SqlNum(v2) & "," & SqlNum(v3) & "," & SqlNum(v6) & "," & SqlNum(v4) & "," & SqlNum(v9) & "," & SqlNum(v1) & "," & SqlNum(OBQty) & ",'')"
 
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", eid)
@@ -288,10 +288,6 @@ Partial Public Class StockReg
         com.Parameters.AddWithValue("?", eid)
         If flagin = 1 Or flagin = 2 Then com.Parameters.AddWithValue("?", em)
     End Sub
-
-    Private Function InvNum(ByVal d As Double) As String
-        Return d.ToString(System.Globalization.CultureInfo.InvariantCulture)
-    End Function
 
     Private Sub God_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles God.SelectedIndexChanged
 

@@ -370,7 +370,7 @@ Partial Public Class StockReg
                     ' table's column order. The three "?" marks are bound below in that order. The
                     ' value is stored as quoted text, and the display query reads it back with
                     ' val(Comments).
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & InvNum(s1) & "," & InvNum(s3) & "," & InvNum(s4) & "," & InvNum(s8) & "," & InvNum(s5) & "," & InvNum(s6) & "," & InvNum(ramt1) & "," & InvNum(i1) & "," & InvNum(s7) & ",'" & InvNum(rate1) & "')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(s1) & "," & SqlNum(s3) & "," & SqlNum(s4) & "," & SqlNum(s8) & "," & SqlNum(s5) & "," & SqlNum(s6) & "," & SqlNum(ramt1) & "," & SqlNum(i1) & "," & SqlNum(s7) & ",'" & SqlNum(rate1) & "')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", itcode)
                     cmd.Parameters.AddWithValue("?", unit)

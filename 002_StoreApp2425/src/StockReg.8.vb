@@ -226,7 +226,7 @@ Partial Public Class StockReg
                 Try
                     ' Values are positional and must follow the column order of Issue_ItemTemp.
                     ' The seventh value carries transfers in plus milk returns and expiries.
-                    st = "insert into Issue_ItemTemp values(" & grno & ",?,?,?," & InvNum(Purchase) & "," & InvNum(Receive) & "," & InvNum(Newissue + MilkReturn) & "," & InvNum(Issue) & "," & InvNum(Purchase_Return) & "," & InvNum(Transferstock) & "," & InvNum(damage) & "," & InvNum(stock) & "," & InvNum(opst) & ",'')"
+                    st = "insert into Issue_ItemTemp values(" & grno & ",?,?,?," & SqlNum(Purchase) & "," & SqlNum(Receive) & "," & SqlNum(Newissue + MilkReturn) & "," & SqlNum(Issue) & "," & SqlNum(Purchase_Return) & "," & SqlNum(Transferstock) & "," & SqlNum(damage) & "," & SqlNum(stock) & "," & SqlNum(opst) & ",'')"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Commodity", item)
                     cmd.Parameters.AddWithValue("@Unit", code)
