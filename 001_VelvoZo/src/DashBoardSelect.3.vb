@@ -53,6 +53,8 @@ Partial Public Class DashBoardSelect
                 ds = New DataSet
                 cFound = adp.Fill(ds, "cha")
                 If cFound <> 0 Then m = ds.Tables("cha").Rows(0).Item(9).ToString
+                ' Without a code, the column is named after the commodity, as the updates below do.
+                If m = "" Then m = mP
                 ' Column names come from the tenth field of the matching Commo row. With codes X
                 ' and Y, sa ends up as "CREATE TABLE SalePartyReport(Buyer text, X NUMBER Default
                 ' 0, Y NUMBER Default 0,TotalPC Number)".
@@ -108,8 +110,9 @@ Partial Public Class DashBoardSelect
                         adp.SelectCommand.Parameters.AddWithValue("?", Fi)
                         dsF = New DataSet
                         fFound = adp.Fill(dsF, "cha")
-                        ' A commodity with no Commo row uses its own name as the column name.
+                        ' A commodity with no Commo row or an empty code uses its own name as the column name.
                         If fFound <> 0 Then Fi1 = dsF.Tables("cha").Rows(0).Item(9).ToString
+                        If Fi1 = "" Then Fi1 = Fi
                         st = "update  SalePartyReport  set " & Fi1 & "=" & SumPC & " where Buyer=?"
                         ' Adds to the existing cell because one buyer can have several item rows
                         ' for the same commodity. This relies on Default 0, since in SQL Null plus

@@ -262,9 +262,10 @@ Partial Public Class DashBoardSelect
                     itemPC = dsItem.Tables("cha").Rows(0).Item(9).ToString
                 End If
                 ' Each sold commodity becomes one column named by its product code from Commo
-                ' column 9. Two commodities with the same code, or a code that is blank because
-                ' there is no Commo row, make CREATE TABLE fail. The outer catch then stops the
-                ' report.
+                ' column 9, or by its own name when it has no Commo row or an empty code. Two
+                ' commodities with the same code make CREATE TABLE fail. The outer catch then
+                ' stops the report.
+                If itemPC = "" Then itemPC = itemk
                 pp1 = pp1 & ", " & QuoteColumn(itemPC) & " NUMBER Default 0"
             Next
             pp1 = pp1 & ",TotalPC Number)"
@@ -330,11 +331,11 @@ Partial Public Class DashBoardSelect
                         If k1 <> 0 Then
                             fName = ds2.Tables("cha").Rows(0).Item(9).ToString
                         End If
+                        If fName = "" Then fName = itemName
                         st = "update  SalePartyReport  set " & fName & "=" & tPC & " where Buyer='" & pName1 & "'"
                         ' Adding to the existing value accumulates every invoice line of the same
                         ' product, which relies on the NUMBER Default 0 columns. A commodity with
-                        ' no Commo row keeps its own name here, and that column does not exist, so
-                        ' the update throws and only the inner catch reports it.
+                        ' no Commo row or an empty code keeps its own name here, as its column does.
                         st = "update  SalePartyReport  set " & QuoteColumn(fName) & "=" & QuoteColumn(fName) & "+" & tPC & " where Buyer=?"
                         cmd = New OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("?", pName1)
