@@ -374,6 +374,7 @@ Partial Public Class SaleOthersAttaGST
 
         Try
             Call VoucherSave()
+            If r = 0 Then Exit Sub
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
             End If
