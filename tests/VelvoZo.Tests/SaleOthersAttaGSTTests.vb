@@ -277,5 +277,9 @@ Public Class SaleOthersAttaGSTTests
         Assert.Equal("RAM STORE", g.bNam.Text)
         Assert.Equal("787.50", g.Tamt.Text)
         Assert.Equal("1", g.co.Text)
+        ' A product with no Commo row gets its own column, named after it.
+        Exec("insert into SaleItem (Invoice, Commodity, PC, FreePC, SamplePC, DisputePC, FreightPC) values (43,'ZZ_OLD',5,0,0,0,0)")
+        d.Button1.PerformClick() : Totals(d.dg1, 2, 5) : Totals(d.dg1, 3, 49)
+        d.Button11.PerformClick() : Totals(d.dg1, 2, 5) : Totals(d.dg1, 3, 49)
     End Sub
 End Class

@@ -154,6 +154,8 @@ Public Class SaleReturnTests
         Assert.Equal({"1", "RAM STORE", "Kolkata", "98301", "35", "", "0", "0", "0", "Damage", "Allowed", ""}, Cells("select * from SaleItemRetu"))
         f.dueCalc.PerformClick()
         Assert.Equal("15", f.dCrt.Text)
+        Exec("update Ledger set OpenDebit=Null, OpenCredit=Null") : f.dueCalc.PerformClick()
+        Assert.Equal({"15", "0"}, {f.dCrt.Text, f.dAmt.Text})
         f.new_inv.PerformClick()
         Assert.Equal({"2", ""}, {f.cNo.Text, f.tno.Text})
         f.upMemo.PerformClick()
