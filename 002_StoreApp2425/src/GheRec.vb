@@ -439,7 +439,7 @@ Public Class GheRec
             Dim fld As String
             For c = 0 To r - 1
                 fld = ds1.Tables("cha").Rows(c).Item(0).ToString
-                createSql = createSql & ", " & fld & " NUMBER default 0"
+                createSql = createSql & ", [" & fld & "] NUMBER default 0"
             Next
             createSql = createSql & ")"
             cmd = New OleDb.OleDbCommand(createSql, cn)
@@ -474,7 +474,7 @@ Public Class GheRec
                     ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
                     ssu2 = ssu
 
-                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & " where ID=" & gg
+                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & ssu & " where ID=" & gg
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -588,7 +588,7 @@ Public Class GheRec
             Dim fld As String
             For c = 0 To r - 1
                 fld = ds1.Tables("cha").Rows(c).Item(0).ToString
-                createSql = createSql & ", " & fld & " NUMBER default 0"
+                createSql = createSql & ", [" & fld & "] NUMBER default 0"
             Next
             createSql = createSql & ")"
             cmd = New OleDb.OleDbCommand(createSql, cn)
@@ -623,7 +623,7 @@ Public Class GheRec
                     ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
                     ssu2 = ssu
 
-                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & " where Type='" & hh & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & ssu & " where Type='" & hh & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
                     cmd.ExecuteNonQuery()
@@ -775,7 +775,7 @@ Public Class GheRec
             For c = 0 To r - 1
                 fld = ds1.Tables("cha").Rows(c).Item(0).ToString
                 fldPcs = ds1.Tables("cha").Rows(c).Item(0).ToString & "_PCS"
-                createSql = createSql & ", " & fld & " NUMBER default 0, " & fldPcs & " NUMBER default 0 "
+                createSql = createSql & ", [" & fld & "] NUMBER default 0, [" & fldPcs & "] NUMBER default 0 "
 
             Next
             createSql = createSql & ")"
@@ -811,7 +811,7 @@ Public Class GheRec
                     ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
                     ssu2 = dsDepo.Tables("cha").Rows(l).Item(2).ToString
 
-                    st = "Update SaleRegTemp set " & cod & "=" & cod & "+" & ssu & "," & cod & "_PCS=" & cod & "_PCS+" & ssu2 & " where Type='" & hh & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & ssu & ",[" & cod & "_PCS]=[" & cod & "_PCS]+" & ssu2 & " where Type='" & hh & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
                     cmd.ExecuteNonQuery()

@@ -420,7 +420,7 @@ Public Class KhoasRec
             For j As Integer = 0 To r - 1
                 Dim kk As String
                 kk = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st2 = st2 & ", " & kk & " NUMBER default 0"
+                st2 = st2 & ", [" & kk & "] NUMBER default 0"
             Next
             st2 = st2 & ")"
 
@@ -454,7 +454,7 @@ Public Class KhoasRec
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     qty3 = qty2
-                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & " where ID=" & pt
+                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where ID=" & pt
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
@@ -568,7 +568,7 @@ Public Class KhoasRec
             For j As Integer = 0 To r - 1
                 Dim kk As String
                 kk = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st2 = st2 & ", " & kk & " NUMBER default 0"
+                st2 = st2 & ", [" & kk & "] NUMBER default 0"
             Next
             st2 = st2 & ")"
 
@@ -604,7 +604,7 @@ Public Class KhoasRec
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     qty3 = qty2
-                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & " where Type='" & tp2 & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where Type='" & tp2 & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
@@ -751,7 +751,7 @@ Public Class KhoasRec
                 Dim kk, kk2 As String
                 kk = ds1.Tables("cha").Rows(j).Item(0).ToString
                 kk2 = ds1.Tables("cha").Rows(j).Item(0).ToString & "_PCS"
-                st2 = st2 & ", " & kk & " NUMBER default 0, " & kk2 & " NUMBER default 0 "
+                st2 = st2 & ", [" & kk & "] NUMBER default 0, [" & kk2 & "] NUMBER default 0 "
             Next
             st2 = st2 & ")"
 
@@ -787,7 +787,7 @@ Public Class KhoasRec
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     pcs = dsDepo.Tables("cha").Rows(i).Item(2).ToString
-                    st = "Update SaleRegTemp set " & pcd & "=" & pcd & "+" & qty2 & "," & pcd & "_PCS=" & pcd & "_PCS+" & pcs & " where Type='" & tp2 & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & ",[" & pcd & "_PCS]=[" & pcd & "_PCS]+" & pcs & " where Type='" & tp2 & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
