@@ -233,6 +233,42 @@ Public Class ProductionTests
         Assert.Equal(0, Rows("select * from ProductionByMilk").Count)
     End Sub
 
+    <Theory>
+    <InlineData("Production")>
+    <InlineData("Production_ExcSho")>
+    Public Sub Production_ReportsTakeProductCodeWithHyphen(ByVal form As String)
+        Harness.Start()
+        ProductBatch()
+        Exec("update Commo set ProductCode='D-500'")
+        Exec("insert into Production (Id, Commodity, Pcs, Qty) values (1,'DTM 500ML',100,50)")
+        Dim f = NewForm(form)
+        Period(f)
+        C(f, "Panel4").Visible = True
+        Click(f, "detail")
+        Assert.Equal(50.0, CDbl(Rows("select [D-500] from SaleRegTemp where ID=1")(0)(0)))
+        Click(f, "Summa")
+        Assert.Equal(50.0, CDbl(Rows("select [D-500] from SaleRegTemp where Type='DTM'")(0)(0)))
+        Click(f, "Button4")
+        Assert.Equal(100.0, CDbl(Rows("select [D-500_PCS] from SaleRegTemp where Type='DTM'")(0)(0)))
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
+    End Sub
+
+    <Fact>
+    Public Sub Production_MilkUseOfZeroLitresRefused()
+        Harness.Start()
+        ProductBatch()
+        Dim f = Open(New Production)
+        Pick(f, "cNo", "1")
+        Pick(f, "comm3", "DTM 500ML")
+        f.pcs3.Text = "2000" : Raise(f.pcs3, "Leave") : Raise(f.qt3, "Leave")
+        f.save3.PerformClick()
+        Assert.Equal("0.000", f.wstLtr.Text)
+        f.stack.Text = "SILO1"
+        f.Button1.PerformClick()
+        Assert.Contains("Empty Field Data - Stack/Qty.", Messages)
+        Assert.Equal(0, Rows("select * from ProductionByMilk").Count)
+    End Sub
+
     <Fact>
     Public Sub ProductionCream_SavedWithRemarkUpdatedAndDeleted()
         Harness.Start()
@@ -394,7 +430,8 @@ Public Class ProductionTests
     End Sub
 
     ''' <summary>Two batches of one Type, in shifts A and B: the summaries add each batch only to its
-    ''' own shift's row, and the pieces report totals kilograms in TotalQty and pieces in TotalPcs.</summary>
+    ''' own shift's row, and the pieces report totals kilograms in TotalQty and pieces in TotalPcs. The
+    ''' product code has a hyphen, so every report must bracket it as a column name.</summary>
     <Theory>
     <InlineData("ChhanaCut", "CHHANA", "ChhanaCutItem", "ChhanaCutItem")>
     <InlineData("PaneerCut", "PANEER", "PanCutItem", "PanCutItem")>
@@ -406,7 +443,7 @@ Public Class ProductionTests
     <InlineData("KhoasRec", "KHOA", "KHOACutItem", "ProdPanCutItem")>
     Public Sub Summaries_KeepShiftsApartAndKilogramsFromPieces(ByVal form As String, ByVal type As String, ByVal cut As String, ByVal prod As String)
         Harness.Start()
-        Exec("insert into Commo (Commodity, ProductCode) values ('X 500GM','P500')")
+        Exec("insert into Commo (Commodity, ProductCode) values ('X 500GM','P-500')")
         For id = 1 To 2
             Exec("insert into ProcessMaster (ID, BatchDate, Type, Shift, BatchQty) values (?,'01-06-2025',?,?,100)", id, type, If(id = 1, "A", "B"))
             For Each t As String In New String() {cut, prod}.Distinct()
@@ -416,10 +453,12 @@ Public Class ProductionTests
         Dim f = NewForm(form)
         Period(f)
         C(f, "Panel4").Visible = True
+        Click(f, "detail")
+        Assert.Equal(10.0, CDbl(Rows("select [P-500] from SaleRegTemp where ID=2")(0)(0)))
         Click(f, "Summa")
-        Assert.Equal(5.0, CDbl(Rows("select P500 from SaleRegTemp where Shift='A'")(0)(0)))
+        Assert.Equal(5.0, CDbl(Rows("select [P-500] from SaleRegTemp where Shift='A'")(0)(0)))
         Click(f, "Button4")
-        Assert.Equal(10.0, CDbl(Rows("select P500_PCS from SaleRegTemp where Shift='A'")(0)(0)))
+        Assert.Equal(10.0, CDbl(Rows("select [P-500_PCS] from SaleRegTemp where Shift='A'")(0)(0)))
         Totals(CType(C(f, "dg1"), DataGridView), 5, 15)
         Totals(CType(C(f, "dg1"), DataGridView), 6, 30)
     End Sub
@@ -446,6 +485,11 @@ Public Class ProductionTests
         Assert.Equal(18.0, CDbl(i(0)(2)))
         Assert.Equal("720", i(0)(3))
         Assert.Equal("SUGAR", f.dg1.Rows(0).Cells(0).Value)
+        ' TEA, with nothing returned, follows SUGAR, returned in the period: TEA opens at 0, not at SUGAR's return.
+        Exec("insert into MilkCollectReturn values (1,'01-06-2025','FACTORY','SUGAR','KG',4)")
+        Exec("insert into CommoLocation values ('FACTORY','TEA',0,'01-04-2025','KG','','')")
+        f.Button11.PerformClick()
+        Assert.Empty(Rows("select * from Issue_ItemTemp where Commodity='TEA'"))
     End Sub
 
     <Fact>
@@ -469,9 +513,13 @@ Public Class ProductionTests
     Public Sub StockReg_ExceptFactoryAndPeriodicDetails()
         Harness.Start()
         Dim f = Store()
+        ' 2 moved from FACTORY to SITE2 come in to the sites outside FACTORY and go out of none.
+        Exec("insert into SiteToSiteMaster values (1,'03-06-2025','SITE2')")
+        Exec("insert into SiteToSiteItem values (1,'SUGAR','KG',2,'FACTORY')")
         f.Button9.PerformClick()
         Assert.Equal("SUGAR", f.dg1.Rows(0).Cells(0).Value)
         Assert.Equal("3", f.dg1.Rows(0).Cells(3).Value.ToString)
+        Assert.Equal({2.0, 0.0, 10.0}, {5, 8, 10}.Select(Function(c) Val(f.dg1.Rows(0).Cells(c).Value.ToString)))
         f.Button10.PerformClick()
         Assert.NotEqual(0, Rows("select * from Issue_ItemTemp").Count)
         f.Button12.PerformClick()
