@@ -1,4 +1,0 @@
-Partial Class SaleOthersAttaGSTReturn
-    Inherits System.Windows.Forms.Form
-
-End Class
