@@ -139,7 +139,7 @@ Partial Public Class DashBoardSelect
             For xRow = 0 To r - 1
                 x = ds1.Tables("cha").Rows(xRow).Item(0).ToString
                 Dim pType As String = ""
-                Dim tType As String = ""
+                Dim productCode As String = ""
                 Dim Pc_per_Crate As Long = 0
                 ' The first matching branch wins, so a name containing "_TM" is MILK even if it
                 ' also contains "_GHEE". Names that match nothing get an empty ProductType and
@@ -170,7 +170,7 @@ Partial Public Class DashBoardSelect
                 ' When Commo has no row for the commodity, PC_per_Crate stays 0, so CRATE_PC
                 ' becomes 0 and Extra_PC equals Total_PC.
                 If rw <> 0 Then
-                    tType = ds2.Tables("cha").Rows(0).Item(9).ToString
+                    productCode = ds2.Tables("cha").Rows(0).Item(9).ToString
                     Pc_per_Crate = ds2.Tables("cha").Rows(0).Item(11).ToString
                 End If
 
@@ -278,13 +278,13 @@ Partial Public Class DashBoardSelect
             ds1 = New DataSet
             Dim j As Integer
             Dim r As Integer
-            Dim i, addr1, buyerGST As String
+            Dim buyerName, addr1, buyerGST As String
             r = adp.Fill(ds1, "cha")
             ' The Ledger columns are read by index, so they depend on that table's column order. A
             ' buyer with no Sundry Debtors entry keeps the BuyerGST from SaleMaster and gets no
             ' address.
             For j = 0 To r - 1
-                i = ds1.Tables("cha").Rows(j).Item(1).ToString
+                buyerName = ds1.Tables("cha").Rows(j).Item(1).ToString
                 addr1 = ds1.Tables("cha").Rows(j).Item(6).ToString
                 buyerGST = ds1.Tables("cha").Rows(j).Item(15).ToString
 
@@ -292,8 +292,8 @@ Partial Public Class DashBoardSelect
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@BuyerGST", buyerGST)
                 cmd.Parameters.AddWithValue("@BuyerAddress", addr1)
-                cmd.Parameters.AddWithValue("@Buyer", i)
-                Dim sbck As Integer = cmd.ExecuteNonQuery()
+                cmd.Parameters.AddWithValue("@Buyer", buyerName)
+                Dim upd As Integer = cmd.ExecuteNonQuery()
             Next
             ' [Type] and stPrint are set before RepotPRINT is created.
             [Type] = "BillGst"

@@ -41,13 +41,13 @@ Partial Public Class DashBoardSelect
             ' Fill returns the row count. With an empty Ledger the loop is skipped and BuyerGST
             ' and BuyerAddress keep the invoice values.
             Dim n As Integer = adp.Fill(ds, "cha")
-            Dim adddre As String
+            Dim address As String
             Dim name, gst As String
             For i = 0 To n - 1
                 ' Ledger is read by column position (1, 6, 15), so reordering Ledger's columns
                 ' changes what is copied.
                 name = ds.Tables("cha").Rows(i).Item(1).ToString
-                adddre = ds.Tables("cha").Rows(i).Item(6).ToString
+                address = ds.Tables("cha").Rows(i).Item(6).ToString
                 gst = ds.Tables("cha").Rows(i).Item(15).ToString
                 ' OleDb binds ? markers by position and ignores parameter names, so the
                 ' AddWithValue order must match the marker order. Buyers with no Ledger row are
@@ -55,7 +55,7 @@ Partial Public Class DashBoardSelect
                 st = "Update SalePrint set BuyerGST=?,BuyerAddress=? where  Buyer=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@BuyerGST", gst)
-                cmd.Parameters.AddWithValue("@BuyerAddress", adddre)
+                cmd.Parameters.AddWithValue("@BuyerAddress", address)
                 cmd.Parameters.AddWithValue("@Buyer", name)
                 Dim k As Integer = cmd.ExecuteNonQuery()
             Next
@@ -117,16 +117,16 @@ Partial Public Class DashBoardSelect
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New System.Data.DataSet
             Dim n As Integer = adp.Fill(ds, "cha")
-            Dim adddre As String
+            Dim address As String
             Dim name, gst As String
             For i = 0 To n - 1
                 name = ds.Tables("cha").Rows(i).Item(1).ToString
-                adddre = ds.Tables("cha").Rows(i).Item(6).ToString
+                address = ds.Tables("cha").Rows(i).Item(6).ToString
                 gst = ds.Tables("cha").Rows(i).Item(15).ToString
                 st = "Update SalePrint set BuyerGST=?,BuyerAddress=? where  Buyer=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@BuyerGST", gst)
-                cmd.Parameters.AddWithValue("@BuyerAddress", adddre)
+                cmd.Parameters.AddWithValue("@BuyerAddress", address)
                 cmd.Parameters.AddWithValue("@Buyer", name)
                 Dim k As Integer = cmd.ExecuteNonQuery()
             Next
@@ -176,16 +176,16 @@ Partial Public Class DashBoardSelect
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New System.Data.DataSet
             Dim n As Integer = adp.Fill(ds, "cha")
-            Dim adddre As String
+            Dim address As String
             Dim name, gst As String
             For i = 0 To n - 1
                 name = ds.Tables("cha").Rows(i).Item(1).ToString
-                adddre = ds.Tables("cha").Rows(i).Item(6).ToString
+                address = ds.Tables("cha").Rows(i).Item(6).ToString
                 gst = ds.Tables("cha").Rows(i).Item(15).ToString
                 st = "Update SalePrint set BuyerGST=?,BuyerAddress=? where  Buyer=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@BuyerGST", gst)
-                cmd.Parameters.AddWithValue("@BuyerAddress", adddre)
+                cmd.Parameters.AddWithValue("@BuyerAddress", address)
                 cmd.Parameters.AddWithValue("@Buyer", name)
                 Dim k As Integer = cmd.ExecuteNonQuery()
             Next

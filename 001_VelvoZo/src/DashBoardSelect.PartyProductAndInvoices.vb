@@ -263,7 +263,7 @@ Partial Public Class DashBoardSelect
 
     Private Sub dg1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dg1.CellDoubleClick
         Try
-            Dim i As String, ds1 As DataSet, G As Integer
+            Dim invoice As String, ds1 As DataSet, G As Integer
             Dim SaleOthersFrm As SaleOthersAttaGST
 
 
@@ -276,19 +276,19 @@ Partial Public Class DashBoardSelect
                 End If
                 ' Cell 0 is Invoice in every invoice list. In the buyer pivot it holds a buyer
                 ' name, which matches no invoice, so nothing opens.
-                i = dg1.Rows(e.RowIndex).Cells(0).Value.ToString
+                invoice = dg1.Rows(e.RowIndex).Cells(0).Value.ToString
 
 
-                If i = "" Then Exit Sub
+                If invoice = "" Then Exit Sub
                 st = "select  * from SaleMaster where Invoice=?"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", i)
+                adp.SelectCommand.Parameters.AddWithValue("?", invoice)
                 ds1 = New DataSet
                 G = adp.Fill(ds1, "cha")
                 ' The form is opened only when the invoice exists in SaleMaster.
                 If G <> 0 Then
                     SaleOthersFrm = New SaleOthersAttaGST
-                    SaleOthersFrm.cNo.Text = i
+                    SaleOthersFrm.cNo.Text = invoice
                     ' The invoice number is set and its change handler is run before Show, so the
                     ' form opens already filled.
                     SaleOthersFrm.cNo_SelectedIndexChanged(sender, e)

@@ -248,10 +248,10 @@ Partial Public Class DashBoardSelect
                 ' Exit Sub inside Try still runs Finally, so the connection is closed.
                 Exit Sub
             End If
-            Dim itemk, itemPC As String
+            Dim itemk, productCode As String
             For a = 0 To r - 1
                 itemk = ds1.Tables("cha").Rows(a).Item(0).ToString
-                itemPC = ""
+                productCode = ""
                 st = "select * from Commo where Commodity=?"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", itemk)
@@ -259,14 +259,14 @@ Partial Public Class DashBoardSelect
                 dsItem = New DataSet
                 Dim k1 As Integer = adp.Fill(dsItem, "cha")
                 If k1 <> 0 Then
-                    itemPC = dsItem.Tables("cha").Rows(0).Item(9).ToString
+                    productCode = dsItem.Tables("cha").Rows(0).Item(9).ToString
                 End If
                 ' Each sold commodity becomes one column named by its product code from Commo
                 ' column 9, or by its own name when it has no Commo row or an empty code. Two
                 ' commodities with the same code make CREATE TABLE fail. The outer catch then
                 ' stops the report.
-                If itemPC = "" Then itemPC = itemk
-                pp1 = pp1 & ", " & QuoteColumn(itemPC) & " NUMBER Default 0"
+                If productCode = "" Then productCode = itemk
+                pp1 = pp1 & ", " & QuoteColumn(productCode) & " NUMBER Default 0"
             Next
             pp1 = pp1 & ",TotalPC Number)"
             cmd = New OleDbCommand(pp1, cn)

@@ -136,12 +136,12 @@ Public Class RepotPRINT
                     ' The loop stops at Length - 2, so the last element of arr is never printed.
                     ' An arr with one element prints nothing.
                     For i = 0 To arr.Length - 2
-                        Dim com As String
+                        Dim invoice As String
 
                         ' Each invoice has its own Try, so one failure shows a message and the
                         ' loop moves to the next invoice.
                         Try
-                            com = arr(i)
+                            invoice = arr(i)
                             ' SalePrint is a scratch table that holds one invoice at a time. Every
                             ' later UPDATE in this loop has no WHERE clause and relies on this
                             ' delete, so it only touches the current invoice's rows. Keep the
@@ -159,7 +159,7 @@ Public Class RepotPRINT
                             st = "insert into SalePrint select mm.*, Commodity, HSN, (CRATE+Box) as CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, FreightPC, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt   from SaleItem ii,SaleMaster mm where mm.Invoice=? AND mm.Invoice=ii.Invoice"
                             st = "insert into SalePrint select mm.*, Commodity, HSN,  CRATE, Box, PC, MRP, Rate, Amount, LeakageLess, D_BASIC, CGSTRate, CGSTAmt, SGSTRate, SGSTAmt, IGSTRate, IGSTAmt, TotalTax, AmtAfterTax, FreePC, SamplePC, DisputePC, PromoDisc, FreightPC, MRP as PreDueCrt, MRP as ReceCrt, MRP as PreDueAmt, MRP as ReceAmt   from SaleItem ii,SaleMaster mm where mm.Invoice=? AND mm.Invoice=ii.Invoice"
                             cmd = New OleDbCommand(st, cn)
-                            cmd.Parameters.AddWithValue("?", com)
+                            cmd.Parameters.AddWithValue("?", invoice)
                             cmd.ExecuteNonQuery()
 
 
@@ -223,9 +223,10 @@ Public Class RepotPRINT
                             adp = New OleDbDataAdapter(st, cn)
                             ds1 = New DataSet()
                             Dim cnt As Integer = adp.Fill(ds1, "cha")
-                            Dim HSN As String = ""
-                            ' HSN and PerPC are declared outside the loop. A commodity missing
-                            ' from Commo reuses the previous row's HSN, and its PerPC is 0.
+                            Dim productCode As String = ""
+                            ' productCode and PerPC are declared outside the loop. A commodity
+                            ' missing from Commo reuses the previous row's productCode, and its
+                            ' PerPC is 0.
                             Dim PerPC As Integer = 0
                             Dim j As Integer
                             ' The loop runs once per item row, so a commodity on several rows
@@ -245,7 +246,7 @@ Public Class RepotPRINT
                                 If r1 <> 0 Then
                                     ' Commo is read by column position (9 and 11), so these
                                     ' indexes depend on that table's column order.
-                                    HSN = ds2.Tables("cha").Rows(0).Item(9).ToString
+                                    productCode = ds2.Tables("cha").Rows(0).Item(9).ToString
                                     PerPC = ds2.Tables("cha").Rows(0).Item(11).ToString
                                 Else
                                     PerPC = 0

@@ -34,17 +34,17 @@ Partial Public Class SaleOrderNotUsed
             Dim cnt As Integer = adp.Fill(ds, "cha")
             Dim a As Integer
             Dim Particular As String
-            Dim SaleID As Integer
+            Dim lid As Integer
             Dim Amount, NetAmount As Double
             For a = 0 To cnt - 1
                 Particular = ds.Tables("cha").Rows(a).Item(0).ToString
                 ' A null sum comes through as an empty string, which CType cannot convert, and
                 ' that ends the whole run in the Catch.
                 NetAmount = CType(ds.Tables("cha").Rows(a).Item(1).ToString, Double)
-                SaleID = LedgerId(Particular)
+                lid = LedgerId(Particular)
                 ' A zero id counts as no ledger. That buyer keeps only the NetAmt from the insert,
                 ' and LessAmt and Amount stay unset.
-                If SaleID = 0 Then
+                If lid = 0 Then
                     MsgBox(Particular & " invalid Ledger.")
                     Continue For
                 End If
@@ -56,7 +56,7 @@ Partial Public Class SaleOrderNotUsed
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
                 ' Each buyer has a table named L plus the id, so id 12 reads table L12.
-                st = "insert into LedgerPrint SELECT * from L" & SaleID & " where cdate(vDate) between cdate(?) and cdate(?)  order by cdate(vDate)"
+                st = "insert into LedgerPrint SELECT * from L" & lid & " where cdate(vDate) between cdate(?) and cdate(?)  order by cdate(vDate)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", dp1.Text)
                 cmd.Parameters.AddWithValue("?", dp2.Text)
@@ -75,7 +75,7 @@ Partial Public Class SaleOrderNotUsed
                 Dim ob As Double = 0, cb As Double = 0
                 Dim ds2 As New DataSet
                 ds1 = New DataSet
-                st = "SELECT * from L" & SaleID & " where cdate(vDate) between cdate(?) and cdate(?)"
+                st = "SELECT * from L" & lid & " where cdate(vDate) between cdate(?) and cdate(?)"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                 adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
@@ -135,13 +135,13 @@ Partial Public Class SaleOrderNotUsed
             st = "delete from WheatLedgerPrint"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
-            Dim SaleID As Integer = LedgerId(bNam.Text)
-            If SaleID = 0 Then
+            Dim lid As Integer = LedgerId(bNam.Text)
+            If lid = 0 Then
                 MsgBox(bNam.Text & " invalid Ledger.")
                 Exit Sub
             End If
             'following Sale collect all the parties in LedgerPrint  between given dates.
-            st = "SELECT * from L" & SaleID & " order by cdate(vDate),vNo"
+            st = "SELECT * from L" & lid & " order by cdate(vDate),vNo"
             adp = New OleDbDataAdapter(st, cn)
             ds = New DataSet
             Dim r As Integer

@@ -32,9 +32,9 @@ Public Class SaleOrderToday
         r = adp.Fill(dsDepo, "cha")
         dg1.DataSource = dsDepo
         dg1.DataMember = "cha"
-        Dim i As Integer, crty As Double, pjty As Double
+        Dim i As Integer, crty As Double, pcty As Double
         crty = 0
-        pjty = 0
+        pcty = 0
         For i = 0 To r - 1
             ' Item(3) and Item(4) are Crate and PC, and values convert to Double through their
             ' text.
@@ -42,11 +42,11 @@ Public Class SaleOrderToday
                 crty += dsDepo.Tables("cha").Rows(i).Item(3).ToString()
             End If
             If Not IsDBNull(dsDepo.Tables("cha").Rows(i).Item(4)) Then
-                pjty += dsDepo.Tables("cha").Rows(i).Item(4).ToString()
+                pcty += dsDepo.Tables("cha").Rows(i).Item(4).ToString()
             End If
         Next
         crt.Text = crty
-        pc.Text = pjty
+        pc.Text = pcty
         Dim btn As DataGridViewButtonColumn
         btn = New DataGridViewButtonColumn()
         btn.HeaderText = "Action"

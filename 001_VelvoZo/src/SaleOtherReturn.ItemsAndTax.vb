@@ -185,12 +185,12 @@ Partial Public Class SaleOtherReturn
                 bAdd.Text = ""
                 Exit Sub
             End If
-            Dim newState As Double
+            Dim openDebit As Double
             ' Ledger columns 8 and 18 must convert to numbers. An empty or text value throws
             ' before bAdd and rou are filled, and the error is shown.
-            newState = ds1.Tables("cha").Rows(0)(8).ToString
-            Dim Schm As Integer
-            Schm = ds1.Tables("cha").Rows(0)(18).ToString
+            openDebit = ds1.Tables("cha").Rows(0)(8).ToString
+            Dim openCrate As Integer
+            openCrate = ds1.Tables("cha").Rows(0)(18).ToString
             bAdd.Text = ds1.Tables("cha").Rows(0)(6).ToString
             rou.Text = ds1.Tables("cha").Rows(0)(21).ToString
         Catch ex As Exception

@@ -50,9 +50,9 @@ Partial Public Class SaleOthersAttaGST
         adp.SelectCommand.Parameters.AddWithValue("?", comm.Text)
         r = adp.Fill(ds1, "cha")
         If (r <> 0) Then
-            Dim Vambu As Double = ds1.Tables("cha").Rows(0).Item(2).ToString
-            Dim Ratav As Double = ds1.Tables("cha").Rows(0).Item(3).ToString
-            Dim RatOnu As Double = ds1.Tables("cha").Rows(0).Item(4).ToString
+            Dim crateRate As Double = ds1.Tables("cha").Rows(0).Item(2).ToString
+            Dim boxRate As Double = ds1.Tables("cha").Rows(0).Item(3).ToString
+            Dim pcRate As Double = ds1.Tables("cha").Rows(0).Item(4).ToString
         End If
 
     End Sub
@@ -219,8 +219,8 @@ Partial Public Class SaleOthersAttaGST
         Else
             ' Ledger columns 8, 9 and 18 are the amount and crate starting figures for the
             ' party.
-            Dim vamb As Double = Val(ds1.Tables("cha").Rows(0).Item(8).ToString)
-            Dim obamr As Double = Val(ds1.Tables("cha").Rows(0).Item(9).ToString)
+            Dim openDebit As Double = Val(ds1.Tables("cha").Rows(0).Item(8).ToString)
+            Dim openCredit As Double = Val(ds1.Tables("cha").Rows(0).Item(9).ToString)
             ' The crate count is kept as a whole number.
             Dim obcrat As Integer = ds1.Tables("cha").Rows(0).Item(18).ToString
 
@@ -287,7 +287,7 @@ Partial Public Class SaleOthersAttaGST
             ' For example, 10 opening + 50 sold + 4 extra - 40 returned leaves 24 crates due.
             Dim DueCrat As Long = obcrat + Sale - SaleRetu
             ' For example, 1000 + 5000 credit - 4500 debit - 200 gives 1300 due.
-            Dim DueAmt As Double = vamb + credit - debit - obamr
+            Dim DueAmt As Double = openDebit + credit - debit - openCredit
             dCrt.Text = DueCrat
             dAmt.Text = DueAmt
         End If
@@ -354,10 +354,10 @@ Partial Public Class SaleOthersAttaGST
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
             Dim n As Integer = adp.Fill(ds1, "cha")
-            Dim rata As String = ""
-            Dim LeakPC As Integer = 0
+            Dim productCode As String = ""
+            Dim pcPerCrate As Integer = 0
             For i = 0 To n - 1
-                LeakPC = 0
+                pcPerCrate = 0
                 Dim commName As String = ds1.Tables("cha").Rows(i).Item(0).ToString
                 st = "select * from Commo where Commodity=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -367,13 +367,13 @@ Partial Public Class SaleOthersAttaGST
                 If (found <> 0) Then
                     ' Column 11 of Commo is the value the summary report stores as
                     ' PC_per_CRATE.
-                    rata = ds.Tables("cha").Rows(0).Item(9).ToString
-                    LeakPC = ds.Tables("cha").Rows(0).Item(11).ToString
+                    productCode = ds.Tables("cha").Rows(0).Item(9).ToString
+                    pcPerCrate = ds.Tables("cha").Rows(0).Item(11).ToString
                 End If
 
                 ' In SQL the multiplication binds first. With PC 30, 12 per crate and 2
                 ' crates, Amount becomes 6, the pieces beyond full crates.
-                st = "update SalePrint  set Amount=PC-" & LeakPC & "*Crate where  Commodity=?"
+                st = "update SalePrint  set Amount=PC-" & pcPerCrate & "*Crate where  Commodity=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", commName)
                 cmd.ExecuteNonQuery()
@@ -442,8 +442,8 @@ Partial Public Class SaleOthersAttaGST
             For i = 0 To n - 1
                 Dim commName As String = ds1.Tables("cha").Rows(i).Item(0).ToString
                 Dim ProductType As String = ""
-                Dim rata As String = ""
-                Dim LeakPC As Long = 0
+                Dim productCode As String = ""
+                Dim pcPerCrate As Long = 0
                 ' The first match wins, so the order of these checks decides the type of a
                 ' name that fits more than one. Unmatched names get an empty type, which sorts
                 ' first in the printout.
@@ -471,12 +471,12 @@ Partial Public Class SaleOthersAttaGST
                 Dim ds As New DataSet
                 Dim found As Integer = adp.Fill(ds, "cha")
                 If (found <> 0) Then
-                    rata = ds.Tables("cha").Rows(0).Item(9).ToString
-                    LeakPC = ds.Tables("cha").Rows(0).Item(11).ToString
+                    productCode = ds.Tables("cha").Rows(0).Item(9).ToString
+                    pcPerCrate = ds.Tables("cha").Rows(0).Item(11).ToString
                 End If
 
                 ' PC_per_CRATE comes from a Long, so only digits are joined into the SQL text.
-                st = "update SaleProductReport  set PC_per_CRATE=" & LeakPC & ", ProductType=? where  Commodity=?"
+                st = "update SaleProductReport  set PC_per_CRATE=" & pcPerCrate & ", ProductType=? where  Commodity=?"
 
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", ProductType)

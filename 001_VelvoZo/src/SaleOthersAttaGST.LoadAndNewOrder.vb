@@ -26,15 +26,15 @@ Partial Public Class SaleOthersAttaGST
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim Exc As Microsoft.Office.Interop.Excel.Application = Nothing
-        Dim ExcBok As Microsoft.Office.Interop.Excel.Workbook = Nothing
-        Dim ExcSet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+        Dim ExcBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim ExcSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
-            Dim Exner As Object = Reflection.Missing.Value
+            Dim misValue As Object = Reflection.Missing.Value
             Exc = New Microsoft.Office.Interop.Excel.Application
-            ExcBok = Exc.Workbooks.Add(Exner)
-            ExcSet = ExcBok.Sheets("sheet1")
+            ExcBook = Exc.Workbooks.Add(misValue)
+            ExcSheet = ExcBook.Sheets("sheet1")
             For i As Integer = 0 To dg1.ColumnCount - 1
-                ExcSet.Cells(1, i + 1) = dg1.Columns(i).HeaderText
+                ExcSheet.Cells(1, i + 1) = dg1.Columns(i).HeaderText
             Next
             ' RowCount - 2 leaves out the last grid row, which is the blank new-record row when
             ' users may add rows. Row j goes to sheet row j + 2 because row 1 holds the headers.
@@ -44,27 +44,27 @@ Partial Public Class SaleOthersAttaGST
                     ' keep their typed form (for example a code "007" keeps its zeros) instead of
                     ' being converted.
                     If dg1.Columns(i).HeaderText.ToLower.Contains("dat") Then
-                        ExcSet.Cells(j + 2, i + 1) = "'" & dg1.Item(i, j).Value.ToString
+                        ExcSheet.Cells(j + 2, i + 1) = "'" & dg1.Item(i, j).Value.ToString
                     Else
-                        ExcSet.Cells(j + 2, i + 1) = dg1.Item(i, j).Value.ToString
+                        ExcSheet.Cells(j + 2, i + 1) = dg1.Item(i, j).Value.ToString
                     End If
                     ' This runs after the date check and rewrites the same cell. A header
                     ' containing both "dat" and "code" still gets only one apostrophe.
                     If dg1.Columns(i).HeaderText.ToLower.Contains("code") Then
-                        ExcSet.Cells(j + 2, i + 1) = "'" & dg1.Item(i, j).Value.ToString
+                        ExcSheet.Cells(j + 2, i + 1) = "'" & dg1.Item(i, j).Value.ToString
                     End If
                 Next
             Next
-            ExcSet.Cells.EntireColumn.AutoFit()
+            ExcSheet.Cells.EntireColumn.AutoFit()
             Dim repFile As String = System.IO.Path.GetFullPath("report.xls")
-            ExcSet.SaveAs(repFile)
-            ExcBok.Close()
+            ExcSheet.SaveAs(repFile)
+            ExcBook.Close()
             Exc.Quit()
             ' Quit the application before releasing the COM objects; otherwise Excel can keep
             ' running in the background.
             releaseObject(Exc)
-            releaseObject(ExcBok)
-            releaseObject(ExcSet)
+            releaseObject(ExcBook)
+            releaseObject(ExcSheet)
             Exc = Nothing
             MsgBox("You can find the file report.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & repFile & """")
@@ -73,8 +73,8 @@ Partial Public Class SaleOthersAttaGST
             If Exc IsNot Nothing Then
                 Exc.DisplayAlerts = False
                 Exc.Quit()
-                releaseObject(ExcSet)
-                releaseObject(ExcBok)
+                releaseObject(ExcSheet)
+                releaseObject(ExcBook)
                 releaseObject(Exc)
             End If
         End Try
@@ -214,8 +214,8 @@ Partial Public Class SaleOthersAttaGST
             Else
                 ' The next number is the highest plus one, for example 41 gives 42. This relies on
                 ' Invoice values converting to Integer.
-                Dim tot2 As Integer = ds.Tables("cha").Rows(0).Item(0) + 1
-                cNo.Text = tot2
+                Dim num As Integer = ds.Tables("cha").Rows(0).Item(0) + 1
+                cNo.Text = num
 
             End If
 
@@ -256,8 +256,8 @@ Partial Public Class SaleOthersAttaGST
         If ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
             cNo.Text = 1
         Else
-            Dim tot2 As Integer = ds1.Tables("cha").Rows(0).Item(0) + 1
-            cNo.Text = tot2
+            Dim num As Integer = ds1.Tables("cha").Rows(0).Item(0) + 1
+            cNo.Text = num
 
         End If
     End Sub

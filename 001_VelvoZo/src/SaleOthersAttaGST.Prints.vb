@@ -54,7 +54,7 @@ Partial Public Class SaleOthersAttaGST
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim frmRpt As CashMemo_PRINT
         Try
-            Dim b, i As Integer, sCd As String, kgStr As String
+            Dim b, i As Integer, sCd As String, commName As String
 
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
@@ -114,10 +114,10 @@ Partial Public Class SaleOthersAttaGST
             sCd = ""
             b = 0
             For i = 0 To r - 1
-                kgStr = ds1.Tables("cha").Rows(i).Item(0).ToString
+                commName = ds1.Tables("cha").Rows(i).Item(0).ToString
                 st = "select * from Commo where Commodity=?"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", kgStr)
+                adp.SelectCommand.Parameters.AddWithValue("?", commName)
                 Dim ds As New DataSet
                 Dim rp As Integer = adp.Fill(ds, "cha")
                 ' When a commodity has no Commo row, sCd and b are cleared, so b is 0 for that
@@ -135,7 +135,7 @@ Partial Public Class SaleOthersAttaGST
                 ' row of this commodity is rewritten.
                 st = "update SalePrint  set Amount=PC-" & b & "*Crate where  Commodity=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", kgStr)
+                cmd.Parameters.AddWithValue("?", commName)
                 cmd.ExecuteNonQuery()
             Next
             Type = "salebill"
@@ -468,10 +468,10 @@ Partial Public Class SaleOthersAttaGST
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim ds As New DashBoardSelect
-        ds.dp1.Text = dp1.Text
-        ds.dp2.Text = dp2.Text
-        ds.Show()
+        Dim dashBoard As New DashBoardSelect
+        dashBoard.dp1.Text = dp1.Text
+        dashBoard.dp2.Text = dp2.Text
+        dashBoard.Show()
     End Sub
 
     Private Sub bas_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bas.TextChanged

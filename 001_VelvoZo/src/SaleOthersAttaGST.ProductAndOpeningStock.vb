@@ -126,7 +126,7 @@ Partial Public Class SaleOthersAttaGST
     ''' crates. The connection is always closed on exit, even when it was open on entry.
     ''' </summary>
     Sub filterSummPeriodic(ByVal ss As String, ByVal flagin As Integer) ' For Summary Periodic Date
-        Dim st1, st2 As String
+        Dim st1, commName As String
         Try
             Dim clos1, clos2 As Integer
             Dim ds As New DataSet
@@ -151,38 +151,38 @@ Partial Public Class SaleOthersAttaGST
             End If
 
             st1 = ds2.Tables("cha").Rows(0).Item(0).ToString
-            st2 = ds2.Tables("cha").Rows(0).Item(1).ToString
-            Dim pcs, crt, boxQu, rea, dama, refa, pch, dmg, prod, saleCrt, damPc As Integer
+            commName = ds2.Tables("cha").Rows(0).Item(1).ToString
+            Dim openCrate, openPc, boxQu, rea, retuPc, refa, pch, retuCrate, prod, saleCrt, damPc As Integer
 
-            pcs = 0 : crt = 0 : boxQu = 0 : refa = 0 : rea = 0 : dama = 0 : pch = 0 : dmg = 0 : prod = 0 : saleCrt = 0 : damPc = 0
-            st = "select * from Commo where Commodity='" & st2.Replace("'", "''") & "'"
+            openCrate = 0 : openPc = 0 : boxQu = 0 : refa = 0 : rea = 0 : retuPc = 0 : pch = 0 : retuCrate = 0 : prod = 0 : saleCrt = 0 : damPc = 0
+            st = "select * from Commo where Commodity='" & commName.Replace("'", "''") & "'"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds = New DataSet
             r = adp.Fill(ds, "cha")
 
             If r <> 0 Then
 
-                ' Despite the names, crt holds a piece count and pcs holds a crate count
-                ' throughout this method.
-                crt = ds.Tables("cha").Rows(0).Item(2).ToString
+                ' openPc holds a piece count and openCrate a crate count throughout this
+                ' method.
+                openPc = ds.Tables("cha").Rows(0).Item(2).ToString
                 Try
                     boxQu = ds.Tables("cha").Rows(0).Item(11).ToString
                     ' Integer "/" yields a Double, so a zero boxQu gives Infinity or NaN instead
                     ' of a divide error. Storing that in an Integer overflows, and the Catch turns
                     ' it into 0. Non-zero results round to the nearest even integer: 30/12 = 2.5
                     ' gives 2, and 42/12 = 3.5 gives 4.
-                    pcs = crt / boxQu
+                    openCrate = openPc / boxQu
 
                 Catch ex As Exception
 
-                    pcs = 0
+                    openCrate = 0
                 End Try
             End If
 
 
             ' CREAM takes its opening quantity from CommoLocation and is tracked with no opening
             ' crates.
-            If st2 = "CREAM" Then
+            If commName = "CREAM" Then
                 st = "select * from CommoLocation where Commodity='CREAM'"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds = New DataSet
@@ -191,10 +191,10 @@ Partial Public Class SaleOthersAttaGST
                 If r <> 0 Then
 
 
-                    crt = ds.Tables("cha").Rows(0).Item(2).ToString
+                    openPc = ds.Tables("cha").Rows(0).Item(2).ToString
 
 
-                    pcs = 0
+                    openCrate = 0
                 End If
 
             End If
@@ -206,7 +206,7 @@ Partial Public Class SaleOthersAttaGST
                 ' excluded from the opening stock. This total is production net of damage. It is
                 ' assigned rather than added, so it must run before the Production query adds to
                 ' it.
-                st = "select sum(Pcs-Damage) from ProductionExcSho where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
+                st = "select sum(Pcs-Damage) from ProductionExcSho where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 Dim ds11 As New DataSet
                 r = adp.Fill(ds11, "cha")
@@ -221,7 +221,7 @@ Partial Public Class SaleOthersAttaGST
                     End Try
                 End If
 
-                st = "select sum(Pcs) from Production where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
+                st = "select sum(Pcs) from Production where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds11 = New DataSet
                 r = adp.Fill(ds11, "cha")
@@ -238,7 +238,7 @@ Partial Public Class SaleOthersAttaGST
 
                 ' For CREAM, purchases replace the production total computed above, and cream
                 ' received from processing is added to them.
-                If st2 = "CREAM" Then
+                If commName = "CREAM" Then
                     st = "select sum(Qty) from PurchaseItem where Commodity='CREAM' and PurchaseId in(select PurchaseId from PurchaseMaster where cdate(Purchase_Date) < cdate('" & cdat.Text & "'))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     ds = New DataSet
@@ -260,8 +260,8 @@ Partial Public Class SaleOthersAttaGST
                 ' Cutting records replace, rather than add to, the production total when they have
                 ' any rows. If a name matches more than one of these keywords, the last matching
                 ' block wins.
-                If st2.Contains("PANEER") = True Then
-                    st = "select sum(Pcs) from PanCutItem  where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from PanCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
+                If commName.Contains("PANEER") = True Then
+                    st = "select sum(Pcs) from PanCutItem  where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from PanCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     ds = New DataSet
                     r = adp.Fill(ds, "cha")
@@ -271,8 +271,8 @@ Partial Public Class SaleOthersAttaGST
 
                 End If
 
-                If st2.Contains("GHEE") = True Then
-                    st = "select sum(Pcs) from GheeCutItem where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from GheeCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
+                If commName.Contains("GHEE") = True Then
+                    st = "select sum(Pcs) from GheeCutItem where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from GheeCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     ds = New DataSet
                     r = adp.Fill(ds, "cha")
@@ -282,8 +282,8 @@ Partial Public Class SaleOthersAttaGST
                 End If
 
 
-                If st2.Contains("KHOA") = True Then
-                    st = "select sum(Pcs) from KhoaCutItem where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from KhoaCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
+                If commName.Contains("KHOA") = True Then
+                    st = "select sum(Pcs) from KhoaCutItem where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from KhoaCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     ds1 = New DataSet
                     r = adp.Fill(ds1, "cha")
@@ -294,8 +294,8 @@ Partial Public Class SaleOthersAttaGST
                 End If
 
 
-                If st2.Contains("CHHANA") = True Then
-                    st = "select sum(Pcs) from ChhanaCutItem where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from ChhanaCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
+                If commName.Contains("CHHANA") = True Then
+                    st = "select sum(Pcs) from ChhanaCutItem where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from ChhanaCutMaster where cdate(CuttingDate) < cdate('" & cdat.Text & "'))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     ds1 = New DataSet
                     r = adp.Fill(ds1, "cha")
@@ -307,34 +307,34 @@ Partial Public Class SaleOthersAttaGST
 
                 ' Both kinds of returns are added back to stock. Product returns count free,
                 ' sample and dispute pieces as well.
-                st = "select sum(PC+FreePC+SamplePC+DisputePC) from SaleItemProRetu where Commodity='" & st2.Replace("'", "''") & "' and SaleReturnNo in(select SaleReturnNo from SaleMasterProRetu where cdate(Return_Date) < cdate('" & cdat.Text & "'))"
+                st = "select sum(PC+FreePC+SamplePC+DisputePC) from SaleItemProRetu where Commodity='" & commName.Replace("'", "''") & "' and SaleReturnNo in(select SaleReturnNo from SaleMasterProRetu where cdate(Return_Date) < cdate('" & cdat.Text & "'))"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
                 r = adp.Fill(ds1, "cha")
                 If Not ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
-                    dama = ds1.Tables("cha").Rows(0).Item(0).ToString
+                    retuPc = ds1.Tables("cha").Rows(0).Item(0).ToString
                     Try
-                        dmg = dama / boxQu
+                        retuCrate = retuPc / boxQu
                     Catch ex As Exception
-                        dmg = 0
+                        retuCrate = 0
                     End Try
                 End If
 
-                st = "select sum(PC) from SaleItemRetu where Commodity='" & st2.Replace("'", "''") & "' and ReturnID in(select ReturnID from SaleMasterRetu where cdate(Return_Date) < cdate('" & cdat.Text & "'))"
+                st = "select sum(PC) from SaleItemRetu where Commodity='" & commName.Replace("'", "''") & "' and ReturnID in(select ReturnID from SaleMasterRetu where cdate(Return_Date) < cdate('" & cdat.Text & "'))"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
                 r = adp.Fill(ds1, "cha")
                 If Not ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
-                    dama += Val(ds1.Tables("cha").Rows(0).Item(0).ToString)
+                    retuPc += Val(ds1.Tables("cha").Rows(0).Item(0).ToString)
                     Try
-                        dmg = dama / boxQu
+                        retuCrate = retuPc / boxQu
                     Catch ex As Exception
-                        dmg = 0
+                        retuCrate = 0
                     End Try
                 End If
                 ' Outgoing pieces include free, sample, dispute and freight pieces. Sold crates
                 ' come from the recorded Crate column, not from dividing pieces.
-                st = "select sum(PC+FreePC+SamplePC+DisputePC+FreightPC), sum(Crate), sum(Box) from SaleItem where Commodity='" & st2.Replace("'", "''") & "' and Invoice in(select Invoice from SaleMaster where cdate(Invoice_Date) < cdate('" & cdat.Text & "'))"
+                st = "select sum(PC+FreePC+SamplePC+DisputePC+FreightPC), sum(Crate), sum(Box) from SaleItem where Commodity='" & commName.Replace("'", "''") & "' and Invoice in(select Invoice from SaleMaster where cdate(Invoice_Date) < cdate('" & cdat.Text & "'))"
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
@@ -345,7 +345,7 @@ Partial Public Class SaleOthersAttaGST
                 End If
 
                 ' Leakage is treated as outgoing stock alongside sales.
-                st = "select sum(Pcs) from ProductionLeakItem where Commodity='" & st2.Replace("'", "''") & "' and ID in(select ID from ProductionLeakMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
+                st = "select sum(Pcs) from ProductionLeakItem where Commodity='" & commName.Replace("'", "''") & "' and ID in(select ID from ProductionLeakMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
                 r = adp.Fill(ds1, "cha")
@@ -354,7 +354,7 @@ Partial Public Class SaleOthersAttaGST
                 End If
                 ' Reprocessed and damaged pieces from both transfer tables are subtracted as
                 ' separate totals below.
-                st = "select sum(ReProcessPC) from SaleMasterProRetuRec where Commodity='" & st2.Replace("'", "''") & "' and  cdate(TransferDate) < cdate('" & cdat.Text & "')"
+                st = "select sum(ReProcessPC) from SaleMasterProRetuRec where Commodity='" & commName.Replace("'", "''") & "' and  cdate(TransferDate) < cdate('" & cdat.Text & "')"
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
@@ -364,7 +364,7 @@ Partial Public Class SaleOthersAttaGST
                 End If
 
 
-                st = "select sum(ReProcessPC) from SaleMasterProExpiRec where Commodity='" & st2.Replace("'", "''") & "' and  cdate(TransferDate) < cdate('" & cdat.Text & "')"
+                st = "select sum(ReProcessPC) from SaleMasterProExpiRec where Commodity='" & commName.Replace("'", "''") & "' and  cdate(TransferDate) < cdate('" & cdat.Text & "')"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
                 r = adp.Fill(ds1, "cha")
@@ -372,7 +372,7 @@ Partial Public Class SaleOthersAttaGST
                     refa += Val(ds1.Tables("cha").Rows(0).Item(0).ToString)
                 End If
 
-                st = "select sum(DamagePC) from SaleMasterProRetuRec where Commodity='" & st2.Replace("'", "''") & "' and cdate(TransferDate) < cdate('" & cdat.Text & "')"
+                st = "select sum(DamagePC) from SaleMasterProRetuRec where Commodity='" & commName.Replace("'", "''") & "' and cdate(TransferDate) < cdate('" & cdat.Text & "')"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
                 r = adp.Fill(ds1, "cha")
@@ -380,7 +380,7 @@ Partial Public Class SaleOthersAttaGST
                     damPc = ds1.Tables("cha").Rows(0).Item(0).ToString
                 End If
 
-                st = "select sum(DamagePC) from SaleMasterProExpiRec where Commodity='" & st2.Replace("'", "''") & "' and cdate(TransferDate) < cdate('" & cdat.Text & "')"
+                st = "select sum(DamagePC) from SaleMasterProExpiRec where Commodity='" & commName.Replace("'", "''") & "' and cdate(TransferDate) < cdate('" & cdat.Text & "')"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ds1 = New DataSet
                 r = adp.Fill(ds1, "cha")
@@ -391,7 +391,7 @@ Partial Public Class SaleOthersAttaGST
 
                 ' For CREAM, quantity issued to processing replaces sales and leakage as the
                 ' outflow, and sold crates are ignored.
-                If st2 = "CREAM" Then
+                If commName = "CREAM" Then
                     st = "select sum(Qty) from ProcessItem where Commodity='CREAM' And  ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate('" & cdat.Text & "'))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     ds1 = New DataSet
@@ -406,12 +406,12 @@ Partial Public Class SaleOthersAttaGST
             End Try
             ' Example: opening 100 + production 500 + returns 20 − sales and leakage 410 −
             ' reprocessed 5 − damaged 3 = 202 pieces.
-            clos1 = crt + prod + dama - rea - refa - damPc
+            clos1 = openPc + prod + retuPc - rea - refa - damPc
             ' Crates are summed from separately rounded parts, so they need not equal the piece
             ' total divided by pieces per crate.
-            clos2 = pcs + pch + dmg - saleCrt
-            crt = clos1
-            pcs = clos2
+            clos2 = openCrate + pch + retuCrate - saleCrt
+            openPc = clos1
+            openCrate = clos2
             Spc.Text = clos1
             Scrt.Text = clos2
 

@@ -17,7 +17,7 @@ Partial Public Class SaleOthersAttaGST
             Dim bz As Integer = 0
             Dim ps As Integer = 0
             Dim pr As Integer = 0
-            Dim bal As Integer = 0
+            Dim retuCrate As Integer = 0
             Dim ss As Integer = 0
             Dim sr As Integer = 0
             Dim sc As Integer = 0
@@ -61,9 +61,9 @@ Partial Public Class SaleOthersAttaGST
             If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then
                 sr = ds1.Tables("cha").Rows(0).Item(0).ToString
                 Try
-                    bal = sr / ba
+                    retuCrate = sr / ba
                 Catch ex As Exception
-                    bal = 0
+                    retuCrate = 0
                 End Try
             End If
 
@@ -95,10 +95,10 @@ Partial Public Class SaleOthersAttaGST
             End If
 
 
-            Dim balcrt As Integer = sp + ps + sr - ss
-            Dim balpc As Integer = bz + pr + bal - sc
-            Spc.Text = balcrt
-            Scrt.Text = balpc
+            Dim balpc As Integer = sp + ps + sr - ss
+            Dim balcrt As Integer = bz + pr + retuCrate - sc
+            Spc.Text = balpc
+            Scrt.Text = balcrt
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

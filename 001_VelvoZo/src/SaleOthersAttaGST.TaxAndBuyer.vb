@@ -3,25 +3,25 @@ Partial Public Class SaleOthersAttaGST
 
     Public Sub netCalcu()
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(CGSTrat.Text) / 100
-            CGSTamt.Text = st1
+            Dim taxAmt As Double
+            taxAmt = CDbl(bas.Text) * CDbl(CGSTrat.Text) / 100
+            CGSTamt.Text = taxAmt
         Catch ex As Exception
             CGSTamt.Text = 0
 
         End Try
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(SGSTrat.Text) / 100
-            SGSTamt.Text = st1
+            Dim taxAmt As Double
+            taxAmt = CDbl(bas.Text) * CDbl(SGSTrat.Text) / 100
+            SGSTamt.Text = taxAmt
         Catch ex As Exception
             SGSTamt.Text = 0
 
         End Try
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(IGSTrat.Text) / 100
-            IGSTamt.Text = st1
+            Dim taxAmt As Double
+            taxAmt = CDbl(bas.Text) * CDbl(IGSTrat.Text) / 100
+            IGSTamt.Text = taxAmt
         Catch ex As Exception
             IGSTamt.Text = 0
 
@@ -52,9 +52,9 @@ Partial Public Class SaleOthersAttaGST
     Private Sub CGSTrat_Leave(sender As Object, e As System.EventArgs) Handles CGSTamt.Click, CGSTrat.Leave
 
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(CGSTrat.Text) / 100
-            CGSTamt.Text = Format(st1, "0.00")
+            Dim taxAmt As Double
+            taxAmt = CDbl(bas.Text) * CDbl(CGSTrat.Text) / 100
+            CGSTamt.Text = Format(taxAmt, "0.00")
         Catch ex As Exception
             CGSTamt.Text = 0
 
@@ -64,9 +64,9 @@ Partial Public Class SaleOthersAttaGST
     Private Sub SGSTrat_Leave(sender As Object, e As System.EventArgs) Handles SGSTamt.Click, SGSTrat.Leave
 
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(SGSTrat.Text) / 100
-            SGSTamt.Text = Format(st1, "0.00")
+            Dim taxAmt As Double
+            taxAmt = CDbl(bas.Text) * CDbl(SGSTrat.Text) / 100
+            SGSTamt.Text = Format(taxAmt, "0.00")
         Catch ex As Exception
             SGSTamt.Text = 0
 
@@ -76,9 +76,9 @@ Partial Public Class SaleOthersAttaGST
     Private Sub IGSTrat_Leave(sender As Object, e As System.EventArgs) Handles IGSTamt.Click, IGSTrat.Leave
 
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(IGSTrat.Text) / 100
-            IGSTamt.Text = Format(st1, "0.00")
+            Dim taxAmt As Double
+            taxAmt = CDbl(bas.Text) * CDbl(IGSTrat.Text) / 100
+            IGSTamt.Text = Format(taxAmt, "0.00")
         Catch ex As Exception
             IGSTamt.Text = 0
 
@@ -214,9 +214,9 @@ Partial Public Class SaleOthersAttaGST
     Private Sub lessRat_Leave(sender As Object, e As System.EventArgs) Handles lessRat.Leave
 
         Try
-            Dim st1 As Double
-            st1 = CDbl(bas.Text) * CDbl(lessRat.Text) / 100
-            proAmt.Text = st1
+            Dim lessAmt As Double
+            lessAmt = CDbl(bas.Text) * CDbl(lessRat.Text) / 100
+            proAmt.Text = lessAmt
         Catch ex As Exception
 
         End Try
@@ -261,7 +261,7 @@ Partial Public Class SaleOthersAttaGST
                 Dim ob, cb As Double
                 ob = ds1.Tables("cha").Rows(0).Item(8).ToString()
                 cb = ds1.Tables("cha").Rows(0).Item(9).ToString()
-                Dim brek As Integer = ds1.Tables("cha").Rows(0).Item(18).ToString()
+                Dim openCrate As Integer = ds1.Tables("cha").Rows(0).Item(18).ToString()
                 bAdd.Text = ds1.Tables("cha").Rows(0).Item(6).ToString()
                 bMob.Text = ds1.Tables("cha").Rows(0).Item(12).ToString()
                 gstNo.Text = ds1.Tables("cha").Rows(0).Item(15).ToString()
@@ -386,14 +386,14 @@ Partial Public Class SaleOthersAttaGST
             Dim cnt As Integer
             cnt = adp.Fill(ds, "cha")
             For i As Integer = 0 To cnt - 1
-                Dim st1 As String
+                Dim commName As String
                 Dim pc As Integer
-                st1 = ds.Tables("cha").Rows(i).Item(0).ToString()
+                commName = ds.Tables("cha").Rows(i).Item(0).ToString()
                 pc = ds.Tables("cha").Rows(i).Item(1).ToString()
 
                 st = "update SalePrint  set Crate=" & pc & " where Commodity=?"
                 cmd = New OleDb.OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", st1)
+                cmd.Parameters.AddWithValue("?", commName)
                 cmd.ExecuteNonQuery()
             Next
 
@@ -403,14 +403,14 @@ Partial Public Class SaleOthersAttaGST
             Dim ds1 As New DataSet
             cnt = adp.Fill(ds1, "cha")
             For i As Integer = 0 To cnt - 1
-                Dim st1 As String
+                Dim commName As String
                 Dim pc As Integer
-                st1 = ds1.Tables("cha").Rows(i).Item(0).ToString()
+                commName = ds1.Tables("cha").Rows(i).Item(0).ToString()
                 pc = ds1.Tables("cha").Rows(i).Item(1).ToString()
 
                 st = "update SalePrint  set Box=" & pc & " where Commodity=?"
                 cmd = New OleDb.OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", st1)
+                cmd.Parameters.AddWithValue("?", commName)
                 cmd.ExecuteNonQuery()
             Next
             st = "update SalePrint  set PC=Crate-Box"

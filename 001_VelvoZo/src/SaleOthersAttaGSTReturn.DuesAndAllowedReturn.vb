@@ -27,8 +27,8 @@ Partial Public Class SaleOthersAttaGSTReturn
         ' changes these figures.
         prviousOBal = Val(ds1.Tables("cha").Rows(0).Item(8).ToString)
         PreviousOBalCratevalue = Val(ds1.Tables("cha").Rows(0).Item(9).ToString)
-        Dim totdueCrate, dueCrate, lastinvCrate, salecrate As Long
-        lastinvCrate = CInt(ds1.Tables("cha").Rows(0).Item(18).ToString)
+        Dim totdueCrate, dueCrate, openCrate, salecrate As Long
+        openCrate = CInt(ds1.Tables("cha").Rows(0).Item(18).ToString)
         st = "select sum(Crate) from SaleMaster mm, SaleItem ii where mm.Invoice=ii.Invoice and Buyer=? and cdate(Invoice_Date)<= cdate(?)"
         adp = New OleDb.OleDbDataAdapter(st, cn)
         adp.SelectCommand.Parameters.AddWithValue("?", bNam.Text)
@@ -58,16 +58,16 @@ Partial Public Class SaleOthersAttaGSTReturn
         r = adp.Fill(ds1, "cha")
         If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then retuCrate = CLng(Format(Val(ds1.Tables("cha").Rows(0).Item(0).ToString), "0"))
 
-        Dim vno As Integer
-        Dim NewCusId As String
-        NewCusId = bNam.Text
-        vno = LedgerId(NewCusId)
+        Dim lid As Integer
+        Dim buyerName As String
+        buyerName = bNam.Text
+        lid = LedgerId(buyerName)
         Dim ds As DataSet = New DataSet
         Dim dueamt As Double
         Dim i As Integer
         ' Each ledger has its own table, named "L" followed by the id that LedgerId returns for
         ' the buyer.
-        st = "SELECT * from L" & vno & " where cdate(vDate)<= cdate(?)"
+        st = "SELECT * from L" & lid & " where cdate(vDate)<= cdate(?)"
         Dim a, b As Double
         adp = New OleDb.OleDbDataAdapter(st, cn)
         adp.SelectCommand.Parameters.AddWithValue("?", cdat.Text)
@@ -80,7 +80,7 @@ Partial Public Class SaleOthersAttaGSTReturn
             b = b + Val(ds.Tables("INV").Rows(i).Item(6).ToString)
         Next
         ' Example: 10 crates carried in, plus 40 sent, minus 35 returned, gives 15 crates due.
-        totdueCrate = lastinvCrate + salecrate - retuCrate
+        totdueCrate = openCrate + salecrate - retuCrate
         ' Example: 1000 opening + 500 (column 5) - 300 (column 6) - 200 crate value gives 1000.
         dueamt = prviousOBal + a - b - PreviousOBalCratevalue
         dCrt.Text = totdueCrate
@@ -304,7 +304,7 @@ Partial Public Class SaleOthersAttaGSTReturn
                 adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                 Dim ds3 As DataSet = New DataSet
                 Dim r2 As Integer = adp.Fill(ds3, "cha")
-                Dim pname2 As Long = 0
+                Dim partyTotalPc As Long = 0
                 For i = 0 To r2 - 1
                     Try
 
@@ -313,7 +313,7 @@ Partial Public Class SaleOthersAttaGSTReturn
                         Dim pcat As String = ds3.Tables("cha").Rows(i).Item(5).ToString
                         Dim qty As Long = CLng(ds3.Tables("cha").Rows(i).Item(6).ToString)
                         Dim qty1 As Long = qty
-                        pname2 += qty1
+                        partyTotalPc += qty1
                         Dim prod As String = pcat
                         st = "select * from Commo where Commodity=?"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -339,11 +339,11 @@ Partial Public Class SaleOthersAttaGSTReturn
 
                     End Try
                 Next
-                st = "update  SalePartyReport  set TotalPC=" & pname2 & " where Buyer=?"
+                st = "update  SalePartyReport  set TotalPC=" & partyTotalPc & " where Buyer=?"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", pName)
                 r = cmd.ExecuteNonQuery
-                tPC = tPC + pname2
+                tPC = tPC + partyTotalPc
             Next
             ' Grand total of pieces over all buyers.
             Me.Tpc.Text = tPC
@@ -384,7 +384,7 @@ Partial Public Class SaleOthersAttaGSTReturn
                 cmd = New OleDb.OleDbCommand(st, cn)
                 r = cmd.ExecuteNonQuery
 
-                Dim Mds As Double = 0
+                Dim unitWt As Double = 0
                 st = "select * from Commo where ProductCode=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", pcat)
@@ -393,11 +393,11 @@ Partial Public Class SaleOthersAttaGSTReturn
                 If r5 <> 0 Then
                     ' Column 13 of Commo is the weight per piece. Without a match, such as for
                     ' TotalPC, it stays 0 and the weight total is 0.
-                    Mds = CDbl(ds9.Tables("cha").Rows(0).Item(13).ToString)
+                    unitWt = CDbl(ds9.Tables("cha").Rows(0).Item(13).ToString)
                 End If
 
                 ' Example: 12 pieces at 500 per piece give 6000, rounded to a whole number.
-                st = "update  SalePartyReport  set " & pcat & "=" & Format((sum * Mds), "0") & " where Buyer='Total Wt.(In GM/ML) ='"
+                st = "update  SalePartyReport  set " & pcat & "=" & Format((sum * unitWt), "0") & " where Buyer='Total Wt.(In GM/ML) ='"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 r = cmd.ExecuteNonQuery
 

@@ -61,7 +61,7 @@ Partial Public Class SaleOthersAttaGSTReturn
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim ds2 As DataSet
-        Dim i, j, k, opBal As Integer
+        Dim i, j, k, retuCrate As Integer
         Dim nam As String
         ds1 = New DataSet
         dg1.DataSource = ds1
@@ -96,7 +96,7 @@ Partial Public Class SaleOthersAttaGSTReturn
 
                 Opening = 0
                 sales = 0
-                opBal = 0
+                retuCrate = 0
                 despatch = 0
                 st = "select * from Ledger where Lname=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -131,7 +131,7 @@ Partial Public Class SaleOthersAttaGSTReturn
                 ds1 = New DataSet
                 k = adp.Fill(ds1, "cha")
                 If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                    opBal = ds1.Tables("cha").Rows(0).Item(0).ToString
+                    retuCrate = ds1.Tables("cha").Rows(0).Item(0).ToString
                 End If
                 st = "select sum(Crate) from SaleItemProRetu where SaleReturnNo in(select SaleReturnNo from SaleMasterProRetu where Buyer=?)"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -139,15 +139,15 @@ Partial Public Class SaleOthersAttaGSTReturn
                 ds1 = New DataSet
                 adp.Fill(ds1, "cha")
                 If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                    opBal = opBal + ds1.Tables("cha").Rows(0).Item(0).ToString
+                    retuCrate = retuCrate + ds1.Tables("cha").Rows(0).Item(0).ToString
                 End If
 
-                Closing = Opening + sales + despatch - opBal
+                Closing = Opening + sales + despatch - retuCrate
 
                 Try
                     st = "insert into Issue_ItemTemp values(0,?,'','',"
                     st = st + CStr(sales) + "," + CStr(despatch) + ",0,"
-                    st = st + CStr(opBal) + ",0,0,0,"
+                    st = st + CStr(retuCrate) + ",0,0,0,"
                     st = st + CStr(Closing) + "," + CStr(Opening) + ",'')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", nam)
