@@ -406,18 +406,18 @@ Public Class ChhanaCut
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
 
-            Dim s1 As String = ""
+            Dim createSql As String = ""
 
-            s1 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For i = 0 To r - 1
-                Dim s11 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
+                Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
                 ' Every distinct product code cut in a batch in the date range becomes a numeric
                 ' column defaulting to 0. The per-batch updates below can then add to it without a
                 ' null check.
-                s1 = s1 & ", [" & s11 & "] NUMBER default 0"
+                createSql = createSql & ", [" & productCode & "] NUMBER default 0"
             Next
-            s1 = s1 & ")"
-            cmd = New OleDbCommand(s1, cn)
+            createSql = createSql & ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
@@ -435,22 +435,22 @@ Public Class ChhanaCut
             Dim rr As Integer = adp.Fill(ds, "cha")
 
             For i1 = 0 To rr - 1
-                Dim batcNyme As String = ds.Tables("cha").Rows(i1).Item(0).ToString
+                Dim batchId As String = ds.Tables("cha").Rows(i1).Item(0).ToString
 
                 ' Item quantities are looked up by ProcessMaster ID in ChhanaCutItem and added to
                 ' that batch's row.
-                st = "select  ProductCode, Qty from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batcNyme
+                st = "select  ProductCode, Qty from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim rn As Integer = adp.Fill(dsDepo, "cha")
                 For k = 0 To rn - 1
-                    Dim pNyme As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    Dim itemCode As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
                     Dim iQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim iGm As Double = iQty
 
                     ' Product codes, in brackets, are used as column names here and in the CREATE
                     ' TABLE.
-                    st = "Update SaleRegTemp set [" & pNyme & "]=[" & pNyme & "]+" & iQty & " where ID=" & batcNyme
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & iQty & " where ID=" & batchId
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
@@ -565,15 +565,15 @@ Public Class ChhanaCut
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
 
-            Dim s1 As String = ""
+            Dim createSql As String = ""
 
-            s1 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1
-                Dim s11 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                s1 = s1 & ", [" & s11 & "] NUMBER default 0"
+                Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
+                createSql = createSql & ", [" & productCode & "] NUMBER default 0"
             Next
-            s1 = s1 & ")"
-            cmd = New OleDbCommand(s1, cn)
+            createSql = createSql & ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
@@ -592,21 +592,21 @@ Public Class ChhanaCut
 
             For i1 = 0 To rr - 1
                 ' Item(0) of ProcessMaster is its ID and Item(3) its Type, both read by position.
-                Dim batcNyme As String = ds.Tables("cha").Rows(i1).Item(0).ToString
-                Dim ttype As String = ds.Tables("cha").Rows(i1).Item(3).ToString
-                st = "select  ProductCode, Qty from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batcNyme
+                Dim batchId As String = ds.Tables("cha").Rows(i1).Item(0).ToString
+                Dim batchType As String = ds.Tables("cha").Rows(i1).Item(3).ToString
+                st = "select  ProductCode, Qty from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim rn As Integer = adp.Fill(dsDepo, "cha")
                 For k = 0 To rn - 1
-                    Dim pNyme As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    Dim itemCode As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
                     Dim iQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim iGm As Double = iQty
 
                     ' The temp table has one row per Type and Shift, and this update matches on
                     ' both, so each product quantity is added to the batch's own Type and Shift
                     ' row.
-                    st = "Update SaleRegTemp set [" & pNyme & "]=[" & pNyme & "]+" & iQty & " where Type='" & ttype & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & iQty & " where Type='" & batchType & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i1).Item("Shift").ToString)
@@ -759,19 +759,19 @@ Public Class ChhanaCut
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
 
-            Dim s1 As String = ""
+            Dim createSql As String = ""
 
-            s1 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1
-                Dim s11 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                Dim s12 As String = ds1.Tables("cha").Rows(i).Item(0).ToString & "_PCS"
+                Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
+                Dim pcsColumn As String = ds1.Tables("cha").Rows(i).Item(0).ToString & "_PCS"
                 ' Each product code adds a weight column and a matching "_PCS" column right after
                 ' it. The row-total loop below depends on that alternating layout starting at
                 ' column 3.
-                s1 = s1 & ", [" & s11 & "] NUMBER default 0, [" & s12 & "] NUMBER default 0 "
+                createSql = createSql & ", [" & productCode & "] NUMBER default 0, [" & pcsColumn & "] NUMBER default 0 "
             Next
-            s1 = s1 & ")"
-            cmd = New OleDbCommand(s1, cn)
+            createSql = createSql & ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
@@ -789,18 +789,18 @@ Public Class ChhanaCut
             Dim rr As Integer = adp.Fill(ds, "cha")
 
             For i1 = 0 To rr - 1
-                Dim batcNyme As String = ds.Tables("cha").Rows(i1).Item(0).ToString
-                Dim ttype As String = ds.Tables("cha").Rows(i1).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batcNyme
+                Dim batchId As String = ds.Tables("cha").Rows(i1).Item(0).ToString
+                Dim batchType As String = ds.Tables("cha").Rows(i1).Item(3).ToString
+                st = "select  ProductCode, Qty, Pcs  from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim rn As Integer = adp.Fill(dsDepo, "cha")
                 For k = 0 To rn - 1
-                    Dim pNyme As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    Dim itemCode As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
                     Dim iQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     Dim iPcs As Long = dsDepo.Tables("cha").Rows(k).Item(2).ToString
 
-                    st = "Update SaleRegTemp set [" & pNyme & "]=[" & pNyme & "]+" & iQty & ",[" & pNyme & "_PCS]=[" & pNyme & "_PCS]+" & iPcs & " where Type='" & ttype & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & iQty & ",[" & itemCode & "_PCS]=[" & itemCode & "_PCS]+" & iPcs & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i1).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()

@@ -458,19 +458,19 @@ Public Class ChhanaRec
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            Dim kk As String = ""
+            Dim createSql As String = ""
             Dim k, i As Integer
-            Dim bk As String
+            Dim productCode As String
             ' --------------First time creating Table for this command on screen, then updating
-            kk = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For i = 0 To r - 1
-                bk = ds1.Tables("cha").Rows(i)(0).ToString
+                productCode = ds1.Tables("cha").Rows(i)(0).ToString
                 ' One numeric column per product code found in the period. Each defaults to 0 so
                 ' the "column + value" updates below start from zero instead of Null.
-                kk = kk + ", " + QuoteName(bk) + " NUMBER default 0"
+                createSql = createSql + ", " + QuoteName(productCode) + " NUMBER default 0"
             Next
-            kk = kk + ")"
-            cmd = New OleDbCommand(kk, cn)
+            createSql = createSql + ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
 
@@ -490,27 +490,27 @@ Public Class ChhanaRec
             Dim ds As New DataSet
             k = adp.Fill(ds, "cha")
 
-            Dim bid As String
+            Dim batchId As String
             For i = 0 To k - 1
-                bid = ds.Tables("cha").Rows(i)(0).ToString
+                batchId = ds.Tables("cha").Rows(i)(0).ToString
 
                 ' ProductCode comes from Commo by joining on Commodity, so a cut item whose
                 ' commodity has no Commo row is not counted.
-                st = "select  ProductCode, Qty from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & bid
+                st = "select  ProductCode, Qty from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim n As Integer = adp.Fill(dsDepo, "cha")
                 Dim m As Integer
                 For m = 0 To n - 1
-                    Dim cc, vv As String
-                    Dim kv As Double
-                    cc = dsDepo.Tables("cha").Rows(m)(0).ToString
-                    vv = dsDepo.Tables("cha").Rows(m)(1).ToString
-                    kv = vv
+                    Dim itemCode, itemQty As String
+                    Dim qtyValue As Double
+                    itemCode = dsDepo.Tables("cha").Rows(m)(0).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(m)(1).ToString
+                    qtyValue = itemQty
 
                     ' Adds this cut item's quantity to its product column on the batch's own row.
                     ' Several items with the same product code in one batch accumulate.
-                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & " where ID=" & bid
+                    st = "Update SaleRegTemp set " & QuoteName(itemCode) & "=" & QuoteName(itemCode) & "+" & itemQty & " where ID=" & batchId
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
 
@@ -619,17 +619,17 @@ jmp:
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            Dim kk As String = ""
+            Dim createSql As String = ""
             Dim k, i As Integer
-            Dim bid, cid As String
+            Dim productCode, batchId, batchType As String
             ' --------------First time creating Table for this command on screen, then updating
-            kk = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1
-                bid = ds1.Tables("cha").Rows(i)(0).ToString
-                kk = kk + ", " + QuoteName(bid) + " NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(i)(0).ToString
+                createSql = createSql + ", " + QuoteName(productCode) + " NUMBER default 0"
             Next
-            kk = kk + ")"
-            cmd = New OleDbCommand(kk, cn)
+            createSql = createSql + ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
 
@@ -647,27 +647,27 @@ jmp:
             k = adp.Fill(ds, "cha")
 
             For i = 0 To k - 1
-                bid = ds.Tables("cha").Rows(i)(0).ToString
+                batchId = ds.Tables("cha").Rows(i)(0).ToString
                 ' Column 3 of ProcessMaster is the Type, the same field shown in Bty when a batch
                 ' is selected. The update below matches rows on it and on the Shift in column 4
                 ' through parameters.
-                cid = ds.Tables("cha").Rows(i)(3).ToString
-                st = "select  ProductCode, Qty from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & bid
+                batchType = ds.Tables("cha").Rows(i)(3).ToString
+                st = "select  ProductCode, Qty from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim n As Integer = adp.Fill(dsDepo, "cha")
                 Dim m As Integer
                 For m = 0 To n - 1
 
-                    Dim cc, vv As String
-                    Dim kv As Double
-                    cc = dsDepo.Tables("cha").Rows(m)(0).ToString
-                    vv = dsDepo.Tables("cha").Rows(m)(1).ToString
-                    kv = vv
+                    Dim itemCode, itemQty As String
+                    Dim qtyValue As Double
+                    itemCode = dsDepo.Tables("cha").Rows(m)(0).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(m)(1).ToString
+                    qtyValue = itemQty
 
-                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & " where Type=? and Shift & ''=?"
+                    st = "Update SaleRegTemp set " & QuoteName(itemCode) & "=" & QuoteName(itemCode) & "+" & itemQty & " where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", cid)
+                    cmd.Parameters.AddWithValue("?", batchType)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i)(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
@@ -807,19 +807,19 @@ jmp:
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            Dim kk As String = ""
+            Dim createSql As String = ""
             Dim k, i As Integer
-            Dim bk, bpk As String
-            kk = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
+            Dim productCode, pcsColumn As String
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1
-                bk = ds1.Tables("cha").Rows(i)(0).ToString
-                bpk = ds1.Tables("cha").Rows(i)(0).ToString + "_PCS"
+                productCode = ds1.Tables("cha").Rows(i)(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(i)(0).ToString + "_PCS"
                 ' Each product code gets a quantity column and a matching "_PCS" column right
                 ' after it, both defaulting to 0.
-                kk = kk + ", " + QuoteName(bk) + " NUMBER default 0, " + QuoteName(bpk) + " NUMBER default 0 "
+                createSql = createSql + ", " + QuoteName(productCode) + " NUMBER default 0, " + QuoteName(pcsColumn) + " NUMBER default 0 "
             Next
-            kk = kk + ")"
-            cmd = New OleDbCommand(kk, cn)
+            createSql = createSql + ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
 
@@ -836,12 +836,12 @@ jmp:
             Dim ds As New DataSet
             k = adp.Fill(ds, "cha")
 
-            Dim bid, cid As String
+            Dim batchId, batchType As String
             For i = 0 To k - 1
-                bid = ds.Tables("cha").Rows(i)(0).ToString
-                cid = ds.Tables("cha").Rows(i)(3).ToString
+                batchId = ds.Tables("cha").Rows(i)(0).ToString
+                batchType = ds.Tables("cha").Rows(i)(3).ToString
 
-                st = "select  ProductCode, Qty, Pcs  from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & bid
+                st = "select  ProductCode, Qty, Pcs  from ProdChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim n As Integer = adp.Fill(dsDepo, "cha")
@@ -849,16 +849,16 @@ jmp:
                 Dim m As Integer
                 For m = 0 To n - 1
 
-                    Dim cc, vv As String
-                    Dim vpcs As Long
+                    Dim itemCode, itemQty As String
+                    Dim itemPcs As Long
 
-                    cc = dsDepo.Tables("cha").Rows(m)(0).ToString
-                    vv = dsDepo.Tables("cha").Rows(m)(1).ToString
-                    vpcs = dsDepo.Tables("cha").Rows(m)(2).ToString
+                    itemCode = dsDepo.Tables("cha").Rows(m)(0).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(m)(1).ToString
+                    itemPcs = dsDepo.Tables("cha").Rows(m)(2).ToString
 
-                    st = "Update SaleRegTemp set " & QuoteName(cc) & "=" & QuoteName(cc) & "+" & vv & "," & QuoteName(cc & "_PCS") & "=" & QuoteName(cc & "_PCS") & "+" & vpcs & " where Type=? and Shift & ''=?"
+                    st = "Update SaleRegTemp set " & QuoteName(itemCode) & "=" & QuoteName(itemCode) & "+" & itemQty & "," & QuoteName(itemCode & "_PCS") & "=" & QuoteName(itemCode & "_PCS") & "+" & itemPcs & " where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", cid)
+                    cmd.Parameters.AddWithValue("?", batchType)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i)(4).ToString)
                     cmd.ExecuteNonQuery()
                 Next
@@ -892,18 +892,18 @@ jmp:
             dg1.Columns(0).Width = 100
             dg1.Columns(1).Width = 80
             dg1.Columns(3).Width = 120
-            Dim tot, totKg As Double
-            tot = 0 : totKg = 0
+            Dim tot, totPcs As Double
+            tot = 0 : totPcs = 0
             ' RowCount - 2 skips the last grid row, which is filled as the TOTAL row below.
             For i As Integer = 0 To dg1.RowCount - 2
-                tot = 0 : totKg = 0
+                tot = 0 : totPcs = 0
                 For p = 3 To dg1.ColumnCount - 3
                     Try
                         If dg1.Rows(i).Cells(p).Value.ToString <> "" Then
                             If p Mod 2 = 1 Then
                                 tot += Val(dg1.Rows(i).Cells(p).Value.ToString)
                             Else
-                                totKg += Val(dg1.Rows(i).Cells(p).Value.ToString)
+                                totPcs += Val(dg1.Rows(i).Cells(p).Value.ToString)
                             End If
 
                         End If
@@ -917,7 +917,7 @@ jmp:
                 ' ends at 7 and p + 1 is 8.
                 dg1.Rows(i).Cells(p).Value = Format(tot, "0.00")
                 dg1.Rows(i).Cells(p).Style.BackColor = Color.LightPink
-                dg1.Rows(i).Cells(p + 1).Value = Format(totKg, "0")
+                dg1.Rows(i).Cells(p + 1).Value = Format(totPcs, "0")
                 dg1.Rows(i).Cells(p + 1).Style.BackColor = Color.LightPink
             Next
 

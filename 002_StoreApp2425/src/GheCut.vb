@@ -335,8 +335,8 @@ Public Class GheCut
             Dim stc As String = ""
             stc = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For i As Integer = 0 To r - 1
-                Dim c1 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                stc = stc + ", " + QuoteColumn(c1) + " NUMBER default 0"
+                Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
+                stc = stc + ", " + QuoteColumn(productCode) + " NUMBER default 0"
             Next
             stc = stc + ")"
             cmd = New OleDbCommand(stc, cn)
@@ -357,10 +357,10 @@ Public Class GheCut
                 dsDepo = New DataSet
                 Dim m As Integer = adp.Fill(dsDepo, "cha")
                 For k As Integer = 0 To m - 1
-                    Dim c1 As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
-                    Dim c2 As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
-                    Dim dblitem As Double = c2
-                    Dim col As String = QuoteColumn(c1)
+                    Dim itemCode As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    Dim itemQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
+                    Dim dblitem As Double = itemQty
+                    Dim col As String = QuoteColumn(itemCode)
                     st = "Update SaleRegTemp set " + col + "=" + col + "+? where ID=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Qty", dblitem)
@@ -461,8 +461,8 @@ Public Class GheCut
             Dim stc As String = ""
             stc = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i As Integer = 0 To r - 1
-                Dim c1 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                stc = stc + ", " + QuoteColumn(c1) + " NUMBER default 0"
+                Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
+                stc = stc + ", " + QuoteColumn(productCode) + " NUMBER default 0"
             Next
             stc = stc + ")"
             cmd = New OleDbCommand(stc, cn)
@@ -484,10 +484,10 @@ Public Class GheCut
                 dsDepo = New DataSet
                 Dim m As Integer = adp.Fill(dsDepo, "cha")
                 For k As Integer = 0 To m - 1
-                    Dim c1 As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
-                    Dim c2 As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
-                    Dim dblitem As Double = c2
-                    Dim col As String = QuoteColumn(c1)
+                    Dim itemCode As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    Dim itemQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
+                    Dim dblitem As Double = itemQty
+                    Dim col As String = QuoteColumn(itemCode)
                     st = "Update SaleRegTemp set " + col + "=" + col + "+? where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Qty", dblitem)
@@ -617,11 +617,11 @@ Public Class GheCut
             r = adp.Fill(ds1, "cha")
             Dim stc As String = ""
             stc = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
-            Dim ccc As String
+            Dim pcsColumn As String
             For i As Integer = 0 To r - 1
-                Dim c1 As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                ccc = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
-                stc = stc + ", " + QuoteColumn(c1) + " NUMBER default 0, " + QuoteColumn(ccc) + " NUMBER default 0 "
+                Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
+                stc = stc + ", " + QuoteColumn(productCode) + " NUMBER default 0, " + QuoteColumn(pcsColumn) + " NUMBER default 0 "
             Next
             stc = stc + ")"
             cmd = New OleDbCommand(stc, cn)
@@ -643,16 +643,16 @@ Public Class GheCut
                 dsDepo = New DataSet
                 Dim m As Integer = adp.Fill(dsDepo, "cha")
                 For k As Integer = 0 To m - 1
-                    Dim c1 As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
-                    Dim c2 As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
-                    Dim c4 As Long = dsDepo.Tables("cha").Rows(k).Item(2).ToString
-                    Dim dblitem As Double = c2
-                    Dim col As String = QuoteColumn(c1)
-                    Dim pcsCol As String = QuoteColumn(c1 + "_PCS")
+                    Dim itemCode As String = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    Dim itemQty As String = dsDepo.Tables("cha").Rows(k).Item(1).ToString
+                    Dim itemPcs As Long = dsDepo.Tables("cha").Rows(k).Item(2).ToString
+                    Dim dblitem As Double = itemQty
+                    Dim col As String = QuoteColumn(itemCode)
+                    Dim pcsCol As String = QuoteColumn(itemCode + "_PCS")
                     st = "Update SaleRegTemp set " + col + "=" + col + "+?," + pcsCol + "=" + pcsCol + "+? where Type=? and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Qty", dblitem)
-                    cmd.Parameters.AddWithValue("@Pcs", c4)
+                    cmd.Parameters.AddWithValue("@Pcs", itemPcs)
                     cmd.Parameters.AddWithValue("@Type", Type)
                     cmd.Parameters.AddWithValue("@Shift", ds4.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()

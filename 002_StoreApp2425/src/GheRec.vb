@@ -86,12 +86,12 @@ Public Class GheRec
             Dim rcg As Integer = 0
             Dim rcw As Double = 0, rl As Double = 0
             Dim csw As Double = 0
-            Dim Nil As Integer
+            Dim rows As Integer
             st = "select * from Brand where Commodity='GHEE'"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
-            Nil = adp.Fill(ds1, "cha")
-            If Not Nil = 0 Then
+            rows = adp.Fill(ds1, "cha")
+            If Not rows = 0 Then
                 xg = ds1.Tables("cha").Rows(0).Item(1).ToString
                 xw = ds1.Tables("cha").Rows(0).Item(2).ToString
                 xl = ds1.Tables("cha").Rows(0).Item(3).ToString
@@ -100,7 +100,7 @@ Public Class GheRec
             st = "select sum(JarPcs), sum(JarWt) from GHEERec"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
-            Nil = adp.Fill(ds1, "cha")
+            rows = adp.Fill(ds1, "cha")
             If Not ds1.Tables("cha").Rows(0).Item(1).ToString = "" Then
                 bg = ds1.Tables("cha").Rows(0).Item(0).ToString
                 bw = ds1.Tables("cha").Rows(0).Item(1).ToString
@@ -109,7 +109,7 @@ Public Class GheRec
             st = "select sum(IssJarPcs), sum(IssJarWt), sum(RecLooseWt), sum(WasteWt) from GHEECutMaster"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
-            Nil = adp.Fill(ds1, "cha")
+            rows = adp.Fill(ds1, "cha")
             If Not ds1.Tables("cha").Rows(0).Item(1).ToString = "" Then
                 rcg = ds1.Tables("cha").Rows(0).Item(0).ToString
                 rcw = ds1.Tables("cha").Rows(0).Item(1).ToString
@@ -119,7 +119,7 @@ Public Class GheRec
             st = "select sum(Qty) from ProcessItem where Commodity='LOOSE GHEE'"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
-            Nil = adp.Fill(ds1, "cha")
+            rows = adp.Fill(ds1, "cha")
             If Not ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
                 csw = ds1.Tables("cha").Rows(0).Item(0).ToString
             End If
@@ -436,10 +436,10 @@ Public Class GheRec
             createSql = ""
             createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             Dim c As Integer
-            Dim fld As String
+            Dim productCode As String
             For c = 0 To r - 1
-                fld = ds1.Tables("cha").Rows(c).Item(0).ToString
-                createSql = createSql & ", [" & fld & "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(c).Item(0).ToString
+                createSql = createSql & ", [" & productCode & "] NUMBER default 0"
             Next
             createSql = createSql & ")"
             cmd = New OleDb.OleDbCommand(createSql, cn)
@@ -458,23 +458,23 @@ Public Class GheRec
             Dim Ni As Integer = adp.Fill(dsBatch, "cha")
 
             Dim i, Nia As Integer
-            Dim gg As String
+            Dim batchId As String
             For i = 0 To Ni - 1
-                gg = dsBatch.Tables("cha").Rows(i).Item(0).ToString
-                st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & gg
+                batchId = dsBatch.Tables("cha").Rows(i).Item(0).ToString
+                st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Nia = adp.Fill(dsDepo, "cha")
                 Dim l As Integer
                 Dim cod As String
-                Dim ssu As String
-                Dim ssu2 As Double
+                Dim itemQty As String
+                Dim qtyValue As Double
                 For l = 0 To Nia - 1
                     cod = dsDepo.Tables("cha").Rows(l).Item(0).ToString
-                    ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
-                    ssu2 = ssu
+                    itemQty = dsDepo.Tables("cha").Rows(l).Item(1).ToString
+                    qtyValue = itemQty
 
-                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & ssu & " where ID=" & gg
+                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & itemQty & " where ID=" & batchId
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -585,10 +585,10 @@ Public Class GheRec
             createSql = ""
             createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             Dim c As Integer
-            Dim fld As String
+            Dim productCode As String
             For c = 0 To r - 1
-                fld = ds1.Tables("cha").Rows(c).Item(0).ToString
-                createSql = createSql & ", [" & fld & "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(c).Item(0).ToString
+                createSql = createSql & ", [" & productCode & "] NUMBER default 0"
             Next
             createSql = createSql & ")"
             cmd = New OleDb.OleDbCommand(createSql, cn)
@@ -607,23 +607,23 @@ Public Class GheRec
             Dim Ni As Integer = adp.Fill(dsBatch, "cha")
 
             Dim i, Nia As Integer
-            Dim gg, hh As String
+            Dim batchId, batchType As String
             For i = 0 To Ni - 1
-                gg = dsBatch.Tables("cha").Rows(i).Item(0).ToString
-                hh = dsBatch.Tables("cha").Rows(i).Item(3).ToString
-                st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & gg
+                batchId = dsBatch.Tables("cha").Rows(i).Item(0).ToString
+                batchType = dsBatch.Tables("cha").Rows(i).Item(3).ToString
+                st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Nia = adp.Fill(dsDepo, "cha")
                 Dim l As Integer
-                Dim cod, ssu As String
-                Dim ssu2 As Double
+                Dim cod, itemQty As String
+                Dim qtyValue As Double
                 For l = 0 To Nia - 1
                     cod = dsDepo.Tables("cha").Rows(l).Item(0).ToString
-                    ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
-                    ssu2 = ssu
+                    itemQty = dsDepo.Tables("cha").Rows(l).Item(1).ToString
+                    qtyValue = itemQty
 
-                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & ssu & " where Type='" & hh & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & itemQty & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
                     cmd.ExecuteNonQuery()
@@ -771,11 +771,11 @@ Public Class GheRec
             createSql = ""
             createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             Dim c As Integer
-            Dim fld, fldPcs As String
+            Dim productCode, pcsColumn As String
             For c = 0 To r - 1
-                fld = ds1.Tables("cha").Rows(c).Item(0).ToString
-                fldPcs = ds1.Tables("cha").Rows(c).Item(0).ToString & "_PCS"
-                createSql = createSql & ", [" & fld & "] NUMBER default 0, [" & fldPcs & "] NUMBER default 0 "
+                productCode = ds1.Tables("cha").Rows(c).Item(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(c).Item(0).ToString & "_PCS"
+                createSql = createSql & ", [" & productCode & "] NUMBER default 0, [" & pcsColumn & "] NUMBER default 0 "
 
             Next
             createSql = createSql & ")"
@@ -795,23 +795,23 @@ Public Class GheRec
             Dim Ni As Integer = adp.Fill(dsBatch, "cha")
 
             Dim i, Nia As Integer
-            Dim gg, hh As String
+            Dim batchId, batchType As String
             For i = 0 To Ni - 1
-                gg = dsBatch.Tables("cha").Rows(i).Item(0).ToString
-                hh = dsBatch.Tables("cha").Rows(i).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & gg
+                batchId = dsBatch.Tables("cha").Rows(i).Item(0).ToString
+                batchType = dsBatch.Tables("cha").Rows(i).Item(3).ToString
+                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Nia = adp.Fill(dsDepo, "cha")
                 Dim l As Integer
-                Dim cod, ssu As String
-                Dim ssu2 As Long
+                Dim cod, itemQty As String
+                Dim itemPcs As Long
                 For l = 0 To Nia - 1
                     cod = dsDepo.Tables("cha").Rows(l).Item(0).ToString
-                    ssu = dsDepo.Tables("cha").Rows(l).Item(1).ToString
-                    ssu2 = dsDepo.Tables("cha").Rows(l).Item(2).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(l).Item(1).ToString
+                    itemPcs = dsDepo.Tables("cha").Rows(l).Item(2).ToString
 
-                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & ssu & ",[" & cod & "_PCS]=[" & cod & "_PCS]+" & ssu2 & " where Type='" & hh & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & itemQty & ",[" & cod & "_PCS]=[" & cod & "_PCS]+" & itemPcs & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
                     cmd.ExecuteNonQuery()

@@ -407,10 +407,10 @@ Public Class KhoasCut
             ' Each product code, in brackets, is used as a column name. A failure stops the
             ' report at CREATE TABLE, and the message box shows the error.
             str = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
-            Dim s As String
+            Dim productCode As String
             For i = 0 To r - 1
-                s = ds1.Tables("cha").Rows(i).Item(0).ToString
-                str = str + ", [" + s + "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(i).Item(0).ToString
+                str = str + ", [" + productCode + "] NUMBER default 0"
             Next
             str = str + ")"
             cmd = New OleDbCommand(str, cn)
@@ -430,23 +430,23 @@ Public Class KhoasCut
             Dim count As Integer
             count = adp.Fill(ds, "cha")
             For i = 0 To count - 1
-                Dim nm As String
-                nm = ds.Tables("cha").Rows(i).Item(0).ToString ' ID
+                Dim batchId As String
+                batchId = ds.Tables("cha").Rows(i).Item(0).ToString ' ID
 
-                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + nm
+                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
-                Dim nm2 As Integer
-                nm2 = adp.Fill(dsDepo, "cha")
-                For j = 0 To nm2 - 1
+                Dim itemCount As Integer
+                itemCount = adp.Fill(dsDepo, "cha")
+                For j = 0 To itemCount - 1
                     Dim pcode, qty As String
-                    Dim a As Double
+                    Dim qtyValue As Double
                     pcode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
-                    a = CDbl(qty)
+                    qtyValue = CDbl(qty)
                     ' Adds this line's quantity to the product's column in the batch row. Two
                     ' lines with the same code in one batch add up, e.g. 2.5 + 1.5 = 4.
-                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where ID=" + nm
+                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where ID=" + batchId
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -563,10 +563,10 @@ Public Class KhoasCut
             str = ""
             ' One summary row per Type and Shift, with BatchQty summed for that pair.
             str = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
-            Dim s As String
+            Dim productCode As String
             For i = 0 To r - 1
-                s = ds1.Tables("cha").Rows(i).Item(0).ToString
-                str = str + ", [" + s + "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(i).Item(0).ToString
+                str = str + ", [" + productCode + "] NUMBER default 0"
             Next
             str = str + ")"
             cmd = New OleDbCommand(str, cn)
@@ -584,25 +584,25 @@ Public Class KhoasCut
             Dim count As Integer
             count = adp.Fill(ds, "cha")
             For i = 0 To count - 1
-                Dim nm As String
-                Dim nm1 As String
-                nm = ds.Tables("cha").Rows(i).Item(0).ToString
-                nm1 = ds.Tables("cha").Rows(i).Item(3).ToString
+                Dim batchId As String
+                Dim batchType As String
+                batchId = ds.Tables("cha").Rows(i).Item(0).ToString
+                batchType = ds.Tables("cha").Rows(i).Item(3).ToString
 
-                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + nm
+                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
-                Dim nm2 As Integer
-                nm2 = adp.Fill(dsDepo, "cha")
-                For j = 0 To nm2 - 1
+                Dim itemCount As Integer
+                itemCount = adp.Fill(dsDepo, "cha")
+                For j = 0 To itemCount - 1
                     Dim pcode, qty As String
-                    Dim a As Double
+                    Dim qtyValue As Double
                     pcode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
-                    a = CDbl(qty)
+                    qtyValue = CDbl(qty)
                     ' Rows are matched on Type and Shift. Item 3 of the ProcessMaster row supplies the
                     ' Type value.
-                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where Type='" + nm1 + "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where Type='" + batchType + "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
@@ -737,12 +737,12 @@ Public Class KhoasCut
             Dim str As String
             str = ""
             str = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
-            Dim s, p As String
+            Dim productCode, pcsColumn As String
             For i = 0 To r - 1
-                s = ds1.Tables("cha").Rows(i).Item(0).ToString
-                p = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
+                productCode = ds1.Tables("cha").Rows(i).Item(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
                 ' Each code gets a quantity column and a code_PCS column placed side by side.
-                str = str + ", [" + s + "] NUMBER default 0, [" + p + "] NUMBER default 0 "
+                str = str + ", [" + productCode + "] NUMBER default 0, [" + pcsColumn + "] NUMBER default 0 "
             Next
             str = str + ")"
             cmd = New OleDbCommand(str, cn)
@@ -760,17 +760,17 @@ Public Class KhoasCut
             Dim count As Integer
             count = adp.Fill(ds, "cha")
             For i = 0 To count - 1
-                Dim nm As String
-                Dim nm1 As String
-                nm = ds.Tables("cha").Rows(i).Item(0).ToString
-                nm1 = ds.Tables("cha").Rows(i).Item(3).ToString
+                Dim batchId As String
+                Dim batchType As String
+                batchId = ds.Tables("cha").Rows(i).Item(0).ToString
+                batchType = ds.Tables("cha").Rows(i).Item(3).ToString
 
-                st = "select  ProductCode, Qty, Pcs  from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + nm
+                st = "select  ProductCode, Qty, Pcs  from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
-                Dim nm2 As Integer
-                nm2 = adp.Fill(dsDepo, "cha")
-                For j = 0 To nm2 - 1
+                Dim itemCount As Integer
+                itemCount = adp.Fill(dsDepo, "cha")
+                For j = 0 To itemCount - 1
                     Dim pcode As String
                     Dim qty As String
                     Dim pcs As Long
@@ -778,7 +778,7 @@ Public Class KhoasCut
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     pcs = dsDepo.Tables("cha").Rows(j).Item(2).ToString
                     ' Weight and pieces for the same product are added in one statement.
-                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + ",[" + pcode + "_PCS]=[" + pcode + "_PCS]+" & pcs & " where Type='" + nm1 + "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + ",[" + pcode + "_PCS]=[" + pcode + "_PCS]+" & pcs & " where Type='" + batchType + "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()

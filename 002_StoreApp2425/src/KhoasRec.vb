@@ -418,9 +418,9 @@ Public Class KhoasRec
             st2 = ""
             st2 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For j As Integer = 0 To r - 1
-                Dim kk As String
-                kk = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st2 = st2 & ", [" & kk & "] NUMBER default 0"
+                Dim productCode As String
+                productCode = ds1.Tables("cha").Rows(j).Item(0).ToString
+                st2 = st2 & ", [" & productCode & "] NUMBER default 0"
             Next
             st2 = st2 & ")"
 
@@ -440,21 +440,21 @@ Public Class KhoasRec
             Dim k As Integer = adp.Fill(ds, "cha")
 
             For jj As Integer = 0 To k - 1
-                Dim pt As String = ds.Tables("cha").Rows(jj).Item(0).ToString
-                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & pt
+                Dim batchId As String = ds.Tables("cha").Rows(jj).Item(0).ToString
+                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
 
-                Dim Next_no1 As Integer = adp.Fill(dsDepo, "cha")
-                For i As Integer = 0 To Next_no1 - 1
+                Dim itemCount As Integer = adp.Fill(dsDepo, "cha")
+                For i As Integer = 0 To itemCount - 1
 
                     Dim pcd, qty2 As String
                     Dim qty3 As Double
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     qty3 = qty2
-                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where ID=" & pt
+                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where ID=" & batchId
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
@@ -566,9 +566,9 @@ Public Class KhoasRec
             st2 = ""
             st2 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For j As Integer = 0 To r - 1
-                Dim kk As String
-                kk = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st2 = st2 & ", [" & kk & "] NUMBER default 0"
+                Dim productCode As String
+                productCode = ds1.Tables("cha").Rows(j).Item(0).ToString
+                st2 = st2 & ", [" & productCode & "] NUMBER default 0"
             Next
             st2 = st2 & ")"
 
@@ -588,23 +588,23 @@ Public Class KhoasRec
             Dim k As Integer = adp.Fill(ds, "cha")
 
             For jj As Integer = 0 To k - 1
-                Dim pt As String = ds.Tables("cha").Rows(jj).Item(0).ToString
-                Dim tp2 As String = ds.Tables("cha").Rows(jj).Item(3).ToString
+                Dim batchId As String = ds.Tables("cha").Rows(jj).Item(0).ToString
+                Dim batchType As String = ds.Tables("cha").Rows(jj).Item(3).ToString
 
-                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & pt
+                st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
 
-                Dim Next_no1 As Integer = adp.Fill(dsDepo, "cha")
-                For i As Integer = 0 To Next_no1 - 1
+                Dim itemCount As Integer = adp.Fill(dsDepo, "cha")
+                For i As Integer = 0 To itemCount - 1
 
                     Dim pcd, qty2 As String
                     Dim qty3 As Double
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     qty3 = qty2
-                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where Type='" & tp2 & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where Type='" & batchType & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
@@ -748,10 +748,10 @@ Public Class KhoasRec
             st2 = ""
             st2 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For j As Integer = 0 To r - 1
-                Dim kk, kk2 As String
-                kk = ds1.Tables("cha").Rows(j).Item(0).ToString
-                kk2 = ds1.Tables("cha").Rows(j).Item(0).ToString & "_PCS"
-                st2 = st2 & ", [" & kk & "] NUMBER default 0, [" & kk2 & "] NUMBER default 0 "
+                Dim productCode, pcsColumn As String
+                productCode = ds1.Tables("cha").Rows(j).Item(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(j).Item(0).ToString & "_PCS"
+                st2 = st2 & ", [" & productCode & "] NUMBER default 0, [" & pcsColumn & "] NUMBER default 0 "
             Next
             st2 = st2 & ")"
 
@@ -771,23 +771,23 @@ Public Class KhoasRec
 
             Dim k As Integer = adp.Fill(ds, "cha")
             For jj As Integer = 0 To k - 1
-                Dim pt, tp2 As String
-                pt = ds.Tables("cha").Rows(jj).Item(0).ToString
-                tp2 = ds.Tables("cha").Rows(jj).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & pt
+                Dim batchId, batchType As String
+                batchId = ds.Tables("cha").Rows(jj).Item(0).ToString
+                batchType = ds.Tables("cha").Rows(jj).Item(3).ToString
+                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
 
-                Dim Next_no1 As Integer = adp.Fill(dsDepo, "cha")
-                For i As Integer = 0 To Next_no1 - 1
+                Dim itemCount As Integer = adp.Fill(dsDepo, "cha")
+                For i As Integer = 0 To itemCount - 1
 
                     Dim pcd, qty2, qty4 As String
                     Dim pcs As Long
                     pcd = dsDepo.Tables("cha").Rows(i).Item(0).ToString
                     qty2 = dsDepo.Tables("cha").Rows(i).Item(1).ToString
                     pcs = dsDepo.Tables("cha").Rows(i).Item(2).ToString
-                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & ",[" & pcd & "_PCS]=[" & pcd & "_PCS]+" & pcs & " where Type='" & tp2 & "' and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & ",[" & pcd & "_PCS]=[" & pcd & "_PCS]+" & pcs & " where Type='" & batchType & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)

@@ -373,7 +373,7 @@ Public Class PaneerCut
     Private Sub detail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles detail.Click
         Try
             Dim n, j, k, L As Integer
-            Dim cm, on1 As String
+            Dim productCode, itemCode As String
             ds1 = New DataSet
             dg1.DataSource = ds1
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -395,8 +395,8 @@ Public Class PaneerCut
             ' Product codes, in brackets, become column names.
             st3 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For j = 0 To r - 1
-                cm = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st3 = st3 & ", [" & cm & "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(j).Item(0).ToString
+                st3 = st3 & ", [" & productCode & "] NUMBER default 0"
             Next
             st3 = st3 & ")"
             cmd = New OleDb.OleDbCommand(st3, cn)
@@ -412,21 +412,21 @@ Public Class PaneerCut
             Dim dsc As New DataSet
             Dim c As Integer = adp.Fill(dsc, "cha")
             For k = 0 To c - 1
-                Dim key As String = dsc.Tables("cha").Rows(k).Item(0).ToString
+                Dim batchId As String = dsc.Tables("cha").Rows(k).Item(0).ToString
                 ' Each item's Qty is added to its product column on the report row with the same
                 ' ID.
-                st = "select  ProductCode, Qty from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & key
+                st = "select  ProductCode, Qty from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 n = adp.Fill(dsDepo, "cha")
                 For L = 0 To n - 1
-                    on1 = dsDepo.Tables("cha").Rows(L).Item(0).ToString
-                    Dim c1 As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
-                    Dim c11 As Double = c1
-                    st = "Update SaleRegTemp set [" & on1 & "]=[" & on1 & "]+? where ID=?"
+                    itemCode = dsDepo.Tables("cha").Rows(L).Item(0).ToString
+                    Dim itemQty As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
+                    Dim qtyValue As Double = itemQty
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+? where ID=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", c11)
-                    cmd.Parameters.AddWithValue("?", CInt(key))
+                    cmd.Parameters.AddWithValue("?", qtyValue)
+                    cmd.Parameters.AddWithValue("?", CInt(batchId))
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -514,7 +514,7 @@ Public Class PaneerCut
     Private Sub Summa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Summa.Click
         Try
             Dim n, j, k, L As Integer
-            Dim cm, on1, on2 As String
+            Dim productCode, itemCode, batchType As String
             ds1 = New DataSet
             dg1.DataSource = ds1
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -532,8 +532,8 @@ Public Class PaneerCut
             Dim st3 As String = ""
             st3 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For j = 0 To r - 1
-                cm = ds1.Tables("cha").Rows(j).Item(0).ToString
-                st3 = st3 & ", [" & cm & "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(j).Item(0).ToString
+                st3 = st3 & ", [" & productCode & "] NUMBER default 0"
             Next
             st3 = st3 & ")"
             cmd = New OleDb.OleDbCommand(st3, cn)
@@ -550,22 +550,22 @@ Public Class PaneerCut
             Dim dsc As New DataSet
             Dim c As Integer = adp.Fill(dsc, "cha")
             For k = 0 To c - 1
-                Dim key As String = dsc.Tables("cha").Rows(k).Item(0).ToString
-                on2 = dsc.Tables("cha").Rows(k).Item(3).ToString
-                st = "select  ProductCode, Qty from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & key
+                Dim batchId As String = dsc.Tables("cha").Rows(k).Item(0).ToString
+                batchType = dsc.Tables("cha").Rows(k).Item(3).ToString
+                st = "select  ProductCode, Qty from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 n = adp.Fill(dsDepo, "cha")
                 For L = 0 To n - 1
-                    on1 = dsDepo.Tables("cha").Rows(L).Item(0).ToString
-                    Dim c1 As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
-                    Dim c11 As Double = c1
+                    itemCode = dsDepo.Tables("cha").Rows(L).Item(0).ToString
+                    Dim itemQty As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
+                    Dim qtyValue As Double = itemQty
                     ' Quantities are added to the report row whose Type equals the batch's
                     ' fourth ProcessMaster column and whose Shift equals the batch's Shift.
-                    st = "Update SaleRegTemp set [" & on1 & "]=[" & on1 & "]+? where Type=? and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+? where Type=? and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", c11)
-                    cmd.Parameters.AddWithValue("?", on2)
+                    cmd.Parameters.AddWithValue("?", qtyValue)
+                    cmd.Parameters.AddWithValue("?", batchType)
                     cmd.Parameters.AddWithValue("?", dsc.Tables("cha").Rows(k).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
@@ -680,7 +680,7 @@ Public Class PaneerCut
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Try
             Dim n, j, k, L As Integer
-            Dim cm, on1, on2 As String
+            Dim productCode, itemCode, batchType As String
             ds1 = New DataSet
             dg1.DataSource = ds1
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -695,14 +695,14 @@ Public Class PaneerCut
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            Dim key1 As String
+            Dim pcsColumn As String
             Dim st3 As String = ""
             st3 = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For j = 0 To r - 1
-                cm = ds1.Tables("cha").Rows(j).Item(0).ToString
-                key1 = ds1.Tables("cha").Rows(j).Item(0).ToString & "_PCS"
+                productCode = ds1.Tables("cha").Rows(j).Item(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(j).Item(0).ToString & "_PCS"
                 ' Each product gets a weight column followed by its _PCS pieces column.
-                st3 = st3 & ", [" & cm & "] NUMBER default 0, [" & key1 & "] NUMBER default 0 "
+                st3 = st3 & ", [" & productCode & "] NUMBER default 0, [" & pcsColumn & "] NUMBER default 0 "
             Next
             st3 = st3 & ")"
             cmd = New OleDb.OleDbCommand(st3, cn)
@@ -719,23 +719,23 @@ Public Class PaneerCut
             Dim dsc As New DataSet
             Dim c As Integer = adp.Fill(dsc, "cha")
             For k = 0 To c - 1
-                Dim key As String = dsc.Tables("cha").Rows(k).Item(0).ToString
-                on2 = dsc.Tables("cha").Rows(k).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & key
+                Dim batchId As String = dsc.Tables("cha").Rows(k).Item(0).ToString
+                batchType = dsc.Tables("cha").Rows(k).Item(3).ToString
+                st = "select  ProductCode, Qty, Pcs  from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 n = adp.Fill(dsDepo, "cha")
                 For L = 0 To n - 1
-                    on1 = dsDepo.Tables("cha").Rows(L).Item(0).ToString
-                    Dim c1 As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
-                    Dim c11 As Double = c1
-                    Dim c2 As Long = dsDepo.Tables("cha").Rows(L).Item(2).ToString
+                    itemCode = dsDepo.Tables("cha").Rows(L).Item(0).ToString
+                    Dim itemQty As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
+                    Dim qtyValue As Double = itemQty
+                    Dim itemPcs As Long = dsDepo.Tables("cha").Rows(L).Item(2).ToString
                     ' Weight and pieces are added in one statement to the row with the batch's Type and Shift.
-                    st = "Update SaleRegTemp set [" & on1 & "]=[" & on1 & "]+?,[" & on1 & "_PCS]=[" & on1 & "_PCS]+? where Type=? and Shift & ''=?"
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+?,[" & itemCode & "_PCS]=[" & itemCode & "_PCS]+? where Type=? and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", c11)
-                    cmd.Parameters.AddWithValue("?", c2)
-                    cmd.Parameters.AddWithValue("?", on2)
+                    cmd.Parameters.AddWithValue("?", qtyValue)
+                    cmd.Parameters.AddWithValue("?", itemPcs)
+                    cmd.Parameters.AddWithValue("?", batchType)
                     cmd.Parameters.AddWithValue("?", dsc.Tables("cha").Rows(k).Item("Shift").ToString)
                     cmd.ExecuteNonQuery()
                 Next
@@ -768,13 +768,13 @@ Public Class PaneerCut
             dg1.Columns(0).Width = 100
             dg1.Columns(1).Width = 80
             dg1.Columns(3).Width = 120
-            Dim h, hQty As Double
-            hQty = 0D
+            Dim h, hPcs As Double
+            hPcs = 0D
             h = 0D
             ' RowCount - 2 leaves out the empty new-row slot that becomes the TOTAL row below.
             For L = 0 To dg1.RowCount - 2
                 h = 0D
-                hQty = 0D
+                hPcs = 0D
                 For p = 3 To dg1.ColumnCount - 3
                     Try
                         If dg1(p, L).Value.ToString <> "" Then
@@ -784,7 +784,7 @@ Public Class PaneerCut
                             If p Mod 2 = 1 Then
                                 h = h + Val(dg1(p, L).Value.ToString)
                             Else
-                                hQty = hQty + Val(dg1(p, L).Value.ToString)
+                                hPcs = hPcs + Val(dg1(p, L).Value.ToString)
                             End If
                         End If
                     Catch ex As Exception
@@ -795,7 +795,7 @@ Public Class PaneerCut
                 ' TotalPcs, the last column. Both were added last by the ALTER statements.
                 dg1(p, L).Value = Format(h, "0.00")
                 dg1(p, L).Style.BackColor = Color.LightPink
-                dg1(p + 1, L).Value = Format(hQty, "0")
+                dg1(p + 1, L).Value = Format(hPcs, "0")
                 dg1(p + 1, L).Style.BackColor = Color.LightPink
             Next
             Dim s As Integer

@@ -443,8 +443,8 @@ Public Class PaneerRec
     Private Sub detail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles detail.Click
         ' Display Master with per CommoCode
         Try
-            Dim RateEnd As String
-            Dim qq, qq1 As String
+            Dim productCode As String
+            Dim createSql, itemQty As String
             ds1 = New DataSet
             dg1.DataSource = ds1
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -460,16 +460,16 @@ Public Class PaneerRec
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            qq = ""
-            qq = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
+            createSql = ""
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For i = 0 To r - 1				                        ' Table Created
-                RateEnd = ds1.Tables("cha").Rows(i).Item(0).ToString
+                productCode = ds1.Tables("cha").Rows(i).Item(0).ToString
                 ' Each product code, in brackets, becomes a column name. The default of 0 lets the
                 ' later updates add to the column, because a NULL start would stay NULL.
-                qq = qq + ", [" + RateEnd + "] NUMBER default 0"
+                createSql = createSql + ", [" + productCode + "] NUMBER default 0"
             Next
-            qq = qq + ")"
-            cmd = New OleDb.OleDbCommand(qq, cn)
+            createSql = createSql + ")"
+            cmd = New OleDb.OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
             st = st & "select  Type, Shift, BatchQty, BatchDate, ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
@@ -479,22 +479,22 @@ Public Class PaneerRec
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds As DataSet = New DataSet
             Dim r2 As Integer = adp.Fill(ds, "cha")
-            Dim RecType As String
+            Dim batchId As String
             For j = 0 To r2 - 1
-                RecType = ds.Tables("cha").Rows(j).Item(0).ToString
-                st = "select  ProductCode, Qty from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & RecType
+                batchId = ds.Tables("cha").Rows(j).Item(0).ToString
+                st = "select  ProductCode, Qty from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim r1 As Integer = adp.Fill(dsDepo, "cha")
-                Dim RecCode As String
+                Dim itemCode As String
                 For k = 0 To r1 - 1
-                    RecCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
-                    qq1 = dsDepo.Tables("cha").Rows(k).Item(1).ToString
-                    Dim RecQT As Double = qq1
+                    itemCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(k).Item(1).ToString
+                    Dim qtyValue As Double = itemQty
                     ' Each cut-item quantity is added into its product column on the batch's row.
                     ' Several items with the same code for one batch accumulate. Item 0 of
                     ' ProcessMaster is the batch ID.
-                    st = "Update SaleRegTemp set [" & RecCode & "]=[" & RecCode & "]+" & qq1 & " where ID=" & RecType
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & itemQty & " where ID=" & batchId
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -575,8 +575,8 @@ Public Class PaneerRec
 
     Private Sub Summa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Summa.Click
         Try
-            Dim RateEnd As String
-            Dim qq, qq1 As String
+            Dim productCode As String
+            Dim createSql, itemQty As String
             ds1 = New DataSet
             dg1.DataSource = ds1
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -590,14 +590,14 @@ Public Class PaneerRec
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            qq = ""
-            qq = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
+            createSql = ""
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1				                        ' Table Created
-                RateEnd = ds1.Tables("cha").Rows(i).Item(0).ToString
-                qq = qq + ", [" + RateEnd + "] NUMBER default 0"
+                productCode = ds1.Tables("cha").Rows(i).Item(0).ToString
+                createSql = createSql + ", [" + productCode + "] NUMBER default 0"
             Next
-            qq = qq + ")"
-            cmd = New OleDb.OleDbCommand(qq, cn)
+            createSql = createSql + ")"
+            cmd = New OleDb.OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
             ' Summary rows are one per Type and Shift, with BatchQty summed over the period.
@@ -608,22 +608,22 @@ Public Class PaneerRec
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds As DataSet = New DataSet
             Dim r2 As Integer = adp.Fill(ds, "cha")
-            Dim RecType, RecShift As String
+            Dim batchId, batchType As String
             For j = 0 To r2 - 1
-                RecType = ds.Tables("cha").Rows(j).Item(0).ToString
-                ' RecShift takes item 3, the column the batch view shows in Bty, and is compared
+                batchId = ds.Tables("cha").Rows(j).Item(0).ToString
+                ' batchType takes item 3, the column the batch view shows in Bty, and is compared
                 ' with Type.
-                RecShift = ds.Tables("cha").Rows(j).Item(3).ToString
-                st = "select  ProductCode, Qty from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & RecType
+                batchType = ds.Tables("cha").Rows(j).Item(3).ToString
+                st = "select  ProductCode, Qty from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim r1 As Integer = adp.Fill(dsDepo, "cha")
-                Dim RecCode As String
+                Dim itemCode As String
                 For k = 0 To r1 - 1
-                    RecCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
-                    qq1 = dsDepo.Tables("cha").Rows(k).Item(1).ToString
-                    Dim RecQT As Double = qq1
-                    st = "Update SaleRegTemp set [" & RecCode & "]=[" & RecCode & "]+" & qq1 & " where Type='" & RecShift & "' and Shift & ''=?"
+                    itemCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(k).Item(1).ToString
+                    Dim qtyValue As Double = itemQty
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & itemQty & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(j).Item(4).ToString)
                     cmd.ExecuteNonQuery()
@@ -738,8 +738,8 @@ Public Class PaneerRec
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         Try
-            Dim RateEnd As String
-            Dim qq, qq1, qqq As String
+            Dim productCode As String
+            Dim createSql, itemQty, pcsColumn As String
             ds1 = New DataSet
             dg1.DataSource = ds1
             If cn.State = ConnectionState.Closed Then cn.Open()
@@ -753,17 +753,17 @@ Public Class PaneerRec
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
-            qq = ""
-            qq = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
+            createSql = ""
+            createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             For i = 0 To r - 1				                        ' Table Created
-                RateEnd = ds1.Tables("cha").Rows(i).Item(0).ToString
+                productCode = ds1.Tables("cha").Rows(i).Item(0).ToString
                 ' Each code gets a twin column with a _PCS suffix right after it. The row totals
                 ' rely on this pairing order.
-                qqq = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
-                qq = qq + ", [" + RateEnd + "] NUMBER default 0, [" + qqq + "] NUMBER default 0 "
+                pcsColumn = ds1.Tables("cha").Rows(i).Item(0).ToString + "_PCS"
+                createSql = createSql + ", [" + productCode + "] NUMBER default 0, [" + pcsColumn + "] NUMBER default 0 "
             Next
-            qq = qq + ")"
-            cmd = New OleDb.OleDbCommand(qq, cn)
+            createSql = createSql + ")"
+            cmd = New OleDb.OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
             st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
@@ -773,22 +773,22 @@ Public Class PaneerRec
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds As DataSet = New DataSet
             Dim r2 As Integer = adp.Fill(ds, "cha")
-            Dim RecType, RecShift As String
+            Dim batchId, batchType As String
             For j = 0 To r2 - 1
-                RecType = ds.Tables("cha").Rows(j).Item(0).ToString
-                RecShift = ds.Tables("cha").Rows(j).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & RecType
+                batchId = ds.Tables("cha").Rows(j).Item(0).ToString
+                batchType = ds.Tables("cha").Rows(j).Item(3).ToString
+                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim r1 As Integer = adp.Fill(dsDepo, "cha")
-                Dim RecCode As String
+                Dim itemCode As String
                 For k = 0 To r1 - 1
-                    RecCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
-                    qq1 = dsDepo.Tables("cha").Rows(k).Item(1).ToString
+                    itemCode = dsDepo.Tables("cha").Rows(k).Item(0).ToString
+                    itemQty = dsDepo.Tables("cha").Rows(k).Item(1).ToString
                     ' A piece count that is not a whole number fails this conversion and ends the
                     ' build with the message below.
-                    Dim sss As Int64 = dsDepo.Tables("cha").Rows(k).Item(2).ToString
-                    st = "Update SaleRegTemp set [" & RecCode & "]=[" & RecCode & "]+" & qq1 & ",[" & RecCode & "_PCS]=[" & RecCode & "_PCS]+" & sss & " where Type='" & RecShift & "' and Shift & ''=?"
+                    Dim itemPcs As Int64 = dsDepo.Tables("cha").Rows(k).Item(2).ToString
+                    st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & itemQty & ",[" & itemCode & "_PCS]=[" & itemCode & "_PCS]+" & itemPcs & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(j).Item(4).ToString)
                     cmd.ExecuteNonQuery()
