@@ -91,8 +91,8 @@ Partial Public Class LedgerEntry
                     Catch ex As Exception
                     End Try
                     For j As Integer = 0 To ri - 1
-                        Dim vlName As String = dsi.Tables("INV").Rows(j).Item(0).ToString
-                        Dim td As String = dsi.Tables("INV").Rows(j).Item(1).ToString
+                        Dim commodity As String = dsi.Tables("INV").Rows(j).Item(0).ToString
+                        Dim amt As String = dsi.Tables("INV").Rows(j).Item(1).ToString
                         Dim brand As String = ""
                         Try
                             ' The paddy item query returns only two columns, so Item(2) throws
@@ -108,13 +108,13 @@ Partial Public Class LedgerEntry
                             cmd = New OleDb.OleDbCommand(st, cn)
                             ' For example, commodity A, brand B and amount 1500 give "A, B -
                             ' Rs.1500.00".
-                            cmd.Parameters.AddWithValue("@Lname", vlName & brand & " - Rs." & Format(Val(td), "0.00"))
+                            cmd.Parameters.AddWithValue("@Lname", commodity & brand & " - Rs." & Format(Val(amt), "0.00"))
                             cmd.ExecuteNonQuery()
                         Else
                             st = "insert into LedgerPrint(vNo,vDate,Lname,vType,Debit,Credit) values(" & vn & ",?,?,?,0,0)"
                             cmd = New OleDb.OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("@vDate", vdate)
-                            cmd.Parameters.AddWithValue("@Lname", vlName & brand & " - Rs." & Format(Val(td), "0.00"))
+                            cmd.Parameters.AddWithValue("@Lname", commodity & brand & " - Rs." & Format(Val(amt), "0.00"))
                             cmd.Parameters.AddWithValue("@vType", vType)
                             cmd.ExecuteNonQuery()
                         End If
@@ -135,49 +135,49 @@ Partial Public Class LedgerEntry
                     End Try
                     ' Only the first master row is read.
                     If r1 <> 0 Then
-                        Dim td As String
-                        Dim lNObj1 As String = dsE.Tables("INV").Rows(0).Item(1).ToString
-                        Dim lAmtObj1 As String = dsE.Tables("INV").Rows(0).Item(2).ToString
-                        If Val(lAmtObj1) <> 0 Then
-                            LN = lNObj1
-                            td = lAmtObj1
+                        Dim amt As String
+                        Dim chargeName1 As String = dsE.Tables("INV").Rows(0).Item(1).ToString
+                        Dim chargeAmt1 As String = dsE.Tables("INV").Rows(0).Item(2).ToString
+                        If Val(chargeAmt1) <> 0 Then
+                            LN = chargeName1
+                            amt = chargeAmt1
                             Try
                                 st = "insert into LedgerPrint(vNo,vDate,Lname,vType,Debit,Credit) values(" & vn & ",?,?,?,0,0)"
                                 cmd = New OleDb.OleDbCommand(st, cn)
                                 cmd.Parameters.AddWithValue("@vDate", vdate)
-                                cmd.Parameters.AddWithValue("@Lname", LN & " - Rs." & Format(Val(td), "0.00"))
+                                cmd.Parameters.AddWithValue("@Lname", LN & " - Rs." & Format(Val(amt), "0.00"))
                                 cmd.Parameters.AddWithValue("@vType", vType)
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
                             End Try
                         End If
 
-                        Dim lNObj2 As String = dsE.Tables("INV").Rows(0).Item(3).ToString
-                        Dim lAmtObj2 As String = dsE.Tables("INV").Rows(0).Item(4).ToString
-                        If Val(lAmtObj2) <> 0 Then
-                            LN = lNObj2
-                            td = lAmtObj2
+                        Dim chargeName2 As String = dsE.Tables("INV").Rows(0).Item(3).ToString
+                        Dim chargeAmt2 As String = dsE.Tables("INV").Rows(0).Item(4).ToString
+                        If Val(chargeAmt2) <> 0 Then
+                            LN = chargeName2
+                            amt = chargeAmt2
                             Try
                                 st = "insert into LedgerPrint(vNo,vDate,Lname,vType,Debit,Credit) values(" & vn & ",?,?,?,0,0)"
                                 cmd = New OleDb.OleDbCommand(st, cn)
                                 cmd.Parameters.AddWithValue("@vDate", vdate)
-                                cmd.Parameters.AddWithValue("@Lname", LN & " - Rs." & Format(Val(td), "0.00"))
+                                cmd.Parameters.AddWithValue("@Lname", LN & " - Rs." & Format(Val(amt), "0.00"))
                                 cmd.Parameters.AddWithValue("@vType", vType)
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
                             End Try
                         End If
 
-                        Dim lNObj3 As String = dsE.Tables("INV").Rows(0).Item(5).ToString
-                        Dim lAmtObj3 As String = dsE.Tables("INV").Rows(0).Item(6).ToString
-                        If Val(lAmtObj3) <> 0 Then
-                            LN = lNObj3
-                            td = lAmtObj3
+                        Dim chargeName3 As String = dsE.Tables("INV").Rows(0).Item(5).ToString
+                        Dim chargeAmt3 As String = dsE.Tables("INV").Rows(0).Item(6).ToString
+                        If Val(chargeAmt3) <> 0 Then
+                            LN = chargeName3
+                            amt = chargeAmt3
                             Try
                                 st = "insert into LedgerPrint(vNo,vDate,Lname,vType,Debit,Credit) values(" & vn & ",?,?,?,0,0)"
                                 cmd = New OleDb.OleDbCommand(st, cn)
                                 cmd.Parameters.AddWithValue("@vDate", vdate)
-                                cmd.Parameters.AddWithValue("@Lname", LN & " - Rs." & Format(Val(td), "0.00"))
+                                cmd.Parameters.AddWithValue("@Lname", LN & " - Rs." & Format(Val(amt), "0.00"))
                                 cmd.Parameters.AddWithValue("@vType", vType)
                                 cmd.ExecuteNonQuery()
                             Catch ex As Exception
@@ -326,10 +326,10 @@ Partial Public Class LedgerEntry
             ' The dealer data is read through an ODBC data source name, so that DSN must exist on
             ' the machine.
             Dim cnstr As String = "Dsn=quavivia"
-            Dim cnku As New Odbc.OdbcConnection(cnstr)
+            Dim odbcCn As New Odbc.OdbcConnection(cnstr)
             Dim odbcAdp As New Odbc.OdbcDataAdapter
             cnstr = "select * from Dealer order by Dname"
-            odbcAdp = New Odbc.OdbcDataAdapter(cnstr, cnku)
+            odbcAdp = New Odbc.OdbcDataAdapter(cnstr, odbcCn)
             Dim ds As New DataSet
             Dim rc As Integer = odbcAdp.Fill(ds, "cha")
             Dim cl As Double = 0

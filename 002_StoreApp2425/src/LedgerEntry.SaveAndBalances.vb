@@ -25,30 +25,30 @@ Partial Public Class LedgerEntry
             adp.SelectCommand.Parameters.AddWithValue("?", grp.Text)
             Dim ds As New DataSet
             Dim i, c As Integer
-            Dim date1, pp As String
-            Dim d1 As String
+            Dim groupName, ledgerName As String
+            Dim ledgerType As String
             i = adp.Fill(ds, "cha")
             ' The index is also written as vNo, so vNo is the ledger's 1-based position in the
             ' group list. Skipped ledgers leave gaps in the numbering.
             For index As Integer = 0 To i - 1
-                pp = ds.Tables("cha").Rows(index).Item(1).ToString
-                date1 = ds.Tables("cha").Rows(index).Item(2).ToString
-                d1 = ds.Tables("cha").Rows(index).Item(3).ToString
-                c = LedgerId(pp)
+                ledgerName = ds.Tables("cha").Rows(index).Item(1).ToString
+                groupName = ds.Tables("cha").Rows(index).Item(2).ToString
+                ledgerType = ds.Tables("cha").Rows(index).Item(3).ToString
+                c = LedgerId(ledgerName)
                 ' A LedgerId result of 0 skips the ledger, and no row is written for it.
                 If c = 0 Then
                 Else
                     Dim ds2 As New DataSet
-                    Dim op2, cls2 As Double
-                    ' Inside this block dg1 is this local string, not the grid. The grid code
-                    ' after the loop refers to the form's dg1.
-                    Dim dg1 As String
-                    op2 = 0
-                    cls2 = 0
-                    dg1 = ""
+                    Dim opD, opC As Double
+                    ' openDate is the ledger's OpenDate text. The grid code after the loop refers
+                    ' to the form's dg1.
+                    Dim openDate As String
+                    opD = 0
+                    opC = 0
+                    openDate = ""
                     st = "select * from Ledger where LName=?"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("?", pp)
+                    adp.SelectCommand.Parameters.AddWithValue("?", ledgerName)
                     Dim ds3 As New DataSet
 
                     r = adp.Fill(ds3, "cha")
@@ -57,9 +57,9 @@ Partial Public Class LedgerEntry
                     End If
                     ' Column 7 goes into OpenDate, and columns 8 and 9 become the opening debit
                     ' and credit.
-                    dg1 = ds3.Tables("cha").Rows(0).Item(7).ToString
-                    op2 = Val(ds3.Tables("cha").Rows(0).Item(8).ToString)
-                    cls2 = Val(ds3.Tables("cha").Rows(0).Item(9).ToString)
+                    openDate = ds3.Tables("cha").Rows(0).Item(7).ToString
+                    opD = Val(ds3.Tables("cha").Rows(0).Item(8).ToString)
+                    opC = Val(ds3.Tables("cha").Rows(0).Item(9).ToString)
 
                     Dim dg, Cg As Double
                     dg = 0
@@ -90,12 +90,12 @@ Partial Public Class LedgerEntry
                     ' Closing figures are the opening figures plus the summed entries. With
                     ' OpenDebit 100, Debit 40, OpenCredit 0 and Credit 25, CloseDebit is 140 and
                     ' CloseCredit is 25, so Balance is 115.
-                    st = "insert into LedgerPrint(Lname,vType,Type,OpenDate,OpenDebit,OpenCredit,Debit,Credit,CloseDebit,CloseCredit,vNo) values(?,?,?,?," & op2 & "," & cls2 & "," & dg & "," & Cg & "," & op2 + dg & "," & cls2 + Cg & "," & index + 1 & ")"
+                    st = "insert into LedgerPrint(Lname,vType,Type,OpenDate,OpenDebit,OpenCredit,Debit,Credit,CloseDebit,CloseCredit,vNo) values(?,?,?,?," & opD & "," & opC & "," & dg & "," & Cg & "," & opD + dg & "," & opC + Cg & "," & index + 1 & ")"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", pp)
-                    cmd.Parameters.AddWithValue("?", date1)
-                    cmd.Parameters.AddWithValue("?", d1)
-                    cmd.Parameters.AddWithValue("?", dg1)
+                    cmd.Parameters.AddWithValue("?", ledgerName)
+                    cmd.Parameters.AddWithValue("?", groupName)
+                    cmd.Parameters.AddWithValue("?", ledgerType)
+                    cmd.Parameters.AddWithValue("?", openDate)
                     cmd.ExecuteNonQuery()
                 End If
 l2:
@@ -278,37 +278,37 @@ l2:
             adp.SelectCommand.Parameters.AddWithValue("?", lna.Text)
             Dim ds As New DataSet
             Dim i, c As Integer
-            Dim date1, pp As String
-            Dim d1 As String
+            Dim headName, ledgerName As String
+            Dim ledgerType As String
             i = adp.Fill(ds, "cha")
             For index As Integer = 0 To i - 1
-                pp = ds.Tables("cha").Rows(index).Item(1).ToString
+                ledgerName = ds.Tables("cha").Rows(index).Item(1).ToString
                 ' Unlike the group summary, the vType column here takes column 5 rather than
                 ' column 2.
-                date1 = ds.Tables("cha").Rows(index).Item(5).ToString
-                d1 = ds.Tables("cha").Rows(index).Item(3).ToString
-                c = LedgerId(pp)
+                headName = ds.Tables("cha").Rows(index).Item(5).ToString
+                ledgerType = ds.Tables("cha").Rows(index).Item(3).ToString
+                c = LedgerId(ledgerName)
                 If c = 0 Then
 
                 Else
                     Dim ds2 As New DataSet
-                    Dim op2, cls2 As Double
-                    Dim dg1 As String
-                    op2 = 0
-                    cls2 = 0
-                    dg1 = ""
+                    Dim opD, opC As Double
+                    Dim openDate As String
+                    opD = 0
+                    opC = 0
+                    openDate = ""
                     st = "select * from Ledger where LName=?"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("?", pp)
+                    adp.SelectCommand.Parameters.AddWithValue("?", ledgerName)
                     Dim ds3 As New DataSet
 
                     r = adp.Fill(ds3, "cha")
                     If r = 0 Then
                         GoTo l2
                     End If
-                    dg1 = ds3.Tables("cha").Rows(0).Item(7).ToString
-                    op2 = Val(ds3.Tables("cha").Rows(0).Item(8).ToString)
-                    cls2 = Val(ds3.Tables("cha").Rows(0).Item(9).ToString)
+                    openDate = ds3.Tables("cha").Rows(0).Item(7).ToString
+                    opD = Val(ds3.Tables("cha").Rows(0).Item(8).ToString)
+                    opC = Val(ds3.Tables("cha").Rows(0).Item(9).ToString)
 
                     Dim dg, Cg As Double
                     dg = 0
@@ -331,12 +331,12 @@ l2:
                         GoTo l2
                     End Try
 
-                    st = "insert into LedgerPrint(Lname,vType,Type,OpenDate,OpenDebit,OpenCredit,Debit,Credit,CloseDebit,CloseCredit,vNo) values(?,?,?,?," & op2 & "," & cls2 & "," & dg & "," & Cg & "," & op2 + dg & "," & cls2 + Cg & "," & index + 1 & ")"
+                    st = "insert into LedgerPrint(Lname,vType,Type,OpenDate,OpenDebit,OpenCredit,Debit,Credit,CloseDebit,CloseCredit,vNo) values(?,?,?,?," & opD & "," & opC & "," & dg & "," & Cg & "," & opD + dg & "," & opC + Cg & "," & index + 1 & ")"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", pp)
-                    cmd.Parameters.AddWithValue("?", date1)
-                    cmd.Parameters.AddWithValue("?", d1)
-                    cmd.Parameters.AddWithValue("?", dg1)
+                    cmd.Parameters.AddWithValue("?", ledgerName)
+                    cmd.Parameters.AddWithValue("?", headName)
+                    cmd.Parameters.AddWithValue("?", ledgerType)
+                    cmd.Parameters.AddWithValue("?", openDate)
                     cmd.ExecuteNonQuery()
                 End If
 l2:

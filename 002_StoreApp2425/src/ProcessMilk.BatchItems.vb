@@ -344,8 +344,8 @@ Partial Public Class ProcessMilk
     '10-04-2024
     Sub OnlySkimMilkStock()
         Try
-            Dim stockV As Double = 0, stockkgFat As Double = 0, stockkgSnf As Double = 0, newSkimQty As Double = 0
-            Dim actualNew100PurchaseVol As Double = 0, actualNew100PurchaseQty As Double = 0, actualNew100PurchasefatQ As Double = 0, actualNew100PurchasesnfQ As Double = 0
+            Dim stockQtyLtr As Double = 0, stockQty As Double = 0, stockKgFat As Double = 0, stockKgSnf As Double = 0
+            Dim availQtyLtr As Double = 0, availQty As Double = 0, availFatQ As Double = 0, availSnfQ As Double = 0
             'This is to calculate the opening skim milk opening stock
             st = "select * from CommoSkimMilk where  Commodity='SKIM MILK'"
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -353,10 +353,10 @@ Partial Public Class ProcessMilk
             ' Only the first SKIM MILK row is used as the opening stock.
             Dim r As Integer = adp.Fill(ds, "cha")
             If r <> 0 Then
-                stockV = ds.Tables("cha").Rows(0).Item(2).ToString
-                stockkgFat = ds.Tables("cha").Rows(0).Item(3).ToString
-                stockkgSnf = ds.Tables("cha").Rows(0).Item(6).ToString
-                newSkimQty = ds.Tables("cha").Rows(0).Item(7).ToString
+                stockQtyLtr = ds.Tables("cha").Rows(0).Item(2).ToString
+                stockQty = ds.Tables("cha").Rows(0).Item(3).ToString
+                stockKgFat = ds.Tables("cha").Rows(0).Item(6).ToString
+                stockKgSnf = ds.Tables("cha").Rows(0).Item(7).ToString
             End If
             'productCream
             st = "select sum(CreamRec), sum(SkimMilkLtr),Sum(Qty), Sum(KgFat), Sum(KgSnf) from ProductCream"
@@ -386,19 +386,19 @@ Partial Public Class ProcessMilk
             End If
             ' Available skim milk = opening stock + skim from ProductCream - skim already used in
             ' ProcessItem across all batches. For example, 500 + 300 - 200 gives 600 litres.
-            actualNew100PurchaseVol = stockV + SkimMilkLtr - ProcQtLtr
+            availQtyLtr = stockQtyLtr + SkimMilkLtr - ProcQtLtr
             ' Format returns a string that is converted back into a Double, so these three values
             ' are rounded to 2 decimals before the percentages are taken.
-            actualNew100PurchaseQty = Format(stockkgFat + Qty - ProcQt, "0.00")
-            actualNew100PurchasefatQ = Format(stockkgSnf + KgFat - ProcFat, "0.00")
-            actualNew100PurchasesnfQ = Format(newSkimQty + KgSnf - ProcSnf, "0.00")
-            qtLtr.Text = actualNew100PurchaseVol
-            qt.Text = actualNew100PurchaseQty
+            availQty = Format(stockQty + Qty - ProcQt, "0.00")
+            availFatQ = Format(stockKgFat + KgFat - ProcFat, "0.00")
+            availSnfQ = Format(stockKgSnf + KgSnf - ProcSnf, "0.00")
+            qtLtr.Text = availQtyLtr
+            qt.Text = availQty
             ' The percent is 100 × kg / quantity. For example, 30 kg fat over 600 gives 5.00.
-            fatP.Text = Format(100 * actualNew100PurchasefatQ / actualNew100PurchaseQty, "0.00") ' this will determine the fat and snf percent based on commodity
-            snfP.Text = Format(100 * actualNew100PurchasesnfQ / actualNew100PurchaseQty, "0.00")
-            fatQ.Text = actualNew100PurchasefatQ
-            snfQ.Text = actualNew100PurchasesnfQ ' this will determine the actual fat and snf quantity based on commodity
+            fatP.Text = Format(100 * availFatQ / availQty, "0.00") ' this will determine the fat and snf percent based on commodity
+            snfP.Text = Format(100 * availSnfQ / availQty, "0.00")
+            fatQ.Text = availFatQ
+            snfQ.Text = availSnfQ ' this will determine the actual fat and snf quantity based on commodity
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

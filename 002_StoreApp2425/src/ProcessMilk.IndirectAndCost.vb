@@ -68,21 +68,21 @@ Partial Public Class ProcessMilk
             adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
             Dim z As Integer = 0
             r = adp.Fill(ds1, "cha")
-            Dim cha As String = ""
+            Dim createSql As String = ""
             Dim comm As String
             Dim comm_Amt As String
-            cha = "CREATE TABLE SaleRegTemp(Type text, BatchQty NUMBER"
+            createSql = "CREATE TABLE SaleRegTemp(Type text, BatchQty NUMBER"
             For z = 0 To r - 1
                 comm = QuoteColumnName(ds1.Tables("cha").Rows(z).Item(0).ToString)
                 comm_Amt = QuoteColumnName(ds1.Tables("cha").Rows(z).Item(0).ToString & "_Amount")
 
                 ' The default of 0 is needed so the "col = col + ?" updates below add to a number
                 ' rather than to NULL.
-                cha = cha & ", " & comm & " NUMBER default 0, " & comm_Amt & " NUMBER default 0 "
+                createSql = createSql & ", " & comm & " NUMBER default 0, " & comm_Amt & " NUMBER default 0 "
             Next
-            cha = cha + ")"
+            createSql = createSql + ")"
 
-            cmd = New OleDb.OleDbCommand(cha, cn)
+            cmd = New OleDb.OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, BatchQty) "
             st = st + "select  Type, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate(?) and cdate(?) group by Type"
@@ -97,13 +97,13 @@ Partial Public Class ProcessMilk
             adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
             Dim ds As New DataSet
             Dim i As Integer
-            Dim proId As String
-            Dim indexType As String
+            Dim batchId As String
+            Dim batchType As String
             Dim itemComm, itemQty As String
             i = adp.Fill(ds, "cha")
             For p = 0 To i - 1
-                proId = ds.Tables("cha").Rows(p).Item(0).ToString
-                indexType = ds.Tables("cha").Rows(p).Item(3).ToString
+                batchId = ds.Tables("cha").Rows(p).Item(0).ToString
+                batchType = ds.Tables("cha").Rows(p).Item(3).ToString
                 st = "select  Commodity,Qty  from ProcessItem where ID=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", ds.Tables("cha").Rows(p).Item(0))
@@ -148,7 +148,7 @@ ByPass:
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", CDbl(itemQty))
                     cmd.Parameters.AddWithValue("?", itemAmount)
-                    cmd.Parameters.AddWithValue("?", indexType)
+                    cmd.Parameters.AddWithValue("?", batchType)
                     cmd.ExecuteNonQuery()
 
                 Next

@@ -43,7 +43,7 @@ Partial Public Class ProcessMilk
 
             Dim dset1, dset2, dset3, dset4, dset5, dset6, dset7 As DataSet
 
-            Dim sck, fs, fr, ss As Double
+            Dim flushQty, flushKgF, flushQtyLtr, flushKgS As Double
 
             Dim milkRecQty, milkRecKgF, milkRecKgS, milkRecQtyLtr As Double
 
@@ -61,18 +61,18 @@ Partial Public Class ProcessMilk
 
             Dim n, m, o, p, q, r, s As Integer
 
-            Dim itcod As String
+            Dim siteName As String
 
             '///////////////////  Site stock (CommoMilk)
 
-            itcod = stack.Text
+            siteName = stack.Text
 
             comQty = 0 : comKgF = 0 : comKgS = 0 : comQtyLtr = 0
 
             st = "select * from CommoMilk where  SiteName=?"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset1 = New DataSet
             n = adp.Fill(dset1, "cha")
 
@@ -92,7 +92,7 @@ Partial Public Class ProcessMilk
             st = "select Sum(StoreQty), Sum(StoreKgFat), Sum(StoreKgSnf), Sum(StoreQtyLtr) from MilkReceiveItem  where SiteName=?"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset2 = New DataSet
             m = adp.Fill(dset2, "cha")
 
@@ -112,17 +112,17 @@ Partial Public Class ProcessMilk
             st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreFlush  where SiteName=?"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset3 = New DataSet
             o = adp.Fill(dset3, "cha")
 
-            sck = 0 : fs = 0 : ss = 0 : fr = 0
+            flushQty = 0 : flushKgF = 0 : flushKgS = 0 : flushQtyLtr = 0
 
             If dset3.Tables("cha").Rows(0)(0).ToString <> "" Then
-                sck = dset3.Tables("cha").Rows(0)(0).ToString
-                fs = dset3.Tables("cha").Rows(0)(1).ToString
-                ss = dset3.Tables("cha").Rows(0)(2).ToString
-                fr = dset3.Tables("cha").Rows(0)(3).ToString
+                flushQty = dset3.Tables("cha").Rows(0)(0).ToString
+                flushKgF = dset3.Tables("cha").Rows(0)(1).ToString
+                flushKgS = dset3.Tables("cha").Rows(0)(2).ToString
+                flushQtyLtr = dset3.Tables("cha").Rows(0)(3).ToString
             End If
 
             '///////////////////  Return (MilkStoreReturn)
@@ -130,7 +130,7 @@ Partial Public Class ProcessMilk
             st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreReturn  where SiteName=?"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset4 = New DataSet
             p = adp.Fill(dset4, "cha")
 
@@ -149,7 +149,7 @@ Partial Public Class ProcessMilk
 
             ' Transfers count as incoming when this site is the destination.
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset5 = New DataSet
 
             milkTrInQty = 0 : milkTrInKgF = 0 : milkTrInKgS = 0 : milkTrInQtyLtr = 0
@@ -170,7 +170,7 @@ Partial Public Class ProcessMilk
             ' ProcessItem Qty is summed as litres and, multiplied by 1.032, as kilograms (100 L
             ' gives 103.2 kg). Rows are matched on RMST rather than SiteName.
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset6 = New DataSet
             processQty = 0 : processKgF = 0 : processKgS = 0 : processQtyLtr = 0
 
@@ -190,7 +190,7 @@ Partial Public Class ProcessMilk
             ' Transfers count as outgoing when this site is the source, so one transfer adds to
             ' one site and subtracts from another.
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", itcod)
+            adp.SelectCommand.Parameters.AddWithValue("?", siteName)
             dset7 = New DataSet
             milkTrOutQty = 0 : milkTrOutKgF = 0 : milkTrOutKgS = 0 : milkTrOutQtyLtr = 0
 
@@ -203,19 +203,19 @@ Partial Public Class ProcessMilk
                 milkTrOutQtyLtr = dset7.Tables("cha").Rows(0)(3).ToString
             End If
 
-            stockQty = comQty + milkRecQty + sck + milkRetOutQty + milkTrInQty - processQty - milkTrOutQty
+            stockQty = comQty + milkRecQty + flushQty + milkRetOutQty + milkTrInQty - processQty - milkTrOutQty
             ' Format returns a string, and assigning it back to the Double rounds the value
             ' (12.34567 becomes 12.346). Both steps follow the current culture's decimal
             ' separator.
             stockQty = Format(stockQty, "0.000")
 
-            stockKgFat = comKgF + milkRecKgF + fs + milkRetOutKgF + milkTrInKgF - processKgF - milkTrOutKgF
+            stockKgFat = comKgF + milkRecKgF + flushKgF + milkRetOutKgF + milkTrInKgF - processKgF - milkTrOutKgF
             stockKgFat = Format(stockKgFat, "0.00")
 
-            stockKgSnf = comKgS + milkRecKgS + ss + milkRetOutKgS + milkTrInKgS - processKgS - milkTrOutKgS
+            stockKgSnf = comKgS + milkRecKgS + flushKgS + milkRetOutKgS + milkTrInKgS - processKgS - milkTrOutKgS
             stockKgSnf = Format(stockKgSnf, "0.00")
 
-            stockQtyLtr = comQtyLtr + milkRecQtyLtr + fr + milkRetOutQtyLtr + milkTrInQtyLtr - processQtyLtr - milkTrOutQtyLtr
+            stockQtyLtr = comQtyLtr + milkRecQtyLtr + flushQtyLtr + milkRetOutQtyLtr + milkTrInQtyLtr - processQtyLtr - milkTrOutQtyLtr
             stockQtyLtr = Format(stockQtyLtr, "0.00")
 
             ' Only the litre total is shown. The quantity, fat and SNF totals are computed but not

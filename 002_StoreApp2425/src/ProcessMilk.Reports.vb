@@ -122,7 +122,7 @@ Partial Public Class ProcessMilk
 
         Dim CH As String
 
-        Dim dq As String
+        Dim batchId As String
         Dim q As Integer
 
         Dim dk As String
@@ -188,8 +188,8 @@ Partial Public Class ProcessMilk
             For i = 0 To r1 - 1
                 ' Column 0 of the ProcessMaster row is used as the batch ID that links it to its
                 ' ProcessItem rows.
-                dq = ds.Tables("cha").Rows(i)(0).ToString()
-                st = "select  Commodity,Qty as Quantity from ProcessItem where ID=" & dq
+                batchId = ds.Tables("cha").Rows(i)(0).ToString()
+                st = "select  Commodity,Qty as Quantity from ProcessItem where ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 q = adp.Fill(dsDepo, "cha")
@@ -200,7 +200,7 @@ Partial Public Class ProcessMilk
                     u = CDbl(cQty)
                     ' A batch with several items of the same commodity adds them all into one cell
                     ' rather than keeping only the last.
-                    st = "Update SaleRegTemp set " & FieldName(cName) & "=" & FieldName(cName) & "+? where ID=" & dq
+                    st = "Update SaleRegTemp set " & FieldName(cName) & "=" & FieldName(cName) & "+? where ID=" & batchId
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", u)
                     cmd.ExecuteNonQuery()
@@ -364,7 +364,7 @@ Partial Public Class ProcessMilk
 
         Dim CH As String
 
-        Dim dq As String
+        Dim batchId As String
         Dim q As Integer
 
         Dim dk As String
@@ -382,7 +382,7 @@ Partial Public Class ProcessMilk
         Dim ee As Exception
         Dim rowT As DataGridViewRow
         Dim sum1 As Double
-        Dim ID As String
+        Dim batchType As String
         Try
             ds1 = New DataSet
             dg1.DataSource = ds1
@@ -424,11 +424,11 @@ Partial Public Class ProcessMilk
             r1 = adp.Fill(ds, "cha")
 
             For i = 0 To r1 - 1
-                dq = ds.Tables("cha").Rows(i)(0).ToString()
+                batchId = ds.Tables("cha").Rows(i)(0).ToString()
                 ' Column 3 of the ProcessMaster row is the value matched against Type in the
                 ' update below.
-                ID = ds.Tables("cha").Rows(i)(3).ToString()
-                st = "select  Commodity,Qty  from ProcessItem where ID=" & dq
+                batchType = ds.Tables("cha").Rows(i)(3).ToString()
+                st = "select  Commodity,Qty  from ProcessItem where ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 q = adp.Fill(dsDepo, "cha")
@@ -439,7 +439,7 @@ Partial Public Class ProcessMilk
                     st = "Update SaleRegTemp set " & FieldName(cName) & "=" & FieldName(cName) & "+? where Type=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", u)
-                    cmd.Parameters.AddWithValue("?", ID)
+                    cmd.Parameters.AddWithValue("?", batchType)
                     cmd.ExecuteNonQuery()
                 Next
             Next

@@ -70,29 +70,29 @@ Partial Public Class Production
 
             Dim dss As New DataSet
             Dim v As Integer = adp.Fill(dss, "cha")
-            Dim catno As String, bqty As String
+            Dim batchId As String, batchType As String
             For i As Integer = 0 To v - 1
-                catno = dss.Tables("cha").Rows(i).Item(0).ToString
-                bqty = dss.Tables("cha").Rows(i).Item(3).ToString
+                batchId = dss.Tables("cha").Rows(i).Item(0).ToString
+                batchType = dss.Tables("cha").Rows(i).Item(3).ToString
 
-                st = "select  ProductCode, Qty, Pcs  from Production mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & catno
+                st = "select  ProductCode, Qty, Pcs  from Production mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Dim rs As Integer = adp.Fill(dsDepo, "cha")
-                Dim prodCode As String, qty As String, Pcs As Int64
+                Dim productCode As String, qty As String, Pcs As Int64
                 For j As Integer = 0 To rs - 1
 
-                    prodCode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
+                    productCode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     Pcs = dsDepo.Tables("cha").Rows(j).Item(2).ToString
 
                     ' Item(3) of the ProcessMaster row is matched against Type, the column filled
                     ' by the grouped insert above. Product codes are placed in the text as column
                     ' names, in brackets, so codes with digits, spaces or hyphens also work.
-                    st = "Update SaleRegTemp set [" & prodCode & "]=[" & prodCode & "]+" & qty & ",[" & prodCode & "_PCS]=[" & prodCode & "_PCS]+" & Pcs & " where Type=?"
+                    st = "Update SaleRegTemp set [" & productCode & "]=[" & productCode & "]+" & qty & ",[" & productCode & "_PCS]=[" & productCode & "_PCS]+" & Pcs & " where Type=?"
 
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("@Type", bqty)
+                    cmd.Parameters.AddWithValue("@Type", batchType)
                     cmd.ExecuteNonQuery()
 
                 Next

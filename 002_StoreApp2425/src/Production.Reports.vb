@@ -37,18 +37,18 @@ Partial Public Class Production
             adp.SelectCommand.Parameters.AddWithValue("@toDate", dp2.Text)
             r = adp.Fill(ds1, "cha")
 
-            Dim Item As String = ""
-            Item = "CREATE TABLE SaleRegTemp" & _
+            Dim createSql As String = ""
+            createSql = "CREATE TABLE SaleRegTemp" & _
             "(Type text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             ' If no product codes are found, r is 0 and the table holds only the fixed columns.
             For i As Integer = 0 To r - 1
                 Dim col As String = ds1.Tables("cha").Rows(i).Item(0).ToString
                 ' The product code, in brackets, is the column name. "default 0" makes the
                 ' later "column + ?" updates start from zero instead of null.
-                Item = Item + ", [" + col + "] NUMBER default 0"
+                createSql = createSql + ", [" + col + "] NUMBER default 0"
             Next
-            Item = Item + ")"
-            cmd = New OleDbCommand(Item, cn)
+            createSql = createSql + ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
             ' One row is inserted per batch, keyed by ID, so each batch's quantities can be added
@@ -65,31 +65,31 @@ Partial Public Class Production
             adp.SelectCommand.Parameters.AddWithValue("@fromDate", dp1.Text)
             adp.SelectCommand.Parameters.AddWithValue("@toDate", dp2.Text)
 
-            Dim dsSchool = New DataSet()
-            Dim n As Integer = adp.Fill(dsSchool, "cha")
+            Dim dsBatch = New DataSet()
+            Dim n As Integer = adp.Fill(dsBatch, "cha")
 
             For i As Integer = 0 To n - 1
                 ' The first ProcessMaster column is taken as the batch ID. CDbl throws if it is
                 ' not numeric, and the outer Catch handles that.
-                Dim schno As String = dsSchool.Tables("cha").Rows(i).Item(0).ToString
+                Dim batchId As String = dsBatch.Tables("cha").Rows(i).Item(0).ToString
                 st = "select  ProductCode, Qty from Production mm, Commo ii where mm.Commodity=ii.Commodity and ID=?"
 
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("@id", CDbl(schno))
+                adp.SelectCommand.Parameters.AddWithValue("@id", CDbl(batchId))
                 dsDepo = New DataSet
                 Dim m As Integer = adp.Fill(dsDepo, "cha")
-                Dim dep As String, depno As Double
+                Dim productCode As String, qtyValue As Double
                 For j As Integer = 0 To m - 1
-                    dep = dsDepo.Tables("cha").Rows(j).Item(0).ToString
-                    Dim depno2 As String = dsDepo.Tables("cha").Rows(j).Item(1).ToString
-                    depno = CDbl(depno2)
+                    productCode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
+                    Dim qty As String = dsDepo.Tables("cha").Rows(j).Item(1).ToString
+                    qtyValue = CDbl(qty)
                     ' A column name cannot be a parameter, so the product code is joined into the
                     ' SQL. Adding to the current value lets several Production rows for the same
                     ' product and batch accumulate.
-                    st = "Update SaleRegTemp set [" & dep & "]=[" & dep & "]+? where ID=?"
+                    st = "Update SaleRegTemp set [" & productCode & "]=[" & productCode & "]+? where ID=?"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("@qty", depno)
-                    cmd.Parameters.AddWithValue("@id", CDbl(schno))
+                    cmd.Parameters.AddWithValue("@qty", qtyValue)
+                    cmd.Parameters.AddWithValue("@id", CDbl(batchId))
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -197,15 +197,15 @@ Partial Public Class Production
             adp.SelectCommand.Parameters.AddWithValue("@toDate", dp2.Text)
             r = adp.Fill(ds1, "cha")
 
-            Dim Item As String = ""
-            Item = "CREATE TABLE SaleRegTemp" & _
+            Dim createSql As String = ""
+            createSql = "CREATE TABLE SaleRegTemp" & _
             "(Type text, BatchQty NUMBER"
             For i As Integer = 0 To r - 1
                 Dim col As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                Item = Item + ", [" + col + "] NUMBER default 0"
+                createSql = createSql + ", [" + col + "] NUMBER default 0"
             Next
-            Item = Item + ")"
-            cmd = New OleDbCommand(Item, cn)
+            createSql = createSql + ")"
+            cmd = New OleDbCommand(createSql, cn)
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, BatchQty) "
@@ -220,29 +220,29 @@ Partial Public Class Production
             adp.SelectCommand.Parameters.AddWithValue("@fromDate", dp1.Text)
             adp.SelectCommand.Parameters.AddWithValue("@toDate", dp2.Text)
 
-            Dim dsSchool = New DataSet()
-            Dim n As Integer = adp.Fill(dsSchool, "cha")
+            Dim dsBatch = New DataSet()
+            Dim n As Integer = adp.Fill(dsBatch, "cha")
 
             For i As Integer = 0 To n - 1
-                Dim schno As String = dsSchool.Tables("cha").Rows(i).Item(0).ToString
+                Dim batchId As String = dsBatch.Tables("cha").Rows(i).Item(0).ToString
                 ' The fourth ProcessMaster column is taken as the batch Type, and the update
                 ' matches on it.
-                Dim stype As String = dsSchool.Tables("cha").Rows(i).Item(3).ToString
+                Dim stype As String = dsBatch.Tables("cha").Rows(i).Item(3).ToString
                 st = "select  ProductCode, Qty from Production mm, Commo ii where mm.Commodity=ii.Commodity and ID=?"
 
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("@id", CDbl(schno))
+                adp.SelectCommand.Parameters.AddWithValue("@id", CDbl(batchId))
                 dsDepo = New DataSet
                 Dim m As Integer = adp.Fill(dsDepo, "cha")
-                Dim dep As String, depno As Double
+                Dim productCode As String, qtyValue As Double
                 For j As Integer = 0 To m - 1
-                    dep = dsDepo.Tables("cha").Rows(j).Item(0).ToString
-                    Dim depno2 As String = dsDepo.Tables("cha").Rows(j).Item(1).ToString
-                    depno = CDbl(depno2)
+                    productCode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
+                    Dim qty As String = dsDepo.Tables("cha").Rows(j).Item(1).ToString
+                    qtyValue = CDbl(qty)
                     ' Matching on Type adds every batch of that type into the single grouped row.
-                    st = "Update SaleRegTemp set [" & dep & "]=[" & dep & "]+? where Type=?"
+                    st = "Update SaleRegTemp set [" & productCode & "]=[" & productCode & "]+? where Type=?"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("@qty", depno)
+                    cmd.Parameters.AddWithValue("@qty", qtyValue)
                     cmd.Parameters.AddWithValue("@type", stype)
                     cmd.ExecuteNonQuery()
                 Next

@@ -91,10 +91,10 @@ Public Class ProductionCream
         Try
             Dim Qty As Double = 0
             Dim QtyLtr As Double = 0
-            Dim SnfQ, FatQ, Snf, fat, RateQty As Double
+            Dim skimQtyBal, FatQ, skimQty, fat, skimKgSnf As Double
             Dim dc, r As Integer
             Dim ds As DataSet
-            Dim CQty, PurcQty, Salecream, CQtyLtr, PurcQtyLtr, SalecreamLtr As Double
+            Dim CQty, PurcQty, Salecream, CQtyLtr, recSkimLtr, usedSkimLtr As Double
             ' The opening cream quantity is taken from column 2 of the first CREAM row. It stays 0
             ' when no row exists.
             st = "select * from CommoLocation where Commodity='CREAM'"
@@ -105,9 +105,9 @@ Public Class ProductionCream
             If r <> 0 Then
                 CQty = ds1.Tables("cha").Rows(0)(2).ToString
             End If
-            Snf = 0
+            skimQty = 0
             fat = 0
-            RateQty = 0
+            skimKgSnf = 0
 
             st = "select * from CommoSkimMilk where  Commodity='SKIM MILK'"
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -117,9 +117,9 @@ Public Class ProductionCream
                 ' Columns 2, 3, 6 and 7 of the first SKIM MILK row seed the litres and the three
                 ' other stock figures.
                 CQtyLtr = ds.Tables("cha").Rows(0)(2).ToString
-                Snf = ds.Tables("cha").Rows(0)(3).ToString
+                skimQty = ds.Tables("cha").Rows(0)(3).ToString
                 fat = ds.Tables("cha").Rows(0)(6).ToString
-                RateQty = ds.Tables("cha").Rows(0)(7).ToString
+                skimKgSnf = ds.Tables("cha").Rows(0)(7).ToString
             End If
             st = "select sum(Qty) from PurchaseItem where Commodity='CREAM'"
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -136,14 +136,14 @@ Public Class ProductionCream
             r = adp.Fill(ds1, "cha")
             Dim KgFat1 As Double = 0
             Dim KgSnf1 As Double = 0
-            Dim Salecream1 As Double = 0
+            Dim recSkimQty As Double = 0
             If ds1.Tables("cha").Rows(0)(0).ToString <> "" Then
                 ' PurcQty already holds the CREAM purchase total from the previous query, so cream
                 ' received on this screen is added to it. The purchase query must stay before this
                 ' one.
                 PurcQty = PurcQty + ds1.Tables("cha").Rows(0)(0).ToString
-                PurcQtyLtr = ds1.Tables("cha").Rows(0)(1).ToString
-                Salecream1 = ds1.Tables("cha").Rows(0)(2).ToString
+                recSkimLtr = ds1.Tables("cha").Rows(0)(1).ToString
+                recSkimQty = ds1.Tables("cha").Rows(0)(2).ToString
                 KgFat1 = ds1.Tables("cha").Rows(0)(3).ToString
                 KgSnf1 = ds1.Tables("cha").Rows(0)(4).ToString
             End If
@@ -167,12 +167,12 @@ Public Class ProductionCream
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
             r = adp.Fill(ds1, "cha")
-            Dim Salecream2 As Double = 0
+            Dim usedSkimQty As Double = 0
             Dim KgFat2 As Double = 0
             Dim KgSnf2 As Double = 0
             If ds1.Tables("cha").Rows(0)(0).ToString <> "" Then
-                SalecreamLtr = ds1.Tables("cha").Rows(0)(0).ToString
-                Salecream2 = ds1.Tables("cha").Rows(0)(1).ToString
+                usedSkimLtr = ds1.Tables("cha").Rows(0)(0).ToString
+                usedSkimQty = ds1.Tables("cha").Rows(0)(1).ToString
                 KgFat2 = ds1.Tables("cha").Rows(0)(2).ToString
                 KgSnf2 = ds1.Tables("cha").Rows(0)(3).ToString
             End If
@@ -182,17 +182,17 @@ Public Class ProductionCream
             Qty = CQty + PurcQty - Salecream
             ' Skim milk litres are the opening litres plus litres received here, minus litres used
             ' in SKIM MILK process items. For example, 500 + 200 - 350 = 350.
-            QtyLtr = CQtyLtr + PurcQtyLtr - SalecreamLtr
+            QtyLtr = CQtyLtr + recSkimLtr - usedSkimLtr
             ' Sqt shows column 3 of CommoSkimMilk plus the summed ProductCream Qty, minus the
             ' summed SKIM MILK process Qty. It is rounded to two decimals.
-            SnfQ = Format(Snf + Salecream1 - Salecream2, "0.00")
+            skimQtyBal = Format(skimQty + recSkimQty - usedSkimQty, "0.00")
             FatQ = Format(fat + KgFat1 - KgFat2, "0.00")
-            RateQty = Format(RateQty + KgSnf1 - KgSnf2, "0.00")
+            skimKgSnf = Format(skimKgSnf + KgSnf1 - KgSnf2, "0.00")
             Scr.Text = Qty
             Smi.Text = QtyLtr
-            Sqt.Text = SnfQ
+            Sqt.Text = skimQtyBal
             Sfatq.Text = FatQ
-            Ssnfq.Text = RateQty
+            Ssnfq.Text = skimKgSnf
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

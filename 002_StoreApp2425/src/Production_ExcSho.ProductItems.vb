@@ -31,13 +31,13 @@ Partial Public Class Production_ExcSho
             r = adp.Fill(ds1, "cha")
 
             Dim g As Integer
-            Dim h, i, j As String
+            Dim h, col, pcsColumn As String
             h = ""
             h = "CREATE TABLE SaleRegTemp(Type text, BatchQty NUMBER"
             For g = 0 To r - 1
-                i = ds1.Tables("cha").Rows(g).Item(0).ToString
-                j = ds1.Tables("cha").Rows(g).Item(0).ToString + "_PCS"
-                h = h & ", [" & i & "] NUMBER default 0, [" & j & "] NUMBER default 0 "
+                col = ds1.Tables("cha").Rows(g).Item(0).ToString
+                pcsColumn = ds1.Tables("cha").Rows(g).Item(0).ToString + "_PCS"
+                h = h & ", [" & col & "] NUMBER default 0, [" & pcsColumn & "] NUMBER default 0 "
             Next
             h = h & ")"
             cmd = New OleDbCommand(h, cn)
@@ -53,24 +53,24 @@ Partial Public Class Production_ExcSho
             st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(BatchDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             ds2 = New DataSet
-            Dim Id, i2, Ty, q2 As String
+            Dim batchId, productCode, batchType, q2 As String
             Dim j2 As Integer
             Dim k, n, p2 As Integer
             Dim pc2 As Long
             n = adp.Fill(ds2, "cha")
             For k = 0 To n - 1
-                Id = ds2.Tables("cha").Rows(k).Item(0).ToString
-                Ty = ds2.Tables("cha").Rows(k).Item(3).ToString
+                batchId = ds2.Tables("cha").Rows(k).Item(0).ToString
+                batchType = ds2.Tables("cha").Rows(k).Item(3).ToString
 
-                st = "select  ProductCode, Qty, Pcs  from Production mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & Id
+                st = "select  ProductCode, Qty, Pcs  from Production mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 j2 = adp.Fill(dsDepo, "cha")
                 For p2 = 0 To j2 - 1
-                    i2 = dsDepo.Tables("cha").Rows(p2).Item(0).ToString
+                    productCode = dsDepo.Tables("cha").Rows(p2).Item(0).ToString
                     q2 = dsDepo.Tables("cha").Rows(p2).Item(1).ToString
                     pc2 = dsDepo.Tables("cha").Rows(p2).Item(2).ToString
-                    st = "Update SaleRegTemp set [" & i2 & "]=[" & i2 & "]+" & q2 & ",[" & i2 & "_PCS]=[" & i2 & "_PCS]+" & pc2 & " where Type='" & Ty & "'"
+                    st = "Update SaleRegTemp set [" & productCode & "]=[" & productCode & "]+" & q2 & ",[" & productCode & "_PCS]=[" & productCode & "_PCS]+" & pc2 & " where Type='" & batchType & "'"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next

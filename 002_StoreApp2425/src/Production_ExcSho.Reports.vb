@@ -69,9 +69,9 @@ Partial Public Class Production_ExcSho
             Dim j, k As Integer
             j = adp.Fill(ds, "cha")
 
-            Dim depo As String
+            Dim productCode As String
             Dim qty As String
-            Dim amt As Double
+            Dim qtyValue As Double
 
             For i = 0 To j - 1
 
@@ -85,16 +85,16 @@ Partial Public Class Production_ExcSho
                 dsDepo = New DataSet
                 k = adp.Fill(dsDepo, "cha")
                 For kk = 0 To k - 1
-                    depo = dsDepo.Tables("cha").Rows(kk).Item(0).ToString
+                    productCode = dsDepo.Tables("cha").Rows(kk).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(kk).Item(1).ToString
                     ' CDbl throws on an empty or non-numeric Qty. That ends the whole build step,
                     ' and the display block below still runs on what was written so far.
-                    amt = CDbl(qty)
+                    qtyValue = CDbl(qty)
                     ' Adds rather than sets, so a product listed twice for one batch is summed
                     ' into a single cell.
-                    st = "Update SaleRegTemp set " & QuoteName(depo) & "=" & QuoteName(depo) & "+? where ID=?"
+                    st = "Update SaleRegTemp set " & QuoteName(productCode) & "=" & QuoteName(productCode) & "+? where ID=?"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", amt)
+                    cmd.Parameters.AddWithValue("?", qtyValue)
                     cmd.Parameters.AddWithValue("?", idValue)
                     cmd.ExecuteNonQuery()
                 Next
@@ -249,9 +249,9 @@ Partial Public Class Production_ExcSho
             Dim j, k As Integer
             j = adp.Fill(ds, "cha")
 
-            Dim depo As String
+            Dim productCode As String
             Dim qty As String
-            Dim amt As Double
+            Dim qtyValue As Double
 
             For i = 0 To j - 1
 
@@ -265,14 +265,14 @@ Partial Public Class Production_ExcSho
                 dsDepo = New DataSet
                 k = adp.Fill(dsDepo, "cha")
                 For kk = 0 To k - 1
-                    depo = dsDepo.Tables("cha").Rows(kk).Item(0).ToString
+                    productCode = dsDepo.Tables("cha").Rows(kk).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(kk).Item(1).ToString
-                    amt = CDbl(qty)
+                    qtyValue = CDbl(qty)
                     ' Every batch of a Type adds to the one grouped row for that Type. Two batches
                     ' with 3 and 4 of a product give 7.
-                    st = "Update SaleRegTemp set " & QuoteName(depo) & "=" & QuoteName(depo) & "+? where Type=?"
+                    st = "Update SaleRegTemp set " & QuoteName(productCode) & "=" & QuoteName(productCode) & "+? where Type=?"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", amt)
+                    cmd.Parameters.AddWithValue("?", qtyValue)
                     cmd.Parameters.AddWithValue("?", Type)
                     cmd.ExecuteNonQuery()
 

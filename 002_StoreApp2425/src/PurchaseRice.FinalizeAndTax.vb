@@ -34,12 +34,12 @@ Partial Public Class PurchaseRice
             If cnLeg.State = ConnectionState.Closed Then
                 cnLeg.Open()
             End If
-            Dim r1 As Integer = 0
+            Dim lid As Integer = 0
             'Credit Ledger
-            r1 = LedgerId(cBuy.Text)
+            lid = LedgerId(cBuy.Text)
             ' LedgerId returning 0 means no ledger matches the name. PurchaseMaster has already
             ' been updated above and stays updated. Finally still closes cnLeg.
-            If r1 = 0 Then
+            If lid = 0 Then
                 MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.")
                 Exit Sub
             Else
@@ -53,7 +53,7 @@ Partial Public Class PurchaseRice
                     ' The ledger table name is built from the ledger id, so id 7 writes to table
                     ' L7. With no column list, the values must follow that table's column order:
                     ' vNo, date, Cr/Dr, narration, type, Debit, Credit, Remark.
-                    st = "insert into L" & r1 & " values(?,?,'Cr',?,'Purchase',?,0,?)"
+                    st = "insert into L" & lid & " values(?,?,'Cr',?,'Purchase',?,0,?)"
                     cmdLeg = New OleDbCommand(st, cnLeg)
                     cmdLeg.Parameters.AddWithValue("?", CDbl(vno.Text))
                     cmdLeg.Parameters.AddWithValue("?", cdat.Text)
@@ -62,7 +62,7 @@ Partial Public Class PurchaseRice
                     cmdLeg.Parameters.AddWithValue("?", crem.Text)
                     cmdLeg.ExecuteNonQuery()
                 Catch ex As Exception
-                    st = "Update L" & r1 & " set Debit=? where vNo=?"
+                    st = "Update L" & lid & " set Debit=? where vNo=?"
                     cmdLeg = New OleDbCommand(st, cnLeg)
                     cmdLeg.Parameters.AddWithValue("?", CDbl(fAmt.Text))
                     cmdLeg.Parameters.AddWithValue("?", CDbl(vno.Text))
@@ -76,7 +76,7 @@ Partial Public Class PurchaseRice
 
                 Try
 
-                    st = "insert into L" & r1 & " values(?,?,'Dr',?,'Purchase Journal',0,?,?)"
+                    st = "insert into L" & lid & " values(?,?,'Dr',?,'Purchase Journal',0,?,?)"
                     cmdLeg = New OleDbCommand(st, cnLeg)
                     cmdLeg.Parameters.AddWithValue("?", CDbl(vno.Text))
                     cmdLeg.Parameters.AddWithValue("?", cdat.Text)
@@ -85,7 +85,7 @@ Partial Public Class PurchaseRice
                     cmdLeg.Parameters.AddWithValue("?", "P.InvNo-" & inv.Text & "(" & invDat.Text & ")")
                     cmdLeg.ExecuteNonQuery()
                 Catch ex As Exception
-                    st = "Update L" & r1 & " set Credit=?,Remark=? where vNo=?"
+                    st = "Update L" & lid & " set Credit=?,Remark=? where vNo=?"
                     cmdLeg = New OleDbCommand(st, cnLeg)
                     cmdLeg.Parameters.AddWithValue("?", CDbl(fAmt.Text))
                     cmdLeg.Parameters.AddWithValue("?", "P.InvNo-" & inv.Text & "(" & invDat.Text & ")")
@@ -295,7 +295,7 @@ Partial Public Class PurchaseRice
             cn.Open()
         End If
 
-        Dim ds As RepotPRINT
+        Dim rep As RepotPRINT
         ' RateAmtTemp is a shared scratch table that is emptied before each report is built.
         st = "delete from RateAmtTemp"
         cmd = New OleDbCommand(st, cn)
@@ -315,17 +315,17 @@ Partial Public Class PurchaseRice
         ' [Type] and stPrint are set before the report form is created and shown.
         [Type] = "PurchDetail-3"
         stPrint = "select * from RateAmtTemp order by iName"
-        ds = New RepotPRINT()
-        ds.Show()
+        rep = New RepotPRINT()
+        rep.Show()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         purReport("")
         [Type] = "PurchDetail-2"
         stPrint = "select * from RateAmtTemp order by cdate(Title)"
-        Dim ds As RepotPRINT
-        ds = New RepotPRINT()
-        ds.Show()
+        Dim rep As RepotPRINT
+        rep = New RepotPRINT()
+        rep.Show()
 
     End Sub
 
@@ -335,9 +335,9 @@ Partial Public Class PurchaseRice
 
         [Type] = "PurchDetail-2"
         stPrint = "select * from RateAmtTemp order by cdate(Title)"
-        Dim ds As RepotPRINT
-        ds = New RepotPRINT()
-        ds.Show()
+        Dim rep As RepotPRINT
+        rep = New RepotPRINT()
+        rep.Show()
 
     End Sub
 

@@ -116,22 +116,22 @@ Partial Public Class PurchaseRice
             Dim ds As New DataSet
             Dim r As Integer
             r = adp.Fill(ds, "cha")
-            Dim co As String
-            Dim pan As String
-            Dim add As String
+            Dim LName As String
+            Dim LGst As String
+            Dim LAdd As String
 
             For i = 0 To r - 1
-                co = ds.Tables("cha").Rows(i).Item(1).ToString
-                add = ds.Tables("cha").Rows(i).Item(6).ToString
-                pan = ds.Tables("cha").Rows(i).Item(15).ToString
+                LName = ds.Tables("cha").Rows(i).Item(1).ToString
+                LAdd = ds.Tables("cha").Rows(i).Item(6).ToString
+                LGst = ds.Tables("cha").Rows(i).Item(15).ToString
                 ' Every invoice whose Buyer equals the ledger name gets that ledger's column 15
                 ' value as BuyerGST and its column 6 value as the address. Parameter order must
                 ' match the "?" order.
                 st = "Update SalePrint set BuyerGST=?,BuyerAddress=? where  Buyer=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@BuyerGST", pan)
-                cmd.Parameters.AddWithValue("@BuyerAddress", add)
-                cmd.Parameters.AddWithValue("@Buyer", co)
+                cmd.Parameters.AddWithValue("@BuyerGST", LGst)
+                cmd.Parameters.AddWithValue("@BuyerAddress", LAdd)
+                cmd.Parameters.AddWithValue("@Buyer", LName)
                 Dim ii As Integer = cmd.ExecuteNonQuery
 
             Next
@@ -174,22 +174,22 @@ Partial Public Class PurchaseRice
             cmd.ExecuteNonQuery()
 
 
-            Dim address As String
-            Dim OpeningCr, OpeningDr As Double
-            OpeningCr = 0
-            OpeningDr = 0
+            Dim openDate As String
+            Dim opD, opC As Double
+            opD = 0
+            opC = 0
             st = "select * from Ledger where LName=?"
             adp = New OleDbDataAdapter(st, cn)
             adp.SelectCommand.Parameters.AddWithValue("@LName", cBuy.Text)
-            Dim co As DataSet = New DataSet()
-            r = adp.Fill(co, "cha")
+            Dim dsLed As DataSet = New DataSet()
+            r = adp.Fill(dsLed, "cha")
             ' With no matching Ledger row, both opening amounts stay 0.
             If r <> 0 Then
 
-                address = co.Tables("cha").Rows(0).Item(7).ToString
+                openDate = dsLed.Tables("cha").Rows(0).Item(7).ToString
                 ' These values arrive as strings; Val turns an empty value into 0.
-                OpeningCr = Val(co.Tables("cha").Rows(0).Item(8).ToString)
-                OpeningDr = Val(co.Tables("cha").Rows(0).Item(9).ToString)
+                opD = Val(dsLed.Tables("cha").Rows(0).Item(8).ToString)
+                opC = Val(dsLed.Tables("cha").Rows(0).Item(9).ToString)
             End If
 
             Dim dsTemp As New DataSet
@@ -205,10 +205,10 @@ Partial Public Class PurchaseRice
                 C = C + Val(dsTemp.Tables("INV").Rows(i).Item(6).ToString)
             Next
 
-            ' Example: pre-period column 5 totals 1000 with OpeningCr 200, and column 6 totals 700
-            ' with OpeningDr 0. That gives prev = 500, so the opening line is "Cr" with 500.
-            D = D + OpeningCr
-            C = C + OpeningDr
+            ' Example: pre-period column 5 totals 1000 with opD 200, and column 6 totals 700
+            ' with opC 0. That gives prev = 500, so the opening line is "Cr" with 500.
+            D = D + opD
+            C = C + opC
             Dim prev As Double = D - C
             Dim cr, dr As String
             cr = ""
@@ -228,8 +228,8 @@ Partial Public Class PurchaseRice
             st = "SELECT * from L" & led & " order by cdate(vDate),vNo"
             st = "SELECT * from L" & led & " where cdate(vDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(vDate),vNo"
             adp = New OleDbDataAdapter(st, cn)
-            Dim cNo As DataSet = New DataSet()
-            Dim rCount As Integer = adp.Fill(cNo, "cha")
+            Dim dsVoucher As DataSet = New DataSet()
+            Dim rCount As Integer = adp.Fill(dsVoucher, "cha")
             ' Slot 0 holds the opening line and slots 1 to rCount hold the period rows. The loops
             ' stop at rCount, so the top slot is never filled or inserted.
             Dim led_s(rCount + 1) As ledg
@@ -245,29 +245,29 @@ Partial Public Class PurchaseRice
             led_s(0).fd9 = ""
             led_s(0).fd10 = 0
             led_s(0).fd11 = 0
-            Dim BillNo As DataSet
+            Dim dsBill As DataSet
 
 
             For i = 0 To rCount - 1
-                led_s(i + 1).fd0 = cNo.Tables("cha").Rows(i).Item(0).ToString
-                led_s(i + 1).fd1 = cNo.Tables("cha").Rows(i).Item(1).ToString
-                led_s(i + 1).fd2 = cNo.Tables("cha").Rows(i).Item(2).ToString
-                led_s(i + 1).fd3 = cNo.Tables("cha").Rows(i).Item(3).ToString
-                led_s(i + 1).fd4 = cNo.Tables("cha").Rows(i).Item(4).ToString
-                led_s(i + 1).fd5 = Format(Val(cNo.Tables("cha").Rows(i).Item(5).ToString), "0.000")
-                led_s(i + 1).fd6 = Format(Val(cNo.Tables("cha").Rows(i).Item(6).ToString), "0.000")
-                led_s(i + 1).fd7 = cNo.Tables("cha").Rows(i).Item(7).ToString
+                led_s(i + 1).fd0 = dsVoucher.Tables("cha").Rows(i).Item(0).ToString
+                led_s(i + 1).fd1 = dsVoucher.Tables("cha").Rows(i).Item(1).ToString
+                led_s(i + 1).fd2 = dsVoucher.Tables("cha").Rows(i).Item(2).ToString
+                led_s(i + 1).fd3 = dsVoucher.Tables("cha").Rows(i).Item(3).ToString
+                led_s(i + 1).fd4 = dsVoucher.Tables("cha").Rows(i).Item(4).ToString
+                led_s(i + 1).fd5 = Format(Val(dsVoucher.Tables("cha").Rows(i).Item(5).ToString), "0.000")
+                led_s(i + 1).fd6 = Format(Val(dsVoucher.Tables("cha").Rows(i).Item(6).ToString), "0.000")
+                led_s(i + 1).fd7 = dsVoucher.Tables("cha").Rows(i).Item(7).ToString
                 led_s(i + 1).fd8 = 0
                 st = "select  * from PurchaseMaster where VNo=" & led_s(i + 1).fd0
                 adp = New OleDbDataAdapter(st, cn)
-                BillNo = New DataSet()
-                Dim rp As Integer = adp.Fill(BillNo, "cha")
+                dsBill = New DataSet()
+                Dim rp As Integer = adp.Fill(dsBill, "cha")
                 ' A voucher without a PurchaseMaster row gets an empty bill number and 0 in fd10
                 ' and fd11.
                 If rp <> 0 Then
-                    led_s(i + 1).fd9 = BillNo.Tables("cha").Rows(0).Item(4).ToString
-                    led_s(i + 1).fd10 = BillNo.Tables("cha").Rows(0).Item(0).ToString
-                    led_s(i + 1).fd11 = BillNo.Tables("cha").Rows(0).Item(0).ToString
+                    led_s(i + 1).fd9 = dsBill.Tables("cha").Rows(0).Item(4).ToString
+                    led_s(i + 1).fd10 = dsBill.Tables("cha").Rows(0).Item(0).ToString
+                    led_s(i + 1).fd11 = dsBill.Tables("cha").Rows(0).Item(0).ToString
                 Else
                     led_s(i + 1).fd9 = ""
                     led_s(i + 1).fd10 = 0
@@ -389,19 +389,19 @@ Partial Public Class PurchaseRice
             Dim ds As New DataSet
             Dim r As Integer
             r = adp.Fill(ds, "cha")
-            Dim co As String
-            Dim pan As String
-            Dim add As String
+            Dim LName As String
+            Dim LGst As String
+            Dim LAdd As String
 
             For i = 0 To r - 1
-                co = ds.Tables("cha").Rows(i).Item(1).ToString
-                add = ds.Tables("cha").Rows(i).Item(6).ToString
-                pan = ds.Tables("cha").Rows(i).Item(15).ToString
+                LName = ds.Tables("cha").Rows(i).Item(1).ToString
+                LAdd = ds.Tables("cha").Rows(i).Item(6).ToString
+                LGst = ds.Tables("cha").Rows(i).Item(15).ToString
                 st = "Update PurchasePrint set VendorGST=?,BuyerAddress=? where  Buyer=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@VendorGST", pan)
-                cmd.Parameters.AddWithValue("@BuyerAddress", add)
-                cmd.Parameters.AddWithValue("@Buyer", co)
+                cmd.Parameters.AddWithValue("@VendorGST", LGst)
+                cmd.Parameters.AddWithValue("@BuyerAddress", LAdd)
+                cmd.Parameters.AddWithValue("@Buyer", LName)
                 Dim ii As Integer = cmd.ExecuteNonQuery
 
             Next

@@ -525,18 +525,18 @@ Partial Public Class PurchaseRiceReturn
             cmd = New OleDbCommand("update PurchaseMasterRetu set Freight=?,Issurance=?,NetAmount=?,LabourCost=?,TCS=?,TDS=? where ReturnId=?", cn)
             PurchaseRice.AddTexts(cmd, fri, insu, fAmt, Lcost, tcs, tds, cNo)
             cmd.ExecuteNonQuery()
-            Dim r1 As Integer = LedgerId(cBuy.Text)
-            If r1 = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") : Exit Sub
+            Dim lid As Integer = LedgerId(cBuy.Text)
+            If lid = 0 Then MsgBox(cBuy.Text & " Invalid Ledger. Create New Ledger.") : Exit Sub
             Dim c As Boolean = cBuy.Text = "Cash"
             If cnLeg.State = ConnectionState.Closed Then cnLeg.Open()
             Try
-                cmdLeg = New OleDbCommand("insert into L" & r1 & " values(?,?,?,?,'Purchase Return',?,?,?)", cnLeg)
+                cmdLeg = New OleDbCommand("insert into L" & lid & " values(?,?,?,?,'Purchase Return',?,?,?)", cnLeg)
                 For Each x In New Object() {CDbl(vno.Text), cdat.Text, If(c, "Dr", "Cr"), "Store-Purchase Return(No.-" & cNo.Text & ")", If(c, 0, CDbl(fAmt.Text)), If(c, CDbl(fAmt.Text), 0), "P.InvNo-" & inv.Text & "(" & invDat.Text & ")"}
                     cmdLeg.Parameters.AddWithValue("?", x)
                 Next
                 cmdLeg.ExecuteNonQuery()
             Catch ex As Exception
-                cmdLeg = New OleDbCommand("Update L" & r1 & " set Debit=?,Credit=? where vNo=?", cnLeg)
+                cmdLeg = New OleDbCommand("Update L" & lid & " set Debit=?,Credit=? where vNo=?", cnLeg)
                 For Each x In New Object() {If(c, 0, CDbl(fAmt.Text)), If(c, CDbl(fAmt.Text), 0), CDbl(vno.Text)}
                     cmdLeg.Parameters.AddWithValue("?", x)
                 Next

@@ -32,28 +32,28 @@ Partial Public Class StockReg
             adp.SelectCommand.Parameters.AddWithValue("@Commodity", cnam.Text)
             Dim ds As New DataSet
             ko1 = adp.Fill(ds, "cha")
-            Dim sum, tr1 As String
+            Dim commodity, tr1 As String
             tr1 = ""
-            sum = cnam.Text
-            Dim stoo As Double = 0
+            commodity = cnam.Text
+            Dim opnQty As Double = 0
             For i = 0 To ko1 - 1
                 ' The list keeps a trailing ", ", e.g. "A, B, ".
                 tr1 = tr1 & ds.Tables("cha").Rows(i).Item(0).ToString & ", "
                 ' Val reads a leading number and gives 0 for text that doesn't start with one,
                 ' e.g. "12kg" gives 12. Two rows holding 30 and 20 give 50.
-                stoo = stoo + Val(ds.Tables("cha").Rows(i).Item(2).ToString)
+                opnQty = opnQty + Val(ds.Tables("cha").Rows(i).Item(2).ToString)
             Next
             ' The opening row uses the start date as iName and holds the opening stock in Rate,
             ' which copyPrint uses to seed the running balance.
             st = "Insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & "," & 0 & ",?,'Opening Balance',?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("@iName", startDat)
-            cmd.Parameters.AddWithValue("@Rate", stoo)
+            cmd.Parameters.AddWithValue("@Rate", opnQty)
             cmd.Parameters.AddWithValue("@Remark", tr1)
             cmd.ExecuteNonQuery()
 
             st = "select Purchase_Date,sum(Qty) from PurchaseItemPost " & _
-                 "where Commodity='" & sum & "' and Location='" & tr1 & "' and cdate(Purchase_Date)>=cdate('" & startDat & "') and cdate(Purchase_Date)<=cdate('" & dp.Text & "') " & _
+                 "where Commodity='" & commodity & "' and Location='" & tr1 & "' and cdate(Purchase_Date)>=cdate('" & startDat & "') and cdate(Purchase_Date)<=cdate('" & dp.Text & "') " & _
               "group by Purchase_Date"
 
             ' Dates are compared through cdate so they order as dates. There is no upper date
@@ -61,13 +61,13 @@ Partial Public Class StockReg
             st = "select Purchase_Date,sum(Qty) from PurchaseItemPost " & _
                "where Commodity=? and cdate(Purchase_Date)>=cdate(?) group by Purchase_Date order by cdate(Purchase_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("@Commodity", sum)
+            adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
             adp.SelectCommand.Parameters.AddWithValue("@StartDate", startDat)
             Dim ds3 As New DataSet
             l = adp.Fill(ds3, "cha")
-            Dim ds5, ds4, qty, stoop, rate As String
+            Dim purDate, ds4, qty, stoop, rate As String
             For i = 0 To l - 1
-                ds5 = ds3.Tables("cha").Rows(i).Item(0).ToString
+                purDate = ds3.Tables("cha").Rows(i).Item(0).ToString
                 ds4 = 0
                 qty = ds3.Tables("cha").Rows(i).Item(1).ToString
                 stoop = 0
@@ -78,14 +78,14 @@ Partial Public Class StockReg
                 st = "Update RateAmtTemp set Qty=Qty+? where  iName=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@Qty", qty)
-                cmd.Parameters.AddWithValue("@iName", ds5)
+                cmd.Parameters.AddWithValue("@iName", purDate)
                 ho = cmd.ExecuteNonQuery
                 If ho = 0 Then
                     ' New date rows carry Rate 0; their balance is filled in by copyPrint.
                     st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?,?," & 0 & "," & 0 & ",'','')"
 
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("@iName", ds5)
+                    cmd.Parameters.AddWithValue("@iName", purDate)
                     cmd.Parameters.AddWithValue("@Qty", qty)
 
                     cmd.ExecuteNonQuery()
@@ -97,28 +97,28 @@ Partial Public Class StockReg
 
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("@Commodity", sum)
+            adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
             adp.SelectCommand.Parameters.AddWithValue("@StartDate", startDat)
             Dim ds2 As New DataSet
             ko = adp.Fill(ds2, "cha")
-            Dim dss5, dss4, qtyy As String
+            Dim issDate, dss4, issQty As String
             For i = 0 To ko - 1
-                dss5 = ds2.Tables("cha").Rows(i).Item(0).ToString
+                issDate = ds2.Tables("cha").Rows(i).Item(0).ToString
                 dss4 = 0
-                qtyy = 0
-                qtyy = ds2.Tables("cha").Rows(i).Item(1).ToString
+                issQty = 0
+                issQty = ds2.Tables("cha").Rows(i).Item(1).ToString
                 ' Issue totals go into Amount through the same update-or-insert, so purchases and
                 ' issues for one date share a row.
                 st = "Update RateAmtTemp set Amount=Amount+? where  iName=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@Amount", qtyy)
-                cmd.Parameters.AddWithValue("@iName", dss5)
+                cmd.Parameters.AddWithValue("@Amount", issQty)
+                cmd.Parameters.AddWithValue("@iName", issDate)
                 n = cmd.ExecuteNonQuery
                 If n = 0 Then
                     st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & ",?," & 0 & ",'','')"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("@iName", dss5)
-                    cmd.Parameters.AddWithValue("@Amount", qtyy)
+                    cmd.Parameters.AddWithValue("@iName", issDate)
+                    cmd.Parameters.AddWithValue("@Amount", issQty)
                     cmd.ExecuteNonQuery()
                 End If
 
@@ -239,18 +239,18 @@ Partial Public Class StockReg
             adp.SelectCommand.Parameters.AddWithValue("@Commodity", cnam.Text)
             Dim ds As New DataSet
             ko1 = adp.Fill(ds, "cha")
-            Dim sum, tr1 As String
+            Dim commodity, tr1 As String
             tr1 = ""
-            sum = cnam.Text
-            Dim stoo As Double = 0
+            commodity = cnam.Text
+            Dim opnQty As Double = 0
             For i = 0 To ko1 - 1
                 tr1 = tr1 & ds.Tables("cha").Rows(i).Item(0).ToString & ", "
-                stoo = stoo + Val(ds.Tables("cha").Rows(i).Item(2).ToString)
+                opnQty = opnQty + Val(ds.Tables("cha").Rows(i).Item(2).ToString)
             Next
             st = "Insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & "," & 0 & ",?,'Opening Balance',?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("@iName", startDat)
-            cmd.Parameters.AddWithValue("@Rate", stoo)
+            cmd.Parameters.AddWithValue("@Rate", opnQty)
             cmd.Parameters.AddWithValue("@Remark", tr1)
             cmd.ExecuteNonQuery()
 
@@ -258,26 +258,26 @@ Partial Public Class StockReg
                "where Commodity=? and cdate(Purchase_Date)>=cdate(?) order by cdate(Purchase_Date)"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("@Commodity", sum)
+            adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
             adp.SelectCommand.Parameters.AddWithValue("@StartDate", startDat)
             Dim ds3 As New DataSet
             l = adp.Fill(ds3, "cha")
-            Dim ds5, ds4 As String
+            Dim purDate, purLocation As String
             Dim qty As String
             For i = 0 To l - 1
-                ds5 = ds3.Tables("cha").Rows(i).Item(0).ToString
+                purDate = ds3.Tables("cha").Rows(i).Item(0).ToString
                 qty = ds3.Tables("cha").Rows(i).Item(1).ToString
-                ds4 = ds3.Tables("cha").Rows(i).Item(2).ToString
+                purLocation = ds3.Tables("cha").Rows(i).Item(2).ToString
                 Dim tr As String = "Purchase"
                 ' Each purchase line becomes its own row, with its location in Remark. Nothing is
                 ' merged by date here.
                 st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?,?," & 0 & "," & 0 & ",?,?)"
 
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@iName", ds5)
+                cmd.Parameters.AddWithValue("@iName", purDate)
                 cmd.Parameters.AddWithValue("@Qty", qty)
                 cmd.Parameters.AddWithValue("@Title", tr)
-                cmd.Parameters.AddWithValue("@Remark", ds4)
+                cmd.Parameters.AddWithValue("@Remark", purLocation)
 
                 cmd.ExecuteNonQuery()
             Next
@@ -287,24 +287,24 @@ Partial Public Class StockReg
 
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("@Commodity", sum)
+            adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
             adp.SelectCommand.Parameters.AddWithValue("@StartDate", startDat)
             Dim ds2 As New DataSet
             ko = adp.Fill(ds2, "cha")
-            Dim dss5, dss4 As String
-            Dim oty As String
+            Dim issDate, issLocation As String
+            Dim issQty As String
             For i = 0 To ko - 1
-                dss5 = ds2.Tables("cha").Rows(i).Item(0).ToString
-                oty = ds2.Tables("cha").Rows(i).Item(1).ToString
-                dss4 = ds2.Tables("cha").Rows(i).Item(2).ToString
+                issDate = ds2.Tables("cha").Rows(i).Item(0).ToString
+                issQty = ds2.Tables("cha").Rows(i).Item(1).ToString
+                issLocation = ds2.Tables("cha").Rows(i).Item(2).ToString
                 Dim ss As String = "Issue"
                 st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & ",?," & 0 & ",?,?)"
 
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@iName", dss5)
-                cmd.Parameters.AddWithValue("@Amount", oty)
+                cmd.Parameters.AddWithValue("@iName", issDate)
+                cmd.Parameters.AddWithValue("@Amount", issQty)
                 cmd.Parameters.AddWithValue("@Title", ss)
-                cmd.Parameters.AddWithValue("@Remark", dss4)
+                cmd.Parameters.AddWithValue("@Remark", issLocation)
 
                 cmd.ExecuteNonQuery()
             Next
@@ -343,38 +343,38 @@ Partial Public Class StockReg
             If r <> 0 Then startDat = ds1.Tables("cha").Rows(0).Item(3).ToString Else MsgBox("Opening Data Not Present.") : Exit Sub
             st = "select distinct Commodity from CommoLocation"
             st = "select distinct Commodity&'*'&Unit from CommoLocation"
-            Dim purqty, purval, issqty, openval, issval, qty, val As Double
+            Dim purqty, purRate, issqty, opnQty, openRate, qty, val As Double
             Dim rate As Single
-            Dim str, str1, code As String
+            Dim str, commodity, unit As String
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim i As Integer
             Dim k, ko, ko1, l, m As Integer
             k = adp.Fill(ds, "cha")
             For i = 0 To k - 1
-                openval = 0 : purqty = 0 : issqty = 0 : issval = 0 : purval = 0
+                opnQty = 0 : purqty = 0 : issqty = 0 : openRate = 0 : purRate = 0
 
                 str = ds.Tables("cha").Rows(i).Item(0).ToString
                 ' This splits at the first '*', so the commodity name must not contain '*' or the
                 ' name and unit parts come apart wrongly.
-                str1 = str.Substring(0, str.IndexOf("*"))
-                code = str.Substring(str.IndexOf("*") + 1)
+                commodity = str.Substring(0, str.IndexOf("*"))
+                unit = str.Substring(str.IndexOf("*") + 1)
                 st = "select sum(OpeningQty) from CommoLocation where Commodity=?"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("@Commodity", str1)
+                adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
                 Dim ds5 As New DataSet
                 ko = adp.Fill(ds5, "cha")
                 ' A sum over no rows still returns one row, with a null that ToString turns into
                 ' "", so this checks for "" rather than a row count.
                 If ds5.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                    openval = ds5.Tables("cha").Rows(0).Item(0).ToString
+                    opnQty = ds5.Tables("cha").Rows(0).Item(0).ToString
                     st = "select * from CommoNot where Commodity=?"
                     adp = New OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@Commodity", str1)
+                    adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
                     Dim ds4 As New DataSet
                     ko1 = adp.Fill(ds4, "cha")
                     If ko1 <> 0 Then
-                        issval = ds4.Tables("cha").Rows(0).Item(1).ToString
+                        openRate = ds4.Tables("cha").Rows(0).Item(1).ToString
 
                     End If
                 End If
@@ -383,20 +383,20 @@ Partial Public Class StockReg
                 ' avg(Rate) is the average purchase rate, not a total value.
                 st = "select sum(Qty),avg(Rate) from PurchaseMaster m,PurchaseItem i where m.PurchaseId=i.PurchaseId  and Commodity=? and cdate(Purchase_Date)>=cdate(?)"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("@Commodity", str1)
+                adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
                 adp.SelectCommand.Parameters.AddWithValue("@StartDate", startDat)
                 Dim ds1 As New DataSet
                 l = adp.Fill(ds1, "cha")
                 If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then
                     purqty = ds1.Tables("cha").Rows(0).Item(0).ToString
-                    purval = ds1.Tables("cha").Rows(0).Item(1).ToString
+                    purRate = ds1.Tables("cha").Rows(0).Item(1).ToString
 
 
                 End If
 
                 st = "select sum(Qty) from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity=? and cdate(Issue_Date)>=cdate(?)"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("@Commodity", str1)
+                adp.SelectCommand.Parameters.AddWithValue("@Commodity", commodity)
                 adp.SelectCommand.Parameters.AddWithValue("@StartDate", startDat)
                 Dim ds2 As New DataSet
                 m = adp.Fill(ds2, "cha")
@@ -407,20 +407,20 @@ Partial Public Class StockReg
                 End If
                 ' This is opening plus purchases minus issues from startDat on, e.g. 40 + 25 - 15
                 ' = 50.
-                qty = openval + purqty - issqty
+                qty = opnQty + purqty - issqty
 
-                ' This is the mean of issval and purval, rounded to two places. For example, 10
-                ' and 12.5 give 11.25. With no purchases purval stays 0, so 10 gives 5.00.
-                rate = Format((issval + purval) / 2, "0.00")
+                ' This is the mean of openRate and purRate, rounded to two places. For example, 10
+                ' and 12.5 give 11.25. With no purchases purRate stays 0, so 10 gives 5.00.
+                rate = Format((openRate + purRate) / 2, "0.00")
                 ' For example, 50 × 11.25 = 562.5.
                 val = qty * rate
                 st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?,?,?,?,?)"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@iName", str1)
+                cmd.Parameters.AddWithValue("@iName", commodity)
                 cmd.Parameters.AddWithValue("@Qty", qty)
                 cmd.Parameters.AddWithValue("@Rate", rate)
                 cmd.Parameters.AddWithValue("@Amount", val)
-                cmd.Parameters.AddWithValue("@Title", code)
+                cmd.Parameters.AddWithValue("@Title", unit)
                 cmd.ExecuteNonQuery()
 
             Next

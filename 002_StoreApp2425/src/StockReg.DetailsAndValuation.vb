@@ -65,8 +65,8 @@ Partial Public Class StockReg
             st = ss
             Dim obj, obj11, obj111, obj11222, obj11PUR, obj11PurRetu, obj44, obj222, obj333, objMilkReturn, ObjMilkExpi As DataSet
             Dim cnt As Integer
-            Dim opst, stock, Newissue, Purchase, Issue, Receive, damage, Purchase_Return, Transferstock As Double
-            Dim item, sitnm, grno, code As String
+            Dim opst, stock, transferIn, Purchase, Issue, Receive, damage, Purchase_Return, Transferstock As Double
+            Dim item, sitnm, grno, unit As String
             adp = New OleDb.OleDbDataAdapter(st, cn)
             obj = New DataSet
             cnt = adp.Fill(obj, "cha")
@@ -79,8 +79,8 @@ Partial Public Class StockReg
             For l = 0 To cnt - 1
                 grno = 0
                 item = "" : sitnm = ""
-                code = ""
-                code = obj.Tables("cha").Rows(l).Item(0).ToString
+                unit = ""
+                unit = obj.Tables("cha").Rows(l).Item(0).ToString
                 If flagin = 1 Then
                     item = obj.Tables("cha").Rows(l).Item(1).ToString
                     sitnm = obj.Tables("cha").Rows(l).Item(2).ToString
@@ -186,8 +186,8 @@ Partial Public Class StockReg
                 adp.SelectCommand.Parameters.AddWithValue("@ToSite", sitnm)
                 obj11 = New DataSet
                 cnt = adp.Fill(obj11, "cha")
-                Newissue = 0
-                If obj11.Tables("cha").Rows(0).Item(0).ToString <> "" Then Newissue = obj11.Tables("cha").Rows(0).Item(0).ToString
+                transferIn = 0
+                If obj11.Tables("cha").Rows(0).Item(0).ToString <> "" Then transferIn = obj11.Tables("cha").Rows(0).Item(0).ToString
 
                 st = "select Sum(Qty) from SiteToSiteItem  where Commodity=? and FromSite=?"
                 adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -211,7 +211,7 @@ Partial Public Class StockReg
                 ' parts.
                 Purchase = Format(Purchase, "0.000")
                 Receive = 0
-                Newissue = Format(Newissue, "0.000")
+                transferIn = Format(transferIn, "0.000")
                 Purchase_Return = Format(Purchase_Return, "0.000")
                 Issue = Format(Issue, "0.000")
                 Transferstock = Format(Transferstock, "0.000")
@@ -219,17 +219,17 @@ Partial Public Class StockReg
                 ' Balance = opening + purchases + milk returns and expiries + receipts + transfers
                 ' in − purchase returns − issues − transfers out − shortages. For example, 10 + 50
                 ' + 2 + 0 + 5 − 3 − 20 − 4 − 1 = 39.
-                stock = Format(opst + Purchase + MilkReturn + Receive + Newissue - Purchase_Return - Issue - Transferstock - damage, "0.000")
+                stock = Format(opst + Purchase + MilkReturn + Receive + transferIn - Purchase_Return - Issue - Transferstock - damage, "0.000")
                 ' Only the last processed item's summary survives. It is shown if every row is
                 ' later removed as all-zero.
                 stPrint = item & " => Purchase Qty=" & Purchase & ", Issue Qty=" & Issue & ", Damage Qty=" & damage & ", Stock Qty=" & stock
                 Try
                     ' Values are positional and must follow the column order of Issue_ItemTemp.
                     ' The seventh value carries transfers in plus milk returns and expiries.
-                    st = "insert into Issue_ItemTemp values(" & grno & ",?,?,?," & SqlNum(Purchase) & "," & SqlNum(Receive) & "," & SqlNum(Newissue + MilkReturn) & "," & SqlNum(Issue) & "," & SqlNum(Purchase_Return) & "," & SqlNum(Transferstock) & "," & SqlNum(damage) & "," & SqlNum(stock) & "," & SqlNum(opst) & ",'')"
+                    st = "insert into Issue_ItemTemp values(" & grno & ",?,?,?," & SqlNum(Purchase) & "," & SqlNum(Receive) & "," & SqlNum(transferIn + MilkReturn) & "," & SqlNum(Issue) & "," & SqlNum(Purchase_Return) & "," & SqlNum(Transferstock) & "," & SqlNum(damage) & "," & SqlNum(stock) & "," & SqlNum(opst) & ",'')"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Commodity", item)
-                    cmd.Parameters.AddWithValue("@Unit", code)
+                    cmd.Parameters.AddWithValue("@Unit", unit)
                     cmd.Parameters.AddWithValue("@Location", sitnm)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
@@ -310,25 +310,25 @@ ne:
             ds1 = New DataSet
             r = adp.Fill(ds1, "cha")
             Dim l As Integer
-            Dim [not], code, invno As String
-            Dim rate, price, i, j As Double
-            Dim f As Single
-            Dim nettaxrate As Double
-            Dim totqty, totremvalue As Double
+            Dim purQty, commodity, grnNo As String
+            Dim rate, lessAmt, amount, sgstAmt As Double
+            Dim gstRate As Single
+            Dim netAmt As Double
+            Dim totqty, newLessAmt As Double
             Dim a As Integer = 0
-            Dim kvd As Single
+            Dim sgstRate As Single
             Dim gst As Double
             For l = a To r - 1
                 Try
-                    code = ds1.Tables("cha").Rows(l).Item(21).ToString
-                    invno = ds1.Tables("cha").Rows(l).Item(23).ToString
-                    [not] = ds1.Tables("cha").Rows(l).Item(24).ToString
+                    commodity = ds1.Tables("cha").Rows(l).Item(21).ToString
+                    grnNo = ds1.Tables("cha").Rows(l).Item(23).ToString
+                    purQty = ds1.Tables("cha").Rows(l).Item(24).ToString
                     rate = ds1.Tables("cha").Rows(l).Item(25).ToString
-                    price = ds1.Tables("cha").Rows(l).Item(30).ToString
-                    f = ds1.Tables("cha").Rows(l).Item(27).ToString
-                    kvd = ds1.Tables("cha").Rows(l).Item(33).ToString
+                    lessAmt = ds1.Tables("cha").Rows(l).Item(30).ToString
+                    gstRate = ds1.Tables("cha").Rows(l).Item(27).ToString
+                    sgstRate = ds1.Tables("cha").Rows(l).Item(33).ToString
 
-                    st = "select *  from Issue_ItemTemp  where GRNno=" & invno
+                    st = "select *  from Issue_ItemTemp  where GRNno=" & grnNo
                     adp = New OleDb.OleDbDataAdapter(st, cn)
                     dsDepo = New DataSet
                     Dim srno As Integer
@@ -337,16 +337,16 @@ ne:
                     ' Column 7 of the temp row supplies the quantity used to revalue this purchase
                     ' line.
                     totqty = dsDepo.Tables("cha").Rows(0).Item(7).ToString
-                    ' LessAmt is scaled to the new quantity: price / [not] × totqty. For example,
-                    ' 100 / 10 × 4 = 40. With rate 25: i = 100, gst at f = 5 is 5, j at kvd = 2.5
-                    ' is 2.5, and net = 100 + 5 + 2.5 − 40 = 67.5.
-                    totremvalue = Format(price / CDbl([not]) * totqty, "0.00")
-                    i = Format(CDbl(rate) * totqty, "0.00")
-                    gst = f * i / 100
-                    j = kvd * i / 100
-                    nettaxrate = Format(i + gst + j - totremvalue, "0.00")
+                    ' LessAmt is scaled to the new quantity: lessAmt / purQty × totqty. For example,
+                    ' 100 / 10 × 4 = 40. With rate 25: amount = 100, gst at gstRate = 5 is 5,
+                    ' sgstAmt at sgstRate = 2.5 is 2.5, and net = 100 + 5 + 2.5 − 40 = 67.5.
+                    newLessAmt = Format(lessAmt / CDbl(purQty) * totqty, "0.00")
+                    amount = Format(CDbl(rate) * totqty, "0.00")
+                    gst = gstRate * amount / 100
+                    sgstAmt = sgstRate * amount / 100
+                    netAmt = Format(amount + gst + sgstAmt - newLessAmt, "0.00")
 
-                    st = "update PurchasePrint set Qty=" & totqty & ",Amount=" & Format(i, "0.00") & ",GSTAmt=" & gst & ",SGSTAmt=" & j & ",LessAmt=" & totremvalue & ",NetAmt=" & Format(nettaxrate, "0.00") & " where GRNno=" & invno
+                    st = "update PurchasePrint set Qty=" & totqty & ",Amount=" & Format(amount, "0.00") & ",GSTAmt=" & gst & ",SGSTAmt=" & sgstAmt & ",LessAmt=" & newLessAmt & ",NetAmt=" & Format(netAmt, "0.00") & " where GRNno=" & grnNo
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception

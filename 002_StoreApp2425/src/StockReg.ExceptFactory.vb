@@ -52,7 +52,7 @@ Partial Public Class StockReg
             Dim ds As New DataSet
             Dim rn, r As Integer
             Dim k, j, s1, bal, valuation, tc, pur, i As Double
-            Dim com, cha, Sno, ssno As String
+            Dim com, site, Sno, unit As String
             ' Exit Sub here still runs the Finally block, which closes the connection and resets
             ' the cursor.
             r = adp.Fill(ds, "cha")
@@ -62,8 +62,8 @@ Partial Public Class StockReg
             End If
             For rn = 0 To r - 1
                 Sno = 0
-                com = "" : cha = "" : ssno = ""
-                ssno = ds.Tables("cha").Rows(rn).Item(0).ToString
+                com = "" : site = "" : unit = ""
+                unit = ds.Tables("cha").Rows(rn).Item(0).ToString
                 com = ds.Tables("cha").Rows(rn).Item(1).ToString
                 If com = "SKIM MILK" Then Continue For
                 If com = "LOOSE KHOA" Or com = "LOOSE GHEE" Or com = "LOOSE PANEER" Or com = "LOOSE CHHANA" Then Continue For
@@ -135,8 +135,8 @@ Partial Public Class StockReg
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("@Commodity", com)
                 Dim dset As New DataSet
-                Dim rtestr As Integer
-                rtestr = adp.Fill(dset, "cha")
+                Dim rReturn As Integer
+                rReturn = adp.Fill(dset, "cha")
                 Dim tc1 As Double = 0.0
                 If dset.Tables("cha").Rows(0).Item(0).ToString <> "" Then tc1 = dset.Tables("cha").Rows(0).Item(0).ToString
 
@@ -144,8 +144,8 @@ Partial Public Class StockReg
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("@Commodity", com)
                 Dim dset2 As New DataSet
-                Dim rtestr2 As Integer
-                rtestr2 = adp.Fill(dset2, "cha")
+                Dim rExpiry As Integer
+                rExpiry = adp.Fill(dset2, "cha")
                 If dset2.Tables("cha").Rows(0).Item(0).ToString <> "" Then tc1 = tc1 + dset2.Tables("cha").Rows(0).Item(0).ToString
 
                 st = "select Sum(Qty) from ProcessItem  where Commodity=?"
@@ -156,9 +156,9 @@ Partial Public Class StockReg
                 r4 = adp.Fill(ds4, "cha")
                 Dim j1 As Double = 0.0
                 If ds4.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                    ' cha is reset to "" on each pass and never set afterwards, so this test
+                    ' site is reset to "" on each pass and never set afterwards, so this test
                     ' always passes and the process issue sum is used.
-                    If cha = "NA" Or cha = "FACTORY" Or cha = "" Then j1 = ds4.Tables("cha").Rows(0).Item(0).ToString
+                    If site = "NA" Or site = "FACTORY" Or site = "" Then j1 = ds4.Tables("cha").Rows(0).Item(0).ToString
                 End If
 
                 st = "select Sum(Qty) from ProcessItemOther  where Commodity=?"
@@ -168,7 +168,7 @@ Partial Public Class StockReg
                 Dim ds5 As New DataSet
                 r5 = adp.Fill(ds5, "cha")
                 If ds5.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                    If cha = "NA" Or cha = "FACTORY" Or cha = "" Then j1 = j1 + Val(ds5.Tables("cha").Rows(0).Item(0).ToString)
+                    If site = "NA" Or site = "FACTORY" Or site = "" Then j1 = j1 + Val(ds5.Tables("cha").Rows(0).Item(0).ToString)
                 End If
 
                 If com = "LOOSE KHOA" Or com = "LOOSE GHEE" Or com = "LOOSE PANEER" Then
@@ -271,8 +271,8 @@ Partial Public Class StockReg
                     ' Sno holds "0", so every row is stored with serial 0.
                     cmd.Parameters.AddWithValue("@p1", CInt(Sno))
                     cmd.Parameters.AddWithValue("@p2", com)
-                    cmd.Parameters.AddWithValue("@p3", ssno)
-                    cmd.Parameters.AddWithValue("@p4", cha)
+                    cmd.Parameters.AddWithValue("@p3", unit)
+                    cmd.Parameters.AddWithValue("@p4", site)
                     cmd.Parameters.AddWithValue("@p5", pur)
                     cmd.Parameters.AddWithValue("@p6", i)
                     ' Transfers, milk returns and expiries are stored together in this one column.

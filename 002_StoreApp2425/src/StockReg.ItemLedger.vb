@@ -41,19 +41,19 @@ Partial Public Class StockReg
                                 Dim dsA As New DataSet
                                 Dim rc As Integer = adp.Fill(dsA, "cha")
                                 Dim i As Integer
-                                Dim fcommo As String = ""
-                                Dim strt As String = ""
+                                Dim siteList As String = ""
+                                Dim unit As String = ""
                                 Dim opnQty As Double = 0
                                 ' The opening quantity is summed over every matching row. The
                                 ' first column of each row is joined with ", " and the trailing
                                 ' separator is kept. For example, rows with 40 and 60 give an
                                 ' opening of 100.
                                 For i = 0 To rc - 1
-                                    fcommo = fcommo & dsA.Tables("cha").Rows(i).Item(0).ToString & ", "
+                                    siteList = siteList & dsA.Tables("cha").Rows(i).Item(0).ToString & ", "
                                     opnQty = opnQty + Val(dsA.Tables("cha").Rows(i).Item(2).ToString)
 
                                     startDat = dsA.Tables("cha").Rows(i).Item(3).ToString
-                                    strt = dsA.Tables("cha").Rows(i).Item(4).ToString
+                                    unit = dsA.Tables("cha").Rows(i).Item(4).ToString
 
                                 Next
 
@@ -65,8 +65,8 @@ Partial Public Class StockReg
                                   & " values(?,?,'',?,?)"
                                 cmd = New OleDbCommand(st, cn)
                                 cmd.Parameters.AddWithValue("@SDate", startDat)
-                                cmd.Parameters.AddWithValue("@Rece_Desc", "O/B::" & fcommo)
-                                cmd.Parameters.AddWithValue("@Unit", strt)
+                                cmd.Parameters.AddWithValue("@Rece_Desc", "O/B::" & siteList)
+                                cmd.Parameters.AddWithValue("@Unit", unit)
                                 cmd.Parameters.AddWithValue("@Rece_Qty", opnQty)
                                 cmd.ExecuteNonQuery()
 
@@ -144,28 +144,28 @@ Partial Public Class StockReg
                                 Dim r2 As Integer = adp.Fill(ds2, "cha")
                                 ' The array has r2 + 1 slots and the last one is never filled.
                                 ' With no rows, none of the loops below run.
-                                Dim ledgerrr(r2) As ledg
+                                Dim ledger(r2) As ledg
                                 Dim j As Integer
                                 Dim I1, K As Integer
 
                                 For j = 0 To r2 - 1
-                                    ledgerrr(j) = Nothing
-                                    ledgerrr(j).fd0 = ds2.Tables("cha").Rows(j).Item(0).ToString
-                                    ledgerrr(j).fd1 = ds2.Tables("cha").Rows(j).Item(1).ToString
-                                    ledgerrr(j).fd2 = ds2.Tables("cha").Rows(j).Item(2).ToString
-                                    ledgerrr(j).fd3 = ds2.Tables("cha").Rows(j).Item(3).ToString
-                                    ledgerrr(j).fd4 = ds2.Tables("cha").Rows(j).Item(4).ToString
+                                    ledger(j) = Nothing
+                                    ledger(j).fd0 = ds2.Tables("cha").Rows(j).Item(0).ToString
+                                    ledger(j).fd1 = ds2.Tables("cha").Rows(j).Item(1).ToString
+                                    ledger(j).fd2 = ds2.Tables("cha").Rows(j).Item(2).ToString
+                                    ledger(j).fd3 = ds2.Tables("cha").Rows(j).Item(3).ToString
+                                    ledger(j).fd4 = ds2.Tables("cha").Rows(j).Item(4).ToString
                                     ' Quantities are fixed to three decimals before they are
                                     ' summed, and fd10 is handled the same way.
-                                    ledgerrr(j).fd5 = Format(Val(ds2.Tables("cha").Rows(j).Item(5).ToString), "0.000")
-                                    ledgerrr(j).fd6 = ds2.Tables("cha").Rows(j).Item(6).ToString
-                                    ledgerrr(j).fd7 = ds2.Tables("cha").Rows(j).Item(7).ToString
-                                    ledgerrr(j).fd8 = ds2.Tables("cha").Rows(j).Item(8).ToString
-                                    ledgerrr(j).fd9 = ds2.Tables("cha").Rows(j).Item(9).ToString
-                                    ledgerrr(j).fd10 = Format(Val(ds2.Tables("cha").Rows(j).Item(10).ToString), "0.000")
-                                    ledgerrr(j).fd11 = ds2.Tables("cha").Rows(j).Item(11).ToString
-                                    ledgerrr(j).fd12 = ds2.Tables("cha").Rows(j).Item(12).ToString
-                                    ledgerrr(j).fd13 = ds2.Tables("cha").Rows(j).Item(13).ToString
+                                    ledger(j).fd5 = Format(Val(ds2.Tables("cha").Rows(j).Item(5).ToString), "0.000")
+                                    ledger(j).fd6 = ds2.Tables("cha").Rows(j).Item(6).ToString
+                                    ledger(j).fd7 = ds2.Tables("cha").Rows(j).Item(7).ToString
+                                    ledger(j).fd8 = ds2.Tables("cha").Rows(j).Item(8).ToString
+                                    ledger(j).fd9 = ds2.Tables("cha").Rows(j).Item(9).ToString
+                                    ledger(j).fd10 = Format(Val(ds2.Tables("cha").Rows(j).Item(10).ToString), "0.000")
+                                    ledger(j).fd11 = ds2.Tables("cha").Rows(j).Item(11).ToString
+                                    ledger(j).fd12 = ds2.Tables("cha").Rows(j).Item(12).ToString
+                                    ledger(j).fd13 = ds2.Tables("cha").Rows(j).Item(13).ToString
 
                                 Next
 
@@ -176,18 +176,18 @@ Partial Public Class StockReg
                                 For I1 = 0 To r2 - 1
 
                                     If I1 = 0 Then
-                                        ledgerrr(I1).fd6 = ledgerrr(I1).fd6 + ledgerrr(I1).fd5
+                                        ledger(I1).fd6 = ledger(I1).fd6 + ledger(I1).fd5
                                     Else
-                                        ledgerrr(I1).fd6 = ledgerrr(I1 - 1).fd6 + ledgerrr(I1).fd5
+                                        ledger(I1).fd6 = ledger(I1 - 1).fd6 + ledger(I1).fd5
                                     End If
 
                                     If I1 = 0 Then
-                                        ledgerrr(I1).fd11 = ledgerrr(I1).fd11 + ledgerrr(I1).fd10
+                                        ledger(I1).fd11 = ledger(I1).fd11 + ledger(I1).fd10
                                     Else
-                                        ledgerrr(I1).fd11 = ledgerrr(I1 - 1).fd11 + ledgerrr(I1).fd10
+                                        ledger(I1).fd11 = ledger(I1 - 1).fd11 + ledger(I1).fd10
                                     End If
 
-                                    ledgerrr(I1).fd12 = ledgerrr(I1).fd6 - ledgerrr(I1).fd11
+                                    ledger(I1).fd12 = ledger(I1).fd6 - ledger(I1).fd11
 
                                 Next
 
@@ -205,20 +205,20 @@ Partial Public Class StockReg
                                     ' always written as an empty string.
                                     st = "INSERT INTO PurchaseTemp VALUES(?,?,?,?,?,?,?,?,?,?,?,?,?,?,'')"
                                     cmd = New OleDbCommand(st, cn)
-                                    cmd.Parameters.AddWithValue("@fd0", ledgerrr(K).fd0)
-                                    cmd.Parameters.AddWithValue("@fd1", ledgerrr(K).fd1)
-                                    cmd.Parameters.AddWithValue("@fd2", ledgerrr(K).fd2)
-                                    cmd.Parameters.AddWithValue("@fd3", ledgerrr(K).fd3)
-                                    cmd.Parameters.AddWithValue("@fd4", ledgerrr(K).fd4)
-                                    cmd.Parameters.AddWithValue("@fd5", ledgerrr(K).fd5)
-                                    cmd.Parameters.AddWithValue("@fd6", ledgerrr(K).fd6)
-                                    cmd.Parameters.AddWithValue("@fd7", ledgerrr(K).fd7)
-                                    cmd.Parameters.AddWithValue("@fd8", ledgerrr(K).fd8)
-                                    cmd.Parameters.AddWithValue("@fd9", ledgerrr(K).fd9)
-                                    cmd.Parameters.AddWithValue("@fd10", ledgerrr(K).fd10)
-                                    cmd.Parameters.AddWithValue("@fd11", ledgerrr(K).fd11)
-                                    cmd.Parameters.AddWithValue("@fd12", ledgerrr(K).fd12)
-                                    cmd.Parameters.AddWithValue("@fd13", ledgerrr(K).fd13)
+                                    cmd.Parameters.AddWithValue("@fd0", ledger(K).fd0)
+                                    cmd.Parameters.AddWithValue("@fd1", ledger(K).fd1)
+                                    cmd.Parameters.AddWithValue("@fd2", ledger(K).fd2)
+                                    cmd.Parameters.AddWithValue("@fd3", ledger(K).fd3)
+                                    cmd.Parameters.AddWithValue("@fd4", ledger(K).fd4)
+                                    cmd.Parameters.AddWithValue("@fd5", ledger(K).fd5)
+                                    cmd.Parameters.AddWithValue("@fd6", ledger(K).fd6)
+                                    cmd.Parameters.AddWithValue("@fd7", ledger(K).fd7)
+                                    cmd.Parameters.AddWithValue("@fd8", ledger(K).fd8)
+                                    cmd.Parameters.AddWithValue("@fd9", ledger(K).fd9)
+                                    cmd.Parameters.AddWithValue("@fd10", ledger(K).fd10)
+                                    cmd.Parameters.AddWithValue("@fd11", ledger(K).fd11)
+                                    cmd.Parameters.AddWithValue("@fd12", ledger(K).fd12)
+                                    cmd.Parameters.AddWithValue("@fd13", ledger(K).fd13)
                                     cmd.ExecuteNonQuery()
                                 Next
                                 ' Every row gets the same note: the item name followed by the

@@ -54,14 +54,14 @@ Partial Public Class StockReg
             adp.SelectCommand.Parameters.AddWithValue("@SiteName", God.Text)
             Dim Dh As New DataSet
             Dim rowCount As Integer = adp.Fill(Dh, "cha")
-            Dim bal As String = ""
+            Dim site As String = ""
             Dim bUnit = ""
-            Dim bal2 As Double = 0
+            Dim opnQty As Double = 0
             ' If several CommoLocation rows match, only the last one's values survive. With no
             ' match, the opening row is still written with quantity 0.
             For i As Integer = 0 To rowCount - 1
-                bal = Dh.Tables("cha").Rows(i).Item(0).ToString
-                bal2 = Val(Dh.Tables("cha").Rows(i).Item(2).ToString)
+                site = Dh.Tables("cha").Rows(i).Item(0).ToString
+                opnQty = Val(Dh.Tables("cha").Rows(i).Item(2).ToString)
                 startDat = Dh.Tables("cha").Rows(i).Item(3).ToString
                 bUnit = Dh.Tables("cha").Rows(i).Item(4).ToString
             Next
@@ -72,9 +72,9 @@ Partial Public Class StockReg
             cmd = New OleDb.OleDbCommand(st, cn)
             ' If() substitutes an empty string when startDat is Nothing.
             cmd.Parameters.AddWithValue("@SDate", If(startDat, ""))
-            cmd.Parameters.AddWithValue("@Rece_Desc", "O/B::" & bal)
+            cmd.Parameters.AddWithValue("@Rece_Desc", "O/B::" & site)
             cmd.Parameters.AddWithValue("@Unit", bUnit)
-            cmd.Parameters.AddWithValue("@Rece_Qty", bal2)
+            cmd.Parameters.AddWithValue("@Rece_Qty", opnQty)
             cmd.ExecuteNonQuery()
 
             ' Receipts come from purchases, milk returns, expiries and transfers in. The ORDER BY
@@ -156,41 +156,41 @@ Partial Public Class StockReg
             Dim ledgCount As Integer = adp.Fill(dt, "cha")
             ' The array has ledgCount+1 slots; the last stays Nothing and every loop stops at
             ' ledgCount-1.
-            Dim arrel(ledgCount) As ledg
+            Dim ledger(ledgCount) As ledg
             For i As Integer = 0 To ledgCount - 1
-                arrel(i) = New ledg
+                ledger(i) = New ledg
                 ' Fields are read by column position, so this depends on PurchaseTemp's column
                 ' order.
-                arrel(i).fd0 = dt.Tables("cha").Rows(i).Item(0).ToString
-                arrel(i).fd1 = dt.Tables("cha").Rows(i).Item(1).ToString
-                arrel(i).fd2 = dt.Tables("cha").Rows(i).Item(2).ToString
-                arrel(i).fd3 = dt.Tables("cha").Rows(i).Item(3).ToString
-                arrel(i).fd4 = dt.Tables("cha").Rows(i).Item(4).ToString
-                arrel(i).fd5 = Format(Val(dt.Tables("cha").Rows(i).Item(5).ToString), "0.000")
-                arrel(i).fd6 = dt.Tables("cha").Rows(i).Item(6).ToString
-                arrel(i).fd7 = dt.Tables("cha").Rows(i).Item(7).ToString
-                arrel(i).fd8 = dt.Tables("cha").Rows(i).Item(8).ToString
-                arrel(i).fd9 = dt.Tables("cha").Rows(i).Item(9).ToString
-                arrel(i).fd10 = Format(Val(dt.Tables("cha").Rows(i).Item(10).ToString), "0.000")
-                arrel(i).fd11 = dt.Tables("cha").Rows(i).Item(11).ToString
-                arrel(i).fd12 = dt.Tables("cha").Rows(i).Item(12).ToString
-                arrel(i).fd13 = dt.Tables("cha").Rows(i).Item(13).ToString
+                ledger(i).fd0 = dt.Tables("cha").Rows(i).Item(0).ToString
+                ledger(i).fd1 = dt.Tables("cha").Rows(i).Item(1).ToString
+                ledger(i).fd2 = dt.Tables("cha").Rows(i).Item(2).ToString
+                ledger(i).fd3 = dt.Tables("cha").Rows(i).Item(3).ToString
+                ledger(i).fd4 = dt.Tables("cha").Rows(i).Item(4).ToString
+                ledger(i).fd5 = Format(Val(dt.Tables("cha").Rows(i).Item(5).ToString), "0.000")
+                ledger(i).fd6 = dt.Tables("cha").Rows(i).Item(6).ToString
+                ledger(i).fd7 = dt.Tables("cha").Rows(i).Item(7).ToString
+                ledger(i).fd8 = dt.Tables("cha").Rows(i).Item(8).ToString
+                ledger(i).fd9 = dt.Tables("cha").Rows(i).Item(9).ToString
+                ledger(i).fd10 = Format(Val(dt.Tables("cha").Rows(i).Item(10).ToString), "0.000")
+                ledger(i).fd11 = dt.Tables("cha").Rows(i).Item(11).ToString
+                ledger(i).fd12 = dt.Tables("cha").Rows(i).Item(12).ToString
+                ledger(i).fd13 = dt.Tables("cha").Rows(i).Item(13).ToString
             Next
             ' Running totals: fd6 accumulates receipts, fd11 accumulates issues, fd12 is their
             ' difference. Example: receipts 10, 0, 5 and issues 0, 4, 0 give fd6 10, 10, 15; fd11
             ' 0, 4, 4; fd12 10, 6, 11.
             For i As Integer = 0 To ledgCount - 1
                 If i = 0 Then
-                    arrel(i).fd6 = arrel(i).fd6 + arrel(i).fd5
+                    ledger(i).fd6 = ledger(i).fd6 + ledger(i).fd5
                 Else
-                    arrel(i).fd6 = arrel(i - 1).fd6 + arrel(i).fd5
+                    ledger(i).fd6 = ledger(i - 1).fd6 + ledger(i).fd5
                 End If
                 If i = 0 Then
-                    arrel(i).fd11 = arrel(i).fd11 + arrel(i).fd10
+                    ledger(i).fd11 = ledger(i).fd11 + ledger(i).fd10
                 Else
-                    arrel(i).fd11 = arrel(i - 1).fd11 + arrel(i).fd10
+                    ledger(i).fd11 = ledger(i - 1).fd11 + ledger(i).fd10
                 End If
-                arrel(i).fd12 = arrel(i).fd6 - arrel(i).fd11
+                ledger(i).fd12 = ledger(i).fd6 - ledger(i).fd11
             Next
             ' The table is emptied and refilled with the computed rows in sorted order.
             st = "delete from PurchaseTemp"
@@ -201,20 +201,20 @@ Partial Public Class StockReg
                 ' the table's column count and order.
                 st = "INSERT INTO PurchaseTemp VALUES(?,?,?,?,?,?,?,?,?,?,?,?,?,?,'')"
                 cmd = New OleDb.OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@fd0", arrel(i).fd0)
-                cmd.Parameters.AddWithValue("@fd1", arrel(i).fd1)
-                cmd.Parameters.AddWithValue("@fd2", arrel(i).fd2)
-                cmd.Parameters.AddWithValue("@fd3", arrel(i).fd3)
-                cmd.Parameters.AddWithValue("@fd4", arrel(i).fd4)
-                cmd.Parameters.AddWithValue("@fd5", arrel(i).fd5)
-                cmd.Parameters.AddWithValue("@fd6", arrel(i).fd6)
-                cmd.Parameters.AddWithValue("@fd7", arrel(i).fd7)
-                cmd.Parameters.AddWithValue("@fd8", arrel(i).fd8)
-                cmd.Parameters.AddWithValue("@fd9", arrel(i).fd9)
-                cmd.Parameters.AddWithValue("@fd10", arrel(i).fd10)
-                cmd.Parameters.AddWithValue("@fd11", arrel(i).fd11)
-                cmd.Parameters.AddWithValue("@fd12", arrel(i).fd12)
-                cmd.Parameters.AddWithValue("@fd13", arrel(i).fd13)
+                cmd.Parameters.AddWithValue("@fd0", ledger(i).fd0)
+                cmd.Parameters.AddWithValue("@fd1", ledger(i).fd1)
+                cmd.Parameters.AddWithValue("@fd2", ledger(i).fd2)
+                cmd.Parameters.AddWithValue("@fd3", ledger(i).fd3)
+                cmd.Parameters.AddWithValue("@fd4", ledger(i).fd4)
+                cmd.Parameters.AddWithValue("@fd5", ledger(i).fd5)
+                cmd.Parameters.AddWithValue("@fd6", ledger(i).fd6)
+                cmd.Parameters.AddWithValue("@fd7", ledger(i).fd7)
+                cmd.Parameters.AddWithValue("@fd8", ledger(i).fd8)
+                cmd.Parameters.AddWithValue("@fd9", ledger(i).fd9)
+                cmd.Parameters.AddWithValue("@fd10", ledger(i).fd10)
+                cmd.Parameters.AddWithValue("@fd11", ledger(i).fd11)
+                cmd.Parameters.AddWithValue("@fd12", ledger(i).fd12)
+                cmd.Parameters.AddWithValue("@fd13", ledger(i).fd13)
                 cmd.ExecuteNonQuery()
             Next
 

@@ -33,10 +33,10 @@ Partial Public Class StockReg
                 Exit Sub
             End If
             Dim i, cou As Integer
-            Dim itcode As String
+            Dim commodity As String
             Dim unit As String
-            Dim s1, s5, s7, s3, s4, s8, s6, ramt1 As Double
-            Dim i1 As Double
+            Dim s1, s5, s7, s3, s4, s8, s6, shortage As Double
+            Dim bal As Double
             Dim ds2 As DataSet
             ' s4 and s6 are reset here and at the start of the range pass. No query assigns them,
             ' so they stay 0 in every balance and inserted row.
@@ -44,19 +44,19 @@ Partial Public Class StockReg
                 s7 = 0
                 s4 = 0
                 s6 = 0
-                i1 = 0
+                bal = 0
                 s8 = 0
                 s1 = 0
                 s5 = 0
-                ramt1 = 0
-                itcode = ds.Tables("cha").Rows(i).Item(0).ToString
+                shortage = 0
+                commodity = ds.Tables("cha").Rows(i).Item(0).ToString
                 unit = ""
                 ' These five commodities get no rows at all.
-                If itcode = "SKIM MILK" Or itcode = "LOOSE KHOA" Or itcode = "LOOSE GHEE" Or itcode = "LOOSE PANEER" Or itcode = "LOOSE CHHANA" Then Continue For
+                If commodity = "SKIM MILK" Or commodity = "LOOSE KHOA" Or commodity = "LOOSE GHEE" Or commodity = "LOOSE PANEER" Or commodity = "LOOSE CHHANA" Then Continue For
                 ' Sites with an empty name are left out, so no row is built for them.
                 st = "select  distinct SiteName from CommoLocation where Commodity=? and SiteName<>''"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                 ds2 = New DataSet
                 cou = adp.Fill(ds2, "cha")
 
@@ -70,12 +70,12 @@ Partial Public Class StockReg
                         s3 = 0
                         s5 = 0
                         s8 = 0
-                        ramt1 = 0
+                        shortage = 0
                         ' An aggregate with no GROUP BY returns one row, holding null when nothing
                         ' matches. Val turns that null into 0.
                         st = "select Sum(OpeningQty) from CommoLocation where Commodity=? and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         Dim ds12 As New DataSet
                         Dim co As Integer
@@ -87,7 +87,7 @@ Partial Public Class StockReg
                         ' use BETWEEN, which includes it, so no day is counted twice.
                         st = "select Sum(Qty) from PurchaseItem  where Commodity=? and PurchaseId in(select PurchaseId from PurchaseMaster where cdate(Purchase_Date) < cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         ' OleDb parameters are positional and their names are ignored. They must
                         ' be added in the same order as the "?" marks in the SQL.
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
@@ -104,7 +104,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from PurchaseItemRetu  where Commodity=? and ReturnId in(select ReturnId from PurchaseMasterRetu where cdate(Return_Date) < cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         Dim ds8 As New DataSet
@@ -117,7 +117,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from ProcessItem  where Commodity=? and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         Dim ds3x As New DataSet
@@ -134,7 +134,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from ProcessItemOther  where Commodity=? and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         Dim ds3xx As New DataSet
@@ -151,7 +151,7 @@ Partial Public Class StockReg
                         ' before dp1.Text.
                         st = "select Sum(Qty) from MilkCollectReturn  where Commodity=? and SiteName=? and cdate(TransferDate) < cdate(?)"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         Dim ds5 As New DataSet
@@ -164,7 +164,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from MilkCollectExpiry  where Commodity=? and SiteName=? and cdate(TransferDate) < cdate(?)"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         Dim ds1x As New DataSet
@@ -178,7 +178,7 @@ Partial Public Class StockReg
                         ' Shortages are matched on FromSite, not on SiteName.
                         st = "select Sum(Qty) from ShortageItem  where Commodity=? and ID in(select ID from ShortageMaster where cdate(tDate) < cdate(?)) and FromSite=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         Dim ds3x1 As New DataSet
@@ -186,13 +186,13 @@ Partial Public Class StockReg
                         co9 = adp.Fill(ds3x1, "cha")
 
                         If ds3x1.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                            ramt1 = (ds3x1.Tables("cha").Rows(0).Item(0).ToString)
+                            shortage = (ds3x1.Tables("cha").Rows(0).Item(0).ToString)
                         End If
 
                         ' Worked example: opening 100, purchases 20, milk returns and expiry 5,
                         ' purchase returns 3, production 10, shortage 2 gives 110.000. Format
                         ' returns a string, which is converted back to Double.
-                        i1 = Format(s7 + s1 + s3 + s4 - s5 - s8 - s6 - ramt1, "0.000")
+                        bal = Format(s7 + s1 + s3 + s4 - s5 - s8 - s6 - shortage, "0.000")
                     Catch ex As Exception
                         MsgBox(ex.ToString)
                         Continue For
@@ -200,21 +200,21 @@ Partial Public Class StockReg
 
                     Try
                         ' The pre-range balance becomes the opening of the range. It must be
-                        ' copied before i1 and the other totals are reset.
-                        s7 = i1
+                        ' copied before bal and the other totals are reset.
+                        s7 = bal
                         s1 = 0
                         s3 = 0
                         s4 = 0
                         s5 = 0
                         s8 = 0
                         s6 = 0
-                        ramt1 = 0
-                        i1 = 0
+                        shortage = 0
+                        bal = 0
 
                         ' BETWEEN includes both ends, so entries dated dp1 and dp2 both count.
                         st = "select Sum(Qty) from PurchaseItem  where Commodity=? and PurchaseId in(select PurchaseId from PurchaseMaster where cdate(Purchase_Date) between cdate(?) and cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
@@ -228,7 +228,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from PurchaseItemRetu  where Commodity=? and ReturnId in(select ReturnId from PurchaseMasterRetu where cdate(Return_Date) between cdate(?) and cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
@@ -242,7 +242,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from ProcessItem  where Commodity=? and ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate(?) and cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
@@ -259,7 +259,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from ProcessItemOther  where Commodity=? and ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate(?) and cdate(?)) and SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
@@ -275,7 +275,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from MilkCollectReturn  where Commodity=? and SiteName=? and cdate(TransferDate) between cdate(?) and cdate(?)"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
@@ -289,7 +289,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from MilkCollectExpiry  where Commodity=? and SiteName=? and cdate(TransferDate) between cdate(?) and cdate(?)"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
@@ -303,7 +303,7 @@ Partial Public Class StockReg
 
                         st = "select Sum(Qty) from ShortageItem  where Commodity=? and ID in(select ID from ShortageMaster where cdate(tDate) between cdate(?) and cdate(?)) and FromSite=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                         adp.SelectCommand.Parameters.AddWithValue("?", location)
@@ -312,7 +312,7 @@ Partial Public Class StockReg
                         co9x = adp.Fill(ds3x2x, "cha")
 
                         If ds3x2x.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                            ramt1 = (ds3x2x.Tables("cha").Rows(0).Item(0).ToString)
+                            shortage = (ds3x2x.Tables("cha").Rows(0).Item(0).ToString)
                         End If
 
                         ' Each part is rounded to 3 decimals before the balance is taken. The
@@ -323,8 +323,8 @@ Partial Public Class StockReg
                         s5 = Format(s5, "0.000")
                         s8 = Format(s8, "0.000")
                         s6 = Format(s6, "0.000")
-                        ramt1 = Format(ramt1, "0.000")
-                        i1 = Format(s7 + s1 + s3 + s4 - s5 - s8 - s6 - ramt1, "0.000")
+                        shortage = Format(shortage, "0.000")
+                        bal = Format(s7 + s1 + s3 + s4 - s5 - s8 - s6 - shortage, "0.000")
                     Catch ex As Exception
                         MsgBox(ex.ToString)
                     End Try
@@ -335,7 +335,7 @@ Partial Public Class StockReg
                     Dim rate1 As Double = 0
                     st = "select avg(Rate) from PurchaseItem  where Commodity=?"
                     adp = New OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                    adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                     Dim ds1x1 As New DataSet
                     Dim co1x1 As Integer
                     co1x1 = adp.Fill(ds1x1, "cha")
@@ -345,7 +345,7 @@ Partial Public Class StockReg
                     Else
                         st = "select Rate from CommoNot where Commodity=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                        adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                         ds1 = New DataSet
                         r = adp.Fill(ds1, "cha")
                         If r <> 0 Then
@@ -354,13 +354,13 @@ Partial Public Class StockReg
                     End If
                     ' From here rate1 holds the stock value, not the rate. For example, a rate of
                     ' 12.5 and a closing of 110 gives 1375.00.
-                    rate1 = Format(rate1 * i1, "0.00")
+                    rate1 = Format(rate1 * bal, "0.00")
 
                     ' The unit is taken from the first CommoLocation row with a non-empty Unit. If
                     ' there is none, it stays "".
                     st = "select  Unit from CommoLocation where Commodity=? and Unit<>''"
                     adp = New OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("?", itcode)
+                    adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                     ds1 = New DataSet
                     r = adp.Fill(ds1, "cha")
                     If r <> 0 Then
@@ -370,9 +370,9 @@ Partial Public Class StockReg
                     ' table's column order. The three "?" marks are bound below in that order. The
                     ' value is stored as quoted text, and the display query reads it back with
                     ' val(Comments).
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(s1) & "," & SqlNum(s3) & "," & SqlNum(s4) & "," & SqlNum(s8) & "," & SqlNum(s5) & "," & SqlNum(s6) & "," & SqlNum(ramt1) & "," & SqlNum(i1) & "," & SqlNum(s7) & ",'" & SqlNum(rate1) & "')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(s1) & "," & SqlNum(s3) & "," & SqlNum(s4) & "," & SqlNum(s8) & "," & SqlNum(s5) & "," & SqlNum(s6) & "," & SqlNum(shortage) & "," & SqlNum(bal) & "," & SqlNum(s7) & ",'" & SqlNum(rate1) & "')"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", itcode)
+                    cmd.Parameters.AddWithValue("?", commodity)
                     cmd.Parameters.AddWithValue("?", unit)
                     cmd.Parameters.AddWithValue("?", location)
                     cmd.ExecuteNonQuery()
@@ -412,7 +412,7 @@ Partial Public Class StockReg
             dg1.Columns(7).Width = 100
             co2.Text = "No.of Record Found:" & CStr(rcount)
 
-            Dim droww As DataGridViewRow
+            Dim totalRow As DataGridViewRow
             Dim stotqty1, kount As Double
             Dim indx As Integer
 
@@ -420,13 +420,13 @@ Partial Public Class StockReg
             ' from column 2 onward are overwritten.
             ds.Tables("cha").Rows.Add() ' the totals' own row: Mono's grid takes no values in its new-row line
             indx = dg1.Rows.Count - 2
-            droww = dg1.Rows(indx)
+            totalRow = dg1.Rows(indx)
             stotqty1 = 0
             kount = 0
 
-            droww.Cells(0).Value = "  TOTAL ="
-            droww.DefaultCellStyle.BackColor = Color.LightPink
-            droww.DefaultCellStyle.Font = New Font("Tahoma", 9)
+            totalRow.Cells(0).Value = "  TOTAL ="
+            totalRow.DefaultCellStyle.BackColor = Color.LightPink
+            totalRow.DefaultCellStyle.Font = New Font("Tahoma", 9)
             Dim col As Integer
 
             ' Summing starts at column 2. Val gives 0 for text that does not start with a number.
@@ -444,7 +444,7 @@ Partial Public Class StockReg
                     End Try
                 Next
                 ' Totals are shown to 2 decimals, whatever precision the column itself uses.
-                droww.Cells(col).Value = Format(stotqty1, "0.00")
+                totalRow.Cells(col).Value = Format(stotqty1, "0.00")
             Next col
 
         Catch ex As Exception

@@ -23,7 +23,7 @@ Partial Public Class StockReg
             ' cursor is reset.
             adp = New OleDbDataAdapter(st, cn) : cht = New DataSet : Dim rr As Integer = adp.Fill(cht, "cha") : If rr = 0 Then MsgBox("No Stock Present for the Item.") : Exit Sub
             For k As Integer = 0 To rr - 1
-                Dim openStock, purc, prcsc, bal, issc, puc, purrc, exp, issuretC As Double : openStock = 0 : purc = 0 : prcsc = 0 : bal = 0 : issc = 0 : puc = 0 : purrc = 0 : exp = 0 : issuretC = 0 : Dim ko As Integer
+                Dim openStock, transferIn, transferOut, bal, issc, puc, purrc, shortage, issuretC As Double : openStock = 0 : transferIn = 0 : transferOut = 0 : bal = 0 : issc = 0 : puc = 0 : purrc = 0 : shortage = 0 : issuretC = 0 : Dim ko As Integer
                 Dim com, Loc, un As String : com = cht.Tables("cha").Rows(k).Item(0).ToString()
                 Loc = "" : un = ""
                 ' These five commodities get no row at all, so they never appear in the register
@@ -65,17 +65,17 @@ Partial Public Class StockReg
                         If ds5ab.Tables("cha").Rows(0).Item(0).ToString() <> "" Then issuretC += ds5ab.Tables("cha").Rows(0).Item(0).ToString()
 
                         st = "select Sum(Qty) from ShortageItem  where Commodity=? and ID in(select ID from ShortageMaster where cdate(tDate) < cdate(?))" : adp = New OleDbDataAdapter(st, cn) : adp.SelectCommand.Parameters.AddWithValue("@com", com) : adp.SelectCommand.Parameters.AddWithValue("@d1", dp1.Text) : Dim dss12 As New DataSet : Dim urc5 As Integer = adp.Fill(dss12, "cha")
-                        If dss12.Tables("cha").Rows(0).Item(0).ToString() <> "" Then exp = dss12.Tables("cha").Rows(0).Item(0).ToString()
+                        If dss12.Tables("cha").Rows(0).Item(0).ToString() <> "" Then shortage = dss12.Tables("cha").Rows(0).Item(0).ToString()
 
                         ' Inflows add and outflows subtract. For example, 10 opening + 5 purchased
                         ' + 2 returned in - 1 purchase return - 4 issued - 0.5 shortage = 11.500.
-                        bal = Format((openStock + puc + issuretC + purc - purrc - issc - prcsc - exp), "0.000")
+                        bal = Format((openStock + puc + issuretC + transferIn - purrc - issc - transferOut - shortage), "0.000")
                     Catch ex As Exception : MsgBox(ex.ToString()) : Exit Sub
                     End Try
                     Try
                         ' The balance before dp1 becomes this period's opening. Every movement
                         ' total is reset so that earlier quantities are not counted twice.
-                        openStock = bal : puc = 0 : issuretC = 0 : purc = 0 : purrc = 0 : issc = 0 : prcsc = 0 : exp = 0 : bal = 0
+                        openStock = bal : puc = 0 : issuretC = 0 : transferIn = 0 : purrc = 0 : issc = 0 : transferOut = 0 : shortage = 0 : bal = 0
                         ' Between includes both ends, and the opening queries use < dp1, so a
                         ' movement dated on dp1 counts once, in the period only.
                         st = "select Sum(Qty) from PurchaseItem  where Commodity=? and PurchaseId in(select PurchaseId from PurchaseMaster where cdate(Purchase_Date) between cdate(?) and cdate(?))" : adp = New OleDbDataAdapter(st, cn) : adp.SelectCommand.Parameters.AddWithValue("@com", com) : adp.SelectCommand.Parameters.AddWithValue("@d1", dp1.Text) : adp.SelectCommand.Parameters.AddWithValue("@d2", dp2.Text) : ds1 = New DataSet : Dim purc2 As Integer = adp.Fill(ds1, "cha")
@@ -97,11 +97,11 @@ Partial Public Class StockReg
                         If dst5tab.Tables("cha").Rows(0).Item(0).ToString() <> "" Then issuretC += dst5tab.Tables("cha").Rows(0).Item(0).ToString()
 
                         st = "select Sum(Qty) from ShortageItem  where Commodity=? and ID in(select ID from ShortageMaster where cdate(tDate) between cdate(?) and cdate(?))" : adp = New OleDbDataAdapter(st, cn) : adp.SelectCommand.Parameters.AddWithValue("@com", com) : adp.SelectCommand.Parameters.AddWithValue("@d1", dp1.Text) : adp.SelectCommand.Parameters.AddWithValue("@d2", dp2.Text) : Dim dss12t As New DataSet : Dim urc5t As Integer = adp.Fill(dss12t, "cha")
-                        If dss12t.Tables("cha").Rows(0).Item(0).ToString() <> "" Then exp = dss12t.Tables("cha").Rows(0).Item(0).ToString()
+                        If dss12t.Tables("cha").Rows(0).Item(0).ToString() <> "" Then shortage = dss12t.Tables("cha").Rows(0).Item(0).ToString()
 
                         ' Each figure is rounded to three decimals before the closing balance is
                         ' worked out, so the balance matches the figures shown.
-                        puc = Format((puc), "0.000") : issuretC = Format((issuretC), "0.000") : purc = Format((purc), "0.000") : purrc = Format((purrc), "0.000") : issc = Format((issc), "0.000") : prcsc = Format((prcsc), "0.000") : exp = Format((exp), "0.000") : bal = Format((openStock + puc + issuretC + purc - purrc - issc - prcsc - exp), "0.000")
+                        puc = Format((puc), "0.000") : issuretC = Format((issuretC), "0.000") : transferIn = Format((transferIn), "0.000") : purrc = Format((purrc), "0.000") : issc = Format((issc), "0.000") : transferOut = Format((transferOut), "0.000") : shortage = Format((shortage), "0.000") : bal = Format((openStock + puc + issuretC + transferIn - purrc - issc - transferOut - shortage), "0.000")
                     Catch ex As Exception : MsgBox(ex.ToString())
                     End Try
 
@@ -128,7 +128,7 @@ Partial Public Class StockReg
                     ' must follow the column order of Issue_ItemTemp.
                     st = "insert into Issue_ItemTemp values(0,?,?,?,?,?,?,?,?,?,?,?,?,?)" : cmd = New OleDbCommand(st, cn)
                     ' The valuation is passed as text; the grid query reads it back through val().
-                    cmd.Parameters.AddWithValue("@com", com) : cmd.Parameters.AddWithValue("@un", un) : cmd.Parameters.AddWithValue("@loc", Loc) : cmd.Parameters.AddWithValue("@puc", puc) : cmd.Parameters.AddWithValue("@issuretc", issuretC) : cmd.Parameters.AddWithValue("@purc", purc) : cmd.Parameters.AddWithValue("@issc", issc) : cmd.Parameters.AddWithValue("@purrc", purrc) : cmd.Parameters.AddWithValue("@prcsc", prcsc) : cmd.Parameters.AddWithValue("@exp", exp) : cmd.Parameters.AddWithValue("@bal", bal) : cmd.Parameters.AddWithValue("@open", openStock) : cmd.Parameters.AddWithValue("@price", CStr(price))
+                    cmd.Parameters.AddWithValue("@com", com) : cmd.Parameters.AddWithValue("@un", un) : cmd.Parameters.AddWithValue("@loc", Loc) : cmd.Parameters.AddWithValue("@puc", puc) : cmd.Parameters.AddWithValue("@issuretc", issuretC) : cmd.Parameters.AddWithValue("@purc", transferIn) : cmd.Parameters.AddWithValue("@issc", issc) : cmd.Parameters.AddWithValue("@purrc", purrc) : cmd.Parameters.AddWithValue("@prcsc", transferOut) : cmd.Parameters.AddWithValue("@exp", shortage) : cmd.Parameters.AddWithValue("@bal", bal) : cmd.Parameters.AddWithValue("@open", openStock) : cmd.Parameters.AddWithValue("@price", CStr(price))
                     cmd.ExecuteNonQuery()
                 End If
             Next

@@ -13,7 +13,7 @@ Partial Public Class StockReg
     ''' report form on that table.
     ''' </summary>
     Private Sub comStoDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim comm, place As String
+        Dim site, item As String
         If God.Text = "" Or cnam.Text = "" Then
             MsgBox("Empty Data, Site Name or Item Name.")
             Exit Sub
@@ -29,8 +29,8 @@ Partial Public Class StockReg
 
             ' For site "North" and item "Rice" this gives "North_Rice", read from table
             ' "StockNorth_RiceTemp".
-            place = God.Text & "_" & cnam.Text
-            Dim stockTable As String = "Stock" & place & "Temp"
+            item = God.Text & "_" & cnam.Text
+            Dim stockTable As String = "Stock" & item & "Temp"
             ' A register table exists only once it has been built, so check for it before
             ' querying.
             Dim tableInfo As DataTable = cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, stockTable, Nothing})
@@ -51,45 +51,45 @@ Partial Public Class StockReg
             Dim r As Integer
             r = adp.Fill(IssRece, "cha")
 
-            ' The split is on the first underscore: comm receives the site and place receives the
+            ' The split is on the first underscore: site receives the site and item keeps only the
             ' item, so a site name must hold no underscore.
-            comm = place.Substring(0, place.IndexOf("_"))
-            place = place.Substring(place.IndexOf("_") + 1)
+            site = item.Substring(0, item.IndexOf("_"))
+            item = item.Substring(item.IndexOf("_") + 1)
             ' Columns are read by position 0 to 16, so the register table's column order must
             ' match.
             For i = 0 To r - 1
                 Try
                     Dim Sdate As String
-                    Dim iss, recei, bal, hamali, net, comPrice, comHamali, issAmt, tpcost, loadcost, Claim, Insurance, distcost, InCome, otherCost, totalCost As Double
+                    Dim opeBag, opeQty, opeRat, purAmt, opeAmt, purBag, purQty, purRat, issBag, issQty, issRat, issAmt, cloBag, cloQty, cloRat, cloAmt As Double
 
                     '*************************************************************************
                     Sdate = IssRece.Tables("cha").Rows(i)(0).ToString
                     ' Each cell text is converted to Double; an empty or non-numeric cell throws,
                     ' and the Catch below reports it and skips only that row.
-                    iss = IssRece.Tables("cha").Rows(i)(1).ToString
-                    recei = IssRece.Tables("cha").Rows(i)(2).ToString
-                    bal = IssRece.Tables("cha").Rows(i)(3).ToString
-                    net = IssRece.Tables("cha").Rows(i)(4).ToString
-                    comPrice = IssRece.Tables("cha").Rows(i)(5).ToString
-                    comHamali = IssRece.Tables("cha").Rows(i)(6).ToString
-                    issAmt = IssRece.Tables("cha").Rows(i)(7).ToString
-                    hamali = IssRece.Tables("cha").Rows(i)(8).ToString
-                    tpcost = IssRece.Tables("cha").Rows(i)(9).ToString
-                    loadcost = IssRece.Tables("cha").Rows(i)(10).ToString
-                    Claim = IssRece.Tables("cha").Rows(i)(11).ToString
-                    Insurance = IssRece.Tables("cha").Rows(i)(12).ToString
-                    distcost = IssRece.Tables("cha").Rows(i)(13).ToString
-                    InCome = IssRece.Tables("cha").Rows(i)(14).ToString
-                    otherCost = IssRece.Tables("cha").Rows(i)(15).ToString
-                    totalCost = IssRece.Tables("cha").Rows(i)(16).ToString
+                    opeBag = IssRece.Tables("cha").Rows(i)(1).ToString
+                    opeQty = IssRece.Tables("cha").Rows(i)(2).ToString
+                    opeRat = IssRece.Tables("cha").Rows(i)(3).ToString
+                    opeAmt = IssRece.Tables("cha").Rows(i)(4).ToString
+                    purBag = IssRece.Tables("cha").Rows(i)(5).ToString
+                    purQty = IssRece.Tables("cha").Rows(i)(6).ToString
+                    purRat = IssRece.Tables("cha").Rows(i)(7).ToString
+                    purAmt = IssRece.Tables("cha").Rows(i)(8).ToString
+                    issBag = IssRece.Tables("cha").Rows(i)(9).ToString
+                    issQty = IssRece.Tables("cha").Rows(i)(10).ToString
+                    issRat = IssRece.Tables("cha").Rows(i)(11).ToString
+                    issAmt = IssRece.Tables("cha").Rows(i)(12).ToString
+                    cloBag = IssRece.Tables("cha").Rows(i)(13).ToString
+                    cloQty = IssRece.Tables("cha").Rows(i)(14).ToString
+                    cloRat = IssRece.Tables("cha").Rows(i)(15).ToString
+                    cloAmt = IssRece.Tables("cha").Rows(i)(16).ToString
 
                     Dim inv As IFormatProvider = System.Globalization.CultureInfo.InvariantCulture
-                    st = "Insert into RateAmtTempNew values(?,?," & iss.ToString(inv) & "," & recei.ToString(inv) & "," & bal.ToString(inv) & "," & net.ToString(inv) & "," & comPrice.ToString(inv) & "," & comHamali.ToString(inv) & "," & issAmt.ToString(inv) & "," & hamali.ToString(inv) & "," & tpcost.ToString(inv) & "," & loadcost.ToString(inv) & "," & Claim.ToString(inv) & "," & Insurance.ToString(inv) & "," & distcost.ToString(inv) & "," & InCome.ToString(inv) & "," & otherCost.ToString(inv) & "," & totalCost.ToString(inv) & ",'',?,'','','','','')"
+                    st = "Insert into RateAmtTempNew values(?,?," & opeBag.ToString(inv) & "," & opeQty.ToString(inv) & "," & opeRat.ToString(inv) & "," & opeAmt.ToString(inv) & "," & purBag.ToString(inv) & "," & purQty.ToString(inv) & "," & purRat.ToString(inv) & "," & purAmt.ToString(inv) & "," & issBag.ToString(inv) & "," & issQty.ToString(inv) & "," & issRat.ToString(inv) & "," & issAmt.ToString(inv) & "," & cloBag.ToString(inv) & "," & cloQty.ToString(inv) & "," & cloRat.ToString(inv) & "," & cloAmt.ToString(inv) & ",'',?,'','','','','')"
                     cmd = New OleDbCommand(st, cn)
                     ' Parameter order is item, site, then the stock date for the third
                     ' placeholder.
-                    cmd.Parameters.AddWithValue("?", place)
-                    cmd.Parameters.AddWithValue("?", comm)
+                    cmd.Parameters.AddWithValue("?", item)
+                    cmd.Parameters.AddWithValue("?", site)
                     cmd.Parameters.AddWithValue("?", Sdate)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception

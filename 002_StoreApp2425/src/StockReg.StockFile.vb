@@ -30,7 +30,7 @@ Partial Public Class StockReg
         Dim ii, jj, sr As Integer
 
         Dim ss, sd, sss, ll As Integer
-        Dim sAmt, sBag, sQty, sRat As String
+        Dim sDate, sBag, sQty, sRat As String
         Dim cnt, cntIss As Integer
 
         Try
@@ -127,7 +127,7 @@ Partial Public Class StockReg
         cnt = adp.Fill(ds, "cha")
 
         For ss = 0 To cnt - 1
-            sAmt = ds.Tables("cha").Rows(ss).Item(0).ToString
+            sDate = ds.Tables("cha").Rows(ss).Item(0).ToString
             sBag = 0
             sQty = ds.Tables("cha").Rows(ss).Item(1).ToString ' Qty
             sRat = 0
@@ -135,12 +135,12 @@ Partial Public Class StockReg
             st = "Update " & tbl & " set IssQty=IssQty+" & sQty & ",IssRat=IssRat+" & sQty & " where  SDate=?"
 
             cmd = New OleDbCommand(st, cn)
-            cmd.Parameters.AddWithValue("@SDate", sAmt)
+            cmd.Parameters.AddWithValue("@SDate", sDate)
             sss = cmd.ExecuteNonQuery
             If sss = 0 Then
                 st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & sBag & "," & sQty & "," & sQty & ",0)"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@SDate", sAmt)
+                cmd.Parameters.AddWithValue("@SDate", sDate)
                 cmd.ExecuteNonQuery()
             End If
 
@@ -152,7 +152,7 @@ Partial Public Class StockReg
         cnt = adp.Fill(ds, "cha")
 
         For sd = 0 To cnt - 1
-            sAmt = ds.Tables("cha").Rows(sd).Item(0).ToString
+            sDate = ds.Tables("cha").Rows(sd).Item(0).ToString
             sBag = 0
             sQty = ds.Tables("cha").Rows(sd).Item(1).ToString ' Qty
             sRat = 0
@@ -160,12 +160,12 @@ Partial Public Class StockReg
             st = "Update " & tbl & " set IssBag=IssBag+" & sQty & ",IssQty=IssQty+" & sQty & " where  SDate=?"
 
             cmd = New OleDbCommand(st, cn)
-            cmd.Parameters.AddWithValue("@SDate", sAmt)
+            cmd.Parameters.AddWithValue("@SDate", sDate)
             ll = cmd.ExecuteNonQuery
             If ll = 0 Then
                 st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & sQty & "," & sQty & ",0,0)"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@SDate", sAmt)
+                cmd.Parameters.AddWithValue("@SDate", sDate)
                 cmd.ExecuteNonQuery()
             End If
 

@@ -35,41 +35,41 @@ Partial Public Class StockReg
             End If
             Dim ro As Integer
             For ro = 0 To i - 1
-                Dim eid As String = ""
-                Dim em As String = ""
+                Dim commodity As String = ""
+                Dim site As String = ""
 
                 Dim v1, v2, v3, v4, v5, v6, v7 As Double
                 If flagin = 0 Then
-                    eid = ds.Tables("cha").Rows(ro)(0).ToString
+                    commodity = ds.Tables("cha").Rows(ro)(0).ToString
                     st = "select * from CommoLocation where Commodity=?"
 
                 End If
                 If flagin = 1 Then
-                    eid = cnam.Text
-                    em = God.Text
+                    commodity = cnam.Text
+                    site = God.Text
                     st = "select * from CommoLocation where Commodity=? and SiteName=?"
                 End If
                 If flagin = 2 Then
-                    eid = ds.Tables("cha").Rows(ro)(0).ToString
-                    em = God.Text
+                    commodity = ds.Tables("cha").Rows(ro)(0).ToString
+                    site = God.Text
                     st = "select * from CommoLocation where Commodity=? and SiteName=?"
                 End If
                 If flagin = 3 Then
-                    eid = cnam.Text
+                    commodity = cnam.Text
                     st = "select * from CommoLocation where Commodity=?"
                 End If
-                Dim boun As String = ""
+                Dim unit As String = ""
                 Dim OBQty As Double = 0
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 ' OLE DB binds "?" by position, so the parameters must be added in the order they
                 ' appear in st: the item, then the site only for flagin 1 and 2.
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds6 As New DataSet
                 Dim d6 As Integer = adp.Fill(ds6, "cha")
                 If d6 <> 0 Then
                     ' Only the first CommoLocation row is used. With none, the opening quantity is
-                    ' 0 and boun is empty.
-                    boun = ds6.Tables("cha").Rows(0)(4).ToString
+                    ' 0 and unit is empty.
+                    unit = ds6.Tables("cha").Rows(0)(4).ToString
                     OBQty = ds6.Tables("cha").Rows(0)(2).ToString
                 End If
                 If flagin = 0 Then
@@ -85,7 +85,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from PurchaseItem  where Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds3 As New DataSet
                 Dim d3 As Integer = adp.Fill(ds3, "cha")
                 v7 = 0
@@ -105,7 +105,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from PurchaseItemRetu  where Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds8 As New DataSet
                 Dim d8 As Integer = adp.Fill(ds8, "cha")
                 v6 = 0
@@ -123,7 +123,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from ProcessItem where Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds4 As New DataSet
                 Dim d4 As Integer = adp.Fill(ds4, "cha")
                 v3 = 0
@@ -141,7 +141,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from ProcessItemOther where Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds7 As New DataSet
                 Dim d7 As Integer = adp.Fill(ds7, "cha")
                 ' Issues from ProcessItem and ProcessItemOther are added together into v3.
@@ -161,7 +161,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from SiteToSiteItem i,SiteToSiteMaster m  where m.ID=i.ID and  Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds2 As New DataSet
                 Dim d1 As Integer = adp.Fill(ds2, "cha")
                 v2 = 0
@@ -179,7 +179,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from SiteToSiteItem  where Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds5 As New DataSet
                 Dim d2 As Integer = adp.Fill(ds5, "cha")
                 v4 = 0
@@ -197,7 +197,7 @@ Partial Public Class StockReg
                     st = "select Sum(Qty) from ShortageItem  where Commodity=?"
                 End If
                 adp = New OleDb.OleDbDataAdapter(st, cn)
-                AddKeyParams(adp.SelectCommand, eid, em, flagin)
+                AddKeyParams(adp.SelectCommand, commodity, site, flagin)
                 Dim ds12 As New DataSet
                 Dim d12 As Integer = adp.Fill(ds12, "cha")
                 Dim v9 As Double = 0
@@ -216,24 +216,24 @@ Partial Public Class StockReg
                 ' and 0.125 damaged, gives 12.625.
                 v1 = Format(OBQty + v7 + v5 + v2 - v6 - v3 - v4 - v9, "0.000")
                 v1 = Format(v1, "0.000")
-                stPrint = eid & " => Purchase Qty=" & v7 & Environment.NewLine & _
+                stPrint = commodity & " => Purchase Qty=" & v7 & Environment.NewLine & _
                          "Issue Qty=" & v3 & Environment.NewLine & _
                          "Damage Qty=" & v9 & Environment.NewLine & _
                          "Balance Qty=" & v1
                 Try
                     st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(v7) & "," & SqlNum(v5) & "," & SqlNum(v2) & "," & SqlNum(v3) & "," & SqlNum(v6) & "," & SqlNum(v4) & "," & SqlNum(v9) & "," & SqlNum(v1) & ",0,'')"
                     ' The values must follow the Issue_ItemTemp column order. The three "?" take
-                    ' the item, boun and site in that order.
+                    ' the item, unit and site in that order.
                     st = "insert into Issue_ItemTemp values(0,?,?,?," & SqlNum(v7) & "," & SqlNum(v5) & "," & SqlNum(v2) & "," & SqlNum(v3) & "," & SqlNum(v6) & "," & SqlNum(v4) & "," & SqlNum(v9) & "," & SqlNum(v1) & "," & SqlNum(OBQty) & ",'')"
 
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", eid)
-                    cmd.Parameters.AddWithValue("?", boun)
-                    cmd.Parameters.AddWithValue("?", em)
+                    cmd.Parameters.AddWithValue("?", commodity)
+                    cmd.Parameters.AddWithValue("?", unit)
+                    cmd.Parameters.AddWithValue("?", site)
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
-                    MsgBox(eid & ": " & ex.Message)
+                    MsgBox(commodity & ": " & ex.Message)
                 End Try
             Next
 
@@ -282,11 +282,11 @@ Partial Public Class StockReg
         End Try
     End Sub
 
-    Private Sub AddKeyParams(ByVal com As OleDb.OleDbCommand, ByVal eid As String, ByVal em As String, ByVal flagin As Integer)
+    Private Sub AddKeyParams(ByVal com As OleDb.OleDbCommand, ByVal commodity As String, ByVal site As String, ByVal flagin As Integer)
         ' A flagin outside 0–3 adds no parameters.
         If flagin < 0 Or flagin > 3 Then Exit Sub
-        com.Parameters.AddWithValue("?", eid)
-        If flagin = 1 Or flagin = 2 Then com.Parameters.AddWithValue("?", em)
+        com.Parameters.AddWithValue("?", commodity)
+        If flagin = 1 Or flagin = 2 Then com.Parameters.AddWithValue("?", site)
     End Sub
 
     Private Sub God_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles God.SelectedIndexChanged
