@@ -78,12 +78,12 @@ Public Class Attendence
                 jjj = adp.Fill(ds1, "com")
                 For ii As Integer = 0 To jjj - 1
                     Dim wid As String = ds1.Tables("com").Rows(ii)(0).ToString()
-                    Dim eid As String = ds1.Tables("com").Rows(ii)(2).ToString()
+                    Dim ecode As String = ds1.Tables("com").Rows(ii)(2).ToString()
                     Dim ena As String = ds1.Tables("com").Rows(ii)(3).ToString()
                     ' Values follow WorkerAttend's column order: date, weekday, type, name, code,
                     ' three blanks, OT 0, two blanks, master ID and a blank. Master columns 0, 2
                     ' and 3 supply the ID, code and name.
-                    st = "insert into WorkerAttendTemp values('" & aDat.Text & "','" & SqlText(aWee.Text) & "','" & SqlText(ty) & "','" & SqlText(ena) & "','" & SqlText(eid) & "','','','',0,'',''," & wid & ",'')"
+                    st = "insert into WorkerAttendTemp values('" & aDat.Text & "','" & SqlText(aWee.Text) & "','" & SqlText(ty) & "','" & SqlText(ena) & "','" & SqlText(ecode) & "','','','',0,'',''," & wid & ",'')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Next
@@ -121,8 +121,8 @@ Public Class Attendence
                     ' Grid column 6 is table column 5, the in-time, and a filled in-time means the
                     ' row was saved as present. A cell with no value makes ToString throw, and the
                     ' empty Catch leaves that row unticked.
-                    Dim umi As String = row.Cells(6).Value.ToString()
-                    If umi <> "" Then
+                    Dim inTime As String = row.Cells(6).Value.ToString()
+                    If inTime <> "" Then
                         row.Cells("checkBoxColumn").Value = True
                         ct = ct + 1
                     End If
@@ -306,29 +306,29 @@ Public Class Attendence
                 Try
                     If row.IsNewRow Then Continue For
                     Dim check As Boolean = Convert.ToBoolean(row.Cells("checkBoxColumn").Value)
-                    Dim edat, eti, eti2, wee, time, ent, eaddr As String
+                    Dim edat, stype, ena, wee, time, ecode, outTime As String
                     ' Grid column 0 is the Present check box, so grid column k holds table column
                     ' k-1. Table column 7 is not read back; the presence text takes its place.
                     ' Empty cells fall back to the form: date from aDat, weekday from aWee,
                     ' in-time 9:00, OT 0, title from aTit and ID 0.
                     edat = IIf(row.Cells(1).Value.ToString() = "", aDat.Text, row.Cells(1).Value.ToString())
                     wee = IIf(row.Cells(2).Value.ToString() = "", aWee.Text, row.Cells(2).Value.ToString())
-                    eti = IIf(row.Cells(3).Value.ToString() = "", "", row.Cells(3).Value.ToString())
-                    eti2 = IIf(row.Cells(4).Value.ToString() = "", "", row.Cells(4).Value.ToString())
-                    ent = IIf(row.Cells(5).Value.ToString() = "", "", row.Cells(5).Value.ToString())
+                    stype = IIf(row.Cells(3).Value.ToString() = "", "", row.Cells(3).Value.ToString())
+                    ena = IIf(row.Cells(4).Value.ToString() = "", "", row.Cells(4).Value.ToString())
+                    ecode = IIf(row.Cells(5).Value.ToString() = "", "", row.Cells(5).Value.ToString())
                     time = IIf(row.Cells(6).Value.ToString() = "", "9:00", row.Cells(6).Value.ToString())
-                    eaddr = IIf(row.Cells(7).Value.ToString() = "", "", row.Cells(7).Value.ToString())
+                    outTime = IIf(row.Cells(7).Value.ToString() = "", "", row.Cells(7).Value.ToString())
                     Dim pres As String = "Present"
-                    Dim tyme, wen As String
-                    tyme = IIf(row.Cells(9).Value.ToString() = "", "0", row.Cells(9).Value.ToString())
-                    wen = IIf(row.Cells(10).Value.ToString() = "", "", row.Cells(10).Value.ToString())
-                    Dim tit, tor As String
+                    Dim ot, remarkText As String
+                    ot = IIf(row.Cells(9).Value.ToString() = "", "0", row.Cells(9).Value.ToString())
+                    remarkText = IIf(row.Cells(10).Value.ToString() = "", "", row.Cells(10).Value.ToString())
+                    Dim tit, wid As String
                     tit = IIf(row.Cells(11).Value.ToString() = "", aTit.Text, row.Cells(11).Value.ToString())
-                    tor = IIf(row.Cells(12).Value.ToString() = "", 0, row.Cells(12).Value.ToString())
+                    wid = IIf(row.Cells(12).Value.ToString() = "", 0, row.Cells(12).Value.ToString())
                     ' Unticked rows are still saved, as Not with in-time, out-time and OT cleared,
                     ' so every listed employee has a row for the date.
                     If check = False Then
-                        time = "" : eaddr = "" : pres = "Not" : tyme = 0
+                        time = "" : outTime = "" : pres = "Not" : ot = 0
                     Else
                         vcheck = 1
                     End If
@@ -339,16 +339,16 @@ Public Class Attendence
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", edat)
                     cmd.Parameters.AddWithValue("?", wee)
-                    cmd.Parameters.AddWithValue("?", eti)
-                    cmd.Parameters.AddWithValue("?", eti2)
-                    cmd.Parameters.AddWithValue("?", ent)
+                    cmd.Parameters.AddWithValue("?", stype)
+                    cmd.Parameters.AddWithValue("?", ena)
+                    cmd.Parameters.AddWithValue("?", ecode)
                     cmd.Parameters.AddWithValue("?", time)
-                    cmd.Parameters.AddWithValue("?", eaddr)
+                    cmd.Parameters.AddWithValue("?", outTime)
                     cmd.Parameters.AddWithValue("?", pres)
-                    cmd.Parameters.AddWithValue("?", CDbl(tyme))
-                    cmd.Parameters.AddWithValue("?", wen)
+                    cmd.Parameters.AddWithValue("?", CDbl(ot))
+                    cmd.Parameters.AddWithValue("?", remarkText)
                     cmd.Parameters.AddWithValue("?", tit)
-                    cmd.Parameters.AddWithValue("?", CDbl(tor))
+                    cmd.Parameters.AddWithValue("?", CDbl(wid))
                     cmd.ExecuteNonQuery()
                     If check Then ce = ce + 1
                 Catch ex As Exception
@@ -729,29 +729,29 @@ Public Class Attendence
                 adp = New OleDbDataAdapter(st, cn)
                 Dim ds1b As New DataSet
                 Dim ar As Integer = adp.Fill(ds1b, "cha")
-                Dim ptyp As Integer = 0, otyp As Single = 0
+                Dim presentDays As Integer = 0, otTotal As Single = 0
                 For j As Integer = 0 To ar - 1
-                    Dim dat1, typ, wee As String
+                    Dim dat1, inTime, outTime As String
                     dat1 = ds1b.Tables("cha").Rows(j)(0).ToString() 'jobdate
-                    typ = ds1b.Tables("cha").Rows(j)(5).ToString() 'intime
-                    wee = ds1b.Tables("cha").Rows(j)(6).ToString() 'out
+                    inTime = ds1b.Tables("cha").Rows(j)(5).ToString() 'intime
+                    outTime = ds1b.Tables("cha").Rows(j)(6).ToString() 'out
                     Dim nt As String = ds1b.Tables("cha").Rows(j)(8).ToString() 'OT
                     Dim clm As String
                     ' Only rows with an in-time count as present. Rows saved as Not have a blank
                     ' in-time, so their day column keeps whatever OffDayUpdate wrote.
-                    If typ <> "" Then
+                    If inTime <> "" Then
                         d1 = CDate(dat1)
                         clm = Format(d1.Day, "00") & "_" & d1.ToString("dddd")
-                        Dim upT As String = "In=" & typ & ", Out=" & wee & ", OT=" & nt
+                        Dim upT As String = "In=" & inTime & ", Out=" & outTime & ", OT=" & nt
                         st = "update  WorkerAttendMonth  set " & clm & "='" & SqlText(upT) & "' where EType='" & stype & "' and EName='" & SqlText(ena) & "'"
                         cmd = New OleDbCommand(st, cn)
                         cmd.ExecuteNonQuery()
-                        ptyp = ptyp + 1
+                        presentDays = presentDays + 1
                         ' Val reads the leading number, so an empty OT adds 0.
-                        otyp = otyp + Val(nt)
+                        otTotal = otTotal + Val(nt)
                     End If
                 Next
-                st = "update  WorkerAttendMonth  set No_of_Present=" & ptyp & ", No_of_OT=" & otyp & ", RatePerDay=" & perdayrate & ",Rate_OT=" & perdayOT & " where EType='" & stype & "' and EName='" & SqlText(ena) & "'"
+                st = "update  WorkerAttendMonth  set No_of_Present=" & presentDays & ", No_of_OT=" & otTotal & ", RatePerDay=" & perdayrate & ",Rate_OT=" & perdayOT & " where EType='" & stype & "' and EName='" & SqlText(ena) & "'"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
             Next

@@ -257,15 +257,15 @@ abc:        Next i
             Dim numrows As Integer
             numrows = adp.Fill(ds_purchase, "cha")
 
-            Dim brandname As String
+            Dim supplier As String
             Dim j As Integer
             For j = 0 To numrows - 1
 
-                brandname = ds_purchase.Tables("cha").Rows(j).Item(0).ToString
+                supplier = ds_purchase.Tables("cha").Rows(j).Item(0).ToString
                 Dim ledgerid_A As Integer
                 ' A supplier without a Ledger row is skipped to HH, so its row keeps only the
                 ' summed purchase amount.
-                ledgerid_A = LedgerId(brandname)
+                ledgerid_A = LedgerId(supplier)
                 If ledgerid_A = 0 Then
                     GoTo HH
                 End If
@@ -287,9 +287,9 @@ abc:        Next i
                 End If
 
                 Dim ds_openSl As New DataSet
-                Dim c_op_val_sl, c_op_cr_sl, total_cr_st, total_dr_sl, val_one_sl, val_two_sl As Double
+                Dim c_op_val_sl, c_op_cr_sl, total_cr_sl, total_dr_sl, val_one_sl, val_two_sl As Double
                 c_op_val_sl = 0 : c_op_cr_sl = 0
-                st = "select * from Ledger where LName='" & Replace(brandname, "'", "''") & "'"
+                st = "select * from Ledger where LName='" & Replace(supplier, "'", "''") & "'"
                 adp = New OleDbDataAdapter(st, cn)
                 Dim ds_las As New DataSet
                 r = adp.Fill(ds_las, "cha")
@@ -303,16 +303,16 @@ abc:        Next i
                 st = "SELECT * from L" & ledgerid_A
                 adp = New OleDbDataAdapter(st, cn)
                 r = adp.Fill(ds_openSl, "INV")
-                total_cr_st = 0 : total_dr_sl = 0
+                total_cr_sl = 0 : total_dr_sl = 0
                 Dim ps As Integer
                 For ps = 0 To r - 1
 
-                    total_cr_st = total_cr_st + Val(ds_openSl.Tables("INV").Rows(ps).Item(5).ToString)
+                    total_cr_sl = total_cr_sl + Val(ds_openSl.Tables("INV").Rows(ps).Item(5).ToString)
                     total_dr_sl = total_dr_sl + Val(ds_openSl.Tables("INV").Rows(ps).Item(6).ToString)
                 Next
-                total_cr_st = total_cr_st + c_op_val_sl
+                total_cr_sl = total_cr_sl + c_op_val_sl
                 total_dr_sl = total_dr_sl + c_op_cr_sl
-                val_one_sl = total_cr_st - total_dr_sl
+                val_one_sl = total_cr_sl - total_dr_sl
                 If val_one_sl > 0 Then
                     st = "update LedgerPrint set OpenDate='',OpenDrCr='Cr',OpenDebit=" & val_one_sl & ",OpenCredit=0"
                 Else
@@ -326,7 +326,7 @@ abc:        Next i
                 ' computed opening; errors are shown and the loop continues.
                 c_op_val_sl = 0 : c_op_cr_sl = 0
                 Try
-                    st = "select * from Ledger where LName='" & Replace(brandname, "'", "''") & "'"
+                    st = "select * from Ledger where LName='" & Replace(supplier, "'", "''") & "'"
                     adp = New OleDbDataAdapter(st, cn)
                     ds_las = New DataSet
 
@@ -363,18 +363,18 @@ abc:        Next i
 
                 r = adp.Fill(ds_openSl, "INV")
 
-                total_dr_sl = 0 : total_cr_st = 0
+                total_dr_sl = 0 : total_cr_sl = 0
 
                 Try
                     ' The totals are read back the same way as for buyers: per-row Item(5) and
                     ' Item(6) plus row 0's columns 13 and 14, with failures swallowed.
                     For ii = 0 To r - 1
                         total_dr_sl = total_dr_sl + Val(ds_openSl.Tables("INV").Rows(ii).Item(5).ToString)
-                        total_cr_st = total_cr_st + Val(ds_openSl.Tables("INV").Rows(ii).Item(6).ToString)
+                        total_cr_sl = total_cr_sl + Val(ds_openSl.Tables("INV").Rows(ii).Item(6).ToString)
                     Next
 
                     total_dr_sl = total_dr_sl + Val(ds_openSl.Tables("INV").Rows(0).Item(13).ToString)
-                    total_cr_st = total_cr_st + Val(ds_openSl.Tables("INV").Rows(0).Item(14).ToString)
+                    total_cr_sl = total_cr_sl + Val(ds_openSl.Tables("INV").Rows(0).Item(14).ToString)
 
                 Catch ex As Exception
 
@@ -382,12 +382,12 @@ abc:        Next i
 
                 ' The sign is the reverse of the buyer pass: credit minus debit. For example
                 ' credit 900 and debit 200 give 700.
-                val_two_sl = total_cr_st - total_dr_sl
+                val_two_sl = total_cr_sl - total_dr_sl
 
-                st = "Update SalePrint set NetAmt=" & total_dr_sl & ",LessAmt=" & total_cr_st & ",Amount=" & val_two_sl & " where Buyer='" & Replace(brandname, "'", "''") & "'"
+                st = "Update SalePrint set NetAmt=" & total_dr_sl & ",LessAmt=" & total_cr_sl & ",Amount=" & val_two_sl & " where Buyer='" & Replace(supplier, "'", "''") & "'"
                 ' Credit goes to OtherChargeAmt, debit to OtherChargeAmt2 and the balance to
                 ' NetAmount. The BrandName filter leaves a buyer row with the same name untouched.
-                st = "Update SalePrint set OtherChargeAmt=" & total_cr_st & ",OtherChargeAmt2=" & total_dr_sl & ",NetAmount=" & val_two_sl & " where Buyer='" & Replace(brandname, "'", "''") & "' and BrandName='pay'"
+                st = "Update SalePrint set OtherChargeAmt=" & total_cr_sl & ",OtherChargeAmt2=" & total_dr_sl & ",NetAmount=" & val_two_sl & " where Buyer='" & Replace(supplier, "'", "''") & "' and BrandName='pay'"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
 

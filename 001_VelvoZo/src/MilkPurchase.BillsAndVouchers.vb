@@ -105,14 +105,14 @@ Partial Public Class MilkPurchase
             Dim r As Integer = adp.Fill(dsDepo, "cha")
             co.Text = r
             Dim i As Integer
-            Dim t, ts, tf, tft, tamt As Double
+            Dim tqtyltr, tqtykg, tkgfat, tkgsnf, tamt As Double
             dg1.DataSource = dsDepo
             ' DataMember selects the filled "cha" table inside the DataSet for display.
             dg1.DataMember = "cha"
-            t = 0
-            ts = 0
-            tf = 0
-            tft = 0
+            tqtyltr = 0
+            tqtykg = 0
+            tkgfat = 0
+            tkgsnf = 0
             tamt = 0
             ' Columns 11, 12, 15, 16 and 18 are litres, kilograms, fat, SNF and amount.
             ' rNo_SelectedIndexChanged reads the same positions, so the MilkPurchase column order
@@ -121,21 +121,21 @@ Partial Public Class MilkPurchase
                 ' Each cell goes through its string form and is converted back for the sum. An
                 ' empty or non-numeric cell throws, and the catch shows the error, leaving the
                 ' totals as they were.
-                t = t + dsDepo.Tables("cha").Rows(i).Item(11).ToString
-                ts = ts + dsDepo.Tables("cha").Rows(i).Item(12).ToString
-                tf = tf + dsDepo.Tables("cha").Rows(i).Item(15).ToString
-                tft = tft + dsDepo.Tables("cha").Rows(i).Item(16).ToString
+                tqtyltr = tqtyltr + dsDepo.Tables("cha").Rows(i).Item(11).ToString
+                tqtykg = tqtykg + dsDepo.Tables("cha").Rows(i).Item(12).ToString
+                tkgfat = tkgfat + dsDepo.Tables("cha").Rows(i).Item(15).ToString
+                tkgsnf = tkgsnf + dsDepo.Tables("cha").Rows(i).Item(16).ToString
                 tamt = tamt + dsDepo.Tables("cha").Rows(i).Item(18).ToString
             Next
-            totalL.Text = Format(t, "0.000")
-            totalM.Text = Format(ts, "0.000")
-            totalF.Text = Format(tf, "0.00000")
-            totalS.Text = Format(tft, "0.00000")
+            totalL.Text = Format(tqtyltr, "0.000")
+            totalM.Text = Format(tqtykg, "0.000")
+            totalF.Text = Format(tkgfat, "0.00000")
+            totalS.Text = Format(tkgsnf, "0.00000")
             ' Percentages are taken over total kilograms, not litres: 4.2 kg of fat in 100 kg of
-            ' milk gives 4.20. With no rows ts is 0, and Double division then gives NaN instead of
+            ' milk gives 4.20. With no rows tqtykg is 0, and Double division then gives NaN instead of
             ' raising an error.
-            totalFP.Text = Format(tf * 100 / ts, "0.00")
-            totalSP.Text = Format(tft * 100 / ts, "0.00")
+            totalFP.Text = Format(tkgfat * 100 / tqtykg, "0.00")
+            totalSP.Text = Format(tkgsnf * 100 / tqtykg, "0.00")
             ' Only the amount is floored, so 1234.99 shows as 1234.00 while the other totals keep
             ' their decimals.
             totalAmt.Text = Format(Math.Floor(tamt), "0.00")

@@ -67,7 +67,7 @@ Partial Public Class MilkPurchase
                 Dim Tdr, Tcr As Double
 
                 Dim temDt As String
-                Dim Descp As String
+                Dim opDate As String
                 st = "select * from Ledger where LName=?"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", ll)
@@ -75,7 +75,7 @@ Partial Public Class MilkPurchase
                 r = adp.Fill(chkL, "cha")
                 If r <> 0 Then
 
-                    Descp = chkL.Tables("cha").Rows(0)(7).ToString
+                    opDate = chkL.Tables("cha").Rows(0)(7).ToString
                     openDR = chkL.Tables("cha").Rows(0)(8).ToString
                     openCR = chkL.Tables("cha").Rows(0)(9).ToString
                 End If
@@ -296,14 +296,14 @@ Partial Public Class MilkPurchase
             Dim Tdr, Tcr As Double
 
             Dim temDt As Date
-            Dim Descp As String
+            Dim opDate As String
             st = "select * from Ledger where LName=?"
             adp = New OleDbDataAdapter(st, cn)
             adp.SelectCommand.Parameters.AddWithValue("?", rBuy.Text)
             Dim chkL As New DataSet
             r = adp.Fill(chkL, "cha")
             If r <> 0 Then
-                Descp = chkL.Tables("cha").Rows(0)(7).ToString
+                opDate = chkL.Tables("cha").Rows(0)(7).ToString
                 openDR = chkL.Tables("cha").Rows(0)(8).ToString
                 openCR = chkL.Tables("cha").Rows(0)(9).ToString
             End If

@@ -226,7 +226,7 @@ Public Class MilkPurchaseReport
                 Dim tmilk As Double = 0.0
                 Dim tfat As Double = 0.0
                 Dim tsnf As Double = 0.0
-                Dim ttfat As Double = 0.0
+                Dim tamount As Double = 0.0
 
                 For j = 0 To r1 - 1
                     Dim dat As String = ds.Tables("cha").Rows(j).Item(0).ToString
@@ -240,7 +240,7 @@ Public Class MilkPurchaseReport
                     tmilk = tmilk + milk
                     tfat = tfat + fat
                     tsnf = tsnf + snf
-                    ttfat = ttfat + amt
+                    tamount = tamount + amt
                     ' The first two characters of BILL_Dat choose the column set, so a value
                     ' beginning "07" writes 07_MilkKG, 07_FatKG, 07_SnfKG and 07_Amount. Every
                     ' such prefix must exist as columns in MilkPurchaseMonth. Two days whose text
@@ -254,14 +254,14 @@ Public Class MilkPurchaseReport
                 Next
                 ' SLNO follows the supplier order of the first query, which is sorted by name. The
                 ' MONTH figures are sums of the rounded daily values.
-                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
+                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(tamount) & " where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, sup)
                 cmd.ExecuteNonQuery()
                 totc = totc + tmilk
                 totf = totf + tfat
                 tots = tots + tsnf
-                tota = tota + ttfat
+                tota = tota + tamount
                 ' AVG_Fat is a percentage of milk weight: 41.5 kg fat over 1000 kg milk gives
                 ' 4.15. Here any failure ends the whole run through the outer Catch, and later
                 ' suppliers are not written.
@@ -387,7 +387,7 @@ Public Class MilkPurchaseReport
             Dim tmilk As Double = 0.0
             Dim tfat As Double = 0.0
             Dim tsnf As Double = 0.0
-            Dim ttfat As Double = 0.0
+            Dim tamount As Double = 0.0
 
             For j = 0 To r1 - 1
                 Dim dat As String = ds.Tables("cha").Rows(j).Item(0).ToString
@@ -398,14 +398,14 @@ Public Class MilkPurchaseReport
                 tmilk = tmilk + milk
                 tfat = tfat + fat
                 tsnf = tsnf + snf
-                ttfat = ttfat + amt
+                tamount = tamount + amt
                 Dim date1 As String = dat.Substring(0, 2)
                 st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, bmc.Text)
                 cmd.ExecuteNonQuery()
             Next
-            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
+            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(tamount) & " where CENTER_NAME=?"
             cmd = New OleDbCommand(st, cn)
             AddParams(cmd, bmc.Text)
             cmd.ExecuteNonQuery()
@@ -763,7 +763,7 @@ Public Class MilkPurchaseReport
                 Dim tmilk As Double = 0.0
                 Dim tfat As Double = 0.0
                 Dim tsnf As Double = 0.0
-                Dim ttfat As Double = 0.0
+                Dim tamount As Double = 0.0
 
                 For j = 0 To r1 - 1
                     Dim dat As String = ds.Tables("cha").Rows(j).Item(0).ToString
@@ -774,21 +774,21 @@ Public Class MilkPurchaseReport
                     tmilk = tmilk + milk
                     tfat = tfat + fat
                     tsnf = tsnf + snf
-                    ttfat = ttfat + amt
+                    tamount = tamount + amt
                     Dim date1 As String = dat.Substring(0, 2)
                     st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                     cmd = New OleDbCommand(st, cn)
                     AddParams(cmd, sup)
                     cmd.ExecuteNonQuery()
                 Next
-                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
+                st = "update MilkPurchaseMonth set SLNO=" & (i + 1) & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(tamount) & " where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, sup)
                 cmd.ExecuteNonQuery()
                 totc = totc + tmilk
                 totf = totf + tfat
                 tots = tots + tsnf
-                tota = tota + ttfat
+                tota = tota + tamount
                 ' Only this update is guarded here. A failure leaves TOTALFAT and the averages
                 ' unset for that supplier, and the loop moves on to the next one.
                 Try
@@ -895,7 +895,7 @@ Public Class MilkPurchaseReport
             Dim tmilk As Double = 0.0
             Dim tfat As Double = 0.0
             Dim tsnf As Double = 0.0
-            Dim ttfat As Double = 0.0
+            Dim tamount As Double = 0.0
 
             For j = 0 To r1 - 1
                 Dim dat As String = ds.Tables("cha").Rows(j).Item(0).ToString
@@ -906,14 +906,14 @@ Public Class MilkPurchaseReport
                 tmilk = tmilk + milk
                 tfat = tfat + fat
                 tsnf = tsnf + snf
-                ttfat = ttfat + amt
+                tamount = tamount + amt
                 Dim date1 As String = dat.Substring(0, 2)
                 st = "update MilkPurchaseMonth set  " & date1 & "_MilkKG=" & SqlNum(milk) & ", " & date1 & "_FatKG=" & SqlNum(fat) & ", " & date1 & "_SnfKG=" & SqlNum(snf) & ", " & date1 & "_Amount=" & SqlNum(amt) & "  where CENTER_NAME=?"
                 cmd = New OleDbCommand(st, cn)
                 AddParams(cmd, bmc.Text)
                 cmd.ExecuteNonQuery()
             Next
-            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(ttfat) & " where CENTER_NAME=?"
+            st = "update MilkPurchaseMonth set SLNO=" & 1 & ", MONTH_MilkKG=" & SqlNum(tmilk) & ", MONTH_FatKG=" & SqlNum(tfat) & ", MONTH_SnfKG=" & SqlNum(tsnf) & ", MONTH_Amount=" & SqlNum(tamount) & " where CENTER_NAME=?"
             cmd = New OleDbCommand(st, cn)
             AddParams(cmd, bmc.Text)
             cmd.ExecuteNonQuery()

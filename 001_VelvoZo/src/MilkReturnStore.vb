@@ -495,35 +495,35 @@ Public Class MilkReturnStore
             Exit Sub
         End If
         Dim milk As String
-        Dim ltr1, literCon As Double
+        Dim ml, literCon As Double
         Dim pc As Integer
         literCon = 0
         For i = 0 To cnt - 1
             milk = ds.Tables("cha").Rows(i).Item(0).ToString
             pc = ds.Tables("cha").Rows(i).Item(1).ToString
 
-            ltr1 = 0
+            ml = 0
 
             ' The first size found in the name wins. A name holding none of these sizes adds
             ' nothing. For example, 12 packs of a 500 item give 12 × 500 / 1000 = 6 litres.
             If milk.Contains("500") Then
-                ltr1 = pc * (500)
+                ml = pc * (500)
             ElseIf milk.Contains("400") Then
-                ltr1 = pc * (400)
+                ml = pc * (400)
             ElseIf milk.Contains("450") Then
-                ltr1 = pc * (450)
+                ml = pc * (450)
             ElseIf milk.Contains("1000") Then
-                ltr1 = pc * (1000)
+                ml = pc * (1000)
             ElseIf milk.Contains("200") Then
-                ltr1 = pc * (200)
+                ml = pc * (200)
             ElseIf milk.Contains("250") Then
-                ltr1 = pc * (250)
+                ml = pc * (250)
             ElseIf milk.Contains("150") Then
-                ltr1 = pc * (150)
+                ml = pc * (150)
             ElseIf milk.Contains("80") Then
-                ltr1 = pc * (80)
+                ml = pc * (80)
             End If
-            literCon = literCon + ltr1 / 1000
+            literCon = literCon + ml / 1000
         Next
         Dim alr, totalLTR As Double
         alr = 0

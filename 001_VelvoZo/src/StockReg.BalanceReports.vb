@@ -72,49 +72,49 @@ Partial Public Class StockReg
             Dim t As Integer = adp.Fill(ds13, "cha")
             Dim i12 As Integer
             Dim locati As String = ""
-            Dim unit As String = cnam.Text
-            Dim rate2 As Double = 0
+            Dim commodity As String = cnam.Text
+            Dim openQty As Double = 0
             For i12 = 0 To t - 1
                 ' Every site is followed by ", ", so two sites give "A, B, " with a trailing
                 ' separator.
                 locati = locati & ds13.Tables("cha").Rows(i12).Item(0).ToString & ", "
-                rate2 = rate2 + Val(ds13.Tables("cha").Rows(i12).Item(2).ToString)
+                openQty = openQty + Val(ds13.Tables("cha").Rows(i12).Item(2).ToString)
             Next
             'For Opening Data   
             st = "Insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & "," & 0 & ",?,'Opening Balance',?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", startDat)
-            cmd.Parameters.AddWithValue("?", rate2)
+            cmd.Parameters.AddWithValue("?", openQty)
             cmd.Parameters.AddWithValue("?", locati)
             cmd.ExecuteNonQuery()
 
             'Now to insert purchase data
             st = "select Purchase_Date,sum(Qty) from PurchaseItemPost where Commodity=? and cdate(Purchase_Date)>=cdate(?) group by Purchase_Date order by cdate(Purchase_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", unit)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
             Dim ds3 As New DataSet
             Dim r2 As Integer = adp.Fill(ds3, "cha")
             Dim j As Integer
-            Dim iname, purch, AMt1, itemDate, unitType As String
+            Dim iname, purch, AMt1, itemDate, purQty As String
             For j = 0 To r2 - 1
                 itemDate = ds3.Tables("cha").Rows(j).Item(0).ToString
                 purch = 0
-                unitType = ds3.Tables("cha").Rows(j).Item(1).ToString
+                purQty = ds3.Tables("cha").Rows(j).Item(1).ToString
                 AMt1 = 0
                 ' Each date gets at most one row: a date that already has a row gets its sum added
                 ' to that row. This includes the opening row when a purchase falls on the start
                 ' date.
                 st = "Update RateAmtTemp set Qty=Qty+? where  iName=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", Val(unitType))
+                cmd.Parameters.AddWithValue("?", Val(purQty))
                 cmd.Parameters.AddWithValue("?", itemDate)
                 Dim q1 As Integer = cmd.ExecuteNonQuery()
                 If q1 = 0 Then
                     st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?,?," & 0 & "," & 0 & ",'','')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", itemDate)
-                    cmd.Parameters.AddWithValue("?", Val(unitType))
+                    cmd.Parameters.AddWithValue("?", Val(purQty))
                     cmd.ExecuteNonQuery()
                 End If
             Next
@@ -123,31 +123,31 @@ Partial Public Class StockReg
             st = "select Issue_Date,sum(Qty) from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity=? and cdate(Issue_Date)>=cdate(?) group by Issue_Date order by cdate(Issue_Date)"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", unit)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
 
             Dim ds31 As New DataSet
             Dim r21 As Integer = adp.Fill(ds31, "cha")
             Dim j1 As Integer
-            Dim iname1, purch1, AMt2, itemDate1 As String
+            Dim iname1, purch1, issQty, itemDate1 As String
             For j1 = 0 To r21 - 1
                 itemDate1 = ds31.Tables("cha").Rows(j1).Item(0).ToString
                 purch1 = 0
-                AMt2 = 0
+                issQty = 0
 
-                AMt2 = ds31.Tables("cha").Rows(j1).Item(1).ToString
+                issQty = ds31.Tables("cha").Rows(j1).Item(1).ToString
                 ' Issues for a date go into the Amount of that date's row, so a date with both
                 ' purchases and issues ends up as a single summary line.
                 st = "Update RateAmtTemp set Amount=Amount+? where  iName=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", Val(AMt2))
+                cmd.Parameters.AddWithValue("?", Val(issQty))
                 cmd.Parameters.AddWithValue("?", itemDate1)
                 Dim q21 As Integer = cmd.ExecuteNonQuery()
                 If q21 = 0 Then
                     st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & ",?," & 0 & ",'','')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", itemDate1)
-                    cmd.Parameters.AddWithValue("?", Val(AMt2))
+                    cmd.Parameters.AddWithValue("?", Val(issQty))
                     cmd.ExecuteNonQuery()
                 End If
 
@@ -279,32 +279,32 @@ Partial Public Class StockReg
             Dim t As Integer = adp.Fill(ds13, "cha")
             Dim i12 As Integer
             Dim locati As String = ""
-            Dim unit As String = cnam.Text
-            Dim rate2 As Double = 0
+            Dim commodity As String = cnam.Text
+            Dim openQty As Double = 0
             For i12 = 0 To t - 1
                 locati = locati & ds13.Tables("cha").Rows(i12).Item(0).ToString & ", "
-                rate2 = rate2 + Val(ds13.Tables("cha").Rows(i12).Item(2).ToString)
+                openQty = openQty + Val(ds13.Tables("cha").Rows(i12).Item(2).ToString)
             Next
             'For Opening Data   
             st = "Insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & "," & 0 & ",?,'Opening Balance',?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", startDat)
-            cmd.Parameters.AddWithValue("?", rate2)
+            cmd.Parameters.AddWithValue("?", openQty)
             cmd.Parameters.AddWithValue("?", locati)
             cmd.ExecuteNonQuery()
 
             'Now to insert purchase data
             st = "select Purchase_Date,Qty,Location from PurchaseItemPost where Commodity=? and cdate(Purchase_Date)>=cdate(?) order by cdate(Purchase_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", unit)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
             Dim ds3 As New DataSet
             Dim r2 As Integer = adp.Fill(ds3, "cha")
             Dim j As Integer
-            Dim iname, purch, AMt1, itemDate, unitType, tranType, loc As String
+            Dim iname, purch, AMt1, itemDate, purQty, tranType, loc As String
             For j = 0 To r2 - 1
                 itemDate = ds3.Tables("cha").Rows(j).Item(0).ToString
-                unitType = ds3.Tables("cha").Rows(j).Item(1).ToString
+                purQty = ds3.Tables("cha").Rows(j).Item(1).ToString
                 loc = ds3.Tables("cha").Rows(j).Item(2).ToString
                 tranType = "Purchase"
                 ' Purchase rows put 0 in Amount and issue rows put 0 in Qty, so that in copyPrint
@@ -312,7 +312,7 @@ Partial Public Class StockReg
                 st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?,?," & 0 & "," & 0 & ",?,?)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", itemDate)
-                cmd.Parameters.AddWithValue("?", Val(unitType))
+                cmd.Parameters.AddWithValue("?", Val(purQty))
                 cmd.Parameters.AddWithValue("?", tranType)
                 cmd.Parameters.AddWithValue("?", loc)
                 cmd.ExecuteNonQuery()
@@ -322,22 +322,22 @@ Partial Public Class StockReg
             st = "select Issue_Date,Qty,Location from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity=? and cdate(Issue_Date)>=cdate(?) order by cdate(Issue_Date)"
 
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", unit)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
 
             Dim ds31 As New DataSet
             Dim r21 As Integer = adp.Fill(ds31, "cha")
             Dim j1 As Integer
-            Dim iname1, purch1, AMt2, itemDate1 As String
+            Dim iname1, purch1, issQty, itemDate1 As String
             For j1 = 0 To r21 - 1
                 itemDate1 = ds31.Tables("cha").Rows(j1).Item(0).ToString
-                AMt2 = ds31.Tables("cha").Rows(j1).Item(1).ToString
+                issQty = ds31.Tables("cha").Rows(j1).Item(1).ToString
                 loc = ds31.Tables("cha").Rows(j1).Item(2).ToString
                 tranType = "Issue"
                 st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & ",?," & 0 & ",?,?)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", itemDate1)
-                cmd.Parameters.AddWithValue("?", Val(AMt2))
+                cmd.Parameters.AddWithValue("?", Val(issQty))
                 cmd.Parameters.AddWithValue("?", tranType)
                 cmd.Parameters.AddWithValue("?", loc)
                 cmd.ExecuteNonQuery()

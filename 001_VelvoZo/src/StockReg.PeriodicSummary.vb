@@ -17,7 +17,7 @@ Partial Public Class StockReg
         Try
             Dim ds, ds2, ds3 As DataSet
             Dim ro, ri, ri2, ro3, ri3 As Integer
-            Dim ic As String
+            Dim unit As String
             ' The grid is bound to an empty set first, so figures from an earlier run are not left
             ' on show if this run stops early.
             ds1 = New DataSet()
@@ -41,16 +41,16 @@ Partial Public Class StockReg
                 For j = 0 To ro - 1
                     Dim opBal, openCases, openCases1 As Integer
                     Dim prod, prod1, retu, retu1, issue1, iss1, tOut1, dam As Integer
-                    ic = ds.Tables("cha").Rows(j).Item(0).ToString()
+                    unit = ds.Tables("cha").Rows(j).Item(0).ToString()
                     Dim Comm = ds.Tables("cha").Rows(j).Item(1).ToString()
 
                     'Begin
-                    Dim mix, bal As Integer
+                    Dim perCrate, bal As Integer
                     ' VB.NET keeps the value of a local declared inside a loop without an
                     ' initializer from one pass to the next. Every total is therefore reset here
                     ' by hand, and dropping a reset carries the previous item's figures into this
                     ' one.
-                    mix = 0 : opBal = 0 : openCases1 = 0
+                    perCrate = 0 : opBal = 0 : openCases1 = 0
                     prod1 = 0 : prod = 0 : retu1 = 0 : retu = 0
                     issue1 = 0 : iss1 = 0 : tOut1 = 0 : dam = 0
                     st = "select * from Commo where Commodity=?"
@@ -64,20 +64,20 @@ Partial Public Class StockReg
                         ' stops the whole run before any grid is shown.
                         opBal = ds1.Tables("cha").Rows(0).Item(2).ToString()
                         Try
-                            ' An empty or non-numeric column 11 throws before mix is set. mix then
+                            ' An empty or non-numeric column 11 throws before perCrate is set. perCrate then
                             ' stays 0, and every later case division for this item falls back to 0
                             ' through its Catch.
-                            mix = ds1.Tables("cha").Rows(0).Item(11).ToString()
+                            perCrate = ds1.Tables("cha").Rows(0).Item(11).ToString()
                             ' With Option Strict off, / gives a Double that is rounded to even
                             ' when stored in an Integer, so 25 / 10 gives 2 and 35 / 10 gives 4. A
-                            ' mix of 0 gives Infinity or NaN, the conversion throws, and the case
+                            ' perCrate of 0 gives Infinity or NaN, the conversion throws, and the case
                             ' count falls back to 0.
-                            openCases1 = opBal / mix
+                            openCases1 = opBal / perCrate
                         Catch ex As Exception
                             openCases1 = 0
                         End Try
                     End If
-                    ' CREAM takes its opening from CommoLocation instead, with no case count. mix
+                    ' CREAM takes its opening from CommoLocation instead, with no case count. perCrate
                     ' still comes from Commo.
                     If Comm = "CREAM" Then
                         st = "select * from CommoLocation where Commodity='CREAM'"
@@ -110,7 +110,7 @@ Partial Public Class StockReg
                         If ds2.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             prod1 = ds2.Tables("cha").Rows(0).Item(0).ToString()
                             Try
-                                prod = prod1 / mix
+                                prod = prod1 / perCrate
                             Catch ex As Exception
                                 prod = 0
                             End Try
@@ -126,7 +126,7 @@ Partial Public Class StockReg
                             ' The Double sum is converted back to Integer.
                             prod1 = prod1 + Val(ds2.Tables("cha").Rows(0).Item(0).ToString())
                             Try
-                                prod = prod1 / mix
+                                prod = prod1 / perCrate
                             Catch ex As Exception
                                 prod = 0
                             End Try
@@ -216,7 +216,7 @@ Partial Public Class StockReg
                         If ds1.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             retu1 = ds1.Tables("cha").Rows(0).Item(0).ToString()
                             Try
-                                retu = retu1 / mix
+                                retu = retu1 / perCrate
                             Catch ex As Exception
                                 retu = 0
                             End Try
@@ -230,7 +230,7 @@ Partial Public Class StockReg
                         If ds1.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             retu1 = retu1 + Val(ds1.Tables("cha").Rows(0).Item(0).ToString())
                             Try
-                                retu = retu1 / mix
+                                retu = retu1 / perCrate
                             Catch ex As Exception
                                 retu = 0
                             End Try
@@ -341,7 +341,7 @@ Partial Public Class StockReg
                         If ds3.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             prod1 = ds3.Tables("cha").Rows(0).Item(0).ToString()
                             Try
-                                prod = prod1 / mix
+                                prod = prod1 / perCrate
                             Catch ex As Exception
                                 prod = 0
                             End Try
@@ -356,7 +356,7 @@ Partial Public Class StockReg
                         If ds3.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             prod1 = prod1 + ds3.Tables("cha").Rows(0).Item(0).ToString()
                             Try
-                                prod = prod1 / mix
+                                prod = prod1 / perCrate
                             Catch ex As Exception
                                 prod = 0
                             End Try
@@ -441,7 +441,7 @@ Partial Public Class StockReg
                         If ds1.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             retu1 = ds1.Tables("cha").Rows(0).Item(0).ToString()
                             Try
-                                retu = retu1 / mix
+                                retu = retu1 / perCrate
                             Catch ex As Exception
                                 retu = 0
                             End Try
@@ -456,7 +456,7 @@ Partial Public Class StockReg
                         If ds1.Tables("cha").Rows(0).Item(0).ToString() <> "" Then
                             retu1 = retu1 + Val(ds1.Tables("cha").Rows(0).Item(0).ToString())
                             Try
-                                retu = retu1 / mix
+                                retu = retu1 / perCrate
                             Catch ex As Exception
                             End Try
                         End If
@@ -551,7 +551,7 @@ Partial Public Class StockReg
                         st = "insert into Issue_ItemTemp values(0,?,?,''," & prod1 & "," & retu1 & ",0," & issue1 & ",0," & tOut1 & "," & dam & "," & bal & "," & opBal & ",'')"
                         cmd = New OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("?", Comm)
-                        cmd.Parameters.AddWithValue("?", ic)
+                        cmd.Parameters.AddWithValue("?", unit)
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
                     End Try

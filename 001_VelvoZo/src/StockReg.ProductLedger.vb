@@ -25,7 +25,7 @@ Partial Public Class StockReg
                 Dim dsx As New DataSet
                 Dim coun As Integer = adp.Fill(dsx, "cha")
                 Dim struni As String = ""
-                Dim sLOC As String = ""
+                Dim uni As String = ""
                 Dim ob As Double = 0
                 If coun <> 0 Then
                     ' The Commo row is read by column position: index 2 is the opening balance and
@@ -46,9 +46,9 @@ Partial Public Class StockReg
                 End If
 
                 ' The opening balance is inserted before any movement rows, dated at startDat.
-                ' sLOC is never assigned, so Unit is always empty on this row.
+                ' uni is never assigned, so Unit is always empty on this row.
                 st = "INSERT INTO PurchaseTemp(SDate, Rece_Desc, Rece_RefNo, Unit, Rece_Qty) " & _
-                            " values('" & startDat & "','Opening Balance','','" & sLOC & "'," & ob & ")"
+                            " values('" & startDat & "','Opening Balance','','" & uni & "'," & ob & ")"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
                 ' The branches are tested in order and use Contains. A name holding both PANEER

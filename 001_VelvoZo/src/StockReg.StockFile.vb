@@ -6,8 +6,8 @@ Partial Public Class StockReg
     ''' commodity. cn must already be open, because this method never opens it.
     ''' </summary>
     Sub createStockFile(ByVal lnam As String, ByVal lchh As String)
-        Dim rece As Double
-        Dim qunc As Double
+        Dim openQty As Double
+        Dim openRate As Double
         Dim ds As DataSet
         Dim rty As Integer
         Dim rcnt As Integer
@@ -19,9 +19,9 @@ Partial Public Class StockReg
         Dim updnoo As Integer
         Dim qtyx As String
         Dim stocInx As String
-        Dim rccx As Double
+        Dim openBag As Double
 
-        Dim qeex As String
+        Dim dayQty As String
         Dim updnrr As Integer
 
         Dim ds2 As DataSet
@@ -31,9 +31,9 @@ Partial Public Class StockReg
         Dim dati As String
         Dim updnd As Integer
 
-        rece = 0
-        qunc = 0
-        rccx = 0
+        openQty = 0
+        openRate = 0
+        openBag = 0
         ds1 = New DataSet
         st = "select * from Commo  where Commodity=? and Location=?"
         adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -44,7 +44,7 @@ Partial Public Class StockReg
         ' 3 is the start date, and it replaces the shared startDat for this location only.
         If r <> 0 Then
             startDat = ds1.Tables("cha").Rows(0)(3).ToString
-            rece = CDbl(ds1.Tables("cha").Rows(0)(2).ToString)
+            openQty = CDbl(ds1.Tables("cha").Rows(0)(2).ToString)
         End If
         Me.Cursor = Cursors.WaitCursor
 
@@ -69,8 +69,8 @@ Partial Public Class StockReg
         End Try
 
         ' The opening quantity goes into OpeQty. OpeBag, OpeRat and OpeAmt stay zero here because
-        ' rccx and qunc are zero.
-        st = "insert into " & tbl & " values(?," & rccx & "," & rece & "," & qunc & "," & qunc * rece & ",0,0,0,0,0,0,0,0)"
+        ' openBag and openRate are zero.
+        st = "insert into " & tbl & " values(?," & openBag & "," & openQty & "," & openRate & "," & openRate * openQty & ",0,0,0,0,0,0,0,0)"
         cmd = New OleDb.OleDbCommand(st, cn)
         cmd.Parameters.AddWithValue("?", startDat)
         fkp = cmd.ExecuteNonQuery
@@ -88,19 +88,19 @@ Partial Public Class StockReg
         For rty = 0 To rcnt - 1
             dat1 = ds.Tables("cha").Rows(rty)(0).ToString
             dat = 0
-            qeex = ds.Tables("cha").Rows(rty)(1).ToString
+            dayQty = ds.Tables("cha").Rows(rty)(1).ToString
             qtyx = 0
             stocInx = 0
             ' Purchases add to both PurQty and PurAmt. PurQty is the day's total received and
             ' PurAmt is the purchase share of it.
-            st = "Update " & tbl & " set PurQty=PurQty+" & qeex & ",PurAmt=PurAmt+" & qeex & " where  SDate=?"
+            st = "Update " & tbl & " set PurQty=PurQty+" & dayQty & ",PurAmt=PurAmt+" & dayQty & " where  SDate=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dat1)
             updnoo = cmd.ExecuteNonQuery
             ' No row was updated, so this date has no entry yet. On a date whose text equals
             ' startDat, the opening row takes the amount instead.
             If updnoo = 0 Then
-                st = "insert into " & tbl & " values(?,0,0,0,0," & 0 & "," & qeex & "," & 0 & "," & qeex & ",0,0,0,0)"
+                st = "insert into " & tbl & " values(?,0,0,0,0," & 0 & "," & dayQty & "," & 0 & "," & dayQty & ",0,0,0,0)"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", dat1)
                 cmd.ExecuteNonQuery()
@@ -118,17 +118,17 @@ Partial Public Class StockReg
         For rty = 0 To rcnt - 1
             dat1 = ds.Tables("cha").Rows(rty)(0).ToString
             dat = 0
-            qeex = ds.Tables("cha").Rows(rty)(1).ToString
+            dayQty = ds.Tables("cha").Rows(rty)(1).ToString
             qtyx = 0
             stocInx = 0
             ' Incoming transfers also add to PurQty, and PurRat keeps their share. Purchases of 65
             ' plus a transfer of 10 give PurQty 75, PurAmt 65 and PurRat 10.
-            st = "Update " & tbl & " set PurQty=PurQty+" & qeex & ",PurRat=PurRat+" & qeex & " where  SDate=?"
+            st = "Update " & tbl & " set PurQty=PurQty+" & dayQty & ",PurRat=PurRat+" & dayQty & " where  SDate=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dat1)
             updnoo = cmd.ExecuteNonQuery
             If updnoo = 0 Then
-                st = "insert into " & tbl & " values(?,0,0,0,0," & 0 & "," & qeex & "," & qeex & "," & 0 & ",0,0,0,0)"
+                st = "insert into " & tbl & " values(?,0,0,0,0," & 0 & "," & dayQty & "," & dayQty & "," & 0 & ",0,0,0,0)"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", dat1)
                 cmd.ExecuteNonQuery()
@@ -146,15 +146,15 @@ Partial Public Class StockReg
         For rty2 = 0 To rcnt2 - 1
             dat1 = ds2.Tables("cha").Rows(rty2)(0).ToString
             dat = 0
-            qeex = 0
-            qeex = ds2.Tables("cha").Rows(rty2)(1).ToString
+            dayQty = 0
+            dayQty = ds2.Tables("cha").Rows(rty2)(1).ToString
             ' Issues add to IssQty, the day's total out, and IssAmt keeps the issue share.
-            st = "Update " & tbl & " set IssQty=IssQty+" & qeex & ",IssAmt=IssAmt+" & qeex & " where  SDate=?"
+            st = "Update " & tbl & " set IssQty=IssQty+" & dayQty & ",IssAmt=IssAmt+" & dayQty & " where  SDate=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dat1)
             updnoo = cmd.ExecuteNonQuery
             If updnoo = 0 Then
-                st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & 0 & "," & qeex & "," & 0 & "," & qeex & ")"
+                st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & 0 & "," & dayQty & "," & 0 & "," & dayQty & ")"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", dat1)
                 cmd.ExecuteNonQuery()
@@ -172,16 +172,16 @@ Partial Public Class StockReg
         For rty = 0 To rcnt - 1
             dat2 = ds.Tables("cha").Rows(rty)(0).ToString
             dat = 0
-            qeex = ds.Tables("cha").Rows(rty)(1).ToString
+            dayQty = ds.Tables("cha").Rows(rty)(1).ToString
             qtyx = 0
             stocInx = 0
             ' Outgoing transfers add to IssQty, and IssRat keeps their share.
-            st = "Update " & tbl & " set IssQty=IssQty+" & qeex & ",IssRat=IssRat+" & qeex & " where  SDate=?"
+            st = "Update " & tbl & " set IssQty=IssQty+" & dayQty & ",IssRat=IssRat+" & dayQty & " where  SDate=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dat2)
             updnrr = cmd.ExecuteNonQuery
             If updnrr = 0 Then
-                st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & 0 & "," & qeex & "," & qeex & "," & 0 & ")"
+                st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & 0 & "," & dayQty & "," & dayQty & "," & 0 & ")"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", dat2)
                 cmd.ExecuteNonQuery()
@@ -199,16 +199,16 @@ Partial Public Class StockReg
         For rty = 0 To rcnt - 1
             dati = ds.Tables("cha").Rows(rty)(0).ToString
             dat = 0
-            qeex = ds.Tables("cha").Rows(rty)(1).ToString
+            dayQty = ds.Tables("cha").Rows(rty)(1).ToString
             qtyx = 0
             stocInx = 0
             ' Shortages add to IssQty as well, and IssBag keeps their share.
-            st = "Update " & tbl & " set IssBag=IssBag+" & qeex & ",IssQty=IssQty+" & qeex & " where  SDate=?"
+            st = "Update " & tbl & " set IssBag=IssBag+" & dayQty & ",IssQty=IssQty+" & dayQty & " where  SDate=?"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", dati)
             updnd = cmd.ExecuteNonQuery
             If updnd = 0 Then
-                st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & qeex & "," & qeex & "," & 0 & "," & 0 & ")"
+                st = "insert into " & tbl & " values(?,0,0,0,0,0,0,0,0," & dayQty & "," & dayQty & "," & 0 & "," & 0 & ")"
                 cmd = New OleDb.OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", dati)
                 cmd.ExecuteNonQuery()
@@ -238,9 +238,9 @@ Partial Public Class StockReg
         Dim rty As Integer
         Dim rcnt As Integer
 
-        Dim stee, stee2, stee4 As String
+        Dim commodity, locName, stockName As String
 
-        Dim itty As String
+        Dim stockItem As String
         Dim commFailed As Boolean = False
 
 
@@ -273,14 +273,14 @@ Partial Public Class StockReg
             ds = New DataSet
             rcnt = adp.Fill(ds, "cha")
             For rty = 0 To rcnt - 1
-                stee2 = ds.Tables("cha").Rows(rty)(0).ToString
-                stee = cnam.Text
-                createStockFile(stee2, stee)
+                locName = ds.Tables("cha").Rows(rty)(0).ToString
+                commodity = cnam.Text
+                createStockFile(locName, commodity)
                 ' arr grows only after createStockFile returns. An exception stops the remaining
                 ' locations, and the failed one is not listed.
                 ix = ix + 1
                 ReDim Preserve arr(ix)
-                arr(ix) = stee2 & "_" & stee
+                arr(ix) = locName & "_" & commodity
             Next
         Catch ex2 As Exception
             MsgBox(ex2.ToString)
@@ -293,8 +293,8 @@ Partial Public Class StockReg
         For shin = 1 To arr.Length - 1
             ' A failure for one entry is reported, and the other locations are still processed.
             Try
-                stee4 = arr(shin)
-                stockCommNew(stee4)
+                stockName = arr(shin)
+                stockCommNew(stockName)
             Catch ex22 As Exception
                 commFailed = True
                 MsgBox(ex22.ToString)
@@ -310,10 +310,10 @@ Partial Public Class StockReg
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
             For shin = 1 To arr.Length - 1
-                itty = arr(shin)
+                stockItem = arr(shin)
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDb.OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", itty)
+                cmd.Parameters.AddWithValue("?", stockItem)
                 cmd.ExecuteNonQuery()
             Next
             If Not commFailed Then MsgBox("Successfully Stock Register Created.")

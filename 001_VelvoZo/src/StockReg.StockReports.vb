@@ -35,7 +35,7 @@ Partial Public Class StockReg
                 Exit Sub
             End If
 
-            Dim NOQOPE As Double
+            Dim openQty As Double
             Dim PurQty As Double
             Dim IssueQty As Double
             Dim CosPRS As Double
@@ -65,7 +65,7 @@ Partial Public Class StockReg
             For i = 0 To n - 1
                 ' All totals are reset for each commodity, so no value carries over from the
                 ' previous one.
-                NOQOPE = 0
+                openQty = 0
                 PurQty = 0
                 IssueQty = 0
                 CosRS = 0
@@ -86,7 +86,7 @@ Partial Public Class StockReg
                 ' An aggregate query always returns one row. When no rows match, the sum is Null
                 ' and ToString gives "", so the opening quantity stays 0.
                 If Not (ds11.Tables("cha").Rows(0).Item(0).ToString = "") Then
-                    NOQOPE = ds11.Tables("cha").Rows(0).Item(0).ToString
+                    openQty = ds11.Tables("cha").Rows(0).Item(0).ToString
                     st = "select * from CommoNot where Commodity=?"
                     adp = New OleDbDataAdapter(st, cn)
                     adp.SelectCommand.Parameters.AddWithValue("?", Commodity)
@@ -127,7 +127,7 @@ Partial Public Class StockReg
 
 
                 ' Example: 100 opening + 40 purchased - 30 issued = 110 in stock.
-                Qty = NOQOPE + PurQty - IssueQty
+                Qty = openQty + PurQty - IssueQty
                 ' The rate is the plain mean of the opening rate and the average purchase rate,
                 ' rounded to 2 places. For example, (20 + 30) / 2 = 25.00. With no purchases,
                 ' CosPRS stays 0, so an opening rate of 20 gives 10.00.
@@ -213,7 +213,7 @@ Partial Public Class StockReg
                 Exit Sub
             End If
 
-            Dim NOQOPE As Double
+            Dim openQty As Double
             Dim PurQty As Double
             Dim IssueQty As Double
             Dim CosPRS As Double
@@ -241,7 +241,7 @@ Partial Public Class StockReg
             Dim i As Integer
             Dim ch As String
             For i = 0 To n - 1
-                NOQOPE = 0
+                openQty = 0
                 PurQty = 0
                 IssueQty = 0
                 CosRS = 0
@@ -260,7 +260,7 @@ Partial Public Class StockReg
                 ds11 = New DataSet
                 r11 = adp.Fill(ds11, "cha")
                 If Not (ds11.Tables("cha").Rows(0).Item(0).ToString = "") Then
-                    NOQOPE = ds11.Tables("cha").Rows(0).Item(0).ToString
+                    openQty = ds11.Tables("cha").Rows(0).Item(0).ToString
                     st = "select * from CommoNot where Commodity=?"
                     adp = New OleDbDataAdapter(st, cn)
                     adp.SelectCommand.Parameters.AddWithValue("?", Commodity)
@@ -300,7 +300,7 @@ Partial Public Class StockReg
 
                 ' The quantity is rounded to 3 decimals before it is stored and carried forward.
                 ' For example, 100.1234 becomes 100.123.
-                Qty = Format((NOQOPE + PurQty - IssueQty), "0.000")
+                Qty = Format((openQty + PurQty - IssueQty), "0.000")
                 RATE = Format(((CosRS + CosPRS) / 2), "0.00")
                 AMOUNT = Qty * RATE
 
@@ -363,7 +363,7 @@ Partial Public Class StockReg
                 Exit Sub
             End If
 
-            Dim NOQOPE As Double
+            Dim openQty As Double
             Dim PurQty As Double
             Dim IssueQty As Double
             Dim CosPRS As Double
@@ -392,7 +392,7 @@ Partial Public Class StockReg
             Dim i As Integer
             Dim ch As String
             For i = 0 To n - 1
-                NOQOPE = 0
+                openQty = 0
                 PurQty = 0
                 IssueQty = 0
                 CosRS = 0
@@ -409,7 +409,7 @@ Partial Public Class StockReg
                 ds11 = New DataSet
                 r11 = adp.Fill(ds11, "cha")
                 If Not (ds11.Tables("cha").Rows(0).Item(0).ToString = "") Then
-                    NOQOPE = ds11.Tables("cha").Rows(0).Item(0).ToString
+                    openQty = ds11.Tables("cha").Rows(0).Item(0).ToString
                     st = "select * from CommoNot where Commodity=?"
                     adp = New OleDbDataAdapter(st, cn)
                     adp.SelectCommand.Parameters.AddWithValue("?", Commodity)
@@ -449,7 +449,7 @@ Partial Public Class StockReg
                 End If
 
 
-                Qty = NOQOPE + PurQty - IssueQty
+                Qty = openQty + PurQty - IssueQty
                 RATE = Format(((CosRS + CosPRS) / 2), "0.00")
                 AMOUNT = Qty * RATE
 

@@ -38,7 +38,7 @@ Partial Public Class StockReg
             End If
 
             For ro = 0 To cnt - 1
-                Dim OrgSubCat As String = dscha.Tables("cha").Rows(ro).Item(0).ToString
+                Dim unit As String = dscha.Tables("cha").Rows(ro).Item(0).ToString
 
 
                 Dim sItem As String = dscha.Tables("cha").Rows(ro).Item(1).ToString
@@ -50,8 +50,8 @@ Partial Public Class StockReg
                 Dim ss3, ss4 As Integer
                 Dim t3 As Integer
                 Dim ss5, ss6 As Integer
-                Dim recfg As Integer
-                Dim tomtm2 As Integer
+                Dim retPcs As Integer
+                Dim retCrates As Integer
 
                 ' Counters are reset for each item so that no figure carries over from the
                 ' previous product.
@@ -62,8 +62,8 @@ Partial Public Class StockReg
                 to1 = 0
                 ss6 = 0
                 ss5 = 0
-                recfg = 0
-                tomtm2 = 0
+                retPcs = 0
+                retCrates = 0
 
                 st = "select * from Commo where Commodity=?"
                 adp = New OleDbDataAdapter(st, cn) : adp.SelectCommand.Parameters.AddWithValue("?", sItem) : ds1 = New DataSet : aa = adp.Fill(ds1, "cha")
@@ -71,7 +71,7 @@ Partial Public Class StockReg
                     ss2 = CInt(ds1.Tables("cha").Rows(0).Item(2).ToString)
                     Try
                         ' If column 11 is zero or not numeric, the division or CInt throws and v
-                        ' becomes 0. ss1 then stays 0, so to1 and tomtm2 also fall back to 0. CInt
+                        ' becomes 0. ss1 then stays 0, so to1 and retCrates also fall back to 0. CInt
                         ' rounds half to even, e.g. 25 / 10 = 2.5 gives 2.
                         ss1 = CInt(ds1.Tables("cha").Rows(0).Item(11).ToString)
                         v = CInt(ss2 / ss1)
@@ -154,11 +154,11 @@ Partial Public Class StockReg
                 st = "select sum(PC) from SaleItemProRetu where Commodity=?"
                 adp = New OleDbDataAdapter(st, cn) : adp.SelectCommand.Parameters.AddWithValue("?", sItem) : ds1 = New DataSet : p = adp.Fill(ds1, "cha")
                 If ds1.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                    recfg = CInt(ds1.Tables("cha").Rows(0).Item(0).ToString)
+                    retPcs = CInt(ds1.Tables("cha").Rows(0).Item(0).ToString)
                     Try
-                        tomtm2 = CInt(recfg / ss1)
+                        retCrates = CInt(retPcs / ss1)
                     Catch ex As Exception
-                        tomtm2 = 0
+                        retCrates = 0
                     End Try
                 End If
 
@@ -186,17 +186,17 @@ Partial Public Class StockReg
                 End If
                 ' Balance = opening + production + returns − outgoing, e.g. 100 + 50 + 5 − 120 =
                 ' 35.
-                ss3 = ss2 + ss4 + recfg - ss6
-                t3 = v + to1 + tomtm2 - ss5
+                ss3 = ss2 + ss4 + retPcs - ss6
+                t3 = v + to1 + retCrates - ss5
                 Try
                     ' Values are positional, so this list must follow the column order of
                     ' Issue_ItemTemp.
                     st = "insert into Issue_ItemTemp values(0,?,?,'',"
-                    st += ss4 & "," & recfg & ",0," & ss6 & ",0,0,0,"
+                    st += ss4 & "," & retPcs & ",0," & ss6 & ",0,0,0,"
                     st += ss3 & "," & ss2 & ",'')"
                     cmd = New OleDbCommand(st, cn)
-                    ' OLE DB binds "?" markers by order, so sItem must be added before OrgSubCat.
-                    cmd.Parameters.AddWithValue("?", sItem) : cmd.Parameters.AddWithValue("?", OrgSubCat)
+                    ' OLE DB binds "?" markers by order, so sItem must be added before unit.
+                    cmd.Parameters.AddWithValue("?", sItem) : cmd.Parameters.AddWithValue("?", unit)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                 End Try

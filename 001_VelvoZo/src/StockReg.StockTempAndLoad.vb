@@ -194,7 +194,7 @@ Partial Public Class StockReg
     ''' </summary>
     Sub stockCopyLocatNew()
         Dim b As String
-        Dim cdate1 As String
+        Dim locName As String
         Dim ds1 As DataSet
         Dim k As Integer
         Dim opeBag As Double
@@ -269,12 +269,12 @@ Partial Public Class StockReg
                     ' Entries are split at the first underscore. The text before it is bound
                     ' second in the insert and the rest first, so the leading part must itself
                     ' contain no underscore.
-                    cdate1 = b.Substring(0, b.IndexOf("_"))
+                    locName = b.Substring(0, b.IndexOf("_"))
                     b = b.Substring(b.IndexOf("_") + 1)
                     st = "Insert into RateAmtTempNew values(?,?," & opeBag & "," & opeQty & "," & opeRat & "," & opeAmt & "," & purBag & "," & purQty & "," & purRat & "," & purAmt & "," & issBag & "," & issQty & "," & issRat & "," & issAmt & "," & cloBag & "," & cloQty & "," & cloRat & "," & cloAmt & ",'','','','','','','')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", b)
-                    cmd.Parameters.AddWithValue("?", cdate1)
+                    cmd.Parameters.AddWithValue("?", locName)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.ToString)

@@ -40,7 +40,7 @@ Partial Public Class StockReg
                 Dim issue As Double = 0
                 Dim clRate As Double = 0
                 Dim avRate As Double = 0
-                Dim stock, nQty As Double
+                Dim stock, amt As Double
                 Dim rate As Single
                 Dim ele As String = ds2.Tables("cha").Rows(i).Item(0).ToString
                 Dim iName As String = ele.Substring(0, ele.IndexOf("*"))
@@ -91,12 +91,12 @@ Partial Public Class StockReg
                 ' to two places. For example, 40 and 44 give 42.00, and a stock of 10 is valued at
                 ' 420.
                 rate = Format((clRate + avRate) / 2, "0.00")
-                nQty = stock * rate
+                amt = stock * rate
 
                 ' Only items with no purchase and no issue since the start date are written to
                 ' RateAmtTemp.
                 If purchQ = 0 And issue = 0 Then
-                    st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?," & stock & "," & rate & "," & nQty & ",?)"
+                    st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?," & stock & "," & rate & "," & amt & ",?)"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", iName)
                     ' The unit goes into Title and is appended to the item name further down.
@@ -166,18 +166,18 @@ Partial Public Class StockReg
             r = adp.Fill(ds1, "cha")
             Dim s As Integer = 0
             For i As Integer = 0 To r - 1
-                Dim PurchaseQty, PurchaseRate, PurchaseAmt, LessRate, GSTRate, GSTAmt, LessAmt, NetAmt As Double
-                Dim iName, grnNo, unit As String
+                Dim issueQty, PurchaseRate, PurchaseAmt, sgst, GSTRate, GSTAmt, LessAmt, NetAmt As Double
+                Dim iName, grnNo, purQty As String
                 ' A row that fails to convert or update is skipped, and the loop goes on to the
                 ' next row.
                 Try
                     iName = ds1.Tables("cha").Rows(i).Item(21).ToString
                     grnNo = ds1.Tables("cha").Rows(i).Item(23).ToString
-                    unit = ds1.Tables("cha").Rows(i).Item(24).ToString
+                    purQty = ds1.Tables("cha").Rows(i).Item(24).ToString
                     PurchaseRate = CDbl(ds1.Tables("cha").Rows(i).Item(25).ToString)
                     PurchaseAmt = CDbl(ds1.Tables("cha").Rows(i).Item(30).ToString)
                     GSTRate = CSng(ds1.Tables("cha").Rows(i).Item(27).ToString)
-                    LessRate = CSng(ds1.Tables("cha").Rows(i).Item(33).ToString)
+                    sgst = CSng(ds1.Tables("cha").Rows(i).Item(33).ToString)
                     st = "select *  from Issue_ItemTemp  where GRNno=" & grnNo
                     adp = New OleDbDataAdapter(st, cn)
                     dsDepo = New DataSet
@@ -188,18 +188,18 @@ Partial Public Class StockReg
                         Continue For
                     End If
                     ' The quantity comes from the first matching Issue_ItemTemp row only.
-                    PurchaseQty = CDbl(dsDepo.Tables("cha").Rows(0).Item(7).ToString)
+                    issueQty = CDbl(dsDepo.Tables("cha").Rows(0).Item(7).ToString)
                     ' For example, an amount of 500, a column-24 value of 10 and a quantity of 4
                     ' give 200.
-                    LessAmt = CDbl(Format(PurchaseAmt / CDbl(unit) * PurchaseQty, "0.00"))
-                    PurchaseAmt = CDbl(Format(PurchaseRate * PurchaseQty, "0.00"))
+                    LessAmt = CDbl(Format(PurchaseAmt / CDbl(purQty) * issueQty, "0.00"))
+                    PurchaseAmt = CDbl(Format(PurchaseRate * issueQty, "0.00"))
                     GSTAmt = GSTRate * PurchaseAmt / 100
-                    ' LessRate is reused to hold an amount, which is written to SGSTAmt.
-                    LessRate = LessRate * PurchaseAmt / 100
-                    NetAmt = CDbl(Format(PurchaseAmt + GSTAmt + LessRate - LessAmt, "0.00"))
+                    ' sgst is reused to hold an amount, which is written to SGSTAmt.
+                    sgst = sgst * PurchaseAmt / 100
+                    NetAmt = CDbl(Format(PurchaseAmt + GSTAmt + sgst - LessAmt, "0.00"))
                     ' The update matches on GRNno, so every PurchasePrint row with that GRN gets
                     ' these values.
-                    st = "update PurchasePrint set Qty=" & PurchaseQty & ",Amount=" & Format(PurchaseAmt, "0.00") & ",GSTAmt=" & GSTAmt & ",SGSTAmt=" & LessRate & ",LessAmt=" & LessAmt & ",NetAmt=" & Format(NetAmt, "0.00") & " where GRNno=" & grnNo
+                    st = "update PurchasePrint set Qty=" & issueQty & ",Amount=" & Format(PurchaseAmt, "0.00") & ",GSTAmt=" & GSTAmt & ",SGSTAmt=" & sgst & ",LessAmt=" & LessAmt & ",NetAmt=" & Format(NetAmt, "0.00") & " where GRNno=" & grnNo
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception

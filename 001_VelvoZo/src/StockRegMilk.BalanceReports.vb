@@ -12,7 +12,7 @@ Partial Public Class StockRegMilk
             Dim cnt, i, j, k, po, cc, kn, bio, vmqty As Integer
             Dim f, f1, f2 As String
             Dim ds, ds2 As DataSet
-            Dim sam As Double
+            Dim openQty As Double
 
             Dim newFile As System.IO.StreamWriter
             Dim nam As String
@@ -20,8 +20,8 @@ Partial Public Class StockRegMilk
             Dim fd1 As String
             Dim fd2 As String
             Dim dayPur As Integer
-            Dim qtyPur As String
-            Dim Unit As String
+            Dim itemDate As String
+            Dim issQty As String
             Dim qty As String
             Dim tra As Integer
             Dim unn As Integer
@@ -54,16 +54,16 @@ Partial Public Class StockRegMilk
             adp.SelectCommand.Parameters.AddWithValue("?", cnam.Text)
             ds2 = New DataSet
             po = adp.Fill(ds2, "cha")
-            Dim lct As String, Nmm As String, opbala As Double
+            Dim lct As String, commodity As String, opbala As Double
             lct = ""
-            Nmm = cnam.Text
-            sam = 0
+            commodity = cnam.Text
+            openQty = 0
             ' Opening quantities of all locations are added up, and location names are joined with
-            ' ", " after each. Example: rows with 40 and 60 give sam = 100. Val gives 0 for text
+            ' ", " after each. Example: rows with 40 and 60 give openQty = 100. Val gives 0 for text
             ' that does not start with a number.
             For i = 0 To po - 1
                 lct = lct + ds2.Tables("cha").Rows(i).Item(0).ToString + ", "
-                sam = sam + Val(ds2.Tables("cha").Rows(i).Item(2).ToString)
+                openQty = openQty + Val(ds2.Tables("cha").Rows(i).Item(2).ToString)
             Next
             ' The opening row keeps the summed opening quantity in Rate, with zero purchase in Qty
             ' and zero issue in Amount. Its date is startDat, so purchases and issues dated
@@ -71,22 +71,22 @@ Partial Public Class StockRegMilk
             st = "Insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & "," & 0 & ",?,'" & "Opening Balance" & "',?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", startDat)
-            cmd.Parameters.AddWithValue("?", sam)
+            cmd.Parameters.AddWithValue("?", openQty)
             cmd.Parameters.AddWithValue("?", lct)
             cmd.ExecuteNonQuery()
 
             '****************PURCHASE**************
 
-            st = "select Purchase_Date,sum(Qty) from PurchaseItemPost where Commodity='" & Nmm & "' and Location='" & lct & "' and cdate(Purchase_Date)>=cdate('" & startDat & "') and cdate(Purchase_Date)<=cdate('" & dp.Text & "') group by Purchase_Date"
+            st = "select Purchase_Date,sum(Qty) from PurchaseItemPost where Commodity='" & commodity & "' and Location='" & lct & "' and cdate(Purchase_Date)>=cdate('" & startDat & "') and cdate(Purchase_Date)<=cdate('" & dp.Text & "') group by Purchase_Date"
             st = "select Purchase_Date,sum(Qty) from PurchaseItemPost where Commodity=? and cdate(Purchase_Date)>=cdate(?) group by Purchase_Date order by cdate(Purchase_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
             ds = New DataSet
             r = adp.Fill(ds, "cha")
             For i = 0 To r - 1
-                qtyPur = ds.Tables("cha").Rows(i).Item(0).ToString
-                Unit = 0
+                itemDate = ds.Tables("cha").Rows(i).Item(0).ToString
+                issQty = 0
                 qty = ds.Tables("cha").Rows(i).Item(1).ToString
                 fd = 0
                 fd1 = 0
@@ -95,14 +95,14 @@ Partial Public Class StockRegMilk
                 'if iname already exists adding the qty to existing it else inserting a new record
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", qty)
-                cmd.Parameters.AddWithValue("?", qtyPur)
+                cmd.Parameters.AddWithValue("?", itemDate)
                 ' A result of 0 means no row exists yet for that date, so a new row is inserted
                 ' instead.
                 vmqty = cmd.ExecuteNonQuery()
                 If vmqty = 0 Then
                     st = "insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?,?," & 0 & "," & 0 & ",'" & "" & "','" & "" & "')"
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", qtyPur)
+                    cmd.Parameters.AddWithValue("?", itemDate)
                     cmd.Parameters.AddWithValue("?", qty)
                     cmd.ExecuteNonQuery()
                 End If
@@ -112,20 +112,20 @@ Partial Public Class StockRegMilk
             '************************ISSUE***************
             st = "select Issue_Date,sum(Qty) from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity=? and cdate(Issue_Date)>=cdate(?) group by Issue_Date order by cdate(Issue_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
             ds = New DataSet
             r = adp.Fill(ds, "cha")
             For i = 0 To r - 1
                 fd2 = ds.Tables("cha").Rows(i).Item(0).ToString
-                qtyPur = 0
-                Unit = 0
-                Unit = ds.Tables("cha").Rows(i).Item(1).ToString
-                ' Unit holds the issued quantity here. Issues go into Amount, so a date with both
+                itemDate = 0
+                issQty = 0
+                issQty = ds.Tables("cha").Rows(i).Item(1).ToString
+                ' issQty holds the issued quantity here. Issues go into Amount, so a date with both
                 ' purchases and issues ends up as one row.
                 st = "Update RateAmtTemp set Amount=Amount+? where  iName=?"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", Unit)
+                cmd.Parameters.AddWithValue("?", issQty)
                 cmd.Parameters.AddWithValue("?", fd2)
                 bio = cmd.ExecuteNonQuery()
                 If bio = 0 Then
@@ -133,7 +133,7 @@ Partial Public Class StockRegMilk
 
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", fd2)
-                    cmd.Parameters.AddWithValue("?", Unit)
+                    cmd.Parameters.AddWithValue("?", issQty)
                     cmd.ExecuteNonQuery()
                 End If
             Next
@@ -252,7 +252,7 @@ Partial Public Class StockRegMilk
             Dim cnt, i, j, k, po, cc, kn, bio, vmqty As Integer
             Dim f, f1, f2 As String
             Dim ds, ds2 As DataSet
-            Dim sam As Double
+            Dim openQty As Double
 
             Dim newFile As System.IO.StreamWriter
             Dim nam As String
@@ -293,19 +293,19 @@ Partial Public Class StockRegMilk
             adp.SelectCommand.Parameters.AddWithValue("?", cnam.Text)
             ds2 = New DataSet
             po = adp.Fill(ds2, "cha")
-            Dim lct As String, Nmm As String, opbala As Double
+            Dim lct As String, commodity As String, opbala As Double
             lct = ""
-            Nmm = cnam.Text
-            sam = 0
+            commodity = cnam.Text
+            openQty = 0
             For i = 0 To po - 1
                 lct = lct + ds2.Tables("cha").Rows(i).Item(0).ToString + ", "
-                sam = sam + Val(ds2.Tables("cha").Rows(i).Item(2).ToString)
+                openQty = openQty + Val(ds2.Tables("cha").Rows(i).Item(2).ToString)
 
             Next
             st = "Insert into RateAmtTemp(iName,Qty,Amount,Rate,Title,Remark) values(?," & 0 & "," & 0 & ",?,'" & "Opening Balance" & "',?)"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", startDat)
-            cmd.Parameters.AddWithValue("?", sam)
+            cmd.Parameters.AddWithValue("?", openQty)
             cmd.Parameters.AddWithValue("?", lct)
             cmd.ExecuteNonQuery()
 
@@ -313,7 +313,7 @@ Partial Public Class StockRegMilk
 
             st = "select Purchase_Date,Qty,Location from PurchaseItemPost where Commodity=? and cdate(Purchase_Date)>=cdate(?) order by cdate(Purchase_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
             ds = New DataSet
             r = adp.Fill(ds, "cha")
@@ -336,7 +336,7 @@ Partial Public Class StockRegMilk
             '************************ISSUE***************
             st = "select Issue_Date,Qty,Location from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity=? and cdate(Issue_Date)>=cdate(?) order by cdate(Issue_Date)"
             adp = New OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+            adp.SelectCommand.Parameters.AddWithValue("?", commodity)
             adp.SelectCommand.Parameters.AddWithValue("?", startDat)
             ds = New DataSet
             r = adp.Fill(ds, "cha")
@@ -410,10 +410,10 @@ Partial Public Class StockRegMilk
             Dim r, r3, i, j, k As Integer
             ds = New DataSet
             r = adp.Fill(ds, "cha")
-            Dim lct As String, Nmm As String, opbala As Double
+            Dim lct As String, commodity As String, opbala As Double
             Dim team As String, team1 As String
             Dim rate As Single
-            Dim opbala1, pur, Pur1, qty, amt, rate1, openqty As Double
+            Dim clRate, pur, Pur1, qty, amt, rate1, openqty As Double
             Dim lli As Integer
 
             For i = 0 To r - 1
@@ -421,15 +421,15 @@ Partial Public Class StockRegMilk
                 openqty = 0
                 pur = 0
                 qty = 0
-                opbala1 = 0
+                clRate = 0
                 rate1 = 0
                 Dim val As String = ds.Tables("cha").Rows(i).Item(0).ToString
-                Nmm = val.Substring(0, val.IndexOf("*"))
+                commodity = val.Substring(0, val.IndexOf("*"))
                 Dim unit As String = val.Substring(val.IndexOf("*") + 1)
 
                 st = "select sum(OpeningQty) from CommoLocation where Commodity=?"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+                adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                 ds1 = New DataSet
                 r3 = adp.Fill(ds1, "cha")
                 ' A sum over no rows still returns one row holding null, which reads as an empty
@@ -439,20 +439,20 @@ Partial Public Class StockRegMilk
 
                     st = "select * from CommoNot where Commodity=?"
                     adp = New OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+                    adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                     ds33 = New DataSet
                     Dim ke As Integer = adp.Fill(ds33, "cha")
 
                     If ke <> 0 Then
                         ' The opening rate is taken from the second column of CommoNot, and only
                         ' when opening quantity exists.
-                        opbala1 = ds33.Tables("cha").Rows(0).Item(1).ToString
+                        clRate = ds33.Tables("cha").Rows(0).Item(1).ToString
                     End If
                 End If
 
                 st = "select sum(Qty),avg(Rate) from PurchaseMaster m,PurchaseItem i where m.PurchaseId=i.PurchaseId  and Commodity=? and cdate(Purchase_Date)>=cdate(?)"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+                adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                 adp.SelectCommand.Parameters.AddWithValue("?", startDat)
                 ds11 = New DataSet
                 Dim vvas As Integer = adp.Fill(ds11, "cha")
@@ -462,7 +462,7 @@ Partial Public Class StockRegMilk
                 End If
                 st = "select sum(Qty) from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity=? and cdate(Issue_Date)>=cdate(?)"
                 adp = New OleDbDataAdapter(st, cn)
-                adp.SelectCommand.Parameters.AddWithValue("?", Nmm)
+                adp.SelectCommand.Parameters.AddWithValue("?", commodity)
                 adp.SelectCommand.Parameters.AddWithValue("?", startDat)
                 ds2 = New DataSet
                 k = adp.Fill(ds2, "cha")
@@ -476,11 +476,11 @@ Partial Public Class StockRegMilk
                 ' rounded to two decimals. It is not weighted by quantity. Example: 12.50 and
                 ' 10.00 give 11.25, and 150 units are valued at 1687.50. With no purchases, rate1
                 ' stays 0 and the rate is half the opening rate.
-                rate = Format((rate1 + opbala1) / 2, "0.00")
+                rate = Format((rate1 + clRate) / 2, "0.00")
                 amt = pur * rate
                 st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?,?,?,?,?)"
                 cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("?", Nmm)
+                cmd.Parameters.AddWithValue("?", commodity)
                 cmd.Parameters.AddWithValue("?", pur)
                 cmd.Parameters.AddWithValue("?", rate)
                 cmd.Parameters.AddWithValue("?", amt)

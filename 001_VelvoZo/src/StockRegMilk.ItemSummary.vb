@@ -63,10 +63,10 @@ Partial Public Class StockRegMilk
                     st = "select * from CommoLocation where Commodity=?"
                 End If
 
-                Dim openingStock, purchase, purchaseRetu, shortage, damage As Double
+                Dim openingStock, purchase, issueRetu, shortage, damage As Double
 
                 Dim l As Integer
-                Dim com As String = ""
+                Dim unit As String = ""
                 openingStock = 0
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", com1)
@@ -75,9 +75,9 @@ Partial Public Class StockRegMilk
                 Dim ds1 As New DataSet
                 l = adp.Fill(ds1, "cha")
                 ' Column 2 gives opening stock, summed over every matching CommoLocation row, and
-                ' column 4 of the first row gives com. In modes 0 and 3 this covers all sites.
+                ' column 4 of the first row gives unit. In modes 0 and 3 this covers all sites.
                 If Not l = 0 Then
-                    com = ds1.Tables("cha").Rows(0).Item(4).ToString
+                    unit = ds1.Tables("cha").Rows(0).Item(4).ToString
                     For Each r As DataRow In ds1.Tables("cha").Rows
                         openingStock = openingStock + CDbl(r.Item(2).ToString)
                     Next
@@ -109,10 +109,10 @@ Partial Public Class StockRegMilk
                 If flagin = 1 Or flagin = 2 Then adp.SelectCommand.Parameters.AddWithValue("?", site)
                 Dim ds3 As New DataSet
                 Dim m1 As Integer
-                Dim purchase1 As Double = 0
+                Dim purchaseRetu As Double = 0
                 m1 = adp.Fill(ds3, "cha")
                 If Not ds3.Tables("cha").Rows(0).Item(0).ToString = "" Then
-                    purchase1 = ds3.Tables("cha").Rows(0).Item(0).ToString
+                    purchaseRetu = ds3.Tables("cha").Rows(0).Item(0).ToString
                 End If
                 If flagin = 0 Then st = "select Sum(Qty) from ProcessItem where Commodity=?"
                 If flagin = 1 Then st = "select Sum(Qty) from ProcessItem where Commodity=? and SiteName=?"
@@ -159,9 +159,9 @@ Partial Public Class StockRegMilk
                 Dim ds6 As New DataSet
                 Dim m4 As Integer
                 m4 = adp.Fill(ds6, "cha")
-                Dim siteTositeTo1 As Double = 0
+                Dim transferIn As Double = 0
                 If Not ds6.Tables("cha").Rows(0).Item(0).ToString = "" Then
-                    siteTositeTo1 = ds6.Tables("cha").Rows(0).Item(0).ToString
+                    transferIn = ds6.Tables("cha").Rows(0).Item(0).ToString
 
                 End If
 
@@ -178,9 +178,9 @@ Partial Public Class StockRegMilk
                 Dim ds9 As New DataSet
                 Dim m5 As Integer
                 m5 = adp.Fill(ds9, "cha")
-                Dim siteotosite As Double = 0
+                Dim transferOut As Double = 0
                 If Not ds9.Tables("cha").Rows(0).Item(0).ToString = "" Then
-                    siteotosite = ds9.Tables("cha").Rows(0).Item(0).ToString
+                    transferOut = ds9.Tables("cha").Rows(0).Item(0).ToString
 
                 End If
 
@@ -203,18 +203,18 @@ Partial Public Class StockRegMilk
                 ' Format returns a string, and assigning it back to a Double rounds to three
                 ' decimals, e.g. 2.34567 becomes 2.346.
                 purchase = Format(purchase, "0.000")
-                purchaseRetu = 0
-                siteTositeTo1 = Format(siteTositeTo1, "0.000")
-                purchase1 = Format(purchase1, "0.000")
+                issueRetu = 0
+                transferIn = Format(transferIn, "0.000")
+                purchaseRetu = Format(purchaseRetu, "0.000")
                 processa = Format(processa, "0.000")
-                siteotosite = Format(siteotosite, "0.000")
+                transferOut = Format(transferOut, "0.000")
                 damage = 0
                 shortage = Format(shortage, "0.000")
 
                 ' Closing = opening + purchase + returns-in + transfers in − purchase returns −
                 ' issues − transfers out − shortage, e.g. 100 + 50 + 0 + 10 − 5 − 30 − 20 − 2 =
                 ' 103.
-                cl = Format((openingStock + purchase + purchaseRetu + siteTositeTo1 - purchase1 - processa - siteotosite - shortage), "0.000")
+                cl = Format((openingStock + purchase + issueRetu + transferIn - purchaseRetu - processa - transferOut - shortage), "0.000")
                 cl = Format(cl, "0.000")
                 ' stPrint is overwritten on each pass, so only the last item's text survives for
                 ' the message below.
@@ -223,14 +223,14 @@ Partial Public Class StockRegMilk
                 ' If one item's insert throws, the error is shown and the loop goes on, so
                 ' that item is absent from the temp table.
                 Try
-                    st = "insert into Issue_ItemTemp values(0,'" & com1 & "','" & com & "','" & site & "'," & purchase & "," & purchaseRetu & "," & siteTositeTo1 & "," & processa & "," & purchase1 & "," & siteotosite & "," & shortage & "," & cl & ",0,'')"
+                    st = "insert into Issue_ItemTemp values(0,'" & com1 & "','" & unit & "','" & site & "'," & purchase & "," & issueRetu & "," & transferIn & "," & processa & "," & purchaseRetu & "," & transferOut & "," & shortage & "," & cl & ",0,'')"
                     ' OleDb parameters bind by position, so they must be added in the order com1,
-                    ' com, site. The value order must match Issue_ItemTemp's column order, with
+                    ' unit, site. The value order must match Issue_ItemTemp's column order, with
                     ' opening stock in the second-last slot.
-                    st = "insert into Issue_ItemTemp values(0,?,?,?," & purchase & "," & purchaseRetu & "," & siteTositeTo1 & "," & processa & "," & purchase1 & "," & siteotosite & "," & shortage & "," & cl & "," & openingStock & ",'')"
+                    st = "insert into Issue_ItemTemp values(0,?,?,?," & purchase & "," & issueRetu & "," & transferIn & "," & processa & "," & purchaseRetu & "," & transferOut & "," & shortage & "," & cl & "," & openingStock & ",'')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", com1)
-                    cmd.Parameters.AddWithValue("?", com)
+                    cmd.Parameters.AddWithValue("?", unit)
                     cmd.Parameters.AddWithValue("?", site)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception

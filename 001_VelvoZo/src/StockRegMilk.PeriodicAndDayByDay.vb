@@ -64,8 +64,8 @@ Partial Public Class StockRegMilk
                 MsgBox("No Stock Present for the Item.")
                 GoTo st1
             End If
-            Dim chk As String
-            chk = ""
+            Dim siteName As String
+            siteName = ""
             Dim rf As Integer
 
             For rf = 0 To ir1 - 1
@@ -78,7 +78,7 @@ Partial Public Class StockRegMilk
                     Dim sr3 As Integer
                     Dim sr7 As Integer
                     Dim sr10 As Integer
-                    chk = c.Tables("cha").Rows(rf).Item(0).ToString()
+                    siteName = c.Tables("cha").Rows(rf).Item(0).ToString()
                     Dim er As Integer
                     Dim er1 As Integer
                     Dim bala1Qty As Double
@@ -100,7 +100,7 @@ Partial Public Class StockRegMilk
                     Try
                         st = "select * from CommoMilk where  SiteName=?"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         ad1 = New System.Data.DataSet
                         Dim ir As Integer
                         ir = adp.Fill(ad1, "cha")
@@ -119,7 +119,7 @@ Partial Public Class StockRegMilk
                         st = "select Sum(StoreQty), Sum(StoreKgFat), Sum(StoreKgSnf), Sum(StoreQtyLtr) from  MilkReceiveItem  where SiteName=? and ReceiveNo in(select ReceiveNo from MilkReceive where cdate(ReceiveDate) < cdate(?))"
 
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad1 = New DataSet
                         er1 = adp.Fill(ad1, "cha")
@@ -145,7 +145,7 @@ Partial Public Class StockRegMilk
 
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreFlush  where SiteName=? and cdate(TransferDate) < cdate(?)"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad1 = New DataSet
                         Dim bala3Qty As Double
@@ -168,7 +168,7 @@ Partial Public Class StockRegMilk
 
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreReturn  where SiteName=? and  cdate(TransferDate) < cdate(?)"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad1 = New DataSet
                         Dim bala4Qty As Double
@@ -192,7 +192,7 @@ Partial Public Class StockRegMilk
                         ' leaks form one combined group.
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreExpiry  where SiteName=? and  cdate(TransferDate) < cdate(?)"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad1 = New DataSet
                         Dim er5 As Integer
@@ -210,7 +210,7 @@ Partial Public Class StockRegMilk
                         ' group.
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from ProductionLeakMaster  where SiteName=? and  cdate(BatchDate) < cdate(?)"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad4 = New DataSet
                         Dim er7 As Integer
@@ -226,7 +226,7 @@ Partial Public Class StockRegMilk
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from MilkTransfer  where ToSiteName=? and  cdate(TransferDate) < cdate(?)"
 
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad3 = New DataSet
                         Dim bala6Qty As Double
@@ -250,7 +250,7 @@ Partial Public Class StockRegMilk
                         ' ProductionByMilk matches the site through RMST, not SiteName.
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from ProductionByMilk  where RMST=? and  cdate(BatchDate) < cdate(?)"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad7 = New DataSet
                         Dim bala9Qty As Double
@@ -275,7 +275,7 @@ Partial Public Class StockRegMilk
                         ' quantity and 1000 litres.
                         st = "select Sum(Qty*1.032), Sum(KgFat), Sum(KgSnf), Sum(Qty) from ProcessItem  where Commodity='RAW_MILK' and RMST=?  and ID in(select ID from ProcessMaster where cdate(BatchDate) < cdate(?))"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad2 = New DataSet
                         Dim bala8Qty As Double
@@ -298,7 +298,7 @@ Partial Public Class StockRegMilk
                         ' Transfers where this site is the sender are outgoing stock.
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from MilkTransfer  where FromSiteName=? and  cdate(TransferDate) < cdate(?)"
                         adp = New OleDb.OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                        adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                         adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                         ad6 = New DataSet
                         Dim bala12Qty As Double
@@ -335,7 +335,7 @@ Partial Public Class StockRegMilk
                     ' it with < dp1.
                     st = "select Sum(StoreQty), Sum(StoreKgFat), Sum(StoreKgSnf), Sum(StoreQtyLtr) from  MilkReceiveItem  where SiteName=? and ReceiveNo in(select ReceiveNo from MilkReceive where cdate(ReceiveDate) between cdate(?) and cdate(?))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad = New System.Data.DataSet
@@ -358,7 +358,7 @@ Partial Public Class StockRegMilk
 
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreFlush  where SiteName=? and cdate(TransferDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad = New System.Data.DataSet
@@ -380,7 +380,7 @@ Partial Public Class StockRegMilk
 
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreReturn  where SiteName=? and  cdate(TransferDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ' ad9 is reused for the leak query below; each query gets a new DataSet, so
@@ -406,7 +406,7 @@ Partial Public Class StockRegMilk
                     ' returns, expiries and leaks.
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreExpiry  where SiteName=? and  cdate(TransferDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad8 = New System.Data.DataSet
@@ -421,7 +421,7 @@ Partial Public Class StockRegMilk
 
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from ProductionLeakMaster  where SiteName=? and  cdate(BatchDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad9 = New System.Data.DataSet
@@ -435,7 +435,7 @@ Partial Public Class StockRegMilk
 
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from MilkTransfer  where ToSiteName=? and  cdate(TransferDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad5 = New System.Data.DataSet
@@ -457,7 +457,7 @@ Partial Public Class StockRegMilk
 
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from ProductionByMilk  where RMST=? and  cdate(BatchDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad10 = New System.Data.DataSet
@@ -482,7 +482,7 @@ Partial Public Class StockRegMilk
                     ' figures stay comparable.
                     st = "select Sum(Qty*1.032), Sum(KgFat), Sum(KgSnf), Sum(Qty) from ProcessItem  where Commodity='RAW_MILK' and RMST=?  and ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate(?) and cdate(?))"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad3 = New System.Data.DataSet
@@ -504,7 +504,7 @@ Partial Public Class StockRegMilk
 
                     st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from MilkTransfer  where FromSiteName=? and  cdate(TransferDate) between cdate(?) and cdate(?)"
                     adp = New OleDb.OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", chk)
+                    adp.SelectCommand.Parameters.AddWithValue("@SiteName", siteName)
                     adp.SelectCommand.Parameters.AddWithValue("@FromDate", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("@ToDate", dp2.Text)
                     ad7 = New System.Data.DataSet
@@ -543,14 +543,14 @@ Partial Public Class StockRegMilk
                     st = "insert into MilkStockTemp values(?,''," & SqlNum(bala1Qtyltr) & "," & SqlNum(bala1Qty) & "," & SqlNum(bala1KgFat) & "," & SqlNum(bala1KgSnf) & "," & SqlNum(qtyltr2) & "," & SqlNum(Qty2) & "," & SqlNum(kgfat2) & "," & SqlNum(kgsnf2) & "," & SqlNum(qtyltr5) & "," & SqlNum(Qty5) & "," & SqlNum(kgfat5) & "," & SqlNum(kgsnf5) & "," & SqlNum(qtyltr7) & "," & SqlNum(Qty7) & "," & SqlNum(kgfat7) & "," & SqlNum(kgsnf7) & "," & SqlNum(qtyltr3) & "," & SqlNum(Qty3) & "," & SqlNum(kgfat3) & "," & SqlNum(kgsnf3) & "," & SqlNum(qtyltr9) & "," & SqlNum(Qty9) & "," & SqlNum(kgfat9) & "," & SqlNum(kgsnf9) & "," & SqlNum(qtyltr8) & "," & SqlNum(Qty8) & "," & SqlNum(kgfat8) & "," & SqlNum(kgsnf8) & "," & SqlNum(qtyltr4) & "," & SqlNum(Qty4) & "," & SqlNum(kgfat4) & "," & SqlNum(kgsnf4) & "," & SqlNum(t2) & "," & SqlNum(t3) & "," & SqlNum(t5) & "," & SqlNum(t4) & ")"
 
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("@SiteName", chk)
+                    cmd.Parameters.AddWithValue("@SiteName", siteName)
                     cmd.ExecuteNonQuery()
 
 
                 Catch ex As Exception
                     ' A failure for one site shows the site name with the error and moves on to
                     ' the next site. That site then has no row in the grid.
-                    MsgBox(chk & ex.ToString())
+                    MsgBox(siteName & ex.ToString())
                 End Try
 
             Next

@@ -52,12 +52,12 @@ Partial Public Class StockRegMilk
                 MsgBox("No Stock Present for the Item.")
                 Exit Sub
             Else
-                Dim ass As String = ""
+                Dim siteName As String = ""
                 For n = 0 To i1 - 1
                     ' Each site has its own Try. If one site fails, its name and the error are
                     ' shown, that site gets no row, and the loop moves on to the next site.
                     Try
-                        ass = c.Tables("cha").Rows(n).Item(0).ToString
+                        siteName = c.Tables("cha").Rows(n).Item(0).ToString
                         openqty = 0
                         openfat = 0
                         opensnf = 0
@@ -65,7 +65,7 @@ Partial Public Class StockRegMilk
                         'value from opening balance
                         st = "select * from CommoMilk where  SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsopen = New DataSet
                         cntopen = adp.Fill(dsopen, "cha")
                         If cntopen <> 0 Then
@@ -82,7 +82,7 @@ Partial Public Class StockRegMilk
                         'value from receive item
                         st = "select Sum(StoreQty), Sum(StoreKgFat), Sum(StoreKgSnf), Sum(StoreQtyLtr) from MilkReceiveItem  where SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsrec = New DataSet
                         cntrec = adp.Fill(dsrec, "cha")
                         recqty = 0
@@ -102,7 +102,7 @@ Partial Public Class StockRegMilk
                         'value from milkstoreflush
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreFlush  where SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsflush = New DataSet
                         cntflush = adp.Fill(dsflush, "cha")
                         flushqty = 0
@@ -119,7 +119,7 @@ Partial Public Class StockRegMilk
                         'value from milkstorereturn
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreReturn  where SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsret = New DataSet
                         cntret = adp.Fill(dsret, "cha")
                         ' The return totals are reset here only. The expiry and leak queries
@@ -139,7 +139,7 @@ Partial Public Class StockRegMilk
                         'value from milkstoreexpiry
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from MilkStoreExpiry  where SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsexp = New DataSet
                         cntexp = adp.Fill(dsexp, "cha")
                         If dsexp.Tables("cha").Rows(0).Item(0).ToString <> "" Then
@@ -154,7 +154,7 @@ Partial Public Class StockRegMilk
                         'value from productionleakmaster
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr)  from ProductionLeakMaster  where SiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         ' This reuses dsret and cntret. The return values were already copied
                         ' into retqty and the other ret variables, so nothing is lost.
                         dsret = New DataSet
@@ -172,7 +172,7 @@ Partial Public Class StockRegMilk
                         ' outgoing for FromSiteName below. A transfer between two listed sites
                         ' therefore adds to one site and subtracts from the other.
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dstrin = New DataSet
                         trinqty = 0
                         trinfat = 0
@@ -189,7 +189,7 @@ Partial Public Class StockRegMilk
                         'sum of production
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from ProductionByMilk  where RMST=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsprod = New DataSet
                         prodqty = 0
                         prodfat = 0
@@ -206,7 +206,7 @@ Partial Public Class StockRegMilk
                         'value of process item commodity rawmilk
                         st = "select Sum(Qty*1.032), Sum(KgFat), Sum(KgSnf), Sum(Qty) from ProcessItem  where Commodity='RAW_MILK' and RMST=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dsproc = New DataSet
                         procqty = 0
                         procfat = 0
@@ -223,7 +223,7 @@ Partial Public Class StockRegMilk
                         'sum of transfer out
                         st = "select Sum(Qty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from MilkTransfer  where FromSiteName=?"
                         adp = New OleDbDataAdapter(st, cn)
-                        adp.SelectCommand.Parameters.AddWithValue("?", ass)
+                        adp.SelectCommand.Parameters.AddWithValue("?", siteName)
                         dstrout = New DataSet
                         troutqty = 0
                         troutfat = 0
@@ -270,10 +270,10 @@ Partial Public Class StockRegMilk
                             SqlNum(qtyltr) & "," & SqlNum(qty) & "," & SqlNum(fat) & "," & SqlNum(snf) & ")"
 
                         cmd = New OleDbCommand(st, cn)
-                        cmd.Parameters.AddWithValue("?", ass)
+                        cmd.Parameters.AddWithValue("?", siteName)
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
-                        MsgBox(ass & ex.ToString)
+                        MsgBox(siteName & ex.ToString)
                     End Try
 
                 Next

@@ -10,7 +10,7 @@ Partial Public Class StockRegMilk
     Public Sub filterSumm2(ByVal ss As String, ByVal flagin As Integer)
         Dim cha As DataSet
         Dim r3 As Integer
-        Dim isBody As String
+        Dim siteName As String
         Dim n As Integer
 
         ' The grid is pointed at an empty DataSet first, so any exit before the rebind leaves it
@@ -39,16 +39,16 @@ Partial Public Class StockRegMilk
             Dim valOpen, valOpen1, valOpen2, valOpen3, valRec, valRec1, valRec2, valRec3, valFlush, valFlush1, valFlush2, valFlush3, valReturn, valReturn1, valReturn2, valReturn3 As Double
             Dim valTransIn, valTransIn1, valTransIn2, valTransIn3, valByMilk, valByMilk1, valByMilk2, valByMilk3, valProcess, valProcess1, valProcess2, valProcess3, valTransOut, valTransOut1, valTransOut2, valTransOut3 As Double
             Dim r4, r5, r6, r7, r8, r9, r10, r11, r12 As Integer
-            Dim totValNonComm, totValQty2, totValQty3, totValQty4 As Double
+            Dim totValQty, totValQty2, totValQty3, totValQty4 As Double
             Dim da, da1, da2, da3, da4, da5, da6, da7, da8 As DataSet
 
-            isBody = ""
+            siteName = ""
             r3 = 1
             For n = 0 To r3 - 1
-                ' A failure here shows isBody with the error and skips the insert. The method then
+                ' A failure here shows siteName with the error and skips the insert. The method then
                 ' still reads the table, which may be empty.
                 Try
-                    isBody = cha.Tables("cha").Rows(n).Item(0).ToString
+                    siteName = cha.Tables("cha").Rows(n).Item(0).ToString
                     valOpen = 0 : valOpen1 = 0 : valOpen2 = 0 : valOpen3 = 0
 
                     st = "select Sum(OpeningQty), Sum(KgFat), Sum(KgSnf), Sum(QtyLtr) from CommoMilk"
@@ -154,22 +154,22 @@ Partial Public Class StockRegMilk
                     ' Net = opening + receipts + flush + returns + transfers in + production by
                     ' milk - processing - transfers out. Rounding through "0.00" turns 1234.567
                     ' into 1234.57 before it is stored.
-                    totValNonComm = Format(valOpen + valRec + valFlush + valReturn + valTransIn + valByMilk - valProcess - valTransOut, "0.00")
+                    totValQty = Format(valOpen + valRec + valFlush + valReturn + valTransIn + valByMilk - valProcess - valTransOut, "0.00")
                     totValQty2 = Format(valOpen1 + valRec1 + valFlush1 + valReturn1 + valTransIn1 + valByMilk1 - valProcess1 - valTransOut1, "0.00")
                     totValQty3 = Format(valOpen2 + valRec2 + valFlush2 + valReturn2 + valTransIn2 + valByMilk2 - valProcess2 - valTransOut2, "0.00")
                     totValQty4 = Format(valOpen3 + valRec3 + valFlush3 + valReturn3 + valTransIn3 + valByMilk3 - valProcess3 - valTransOut3, "0.00")
 
-                    st = "insert into MilkStockTemp values('" & isBody & "',''," & valOpen3 & "," & valOpen & "," & valOpen1 & "," & valOpen2 & "," & valRec3 & "," & valRec & "," & valRec1 & "," & valRec2 & "," & valFlush3 & "," & valFlush & "," & valFlush1 & "," & valFlush2 & "," & valReturn3 & "," & valReturn & "," & valReturn1 & "," & valReturn2 & "," & valTransIn3 & "," & valTransIn & "," & valTransIn1 & "," & valTransIn2 & "," & valProcess3 & "," & valProcess & "," & valProcess1 & "," & valProcess2 & "," & valTransOut3 & "," & valTransOut & "," & valTransOut1 & "," & valTransOut2 & "," & totValQty4 & "," & totValNonComm & "," & totValQty2 & "," & totValQty3 & ")"
+                    st = "insert into MilkStockTemp values('" & siteName & "',''," & valOpen3 & "," & valOpen & "," & valOpen1 & "," & valOpen2 & "," & valRec3 & "," & valRec & "," & valRec1 & "," & valRec2 & "," & valFlush3 & "," & valFlush & "," & valFlush1 & "," & valFlush2 & "," & valReturn3 & "," & valReturn & "," & valReturn1 & "," & valReturn2 & "," & valTransIn3 & "," & valTransIn & "," & valTransIn1 & "," & valTransIn2 & "," & valProcess3 & "," & valProcess & "," & valProcess1 & "," & valProcess2 & "," & valTransOut3 & "," & valTransOut & "," & valTransOut1 & "," & valTransOut2 & "," & totValQty4 & "," & totValQty & "," & totValQty2 & "," & totValQty3 & ")"
 
                     ' Values go in table order: two text columns, then nine groups of litres,
                     ' quantity, fat and SNF. The groups are opening, receipts, flush, returns,
                     ' transfers in, by milk, processing, transfers out and net, giving 38 values.
                     ' The grid indexes below depend on this order.
-                    st = "insert into MilkStockTemp values('',''," & SqlNum(valOpen3) & "," & SqlNum(valOpen) & "," & SqlNum(valOpen1) & "," & SqlNum(valOpen2) & "," & SqlNum(valRec3) & "," & SqlNum(valRec) & "," & SqlNum(valRec1) & "," & SqlNum(valRec2) & "," & SqlNum(valFlush3) & "," & SqlNum(valFlush) & "," & SqlNum(valFlush1) & "," & SqlNum(valFlush2) & "," & SqlNum(valReturn3) & "," & SqlNum(valReturn) & "," & SqlNum(valReturn1) & "," & SqlNum(valReturn2) & "," & SqlNum(valTransIn3) & "," & SqlNum(valTransIn) & "," & SqlNum(valTransIn1) & "," & SqlNum(valTransIn2) & "," & SqlNum(valByMilk3) & "," & SqlNum(valByMilk) & "," & SqlNum(valByMilk1) & "," & SqlNum(valByMilk2) & "," & SqlNum(valProcess3) & "," & SqlNum(valProcess) & "," & SqlNum(valProcess1) & "," & SqlNum(valProcess2) & "," & SqlNum(valTransOut3) & "," & SqlNum(valTransOut) & "," & SqlNum(valTransOut1) & "," & SqlNum(valTransOut2) & "," & SqlNum(totValQty4) & "," & SqlNum(totValNonComm) & "," & SqlNum(totValQty2) & "," & SqlNum(totValQty3) & ")"
+                    st = "insert into MilkStockTemp values('',''," & SqlNum(valOpen3) & "," & SqlNum(valOpen) & "," & SqlNum(valOpen1) & "," & SqlNum(valOpen2) & "," & SqlNum(valRec3) & "," & SqlNum(valRec) & "," & SqlNum(valRec1) & "," & SqlNum(valRec2) & "," & SqlNum(valFlush3) & "," & SqlNum(valFlush) & "," & SqlNum(valFlush1) & "," & SqlNum(valFlush2) & "," & SqlNum(valReturn3) & "," & SqlNum(valReturn) & "," & SqlNum(valReturn1) & "," & SqlNum(valReturn2) & "," & SqlNum(valTransIn3) & "," & SqlNum(valTransIn) & "," & SqlNum(valTransIn1) & "," & SqlNum(valTransIn2) & "," & SqlNum(valByMilk3) & "," & SqlNum(valByMilk) & "," & SqlNum(valByMilk1) & "," & SqlNum(valByMilk2) & "," & SqlNum(valProcess3) & "," & SqlNum(valProcess) & "," & SqlNum(valProcess1) & "," & SqlNum(valProcess2) & "," & SqlNum(valTransOut3) & "," & SqlNum(valTransOut) & "," & SqlNum(valTransOut1) & "," & SqlNum(valTransOut2) & "," & SqlNum(totValQty4) & "," & SqlNum(totValQty) & "," & SqlNum(totValQty2) & "," & SqlNum(totValQty3) & ")"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-                    MsgBox(isBody & ex.ToString)
+                    MsgBox(siteName & ex.ToString)
                 End Try
 
             Next

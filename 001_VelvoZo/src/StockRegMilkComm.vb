@@ -6,10 +6,10 @@ Partial Public Class StockRegMilk
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         details_Click(sender, e)
         Dim f As RepotPRINT
-        Dim totA As Double
+        Dim lessAmt As Double
         Dim amtL, totTaxAmt, netAmt, qty As Double
         Dim found, i As Integer
-        Dim BillNo, unit, billdate As String
+        Dim iName, grnNo, purQty As String
         Dim amtN As Double
         Dim rateN As Double
         Dim GSTrate As Single
@@ -52,27 +52,27 @@ Partial Public Class StockRegMilk
 
                     ' These positions are PurchasePrint's own columns, which the insert fills
                     ' by name.
-                    BillNo = ds1.Tables("cha").Rows(c).Item(21).ToString
-                    unit = ds1.Tables("cha").Rows(c).Item(23).ToString
-                    billdate = ds1.Tables("cha").Rows(c).Item(24).ToString
+                    iName = ds1.Tables("cha").Rows(c).Item(21).ToString
+                    grnNo = ds1.Tables("cha").Rows(c).Item(23).ToString
+                    purQty = ds1.Tables("cha").Rows(c).Item(24).ToString
                     rateN = CDbl(ds1.Tables("cha").Rows(c).Item(25).ToString)
-                    totA = CDbl(ds1.Tables("cha").Rows(c).Item(30).ToString)
+                    lessAmt = CDbl(ds1.Tables("cha").Rows(c).Item(30).ToString)
                     GSTrate = CSng(ds1.Tables("cha").Rows(c).Item(27).ToString)
                     CGSTrate = CSng(ds1.Tables("cha").Rows(c).Item(33).ToString)
 
 
-                    ' The value read into unit is the key matched against GRNno, both here and in
+                    ' The value read into grnNo is the key matched against GRNno, both here and in
                     ' the update.
                     st = "select *  from Issue_ItemTemp  where GRNno=?"
                     adp = New OleDbDataAdapter(st, cn)
-                    adp.SelectCommand.Parameters.AddWithValue("?", unit)
+                    adp.SelectCommand.Parameters.AddWithValue("?", grnNo)
                     dsDepo = New DataSet
                     found = adp.Fill(dsDepo, "cha")
                     If (found = 0) Then GoTo abc
                     ' Only the first matching issue row's quantity is used.
                     qty = dsDepo.Tables("cha").Rows(0).Item(7).ToString
                     ' Less is prorated by issued quantity: 50 / 100 * 20 = 10.00.
-                    amtL = Format(totA / billdate * qty, "0.00")
+                    amtL = Format(lessAmt / purQty * qty, "0.00")
                     amtN = Format(rateN * qty, "0.00")
                     totTaxAmt = GSTrate * amtN / 100
                     netcgst = CGSTrate * amtN / 100
@@ -89,7 +89,7 @@ Partial Public Class StockRegMilk
                     cmd.Parameters.AddWithValue("?", netcgst)
                     cmd.Parameters.AddWithValue("?", amtL)
                     cmd.Parameters.AddWithValue("?", CDbl(Format(netAmt, "0.00")))
-                    cmd.Parameters.AddWithValue("?", unit)
+                    cmd.Parameters.AddWithValue("?", grnNo)
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
