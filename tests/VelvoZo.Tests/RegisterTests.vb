@@ -95,7 +95,7 @@ Public Class RegisterTests
     ''' <summary>Presses an export from the programs' folder, as the README runs them, and checks
     ''' that it started excel.Exe there on report.xls by its full path (then ends it).</summary>
     Friend Shared Sub ExportFromBin(ByVal export As Button)
-        Environment.CurrentDirectory = Path.Combine(AppContext.BaseDirectory, "../../../001_VelvoZo/src/bin")
+        Environment.CurrentDirectory = Path.Combine(AppContext.BaseDirectory, "../../../VelvoZo/bin")
         export.PerformClick()
         Dim viewer = Process.GetProcesses.FirstOrDefault(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
             File.ReadAllText("/proc/" & p.Id & "/cmdline").EndsWith("excel.Exe" & vbNullChar & Path.GetFullPath("report.xls") & vbNullChar))
