@@ -314,6 +314,20 @@ Partial Public Class Production
                 MsgBox("Selection is wrong. Double click on cell")
                 Exit Sub
             End If
+            ' Rows of the Period and itemBase lists (ProcessMaster joined with Production) are
+            ' not in the Production layout: their batch is loaded, which binds dg1 to its
+            ' Production rows, and the row of the same product is read from there.
+            If dg1.Columns.Contains("BatchName") Then
+                Dim prod As String = dg1.Rows(e.RowIndex).Cells("Commodity").Value.ToString
+                cNo.Text = dg1.Rows(e.RowIndex).Cells("ID").Value.ToString
+                ' Setting a listed ID that is not already selected loads the batch; otherwise
+                ' it is loaded here.
+                If dg1.Columns.Contains("BatchName") Then cNo_SelectedIndexChanged(cNo, e)
+                For Each row As DataGridViewRow In dg1.Rows
+                    If prod.Equals(row.Cells(1).Value) Then dg1_CellDoubleClick(sender, New DataGridViewCellEventArgs(1, row.Index)) : Exit Sub
+                Next
+                Exit Sub
+            End If
             ' Cell positions follow the Production layout that dispItemProduct binds. The first
             ' failing cell stops the copy with a message and leaves the remaining boxes unchanged.
             comm3.Text = dg1.Rows(e.RowIndex).Cells(1).Value

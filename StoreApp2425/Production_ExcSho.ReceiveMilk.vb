@@ -52,6 +52,20 @@ Partial Public Class Production_ExcSho
                 MsgBox("Selection is wrong. Double click on cell")
                 Exit Sub
             End If
+            ' Rows of the Period and itemBase lists (ProcessMaster joined with ProductionExcSho)
+            ' are not in the ProductionExcSho layout: their batch is loaded, which binds dg4 to its
+            ' ProductionExcSho rows, and the row of the same product is read from there.
+            If dg4.Columns.Contains("BatchName") Then
+                Dim prod As String = dg4.Rows(e.RowIndex).Cells("Commodity").Value.ToString
+                cNo.Text = dg4.Rows(e.RowIndex).Cells("ID").Value.ToString
+                ' Setting a listed ID that is not already selected loads the batch; otherwise
+                ' it is loaded here.
+                If dg4.Columns.Contains("BatchName") Then cNo_SelectedIndexChanged(cNo, e)
+                For Each row As DataGridViewRow In dg4.Rows
+                    If prod.Equals(row.Cells(1).Value) Then dg4_CellDoubleClick(sender, New DataGridViewCellEventArgs(1, row.Index)) : Exit Sub
+                Next
+                Exit Sub
+            End If
 
             ' Cells are read by position from column 1 on, so the grid's column order must match
             ' these fields. Cell 0 is not loaded.

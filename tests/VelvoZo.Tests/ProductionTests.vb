@@ -188,6 +188,10 @@ Public Class ProductionTests
         Assert.Equal(100.0, CDbl(p(0)(0)))
         Assert.Equal(50.0, CDbl(p(0)(1)))
         Assert.Equal(51.6, CDbl(p(0)(2)))
+        ' A row of the batch-and-product list fills the product boxes from its product row.
+        Period(f) : Click(f, "Period") : C(f, "uni3").Text = ""
+        Raise(C(f, If(form = "Production", "dg1", "dg4")), "CellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal("DTM 500ML|PCS|51.6", C(f, "comm3").Text & "|" & C(f, "uni3").Text & "|" & C(f, "qt").Text)
         Click(f, "dele3")
         Assert.Equal(0, Rows("select * from " & table).Count)
     End Sub
