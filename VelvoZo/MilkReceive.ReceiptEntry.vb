@@ -161,9 +161,9 @@ Partial Public Class MilkReceive
 
     Private Sub qt_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt.Leave
         ' Dividing by 1.032 turns kilograms into litres, so 103.2 becomes 100. The amount uses the
-        ' kilogram figure. Non-numeric or empty text raises a conversion error.
-        qtLT.Text = qt.Text / 1.032
-        Mamt.Text = Format(rat.Text * qt.Text, "0.00")
+        ' kilogram figure. Non-numeric or empty text counts as 0.
+        qtLT.Text = Val(qt.Text) / 1.032
+        Mamt.Text = Format(Val(rat.Text) * Val(qt.Text), "0.00")
     End Sub
 
     Private Sub qt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt.TextChanged
@@ -171,8 +171,8 @@ Partial Public Class MilkReceive
     End Sub
 
     Private Sub qt1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt1.Leave
-        qtLT1.Text = qt1.Text / 1.032
-        Mamt1.Text = Format(rat1.Text * qt1.Text, "0.00")
+        qtLT1.Text = Val(qt1.Text) / 1.032
+        Mamt1.Text = Format(Val(rat1.Text) * Val(qt1.Text), "0.00")
     End Sub
 
     Private Sub qt1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qt1.TextChanged
@@ -417,11 +417,11 @@ Partial Public Class MilkReceive
 
     Private Sub qtLT_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qtLT.Leave, qt.Click
         ' Litres to kilograms at 1.032, so 100 LTR gives 103.2 kg.
-        qt.Text = 1.032 * qtLT.Text
+        qt.Text = 1.032 * Val(qtLT.Text)
     End Sub
 
     Private Sub qtLT1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles qtLT1.Leave
-        qt1.Text = 1.032 * qtLT1.Text
+        qt1.Text = 1.032 * Val(qtLT1.Text)
     End Sub
 
     Private Sub fatP_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fatP.Leave, fatQ.Click, snfP.Leave, snfQ.Click, fatP1.Leave, snfP1.Leave

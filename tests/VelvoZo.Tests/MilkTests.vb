@@ -339,6 +339,11 @@ Public Class MilkTests
         f.delete_item.PerformClick()
         Assert.Equal(1, Rows("select * from MilkReceiveItem").Count)
         Assert.Equal("40.000", f.restLtr.Text)
+        ' A blank or mistyped quantity box reads as 0 on tabbing out.
+        For Each q As TextBox In {f.qtLT, f.qtLT1, f.qt, f.qt1}
+            q.Text = "abc" : Raise(q, "Leave")
+        Next
+        Assert.Equal({"0", "0.00", "0", "0.00"}, {f.qtLT.Text, f.Mamt.Text, f.qtLT1.Text, f.Mamt1.Text})
         Dim s = Open(New StockRegMilk)
         Period(s.dp1, s.dp2)
         s.God.Text = "SITE1"
