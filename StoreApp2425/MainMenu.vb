@@ -706,7 +706,7 @@ Public Class MainMenu
                 Dim kdf As String = reader.ReadToEnd
                 reader.Close()
 
-                Dim link As String = "http://" & kdf & "/DairySuper.txt"
+                Dim link As String = "https://" & kdf & "/DairySuper.txt"
                 Using url As New System.Net.WebClient
                     Using File As System.IO.Stream = url.OpenRead(link)
                         reader = New System.IO.StreamReader(File)

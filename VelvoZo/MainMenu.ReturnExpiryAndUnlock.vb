@@ -83,7 +83,7 @@ Partial Public Class MainMenu
                 Dim srr As New IO.StreamReader("address")
                 Dim aaa As String = srr.ReadToEnd()
                 srr.Close()
-                Dim url As String = "http://" & aaa & "/DairySuper.txt"
+                Dim url As String = "https://" & aaa & "/DairySuper.txt"
                 Dim downloadFile As String
                 Using wc As New System.Net.WebClient()
                     Using strm As System.IO.Stream = wc.OpenRead(url)

@@ -332,7 +332,7 @@ Partial Public Class SaleOthersAttaGST
                 Dim reader As New System.IO.StreamReader("address")
                 Dim data As String = reader.ReadToEnd()
                 reader.Close()
-                Dim address As String = "http://" + data + "/Dairysh.txt"
+                Dim address As String = "https://" + data + "/Dairysh.txt"
 
                 Using myWebClient As New System.Net.WebClient
                     Using myStream As System.IO.Stream = myWebClient.OpenRead(address)

@@ -1,5 +1,7 @@
 Imports System.IO
 Imports System.Net
+Imports System.Security.Cryptography
+Imports System.Security.Cryptography.X509Certificates
 
 ''' <summary>The sign-in, the two main menus and the password gate, behind the licence check.</summary>
 Public Class StartTests
@@ -50,25 +52,35 @@ Public Class StartTests
     <Fact>
     Public Sub PasswordGate_OpensReportOnRightPassword_RefusesWrong()
         Harness.Start()
-        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        free.Start()
-        Dim port = CType(free.LocalEndpoint, IPEndPoint).Port
-        free.Stop()
-        Dim server As New HttpListener
-        server.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        ' The secret is served over TLS only, with a self-signed certificate that this test alone trusts.
+        ' Mono lacks CertificateRequest, so Mono.Security makes the certificate and its PFX.
+        Dim ms = Reflection.Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
+        Dim key = RSA.Create(2048), b As Object = Activator.CreateInstance(ms.GetType("Mono.Security.X509.X509CertificateBuilder"))
+        b.SerialNumber = New Byte() {1} : b.IssuerName = "CN=127.0.0.1" : b.SubjectName = "CN=127.0.0.1"
+        b.NotBefore = Now.AddDays(-1) : b.NotAfter = Now.AddDays(1) : b.SubjectPublicKey = key
+        Dim pfx As Object = Activator.CreateInstance(ms.GetType("Mono.Security.X509.PKCS12"))
+        pfx.Password = "p"
+        pfx.AddCertificate(Activator.CreateInstance(ms.GetType("Mono.Security.X509.X509Certificate"), b.Sign(key)))
+        pfx.AddPkcs8ShroudedKeyBag(key)
+        Dim cert As New X509Certificate2(CType(pfx.GetBytes(), Byte()), "p")
+        ServicePointManager.ServerCertificateValidationCallback = Function(o, c, ch, er) c IsNot Nothing AndAlso c.GetCertHashString() = cert.Thumbprint
+        Dim server As New Sockets.TcpListener(IPAddress.Loopback, 0)
         server.Start()
+        Dim port = CType(server.LocalEndpoint, IPEndPoint).Port
         Dim serve As AsyncCallback = Nothing
         serve = Sub(ar)
                     Try
-                        Dim ctx = server.EndGetContext(ar)
-                        Dim body = Text.Encoding.ASCII.GetBytes("secret")
-                        ctx.Response.OutputStream.Write(body, 0, body.Length)
-                        ctx.Response.Close()
-                        server.BeginGetContext(serve, Nothing)
+                        Using c = server.EndAcceptTcpClient(ar), s As New Security.SslStream(c.GetStream())
+                            server.BeginAcceptTcpClient(serve, Nothing)
+                            s.AuthenticateAsServer(cert)
+                            s.Read(New Byte(4095) {}, 0, 4096)
+                            Dim body = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 6" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "secret")
+                            s.Write(body, 0, body.Length)
+                        End Using
                     Catch
                     End Try
                 End Sub
-        server.BeginGetContext(serve, Nothing)
+        server.BeginAcceptTcpClient(serve, Nothing)
         Try
             Dim m As New VelvoZo.MainMenu
             Dim typed = "wrong"
@@ -85,7 +97,10 @@ Public Class StartTests
             Click(m.Button101)
             Assert.Contains("Unlock Success.", Messages)
             Assert.NotNull(Opened(Of MilkPurchaseReport)())
+            Click(New StoreApp2425.MainMenu().Button15)
+            Assert.NotNull(Opened(Of Production_ExcSho)())
         Finally
+            ServicePointManager.ServerCertificateValidationCallback = Nothing
             server.Stop()
             File.Delete("address")
         End Try
