@@ -399,8 +399,8 @@ Public Class ChhanaCut
             End Try
             st = "select distinct ProductCode from Commo where " & _
                         "Commodity in(select Commodity from ChhanaCutItem " & _
-                         "where ID in(select ID from ProcessMaster " & _
-                         "where cdate(BatchDate) between cdate('" & dp1.Text & "') " & _
+                         "where ID in(select ID from ChhanaCutMaster " & _
+                         "where cdate(CuttingDate) between cdate('" & dp1.Text & "') " & _
                          "and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
@@ -411,8 +411,8 @@ Public Class ChhanaCut
             createSql = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER, BatchDate text,ID NUMBER"
             For i = 0 To r - 1
                 Dim productCode As String = ds1.Tables("cha").Rows(i).Item(0).ToString
-                ' Every distinct product code cut in a batch in the date range becomes a numeric
-                ' column defaulting to 0. The per-batch updates below can then add to it without a
+                ' Every distinct product code of a cutting in the date range becomes a numeric
+                ' column defaulting to 0. The per-cutting updates below can then add to it without a
                 ' null check.
                 createSql = createSql & ", [" & productCode & "] NUMBER default 0"
             Next
@@ -421,15 +421,15 @@ Public Class ChhanaCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
-            st = st & "select  Type, Shift, BatchQty, BatchDate, ID from ProcessMaster" & _
-                " where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
-                " order by cdate(BatchDate),ID"
+            st = st & "select  'CHHANA', Shift, IssBlockWt, CuttingDate, ID from ChhanaCutMaster" & _
+                " where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
+                " order by cdate(CuttingDate),ID"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster" & _
-                " where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
-                " order by cdate(BatchDate),ID"
+            st = "select  * from ChhanaCutMaster" & _
+                " where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
+                " order by cdate(CuttingDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim rr As Integer = adp.Fill(ds, "cha")
@@ -437,8 +437,8 @@ Public Class ChhanaCut
             For i1 = 0 To rr - 1
                 Dim batchId As String = ds.Tables("cha").Rows(i1).Item(0).ToString
 
-                ' Item quantities are looked up by ProcessMaster ID in ChhanaCutItem and added to
-                ' that batch's row.
+                ' Item quantities are looked up by ChhanaCutMaster ID in ChhanaCutItem and added to
+                ' that cutting's row.
                 st = "select  ProductCode, Qty from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -557,8 +557,8 @@ Public Class ChhanaCut
             End Try
             st = "select distinct ProductCode from Commo where " & _
                      "Commodity in(select Commodity from ChhanaCutItem " & _
-                      "where ID in(select ID from ProcessMaster " & _
-                      "where cdate(BatchDate) between cdate('" & dp1.Text & "') " & _
+                      "where ID in(select ID from ChhanaCutMaster " & _
+                      "where cdate(CuttingDate) between cdate('" & dp1.Text & "') " & _
                       "and cdate('" & dp2.Text & "')) ) order by 1"
 
             ds1 = New DataSet
@@ -577,23 +577,23 @@ Public Class ChhanaCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster" & _
-                " where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
-                " group by Type, Shift"
+            st = st & "select  'CHHANA', Shift, sum(IssBlockWt) from ChhanaCutMaster" & _
+                " where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
+                " group by Shift"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster" & _
-                " where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
-                " order by cdate(BatchDate),ID"
+            st = "select  * from ChhanaCutMaster" & _
+                " where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
+                " order by cdate(CuttingDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim rr As Integer = adp.Fill(ds, "cha")
 
             For i1 = 0 To rr - 1
-                ' Item(0) of ProcessMaster is its ID and Item(3) its Type, both read by position.
+                ' Item(0) of ChhanaCutMaster is its ID, read by position.
                 Dim batchId As String = ds.Tables("cha").Rows(i1).Item(0).ToString
-                Dim batchType As String = ds.Tables("cha").Rows(i1).Item(3).ToString
+                Dim batchType As String = "CHHANA"
                 st = "select  ProductCode, Qty from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -604,7 +604,7 @@ Public Class ChhanaCut
                     Dim iGm As Double = iQty
 
                     ' The temp table has one row per Type and Shift, and this update matches on
-                    ' both, so each product quantity is added to the batch's own Type and Shift
+                    ' both, so each product quantity is added to the cutting's own Type and Shift
                     ' row.
                     st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+" & iQty & " where Type='" & batchType & "' and Shift & ''=?"
 
@@ -751,8 +751,8 @@ Public Class ChhanaCut
             End Try
             st = "select distinct ProductCode from Commo where " & _
                      "Commodity in(select Commodity from ChhanaCutItem " & _
-                      "where ID in(select ID from ProcessMaster " & _
-                      "where cdate(BatchDate) between cdate('" & dp1.Text & "') " & _
+                      "where ID in(select ID from ChhanaCutMaster " & _
+                      "where cdate(CuttingDate) between cdate('" & dp1.Text & "') " & _
                       "and cdate('" & dp2.Text & "')) ) order by 1"
 
             ds1 = New DataSet
@@ -775,22 +775,22 @@ Public Class ChhanaCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster" & _
-                " where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
-                " group by Type, Shift"
+            st = st & "select  'CHHANA', Shift, sum(IssBlockWt) from ChhanaCutMaster" & _
+                " where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
+                " group by Shift"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster" & _
-                " where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
-                " order by cdate(BatchDate),ID"
+            st = "select  * from ChhanaCutMaster" & _
+                " where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')" & _
+                " order by cdate(CuttingDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim rr As Integer = adp.Fill(ds, "cha")
 
             For i1 = 0 To rr - 1
                 Dim batchId As String = ds.Tables("cha").Rows(i1).Item(0).ToString
-                Dim batchType As String = ds.Tables("cha").Rows(i1).Item(3).ToString
+                Dim batchType As String = "CHHANA"
                 st = "select  ProductCode, Qty, Pcs  from ChhanaCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet

@@ -327,7 +327,7 @@ Public Class GheCut
             End Try
 
             st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where " +
-                 "ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')) )" +
+                 "ID in(select ID from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')) )" +
                  " order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -342,11 +342,11 @@ Public Class GheCut
             cmd = New OleDbCommand(stc, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
-            st = st + "select  Type, Shift, BatchQty, BatchDate, ID from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(BatchDate),ID"
+            st = st + "select  'GHEE', Shift, IssJarWt, CuttingDate, ID from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(CuttingDate),ID"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
-            ' Read All processmaster in dataset
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(BatchDate),ID"
+            ' Read All GHEECutMaster in dataset
+            st = "select  * from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds4 As New DataSet
             Dim count As Integer = adp.Fill(ds4, "cha")
@@ -453,7 +453,7 @@ Public Class GheCut
             End Try
 
             st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where " +
-                 "ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')) )" +
+                 "ID in(select ID from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')) )" +
                  " order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -468,17 +468,17 @@ Public Class GheCut
             cmd = New OleDbCommand(stc, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st + "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') group by Type, Shift"
+            st = st + "select  'GHEE', Shift, sum(IssJarWt) from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') group by Shift"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
-            ' Read All processmaster in dataset
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(BatchDate),ID"
+            ' Read All GHEECutMaster in dataset
+            st = "select  * from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds4 As New DataSet
             Dim count As Integer = adp.Fill(ds4, "cha")
             For i As Integer = 0 To count - 1
                 Dim ID As String = ds4.Tables("cha").Rows(i).Item(0).ToString
-                Dim Type As String = ds4.Tables("cha").Rows(i).Item(3).ToString
+                Dim Type As String = "GHEE"
                 st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & ID
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -610,7 +610,7 @@ Public Class GheCut
             End Try
 
             st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where " +
-                 "ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')) )" +
+                 "ID in(select ID from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "')) )" +
                  " order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -627,17 +627,17 @@ Public Class GheCut
             cmd = New OleDbCommand(stc, cn)
             cmd.ExecuteNonQuery()
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st + "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') group by Type, Shift"
+            st = st + "select  'GHEE', Shift, sum(IssJarWt) from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') group by Shift"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
-            ' Read All processmaster in dataset
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(BatchDate),ID"
+            ' Read All GHEECutMaster in dataset
+            st = "select  * from GHEECutMaster where cdate(CuttingDate) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds4 As New DataSet
             Dim count As Integer = adp.Fill(ds4, "cha")
             For i As Integer = 0 To count - 1
                 Dim ID As String = ds4.Tables("cha").Rows(i).Item(0).ToString
-                Dim Type As String = ds4.Tables("cha").Rows(i).Item(3).ToString
+                Dim Type As String = "GHEE"
                 st = "select  ProductCode, Qty, Pcs  from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & ID
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet

@@ -428,7 +428,7 @@ Public Class GheRec
             Catch ex As Exception
 
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where ID in(select ID from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
@@ -446,12 +446,12 @@ Public Class GheRec
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
-            st = st & "select  Type, Shift, BatchQty, BatchDate, ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = st & "select  'GHEE', Shift, IssJarWt, CuttingDate, ID from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
 
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
 
             dsBatch = New DataSet
@@ -577,7 +577,7 @@ Public Class GheRec
             Catch ex As Exception
 
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where ID in(select ID from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
@@ -595,12 +595,12 @@ Public Class GheRec
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st & "select  'GHEE', Shift, sum(IssJarWt) from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
 
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
 
             dsBatch = New DataSet
@@ -610,7 +610,7 @@ Public Class GheRec
             Dim batchId, batchType As String
             For i = 0 To Ni - 1
                 batchId = dsBatch.Tables("cha").Rows(i).Item(0).ToString
-                batchType = dsBatch.Tables("cha").Rows(i).Item(3).ToString
+                batchType = "GHEE"
                 st = "select  ProductCode, Qty from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -625,7 +625,7 @@ Public Class GheRec
 
                     st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & itemQty & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
+                    cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(2).ToString)
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -763,7 +763,7 @@ Public Class GheRec
             Catch ex As Exception
 
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from ProdPanCutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from GHEECutItem where ID in(select ID from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
@@ -783,12 +783,12 @@ Public Class GheRec
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st & "select  'GHEE', Shift, sum(IssJarWt) from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
 
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from GHEECutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
 
             dsBatch = New DataSet
@@ -798,8 +798,8 @@ Public Class GheRec
             Dim batchId, batchType As String
             For i = 0 To Ni - 1
                 batchId = dsBatch.Tables("cha").Rows(i).Item(0).ToString
-                batchType = dsBatch.Tables("cha").Rows(i).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
+                batchType = "GHEE"
+                st = "select  ProductCode, Qty, Pcs  from GHEECutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
                 Nia = adp.Fill(dsDepo, "cha")
@@ -813,7 +813,7 @@ Public Class GheRec
 
                     st = "Update SaleRegTemp set [" & cod & "]=[" & cod & "]+" & itemQty & ",[" & cod & "_PCS]=[" & cod & "_PCS]+" & itemPcs & " where Type='" & batchType & "' and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(4).ToString)
+                    cmd.Parameters.AddWithValue("?", dsBatch.Tables("cha").Rows(i).Item(2).ToString)
                     cmd.ExecuteNonQuery()
                 Next
 

@@ -397,7 +397,7 @@ Public Class KhoasCut
             Catch ex As Exception
 
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
 
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
@@ -416,15 +416,15 @@ Public Class KhoasCut
             cmd = New OleDbCommand(str, cn)
             cmd.ExecuteNonQuery()
 
-            ' One row per batch, keyed by ID, so the updates below can find the row for each
-            ' batch.
+            ' One row per cutting, keyed by its KHOACutMaster ID, so the updates below can find
+            ' the row for each cutting.
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
-            st = st + "select  Type, Shift, BatchQty, BatchDate, ID from " & _
-            "ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = st + "select  'KHOA', Shift, IssJarWt, CuttingDate, ID from " & _
+            "KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim count As Integer
@@ -444,8 +444,8 @@ Public Class KhoasCut
                     pcode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     qtyValue = CDbl(qty)
-                    ' Adds this line's quantity to the product's column in the batch row. Two
-                    ' lines with the same code in one batch add up, e.g. 2.5 + 1.5 = 4.
+                    ' Adds this line's quantity to the product's column in the cutting row. Two
+                    ' lines with the same code in one cutting add up, e.g. 2.5 + 1.5 = 4.
                     st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where ID=" + batchId
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
@@ -554,14 +554,14 @@ Public Class KhoasCut
 
             End Try
 
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
 
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
             Dim str As String
             str = ""
-            ' One summary row per Type and Shift, with BatchQty summed for that pair.
+            ' One summary row per Shift of the cuttings, with IssJarWt summed into BatchQty.
             str = "CREATE TABLE SaleRegTemp(Type text, Shift  text, BatchQty NUMBER"
             Dim productCode As String
             For i = 0 To r - 1
@@ -573,12 +573,12 @@ Public Class KhoasCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st + "select  Type, Shift, sum(BatchQty) from " & _
-            "ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st + "select  'KHOA', Shift, sum(IssJarWt) from " & _
+            "KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim count As Integer
@@ -587,7 +587,7 @@ Public Class KhoasCut
                 Dim batchId As String
                 Dim batchType As String
                 batchId = ds.Tables("cha").Rows(i).Item(0).ToString
-                batchType = ds.Tables("cha").Rows(i).Item(3).ToString
+                batchType = "KHOA"
 
                 st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + batchId
                 adp = New OleDbDataAdapter(st, cn)
@@ -600,8 +600,7 @@ Public Class KhoasCut
                     pcode = dsDepo.Tables("cha").Rows(j).Item(0).ToString
                     qty = dsDepo.Tables("cha").Rows(j).Item(1).ToString
                     qtyValue = CDbl(qty)
-                    ' Rows are matched on Type and Shift. Item 3 of the ProcessMaster row supplies the
-                    ' Type value.
+                    ' Rows are matched on Type and Shift. Type is KHOA for every cutting row.
                     st = "Update SaleRegTemp set [" + pcode + "]=[" + pcode + "]+" + qty + " where Type='" + batchType + "' and Shift & ''=?"
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(i).Item("Shift").ToString)
@@ -729,7 +728,7 @@ Public Class KhoasCut
             Catch ex As Exception
 
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
 
             ds1 = New DataSet
             adp = New OleDbDataAdapter(st, cn)
@@ -749,12 +748,12 @@ Public Class KhoasCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st + "select  Type, Shift, sum(BatchQty) from " & _
-            "ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st + "select  'KHOA', Shift, sum(IssJarWt) from " & _
+            "KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
             Dim count As Integer
@@ -763,7 +762,7 @@ Public Class KhoasCut
                 Dim batchId As String
                 Dim batchType As String
                 batchId = ds.Tables("cha").Rows(i).Item(0).ToString
-                batchType = ds.Tables("cha").Rows(i).Item(3).ToString
+                batchType = "KHOA"
 
                 st = "select  ProductCode, Qty, Pcs  from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" + batchId
                 adp = New OleDbDataAdapter(st, cn)

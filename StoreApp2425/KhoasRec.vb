@@ -407,7 +407,7 @@ Public Class KhoasRec
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
 
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -428,12 +428,12 @@ Public Class KhoasRec
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
-            st = st & "select  Type, Shift, BatchQty, BatchDate, ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = st & "select  'KHOA', Shift, IssJarWt, CuttingDate, ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
 
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
 
@@ -555,7 +555,7 @@ Public Class KhoasRec
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
             End Try
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
 
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -576,12 +576,12 @@ Public Class KhoasRec
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st & "select  'KHOA', Shift, sum(IssJarWt) from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
 
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
 
@@ -589,7 +589,7 @@ Public Class KhoasRec
 
             For jj As Integer = 0 To k - 1
                 Dim batchId As String = ds.Tables("cha").Rows(jj).Item(0).ToString
-                Dim batchType As String = ds.Tables("cha").Rows(jj).Item(3).ToString
+                Dim batchType As String = "KHOA"
 
                 st = "select  ProductCode, Qty from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
 
@@ -607,7 +607,7 @@ Public Class KhoasRec
                     st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & " where Type='" & batchType & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(2).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next
@@ -739,7 +739,7 @@ Public Class KhoasRec
             Catch ex As Exception
             End Try
 
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from ProdPanCutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from KHOACutItem where ID in(select ID from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
 
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -759,12 +759,12 @@ Public Class KhoasRec
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st & "select  'KHOA', Shift, sum(IssJarWt) from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
 
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from KHOACutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
 
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim ds As New DataSet
@@ -773,8 +773,8 @@ Public Class KhoasRec
             For jj As Integer = 0 To k - 1
                 Dim batchId, batchType As String
                 batchId = ds.Tables("cha").Rows(jj).Item(0).ToString
-                batchType = ds.Tables("cha").Rows(jj).Item(3).ToString
-                st = "select  ProductCode, Qty, Pcs  from ProdPanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
+                batchType = "KHOA"
+                st = "select  ProductCode, Qty, Pcs  from KHOACutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
 
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -790,7 +790,7 @@ Public Class KhoasRec
                     st = "Update SaleRegTemp set [" & pcd & "]=[" & pcd & "]+" & qty2 & ",[" & pcd & "_PCS]=[" & pcd & "_PCS]+" & pcs & " where Type='" & batchType & "' and Shift & ''=?"
 
                     cmd = New OleDbCommand(st, cn)
-                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(4).ToString)
+                    cmd.Parameters.AddWithValue("?", ds.Tables("cha").Rows(jj).Item(2).ToString)
                     cmd.ExecuteNonQuery()
                 Next
             Next

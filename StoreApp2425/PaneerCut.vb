@@ -386,8 +386,8 @@ Public Class PaneerCut
             Catch ex As Exception
             End Try
 
-            ' Only products cut in batches dated within the range get a column.
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from PanCutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            ' Only products of cuttings dated within the range get a column.
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from PanCutItem where ID in(select ID from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
@@ -403,11 +403,11 @@ Public Class PaneerCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty, BatchDate, ID) "
-            st = st & "select  Type, Shift, BatchQty, BatchDate, ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = st & "select  'PANEER', Shift, IssBlockWt, CuttingDate, ID from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim dsc As New DataSet
             Dim c As Integer = adp.Fill(dsc, "cha")
@@ -525,7 +525,7 @@ Public Class PaneerCut
             Catch ex As Exception
             End Try
 
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from PanCutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from PanCutItem where ID in(select ID from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
@@ -540,18 +540,18 @@ Public Class PaneerCut
             cmd.ExecuteNonQuery()
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            ' One row per Type and Shift, with batch quantities summed.
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            ' One row per Shift of the cuttings, with issued block weights summed.
+            st = st & "select  'PANEER', Shift, sum(IssBlockWt) from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim dsc As New DataSet
             Dim c As Integer = adp.Fill(dsc, "cha")
             For k = 0 To c - 1
                 Dim batchId As String = dsc.Tables("cha").Rows(k).Item(0).ToString
-                batchType = dsc.Tables("cha").Rows(k).Item(3).ToString
+                batchType = "PANEER"
                 st = "select  ProductCode, Qty from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -560,8 +560,8 @@ Public Class PaneerCut
                     itemCode = dsDepo.Tables("cha").Rows(L).Item(0).ToString
                     Dim itemQty As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
                     Dim qtyValue As Double = itemQty
-                    ' Quantities are added to the report row whose Type equals the batch's
-                    ' fourth ProcessMaster column and whose Shift equals the batch's Shift.
+                    ' Quantities are added to the report row whose Type is PANEER and whose
+                    ' Shift equals the cutting's Shift.
                     st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+? where Type=? and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", qtyValue)
@@ -691,7 +691,7 @@ Public Class PaneerCut
             Catch ex As Exception
             End Try
 
-            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from PanCutItem where ID in(select ID from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
+            st = "select distinct ProductCode from Commo where Commodity in(select Commodity from PanCutItem where ID in(select ID from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')) ) order by 1"
             ds1 = New DataSet
             adp = New OleDb.OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
@@ -710,17 +710,17 @@ Public Class PaneerCut
 
 
             st = "INSERT INTO SaleRegTemp(Type, Shift, BatchQty) "
-            st = st & "select  Type, Shift, sum(BatchQty) from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Type, Shift"
+            st = st & "select  'PANEER', Shift, sum(IssBlockWt) from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Shift"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from ProcessMaster where cdate(BatchDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(BatchDate),ID"
+            st = "select  * from PanCutMaster where cdate(CuttingDate) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') order by cdate(CuttingDate),ID"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             Dim dsc As New DataSet
             Dim c As Integer = adp.Fill(dsc, "cha")
             For k = 0 To c - 1
                 Dim batchId As String = dsc.Tables("cha").Rows(k).Item(0).ToString
-                batchType = dsc.Tables("cha").Rows(k).Item(3).ToString
+                batchType = "PANEER"
                 st = "select  ProductCode, Qty, Pcs  from PanCutItem mm, Commo ii where mm.Commodity=ii.Commodity and ID=" & batchId
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 dsDepo = New DataSet
@@ -730,7 +730,7 @@ Public Class PaneerCut
                     Dim itemQty As String = dsDepo.Tables("cha").Rows(L).Item(1).ToString
                     Dim qtyValue As Double = itemQty
                     Dim itemPcs As Long = dsDepo.Tables("cha").Rows(L).Item(2).ToString
-                    ' Weight and pieces are added in one statement to the row with the batch's Type and Shift.
+                    ' Weight and pieces are added in one statement to the row with the cutting's Type and Shift.
                     st = "Update SaleRegTemp set [" & itemCode & "]=[" & itemCode & "]+?,[" & itemCode & "_PCS]=[" & itemCode & "_PCS]+? where Type=? and Shift & ''=?"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", qtyValue)

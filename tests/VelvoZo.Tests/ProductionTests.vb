@@ -381,17 +381,18 @@ Public Class ProductionTests
     End Sub
 
     <Theory>
-    <InlineData("ChhanaRec", "ChhanaRec", "CHHANA", "ProdChhanaCutItem", "ProdChhanaCutItem")>
-    <InlineData("PaneerRec", "PanRec", "PANEER", "ProdPanCutItem", "ProdPanCutItem")>
-    <InlineData("GheRec", "GHEERec", "GHEE", "GHEECutItem", "ProdPanCutItem")>
-    <InlineData("KhoasRec", "KHOARec", "KHOA", "KHOACutItem", "ProdPanCutItem")>
-    Public Sub Receive_SavedUpdatedDeletedRaisesBlockStock(ByVal form As String, ByVal rec As String, ByVal type As String, ByVal cut As String, ByVal prod As String)
+    <InlineData("ChhanaRec", "ChhanaRec", "CHHANA", "ProdChhanaCutItem")>
+    <InlineData("PaneerRec", "PanRec", "PANEER", "ProdPanCutItem")>
+    <InlineData("GheRec", "GHEERec", "GHEE", "GHEECutItem")>
+    <InlineData("KhoasRec", "KHOARec", "KHOA", "KHOACutItem")>
+    Public Sub Receive_SavedUpdatedDeletedRaisesBlockStock(ByVal form As String, ByVal rec As String, ByVal type As String, ByVal cut As String)
         Harness.Start()
         Exec("insert into ProcessMaster (ID, BatchDate, Type, Shift, BatchQty, BatchFatPer) values (1,'01-06-2025',?,'A',100,5)", type)
         Exec("insert into ProcessItem (Id, Commodity, Qty, KgFat, KgSnf) values (1,'RAW_MILK',100,4,8)")
         Exec("insert into ProcessItem (Id, Commodity, Qty, KgFat, KgSnf) values (1,'RAW_MILK',20,1,2)")
         Exec("insert into Commo (Commodity, ProductCode) values ('X 500GM','P500')")
         Exec("insert into " & cut & " values (1,'X 500GM','PCS',12,6,0,0,0,'')")
+        If Not cut.StartsWith("Prod") Then Exec("insert into " & cut.Replace("Item", "Master") & " (ID, CuttingDate, Shift) values (1,'01-06-2025','A')")
         Dim f = NewForm(form)
         Assert.Equal("0", C(f, "Spc").Text)
         Pick(f, "cNo", "1")
@@ -421,7 +422,6 @@ Public Class ProductionTests
         Totals(CType(C(f, "dg1"), DataGridView), 5, 6)
         Click(f, "Summa")
         Assert.Equal(6.0, CDbl(Rows("select P500 from SaleRegTemp")(0)(0)))
-        If prod <> cut Then Exec("insert into " & prod & " values (1,'X 500GM','PCS',12,6,0,0,0,'')")
         Click(f, "Button4")
         Assert.Equal(12.0, CDbl(Rows("select P500_PCS from SaleRegTemp")(0)(0)))
         C(f, "Nwt").Text = "250 kg" : Click(f, "updat")
@@ -433,32 +433,33 @@ Public Class ProductionTests
         Assert.Equal(0, Rows("select * from " & rec).Count)
     End Sub
 
-    ''' <summary>Two batches of one Type, in shifts A and B: the summaries add each batch only to its
-    ''' own shift's row, and the pieces report totals kilograms in TotalQty and pieces in TotalPcs. The
-    ''' product code has a hyphen, so every report must bracket it as a column name.</summary>
+    ''' <summary>Two batches of one Type, in shifts A and B, and (for the cutting tables) two cuttings
+    ''' whose IDs are not the batch IDs: the reports read cut items by their cutting's ID, the summaries
+    ''' add each only to its own shift's row, and the pieces report totals kilograms in TotalQty and
+    ''' pieces in TotalPcs. The product code has a hyphen, so every report must bracket it.</summary>
     <Theory>
-    <InlineData("ChhanaCut", "CHHANA", "ChhanaCutItem", "ChhanaCutItem")>
-    <InlineData("PaneerCut", "PANEER", "PanCutItem", "PanCutItem")>
-    <InlineData("GheCut", "GHEE", "GHEECutItem", "GHEECutItem")>
-    <InlineData("KhoasCut", "KHOA", "KHOACutItem", "KHOACutItem")>
-    <InlineData("ChhanaRec", "CHHANA", "ProdChhanaCutItem", "ProdChhanaCutItem")>
-    <InlineData("PaneerRec", "PANEER", "ProdPanCutItem", "ProdPanCutItem")>
-    <InlineData("GheRec", "GHEE", "GHEECutItem", "ProdPanCutItem")>
-    <InlineData("KhoasRec", "KHOA", "KHOACutItem", "ProdPanCutItem")>
-    Public Sub Summaries_KeepShiftsApartAndKilogramsFromPieces(ByVal form As String, ByVal type As String, ByVal cut As String, ByVal prod As String)
+    <InlineData("ChhanaCut", "CHHANA", "ChhanaCutItem")>
+    <InlineData("PaneerCut", "PANEER", "PanCutItem")>
+    <InlineData("GheCut", "GHEE", "GHEECutItem")>
+    <InlineData("KhoasCut", "KHOA", "KHOACutItem")>
+    <InlineData("ChhanaRec", "CHHANA", "ProdChhanaCutItem")>
+    <InlineData("PaneerRec", "PANEER", "ProdPanCutItem")>
+    <InlineData("GheRec", "GHEE", "GHEECutItem")>
+    <InlineData("KhoasRec", "KHOA", "KHOACutItem")>
+    Public Sub Summaries_KeepShiftsApartAndKilogramsFromPieces(ByVal form As String, ByVal type As String, ByVal cut As String)
         Harness.Start()
         Exec("insert into Commo (Commodity, ProductCode) values ('X 500GM','P-500')")
         For id = 1 To 2
             Exec("insert into ProcessMaster (ID, BatchDate, Type, Shift, BatchQty) values (?,'01-06-2025',?,?,100)", id, type, If(id = 1, "A", "B"))
-            For Each t As String In New String() {cut, prod}.Distinct()
-                Exec("insert into " & t & " values (?,'X 500GM','PCS',?,?,0,0,0,'')", id, 10 * id, 5 * id)
-            Next
+            Dim cid = If(cut.StartsWith("Prod"), id, id + 2)
+            If cid <> id Then Exec("insert into " & cut.Replace("Item", "Master") & " (ID, CuttingDate, Shift) values (?,'01-06-2025',?)", cid, If(id = 1, "A", "B"))
+            Exec("insert into " & cut & " values (?,'X 500GM','PCS',?,?,0,0,0,'')", cid, 10 * id, 5 * id)
         Next
         Dim f = NewForm(form)
         Period(f)
         C(f, "Panel4").Visible = True
         Click(f, "detail")
-        Assert.Equal(10.0, CDbl(Rows("select [P-500] from SaleRegTemp where ID=2")(0)(0)))
+        Assert.Equal(10.0, CDbl(Rows("select [P-500] from SaleRegTemp where Shift='B'")(0)(0)))
         Click(f, "Summa")
         Assert.Equal(5.0, CDbl(Rows("select [P-500] from SaleRegTemp where Shift='A'")(0)(0)))
         Click(f, "Button4")
